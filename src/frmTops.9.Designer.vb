@@ -1,0 +1,64 @@
+Partial Class frmTops
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents tvStyleOptions As System.Windows.Forms.TreeView
+    Friend WithEvents GroupControl10 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents txtStyleDescription As System.Windows.Forms.TextBox
+    Friend WithEvents tabCollars As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents grpBodices As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents XtraScrollableControl4 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents grpShoulders As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents XtraScrollableControl3 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents grpYokes As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents XtraScrollableControl46 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents cmbBYokeDepth As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl44 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl56 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbFYokeDepth As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbButton As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl61 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbFlareDepth As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents lblFlareDepth As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents picStylePicBack As System.Windows.Forms.PictureBox
+    Friend WithEvents picStylePicFront As System.Windows.Forms.PictureBox
+    Friend WithEvents grpCollarSettings As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents XtraScrollableControl30 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents cmbPeakDepth As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbNotchPoint As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbLapelAngle As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbLapelWidth As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbNotchAngle As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbNotchDepth As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl17 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl20 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl21 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbNotchWidth As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbLPocketHeight As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbLPocketWidth As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbPktBag As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbPktDepth As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbPktOpen As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbTummyAdj As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbDartWidth As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbFTorsoDartPos As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents XtraScrollableControl5 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents tabPatterns As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabPatt As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tabDetails As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabSleeve As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents CADSleeve As CADEngine.NET.CADControl
+
+End Class
