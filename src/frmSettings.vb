@@ -255,7 +255,7 @@ Public Class frmSettings
 
         udtText.PrintText = chkPrintText.Checked
     End Sub
-    Private Sub btnLock_Click(sender As Object, e As EventArgs) Handles btnLock.Click
+    Private Sub btnLock_Click(sender As Object, e As EventArgs) Handles btnLock.ItemClick
         LockProgram()
     End Sub
 
@@ -329,7 +329,7 @@ Public Class frmSettings
     ''' Internal values are inches, so dUnits is the display factor: 2.54 cm per inch, or 1 for
     ''' inches.
     ''' </summary>
-    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.ItemClick
         If udtGlobal.iUnits = 1 Then
             udtGlobal.dUnits = 2.54
         Else
@@ -342,18 +342,18 @@ Public Class frmSettings
         CustomBox(sMsg, 1)
 
     End Sub
-    Private Sub btnDone_Click(sender As Object, e As EventArgs) Handles btnDone.Click
+    Private Sub btnDone_Click(sender As Object, e As EventArgs) Handles btnDone.ItemClick
         ' gsFormFlag tells ShowForm which form to open next.
         Me.Dispose()
         gsFormFlag = "frmWelcome"
         ShowForm()
     End Sub
-    Private Sub btnHelp_Click(sender As Object, e As EventArgs) Handles btnHelp.Click
+    Private Sub btnHelp_Click(sender As Object, e As EventArgs) Handles btnHelp.ItemClick
         frmHelp.Show()
         frmHelp.BringToFront()
     End Sub
 
-    Private Sub btnDownload_Click(sender As Object, e As EventArgs) Handles btnDownload.Click
+    Private Sub btnDownload_Click(sender As Object, e As EventArgs) Handles btnDownload.ItemClick
         'Open the web link where the user can download the update for this program
         'Close the Help system
 
