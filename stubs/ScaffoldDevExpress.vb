@@ -1,5 +1,5 @@
 ' Temporary scaffold: empty outside types so that the trial build reaches method bodies.
-' Replaced by the real stand-ins.
+' Replaced by the real stand-in.
 Namespace DevExpress.XtraEditors
     Public Class XtraForm : Inherits System.Windows.Forms.Form : End Class
     Public Class LabelControl : Inherits System.Windows.Forms.Label : End Class
@@ -73,17 +73,6 @@ End Namespace
 Namespace DevExpress.UserSkins
     Public Class BonusSkins : End Class
 End Namespace
-Namespace CADEngine.NET
-    Public Class CADControl : Inherits System.Windows.Forms.Control
-        Public Event SelectObjectEvent()
-    End Class
-End Namespace
 Namespace FocusedTextBox
     Public Class FocusedTextBox : Inherits System.Windows.Forms.TextBox : End Class
-End Namespace
-Namespace System.Data.SqlServerCe
-    Public Class SqlCeConnection : End Class
-    Public Class SqlCeCommand : End Class
-    Public Class SqlCeDataAdapter : End Class
-    Public Class SqlCeException : Inherits Exception : End Class
 End Namespace
