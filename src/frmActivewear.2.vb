@@ -7,7 +7,7 @@ Partial Public Class frmActivewear
     ''' Runs the full setup only when gbHideForm is False; the screen-size check, cursor reset and
     ''' zooms below run either way.
     ''' </summary>
-    Private Sub frmEActivewear_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmEActivewear_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
             If gbHideForm = False Then

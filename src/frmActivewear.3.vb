@@ -11,7 +11,7 @@ Partial Public Class frmActivewear
 
 #Region " Form Events "
 
-    Private Sub frmEActivewear_Resize(sender As Object, e As EventArgs)
+    Private Sub frmEActivewear_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         CAD1.DelayZoomAllTool(50)
         CADSleeve.DelayZoomAllTool(50)
         CADCollar.DelayZoomAllTool(50)

@@ -37,5 +37,10 @@ Partial Public Class frmDefaults
     ''' assignment gets 0, not a response value.
     ''' </summary>
     Private iResponse As Integer
+    ''' <summary>
+    ''' Holds Defaults.html for Print; it is not placed on the form. The garment screen whose
+    ''' browser has this name is disposed before this form opens.
+    ''' </summary>
+    Friend WithEvents webDefaults As New WebBrowser
 
 End Class

@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public Class frmDefaults
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub frmDefaultsNEW_Load(sender As Object, e As EventArgs)
+    Private Sub frmDefaultsNEW_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             bIsLoading = True
             ' Set before the loaders run, so anything they read from udtDefault already carries
@@ -16,6 +16,8 @@ Partial Public Class frmDefaults
             Call LoadDefaultsRecord()
             Call LoadDefaultsControlArrays()
             Call LoadDefaultComboBoxes()
+            Call DefaultSettingsHTML(giGarmentType)
+            webDefaults.Navigate(gsSystemPath & "\Contents\HTML\Defaults.html")
 
             ' Tab 0 holds the bodice options, tab 1 the pants options and tab 2 the bra options.
             ' Garment types not listed here leave all three pages visible with their designer
@@ -68,7 +70,7 @@ Partial Public Class frmDefaults
         End Try
     End Sub
 
-    Private Sub frmDefaults_Leave(sender As Object, e As EventArgs)
+    Private Sub frmDefaults_Leave(sender As Object, e As EventArgs) Handles MyBase.Leave
         ' Restores the flag that was in effect before this form was opened.
         gsFormFlag = gsPrevFormLoadedFlag
     End Sub

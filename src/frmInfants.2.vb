@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public Class frmInfants
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub frmEInfants_Load(sender As Object, e As EventArgs)
+    Private Sub frmEInfants_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' When gbHideForm is set, the form is being shown again after a hide and its controls
             ' keep their state, so only the window, caption and zoom steps below run.
@@ -73,7 +73,7 @@ Partial Public Class frmInfants
     ''' <summary>
     ''' Resize refits all five drawings, while load refits only CAD1 to CAD3.
     ''' </summary>
-    Private Sub frmEInfants_Resize(sender As Object, e As EventArgs)
+    Private Sub frmEInfants_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         CAD1.DelayZoomAllTool(50)
         CADSleeve.DelayZoomAllTool(50)
         CADCollar.DelayZoomAllTool(50)

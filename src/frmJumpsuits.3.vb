@@ -7,7 +7,7 @@ Partial Public Class frmJumpsuits
     ''' Full setup runs only when gbHideForm is False; window sizing, the chart name, cursor reset
     ''' and zoom run on every load.
     ''' </summary>
-    Private Sub frmEJumpsuits_Load(sender As Object, e As EventArgs)
+    Private Sub frmEJumpsuits_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Try
             If gbHideForm = False Then
@@ -28,7 +28,7 @@ Partial Public Class frmJumpsuits
                 gsFormFlag = "frmJumpsuits"
                 giComponentFlag = 1
 
-                LoadTopsControlArrays()
+                LoadJumpsuitControlArrays()
                 LoadStyleComboCounts()
                 LoadStyleComboOptions()
 
@@ -102,7 +102,7 @@ Partial Public Class frmJumpsuits
     End Sub
 
 
-    Private Sub frmEJumpsuits_Resize(sender As Object, e As EventArgs)
+    Private Sub frmEJumpsuits_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         CAD1.DelayZoomAllTool(50)
         CADSleeve.DelayZoomAllTool(50)
         CADCollar.DelayZoomAllTool(50)

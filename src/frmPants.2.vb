@@ -8,7 +8,7 @@ Partial Public Class frmPants
 
 #Region "   '******** LOAD EVENTS & SUBROUTINES ************'"
 
-    Private Sub frmEPants_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frmEPants_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Try
             If gbHideForm = False Then
@@ -81,7 +81,7 @@ Partial Public Class frmPants
             Me.Cursor = Cursors.Default
         End Try
     End Sub
-    Private Sub frmEPants_Resize(sender As Object, e As EventArgs)
+    Private Sub frmEPants_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         CAD1.DelayZoomAllTool(50)
         ' Resizing also zooms the pocket drawings, which loading does not.
         CADUPocket.DelayZoomAllTool(50)

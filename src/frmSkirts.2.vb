@@ -14,7 +14,7 @@ Partial Public Class frmSkirts
     ''' Full setup runs only when gbHideForm is False; the window-size, chart caption, cursor and
     ''' zoom steps below run either way.
     ''' </summary>
-    Private Sub frmESkirts_Load(sender As Object, e As System.EventArgs)
+    Private Sub frmESkirts_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Try
             If gbHideForm = False Then
                 bIsLoading = True
@@ -98,7 +98,7 @@ Partial Public Class frmSkirts
         End Try
     End Sub
 
-    Private Sub frmESkirts_Resize(sender As Object, e As System.EventArgs)
+    Private Sub frmESkirts_Resize(sender As Object, e As System.EventArgs) Handles MyBase.Resize
         ' Every resize fits all five drawings again, including the pocket views that load does not
         ' fit.
         CAD1.DelayZoomAllTool(50)

@@ -12,7 +12,7 @@ Partial Public Class frmSwimwear
     ''' screen and the guide sheet hide this form rather than unload it, so on return the chosen
     ''' options and adjustments are kept as they were.
     ''' </summary>
-    Private Sub frmESwimwear_Load(sender As Object, e As EventArgs)
+    Private Sub frmESwimwear_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
 
             If gbHideForm = False Then
@@ -101,7 +101,7 @@ Partial Public Class frmSwimwear
     ''' Every CAD view on the form is refit when the window size changes, not only the front and
     ''' back drawings.
     ''' </summary>
-    Private Sub frmESwimwear_Resize(sender As Object, e As EventArgs)
+    Private Sub frmESwimwear_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         CAD1.DelayZoomAllTool(50)
         CADSleeve.DelayZoomAllTool(50)
         CADCollar.DelayZoomAllTool(50)

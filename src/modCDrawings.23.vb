@@ -7,10 +7,6 @@ Module modCDrawings
 
    Private SymbolName As String
    Private dpP0 As Point2d
-   ''' <summary>
-   ''' Written by GetPantsHemlineDrawing. GetPeplumDrawing's parameter of the same name hides it.
-   ''' </summary>
-   Private iLength As Integer
 
    ''' <summary>
    ''' Picks one hem symbol from three inputs: the hem finish (PantsHemline), the length

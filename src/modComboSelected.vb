@@ -115,7 +115,7 @@ Module modComboSelected
                 Case "cmbCbExtension"
                     udtSetting.CbExtension = CDbl(sValue) / udtGlobal.dUnits
 
-                Case "cmbCFExtension"
+                Case "cmbCfExtension"
                     udtSetting.CfExtension = CDbl(sValue) / udtGlobal.dUnits
 
                 Case "cmbCfLength"

@@ -149,7 +149,7 @@ Module modMarkings
     ''' Markings on the same layer drawn in colMarking are not selected unless the two colours are
     ''' equal.
     ''' </summary>
-    Friend Sub AddSeams(ByVal lLayerNum As Integer, ByVal lLayerColor As System.Drawing.Color, ByVal Mitre As Boolean)
+    Friend Sub AddSeams(ByVal lLayerNum As Integer, ByVal lLayerColor As System.Drawing.Color, Optional ByVal Mitre As Boolean = True)
         Try
 
             Dim bReturn As Boolean

@@ -16,7 +16,7 @@ Partial Module modPMVBackDrawings
         Select Case udtStyle.StyleName
             Case "F1101-W"
                 Filename = "PaneledCorsetBack"
-                gotBlock = PlaceBackDrawingSymbolBP(Filename, myPoint)
+                PlaceBackDrawingSymbolBP(Filename, myPoint)
         End Select
 		
 		ReturnVal = gsDrawBackCAD.DeSelectAll

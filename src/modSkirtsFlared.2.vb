@@ -1,7 +1,5 @@
 Partial Module modSkirtsFlared
-   Private dpP0, dpP1, dpP2, LeftBot, RDart3, LDart3, CfHem, CbHem, FSideHem, BSideHem, BSideWaist, FSideHip,
-   BSideHip, CfWaistPt, CbWaistPt, FMidHip, BMidHip, P0, P1,
-   FSideWaist, CenterHem As Point2d
+   Private dpP0 As Point2d
 
    ''' <summary>
    ''' Y = 0 is the hem level in this module's drawing coordinates, and waist points sit above it.
