@@ -3862,7 +3862,7 @@ Module modBags
 
         DartedPocket()
 
-        gActiveCAD.SetLayer(-1, modConstants.colLPocket)
+        gActiveCAD.SetLayer(-1, 147)
         gActiveCAD.SetColor(-1, modLayerConstants.colLPocket)       ' zipper pockets
         ' The zipper pockets piece is Width - 1 by Height - 3.
         With P0
@@ -3881,13 +3881,13 @@ Module modBags
             .X = modStructures.udtAccess.Width - 1
             .Y = 0
         End With
-        DrawRectangle(modConstants.colLPocket, modLayerConstants.colLPocket, P0, P1, P2, P3)
+        DrawRectangle(147, modLayerConstants.colLPocket, P0, P1, P2, P3)
         With dpP0
             .X = 3
             .Y = 3
         End With
         gsPieceName = "Zipper Pockets"
-        DrawText(dpP0, modConstants.colLPocket)
+        DrawText(dpP0, 147)
 
         gActiveCAD.SetLayer(-1, modConstants.colLayer9)
         gActiveCAD.SetColor(-1, modLayerConstants.colLayer9)        ' drop in pocket
@@ -3983,8 +3983,8 @@ Module modBags
         If modStructures.udtSetting.SeamAll > 0 Then AddSeams(modConstants.colLayer9, modLayerConstants.colLayer9, False)
         If modStructures.udtSetting.SeamAll > 0 Then AddSeams(modConstants.colLayer10, modLayerConstants.colLayer10, False)
         If modStructures.udtSetting.SeamAll > 0 Then AddSeams(modConstants.colLayer11, modLayerConstants.colLayer11, False)
-        If modStructures.udtSetting.SeamAll > 0 Then AddSeams(modConstants.colPocket1, modLayerConstants.colPocket1, False)
-        If modStructures.udtSetting.SeamAll > 0 Then AddSeams(modConstants.colLPocket, modLayerConstants.colLPocket, False)
+        If modStructures.udtSetting.SeamAll > 0 Then AddSeams(150, modLayerConstants.colPocket1, False)
+        If modStructures.udtSetting.SeamAll > 0 Then AddSeams(147, modLayerConstants.colLPocket, False)
 
         ' Separate the different pieces on screen.
         With dpP0
@@ -4034,12 +4034,12 @@ Module modBags
             .X = modStructures.udtAccess.Width / 1 + 12                     'zip top Pocket flat pattern
             .Y = 0
         End With
-        SeparatePieces(modConstants.colPocket1, dpP0)
+        SeparatePieces(150, dpP0)
         With dpP0
             .X = modStructures.udtAccess.Width / 1 + 12                     'zipper pockets
             .Y = modStructures.udtAccess.Height
         End With
-        SeparatePieces(modConstants.colLPocket, dpP0)
+        SeparatePieces(147, dpP0)
         With dpP0
             .X = modStructures.udtAccess.Width / 1 + 12                     'drop in Pocket flat pattern
             .Y = modStructures.udtAccess.Height * 2

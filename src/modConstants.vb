@@ -1185,6 +1185,23 @@ Module modConstants
     Friend gsBlueDividerMeas As String = "<div class=""style-blue-dashed"">=====================</div>"
 
     '=============================================================================
+    ' Accessory piece layers 100 to 112; their colours are modLayerConstants.colLayer0 to 12
+    '=============================================================================
+    Friend Const colLayer0 As Integer = 100
+    Friend Const colLayer1 As Integer = 101
+    Friend Const colLayer2 As Integer = 102
+    Friend Const colLayer3 As Integer = 103
+    Friend Const colLayer4 As Integer = 104
+    Friend Const colLayer5 As Integer = 105
+    Friend Const colLayer6 As Integer = 106
+    Friend Const colLayer7 As Integer = 107
+    Friend Const colLayer8 As Integer = 108
+    Friend Const colLayer9 As Integer = 109
+    Friend Const colLayer10 As Integer = 110
+    Friend Const colLayer11 As Integer = 111
+    Friend Const colLayer12 As Integer = 112
+
+    '=============================================================================
     ' dartlegs Dart shape  new sctkGored
     Friend BActionPleat As Integer = 100
 

@@ -246,7 +246,7 @@ Friend Module modJacketLiningNecklines
             Case 11  ' Neckline K  - Gillette
                 Call Locate(gdpBShldPt, BNeckPt, (udtMeas.ShLth / 2) + 1.5, pPt)
                 dAngle = INCHtoRAD(gdpBShldPt, pPt, 1)
-                LegLength = LINELENGTH(gdpBShldPt, pPt)
+                LegLength = modCalc.LINELENGTH(gdpBShldPt, pPt)
                 Call LinePt(gdpBShldPt, pPt, LegLength, -dAngle, pPt)
                 Call Locate(BNeckPt, pPt, 0.25, dpP1)
                 dpP1.Y = dpP1.Y - 0.1
@@ -260,7 +260,7 @@ Friend Module modJacketLiningNecklines
             Case 10 ' Neckline J
                 Call Locate(gdpBShldPt, BNeckPt, (udtMeas.ShLth / 2) + 1.5, pPt)
                 dAngle = INCHtoRAD(gdpBShldPt, pPt, 1)
-                LegLength = LINELENGTH(gdpBShldPt, pPt)
+                LegLength = modCalc.LINELENGTH(gdpBShldPt, pPt)
                 Call LinePt(gdpBShldPt, pPt, LegLength, -dAngle, pPt)
                 Call Locate(BNeckPt, pPt, 0.25, dpP1)
                 dpP1.Y = dpP1.Y - 0.1
@@ -288,7 +288,7 @@ Friend Module modJacketLiningNecklines
                         dpP1.X = -(gdBodyWidth - 0.5) + udtSetting.BNeckWidth
                         dpP1.Y = Cb
                         AddLineBP(dpP0, dpP1)
-                        LegLength = LINELENGTH(dpP0, dpP1)
+                        LegLength = modCalc.LINELENGTH(dpP0, dpP1)
 
                         dpP0.X = -(gdBodyWidth - 0.5) + udtSetting.BNeckWidth
                         dpP0.Y = Cb
