@@ -1,0 +1,2 @@
+-- eAStyles.sdf: accessories. None is listed without a licence.
+.read Styles.sql

@@ -1,0 +1,2 @@
+-- eCStyles.sdf: children's styles. None is listed without a licence.
+.read Styles.sql
