@@ -474,7 +474,7 @@ Module modGuideSheets
     ''' Narrower pictures keep their size. A missing file or gbPrintImages = False adds nothing, not
     ''' even the blank row.
     ''' </summary>
-    Friend Sub PlaceImageWithCaptionAbove(sImageName As String, sImageTitle As String)
+    Friend Sub PlaceImageWithCaptionAbove(sImageName As String, Optional sImageTitle As String = "")
         Dim iWidth As Double = 1
 
         If gbPrintImages = True Then
@@ -505,7 +505,7 @@ Module modGuideSheets
     ''' picture's factor is the one used. For example, widths 500 and 400 give 400 / 340, about
     ''' 1.18.
     ''' </summary>
-    Friend Sub PlaceImagesTwoWithCaption(sImageName1 As String, sImageName2 As String, sImageTitle1 As String, sImageTitle2 As String)
+    Friend Sub PlaceImagesTwoWithCaption(sImageName1 As String, sImageName2 As String, Optional sImageTitle1 As String = "", Optional sImageTitle2 As String = "")
         Dim iWidth As Double = 1
 
         If gbPrintImages = True Then

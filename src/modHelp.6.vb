@@ -7,7 +7,6 @@ Module modHelp
 	Private sBodyText As String
 	Private sImageName As String
 	Private sCaption As String
-	Private ReadOnly sColSpan As String
 
 #Region "Print Help HTML"
 	''' <summary>
