@@ -2077,4 +2077,198 @@ Module modGSArrays
 
     End Sub
 
+
+    ''' <summary>
+    ''' The step writers for each garment walk the list that the matching Fill routine built, from
+    ''' index 0 to giArrayCounter, and write each step in that order.
+    ''' </summary>
+    Friend Sub SheathGuideSheetSteps(ByRef sBodyText As String)
+        WriteGuideSheetSteps(sBodyText)
+    End Sub
+    Friend Sub PantGuideSheetSteps(ByRef sBodyText As String)
+        WriteGuideSheetSteps(sBodyText)
+    End Sub
+    Friend Sub SkirtGuideSheetSteps(ByRef sBodyText As String)
+        WriteGuideSheetSteps(sBodyText)
+    End Sub
+    Friend Sub LeotardGuideSheetSteps(ByRef sBodyText As String)
+        WriteGuideSheetSteps(sBodyText)
+    End Sub
+    Friend Sub SwimwearGuideSheetSteps(ByRef sBodyText As String)
+        WriteGuideSheetSteps(sBodyText)
+    End Sub
+    Friend Sub FoundationGuideSheetSteps(ByRef sBodyText As String)
+        WriteGuideSheetSteps(sBodyText)
+    End Sub
+
+    ''' <summary>
+    ''' Each step name goes to the routine that writes it. The dart steps read the dart flags that
+    ''' the Fill routine set in this module. A step without a routine of its own, such as a pocket
+    ''' named by its style, gets its numbered title.
+    ''' </summary>
+    Private Sub WriteGuideSheetSteps(ByRef sBodyText As String)
+        Dim i As Integer
+
+        For i = 0 To giArrayCounter
+            Select Case gsStepList(i)
+                Case "Sew Sleeves", "Sew Sleeves - No Vent"
+                    SleeveGuideSheet(sBodyText)
+                Case "Sew Sleeve Cuffs"
+                    SewSleeveCuffs(sBodyText)
+                Case "Sew Sideseams"
+                    If udtStyle.IsCollection Then
+                        SewCollectionsSheathSideseams(sBodyText, udtStyle.CollectionName)
+                    Else
+                        SewWTDSideSeams(sBodyText)
+                    End If
+                Case "Sew Sleeve Seam", "Sew Toddler Sleeve Seam"
+                    SewWTDSideSeams(sBodyText)
+                Case "Sew Shoulder Seams"
+                    SewCollectionsShoulderSeams(sBodyText, udtStyle.CollectionName)
+                Case "Sew Upper Center Seams", "Sew Center Back Seam", "Sew Toddler Center Front Seam", "Sew Toddler Center Back Seam"
+                    SewWTDUpperCenterSeams(sBodyText)
+                Case "Sew Toddler Center Seams"
+                    SewWTDJumpsuitCenterSeams(sBodyText)
+                Case "Sew Toddler Jumpsuit Sideseams"
+                    SewWTDJumpsuitSideseams(sBodyText)
+                Case "Sew Skirt Sideseams", "Sew Toddler Skirt Sideseams"
+                    SewWTDSkirtSideseams(sBodyText)
+                Case "Sew Skirt Center Front Seam"
+                    SewWTDSkirtCenterFrontSeam(sBodyText)
+                Case "Sew Skirt Center Back Seam"
+                    SewWTDSkirtCenterBackSeam(sBodyText)
+                Case "Sew Pant Center Seams"
+                    SewPantCenterSeams(sBodyText)
+                Case "Sew Pant Sideseams"
+                    SewPantsSideseams(sBodyText)
+                Case "Sew Upper Darts"
+                    SewFitGarmentDarts(bMakeDarts, bBMakeDarts, sBodyText)
+                Case "Sew Waist Darts"
+                    SewLowerDarts(bMakeLowerDarts, bBMakeLowerDarts, sBodyText)
+                Case "Sew Trouser Pleats"
+                    SewTrouserPleats(bBMakeLowerDarts, sBodyText)
+                Case "Sew Culotte Pleats"
+                    SewCulottePleats(sBodyText)
+                Case "Sew Box Pleats"
+                    SewDartedBoxPleats(sBodyText)
+                Case "Sew Center Pleats"
+                    SewPleats(sBodyText)
+                Case "Sew Gored Skirt Seams", "Sew Toddler Gored Seams"
+                    SewGoredSkirtSeams(sBodyText)
+                Case "Sew Gathers"
+                    SewGathers(sBodyText)
+                Case "Sew Ruching"
+                    SewRuching(sBodyText)
+                Case "Sew Collar"
+                    CollarGuideSheet(sBodyText)
+                Case "Sew No Facing Collar"
+                    NoFacingCollarGuideSheet(sBodyText)
+                Case "Sew No Facing Collar Binding"
+                    SewNoFacingCollarBinding(sBodyText)
+                Case "Sew Collar Binding"
+                    SewBindingCollar(sBodyText)
+                Case "Sew Neckline"
+                    NecklineGuideSheet(sBodyText)
+                Case "Sew Clean Finish Neckline"
+                    CleanFinishNeckline(sBodyText)
+                    CleanFinishBackNeckline(sBodyText)
+                Case "Sew Neckline Casing"
+                    SewNecklineCasing(sBodyText)
+                Case "Sew Slit Neck Facing"
+                    SewSlitNecklineFacing(sBodyText)
+                Case "Sew Neck Gusset"
+                    SewNeckGusset(sBodyText)
+                Case "Sew Insert Zipper"
+                    InsertZippers(sBodyText)
+                Case "Sew Insert Zipper Fly"
+                    If udtStyleText.LClosure = "Fly Front" Then
+                        SewZipperFlySewnOn(sBodyText)
+                    Else
+                        SewZipperFlyCutOn(sBodyText)
+                    End If
+                Case "Sew Insert Button Fly"
+                    SewButtonFly(sBodyText)
+                Case "Sew Attach Buttons", "Sew Buttons and Buttonholes"
+                    AttachButtons(sBodyText)
+                Case "Sew Button Placket"
+                    SewButtonPlacket(sBodyText)
+                Case "Sew Hidden Placket"
+                    SewHiddenPlacket(sBodyText)
+                Case "Sew Center Placket"
+                    CleanFinishCenterPlacket(sBodyText)
+                Case "Sew Clean Finish Front Opening"
+                    CleanFinishOpening(sBodyText)
+                Case "Sew Skirt Button Front"
+                    SkirtButtonFront(sBodyText)
+                Case "Sew Inseam Placket"
+                    SewInseamPlacket(sBodyText)
+                Case "Sew Clean Finish Hem"
+                    CleanFinishHem(sBodyText)
+                Case "Sew Folded Hem"
+                    FoldedHem(sBodyText)
+                Case "Sew Hem Round Front"
+                    SewRoundFrontHem(sBodyText)
+                Case "Sew Hem Round Side"
+                    SewRoundSideHem(sBodyText)
+                Case "Sew Hem VFront and VBack"
+                    SewVFrontVBackHem(sBodyText)
+                Case "Sew Hem Weskit"
+                    SewWeskitHem(sBodyText)
+                Case "Sew Hemline Treatment"
+                    SewHemTreatment(sBodyText)
+                Case "Sew Tights Hem"
+                    SewTightsHem(sBodyText)
+                Case "Sew Footies"
+                    SewFooties(sBodyText)
+                Case "Sew Waistband"
+                    SewFitGarmentWaistband(sBodyText)
+                Case "Sew Elastic Waist"
+                    SewFitGarmentElasticWaist(sBodyText)
+                Case "Sew Waist Yokes", "Sew Jeans Yoke"
+                    SewWaistYokes(sBodyText)
+                Case "Sew Belt"
+                    SewBelt(sBodyText)
+                Case "Sew Make Straps"
+                    MakeStyleStraps(sBodyText)
+                Case "Sew Adjustable Straps"
+                    MakeAdjustableStraps(sBodyText)
+                Case "Sew Make Sundress Straps"
+                    MakeSundressStraps(sBodyText)
+                Case "Sew Sundress Tie"
+                    MakeSundressTie(sBodyText)
+                Case "Sew Make Halter Ties"
+                    MakeHalterTies(sBodyText)
+                Case "Sew Make Surplice Belt"
+                    MakeSurpliceBelt(sBodyText)
+                Case "Sew Classic Lining"
+                    SewClassicJacketLining(sBodyText)
+                Case "Sew Insert Lining"
+                    SewSkirtPantsLining(sBodyText)
+                Case "Sew Infant Kimono"
+                    SewInfantKimono(sBodyText)
+                Case "Sew Crawler"
+                    SewInfantCrawler(sBodyText)
+                Case "Sew Asymmetry Dress"
+                    SewAsymmetryDress(sBodyText)
+                Case "Sew Slip Neck Halter"
+                    SewSlipNeckHalter(sBodyText)
+                Case "Sew Roo Top"
+                    SewRooTop(sBodyText)
+                Case "Sew Enclosed Waist Casing"
+                    SewEnclosedWaistCasing(sBodyText)
+                Case "Sew Shirred Leg Pants"
+                    SewShirredLegPants(sBodyText)
+                Case "Sew Wrap Shorts"
+                    SewWrapShorts(sBodyText)
+                Case "Sew Crossover Skirt"
+                    SewCrossoverSkirt(sBodyText)
+                Case "Sew Curved Panel Skirt"
+                    SewCurvedPanelSkirt(sBodyText)
+                Case Else
+                    giStepCounter += 1
+                    InsertImageDivider()
+                    InsertStepTitle(gsStepList(i), sBodyText)
+            End Select
+        Next
+    End Sub
 End Module

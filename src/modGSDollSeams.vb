@@ -1018,4 +1018,33 @@ SEWBACK:
         End Select
         PlaceImageWithCaptionAbove(sImageName, "")
     End Sub
+    ''' <summary>
+    ''' Places pictures only: the upper sideseam picture named by the side closure and sideseam
+    ''' style.
+    ''' </summary>
+    Friend Sub UpperSideseamPics()
+        sImageName = udtImagePath.GuideSheets & "SEAMS\UPPER\SIDE\" & GetGSUpperSideClosureAbbr() & GetGSSideseamStyle() & "Sideseams.png"
+        PlaceImageWithCaptionAbove(sImageName, "")
+    End Sub
+    ''' <summary>
+    ''' The construction order for very small patterns (dolls and infants), as a note at the top of
+    ''' the step named by sSection. Nothing is written for full-size patterns.
+    ''' </summary>
+    Friend Sub DollsConstructionNotes(sSection As String, ByRef sBodyText As String)
+        If gbSmallPatterns = False Then Exit Sub
+        Select Case sSection
+            Case "Sleeves"
+                InsertNote("On small patterns, finish the sleeve hem and set the sleeve into the armhole while the garment is flat.  The underarm seam and the sideseam are then sewn in one continuous seam.", sBodyText)
+            Case "Upper Sideseams"
+                InsertNote("On small patterns, finish the sleeves, neckline and hemline before sewing the sideseams, then sew each sideseam and underarm seam in one continuous seam.", sBodyText)
+            Case "Jumpsuit Center Seams"
+                InsertNote("On small patterns, trim the crotch seam allowances closely and clip the curves so the seam lies flat.", sBodyText)
+            Case "WTD Skirt Sideseams"
+                InsertNote("On small patterns, finish the waistline and hem while the skirt is flat, then sew the last sideseam.", sBodyText)
+            Case "WTD Pant Sideseams"
+                InsertNote("On small patterns, finish the waistline and the pant hems before sewing the inseams.", sBodyText)
+            Case "Hemline Treatment"
+                InsertNote("On small patterns, apply the hemline treatment while the garment is still flat, before the last sideseam is sewn.", sBodyText)
+        End Select
+    End Sub
 End Module

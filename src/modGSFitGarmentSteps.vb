@@ -323,4 +323,64 @@ Module modGSFitGarmentSteps
         InsertImageDivider()
         PlaceImageWithCaptionAbove(sImageName, "")
     End Sub
+
+    ''' <summary>
+    ''' The fitting garment guides of each collection. Men's garments take the tailored dart
+    ''' settings; knit fitting pants and skirts have an elastic waist and no zipper.
+    ''' </summary>
+    Friend Sub PMBFitGarmentGuide(ByRef sBodyText As String)
+        FitGarmentGuide(False, False, sBodyText)
+    End Sub
+    Friend Sub PMCFitGarmentGuide(ByRef sBodyText As String)
+        FitGarmentGuide(False, False, sBodyText)
+    End Sub
+    Friend Sub PMKFitGarmentGuide(ByRef sBodyText As String)
+        FitGarmentGuide(False, True, sBodyText)
+    End Sub
+    Friend Sub PMTFitGarmentGuide(ByRef sBodyText As String)
+        FitGarmentGuide(True, False, sBodyText)
+    End Sub
+    Friend Sub PMVFitGarmentGuide(ByRef sBodyText As String)
+        FitGarmentGuide(False, False, sBodyText)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the fitting garment steps in sewing order: darts, seams, center seams and waist for
+    ''' pants and skirts; darts, center seams, then the seams and sleeves for the upper garments. A
+    ''' fitting style not named here, such as the fitting bra, gets no steps.
+    ''' </summary>
+    Private Sub FitGarmentGuide(ByVal bTailored As Boolean, ByVal bKnits As Boolean, ByRef sBodyText As String)
+        Dim bMakeDarts As Boolean = False
+        Dim bMakePrincess As Boolean = False
+        Dim bBMakeDarts As Boolean = False
+        Dim bBMakePrincess As Boolean = False
+
+        Select Case udtStyleText.UStyle
+            Case "Fitting Pants", "Fitting Skirt"
+                SetLowerDarts(bMakeDarts, bMakePrincess, bBMakeDarts, bBMakePrincess)
+                If bMakeDarts Or bBMakeDarts Then SewFitGarmentDarts(bMakeDarts, bBMakeDarts, sBodyText)
+                SewFitGarmentSeams(sBodyText)
+                If bKnits Then
+                    SewFitGarmentElasticWaist(sBodyText)
+                Else
+                    SewFitGarmentCenterSeams(sBodyText)
+                    SewFitGarmentWaistband(sBodyText)
+                End If
+            Case "Fitting Dress", "Strapless Fitting Dress", "Fitting Top", "Fitting Shirt", "Fitting Leotard"
+                If bTailored Then
+                    SetTMUpperDarts(bMakeDarts, bMakePrincess, bBMakeDarts, bBMakePrincess)
+                Else
+                    SetUpperDarts(bMakeDarts, bMakePrincess, bBMakeDarts, bBMakePrincess)
+                End If
+                If bMakeDarts Or bBMakeDarts Then SewFitGarmentDarts(bMakeDarts, bBMakeDarts, sBodyText)
+                SewFitGarmentCenterSeams(sBodyText)
+                gbShirtSleeve = GetGSShirtSleeve()
+                If gbShirtSleeve And udtStyle.SleeveStyle > 0 Then
+                    SewFitGarmentsShirtSleeves(sBodyText)
+                Else
+                    SewFitGarmentSeams(sBodyText)
+                    If udtStyle.SleeveStyle > 0 Then SewFitGarmentsSetInSleeves(sBodyText)
+                End If
+        End Select
+    End Sub
 End Module

@@ -474,4 +474,35 @@ Module modGSLowerDarts
 
     End Sub
 
+    ''' <summary>
+    ''' Places the front and back dart pictures that the flags ask for, from the folder of the darts
+    ''' garment type: a skirt with front and back darts gives "DARTS\Skirt\FrontDarts.png" and
+    ''' "DARTS\Skirt\BackDarts.png" side by side.
+    ''' </summary>
+    Friend Sub LowerDartPics(bMakeLowerDarts As Boolean, bBMakeLowerDarts As Boolean)
+        sImagePath = "DARTS\" & GetGSLowerDartsGarmentType() & "\"
+        sImageName1 = udtImagePath.GuideSheets & sImagePath & "FrontDarts.png"
+        sImageName2 = udtImagePath.GuideSheets & sImagePath & "BackDarts.png"
+        If bMakeLowerDarts And bBMakeLowerDarts Then
+            PlaceImagesTwoWithCaption(sImageName1, sImageName2, "Front", "Back")
+        ElseIf bMakeLowerDarts Then
+            PlaceImageWithCaptionAbove(sImageName1, "Front")
+        ElseIf bBMakeLowerDarts Then
+            PlaceImageWithCaptionAbove(sImageName2, "Back")
+        End If
+    End Sub
+    ''' <summary>
+    ''' Jackets, pants and the Anarkali have their waist darts shown with the bodice darts, so only
+    ''' the dress dart pictures are placed.
+    ''' </summary>
+    Friend Sub DressLowerDartPics(bMakeLowerDarts As Boolean, bBMakeLowerDarts As Boolean)
+        If bMakeLowerDarts Then
+            sImageName = udtImagePath.GuideSheets & "DARTS\DRESS\FRONT\WaistDarts.png"
+            PlaceImageWithCaptionAbove(sImageName, "Front")
+        End If
+        If bBMakeLowerDarts Then
+            sImageName = udtImagePath.GuideSheets & "DARTS\DRESS\BACK\WaistDarts.png"
+            PlaceImageWithCaptionAbove(sImageName, "Back")
+        End If
+    End Sub
 End Module

@@ -1425,4 +1425,42 @@ Module modGSNecklines
         Call PlaceImagesThreeWithCaption(sImageName1, sImageName2, sImageName3, "Front", "Back", "")
 
     End Sub
+    '=======================================================================================
+    ''' <summary>
+    ''' The neckline picture routines place pictures only, through the guide sheet's own text. The
+    ''' closure abbreviation is both the folder and the file prefix, as for the clean finish
+    ''' pictures: front closure "NC" and neckline "Jewel" give "NECKLINES\FRONT\NC\NCJewelFacing.png".
+    ''' </summary>
+    Friend Sub NecklinePics()
+        sFClosure = GetGSFrontClosureAbbr()
+        sBClosure = GetGSBackClosureAbbr()
+        sFNeck = GetGSFNeckAbbr()
+        sImageName1 = udtImagePath.GuideSheets & "NECKLINES\FRONT\" & sFClosure & "\" & sFClosure & sFNeck & "Facing.png"
+        sImageName2 = udtImagePath.GuideSheets & "NECKLINES\BACK\" & sBClosure & "\" & sBClosure & GetGSBNeckAbbr() & "Facing.png"
+        Call PlaceImagesTwoWithCaption(sImageName1, sImageName2, "Front", "Back")
+    End Sub
+    ''' <summary>
+    ''' Styles whose neckline belongs to the style itself take the picture named by the style, for
+    ''' example "Tie Front" gives "NECKLINES\STYLES\TieFrontNeckline.png".
+    ''' </summary>
+    Friend Sub StyleNecklinePics()
+        sImageName = udtImagePath.GuideSheets & "NECKLINES\STYLES\" & RemoveSpaces(udtStyleText.UStyle) & "Neckline.png"
+        Call PlaceImageWithCaptionAbove(sImageName, "")
+    End Sub
+    Friend Sub KnitFacingNecklinePics()
+        sFNeck = GetGSFNeckAbbr()
+        sImageName = udtImagePath.GuideSheets & "NECKLINES\KNITS\" & sFNeck & "KnitFacing.png"
+        Call PlaceImageWithCaptionAbove(sImageName, "")
+    End Sub
+    Friend Sub CowlNecklinePics()
+        sImageName1 = udtImagePath.GuideSheets & "NECKLINES\COWLS\CowlFacing.png"
+        sImageName2 = udtImagePath.GuideSheets & "NECKLINES\COWLS\CowlShoulderSeams.png"
+        Call PlaceImagesTwoWithCaption(sImageName1, sImageName2, "", "")
+    End Sub
+    Friend Sub LapelNeckPics()
+        sFClosure = GetGSFrontClosureAbbr()
+        sImageName1 = udtImagePath.GuideSheets & "NECKLINES\LAPELS\" & sFClosure & "LapelFacing.png"
+        sImageName2 = udtImagePath.GuideSheets & "NECKLINES\LAPELS\" & sFClosure & "LapelCollar.png"
+        Call PlaceImagesTwoWithCaption(sImageName1, sImageName2, "Facing", "Collar")
+    End Sub
 End Module

@@ -1761,4 +1761,47 @@ Module modGSPMVNumToCut
 
 #End Region
 
+
+    ''' <summary>
+    ''' The elastic cutting guides follow the Notions list. Elastic at curved openings is cut
+    ''' shorter than the seam line measured on the pattern, so that it hugs the body; a waist
+    ''' length is worked out from the waist measurement in the current units.
+    ''' </summary>
+    Friend Sub CutLeotardElastic(ByRef sBodyText As String)
+        InsertImageDivider()
+        InsertGSHeading("Elastic Cutting Guide", sBodyText)
+        SetBulletListCounter(sColSpan, sBodyText)
+        AppendBulletItemArrow("blue", "Leg openings: measure the leg opening seam line on the front and back patterns and cut 2 pieces of elastic 90 percent of that length.", sBodyText)
+        AppendBulletItemArrow("red", "Neckline and armholes: cut the elastic 90 percent of the seam line, keeping it the full length across the front neckline.", sBodyText)
+        AppendBulletItemArrow("green", "Add 1/2 inch (1.25 cm) to each piece for overlapping the ends.", sBodyText)
+        AppendBulletItemArrow("gold", "Pin the elastic around the body before sewing and adjust for comfort.", sBodyText)
+        CreateBulletList(sBodyText)
+    End Sub
+
+    Friend Sub CutPantyElastic(ByRef sBodyText As String)
+        Dim dWaist As Double
+
+        ' The waist elastic is the waist measurement less 2 inches, in the current units.
+        dWaist = Math.Round((udtMeas.WaistCir - 2) * udtGlobal.dUnits, udtGlobal.RoundUnits)
+        InsertImageDivider()
+        InsertGSHeading("Elastic Cutting Guide", sBodyText)
+        SetBulletListCounter(sColSpan, sBodyText)
+        AppendBulletItemArrow("blue", "Waist: cut 1 piece of elastic " & dWaist & " " & udtGlobal.sUnits.ToLower & " long.", sBodyText)
+        AppendBulletItemArrow("red", "Leg openings: measure the leg opening seam line on the front and back patterns and cut 2 pieces of elastic 90 percent of that length.", sBodyText)
+        AppendBulletItemArrow("green", "Add 1/2 inch (1.25 cm) to each piece for overlapping the ends.", sBodyText)
+        AppendBulletItemArrow("gold", "Pin the elastic around the body before sewing and adjust for comfort.", sBodyText)
+        CreateBulletList(sBodyText)
+    End Sub
+
+    Friend Sub CutSwimwearElastic(ByRef sBodyText As String)
+        InsertImageDivider()
+        InsertGSHeading("Elastic Cutting Guide", sBodyText)
+        SetBulletListCounter(sColSpan, sBodyText)
+        AppendBulletItemArrow("blue", "Use swimwear elastic 3/8 inch (1 cm) wide for every opening.", sBodyText)
+        AppendBulletItemArrow("red", "Leg openings: cut 2 pieces of elastic 90 percent of the leg opening seam line measured on the front and back patterns.", sBodyText)
+        AppendBulletItemArrow("green", "Neckline, armholes and upper edges: cut the elastic 90 percent of the seam line, keeping it the full length across the front neckline.", sBodyText)
+        AppendBulletItemArrow("gold", "Add 1/2 inch (1.25 cm) to each piece for overlapping the ends.", sBodyText)
+        AppendBulletItemArrow("gray", "Pin the elastic around the body before sewing and adjust for comfort.", sBodyText)
+        CreateBulletList(sBodyText)
+    End Sub
 End Module

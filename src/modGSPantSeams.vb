@@ -443,4 +443,14 @@ Friend Module modGSPantSeams
 
     End Sub
 
+    ''' <summary>
+    ''' Places pictures only: the sideseam and inseam pictures named by the pants sideseam style,
+    ''' for example "Casing" gives "SEAMS\LOWER\PANTS\SIDE\CasingSideseams.png".
+    ''' </summary>
+    Friend Sub PantSideseamPics()
+        sStyle = GetGSPantsSideseamStyle()
+        sImageName1 = udtImagePath.GuideSheets & "SEAMS\LOWER\PANTS\SIDE\" & sStyle & "Sideseams.png"
+        sImageName2 = udtImagePath.GuideSheets & "SEAMS\LOWER\PANTS\SIDE\" & sStyle & "Inseams.png"
+        PlaceImagesTwoWithCaption(sImageName1, sImageName2, "Sideseams", "Inseams")
+    End Sub
 End Module

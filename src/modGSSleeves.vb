@@ -642,4 +642,82 @@ Module modGSSleeves
         sImageName = udtImagePath.GuideSheets & "SLEEVES\SleeveCapSetIn.png"
         PlaceImageWithCaptionAbove(sImageName, "")
     End Sub
+    ''' <summary>
+    ''' One step on the sleeve cap markings, written ahead of the sleeve construction.
+    ''' </summary>
+    Friend Sub SleeveMarkings(ByRef sBodyText As String)
+        giStepCounter += 1
+        sStepTitle = "Sleeve Markings"
+        InsertImageDivider()
+        InsertStepTitle(sStepTitle, sBodyText)
+        SetBulletListCounter(sColSpan, sBodyText)
+        AppendBulletItemArrow("blue", "Transfer all sleeve markings to the WRONG side of the fabric before removing the pattern.", sBodyText)
+        AppendBulletItemArrow("red", "The rectangle marks the FRONT of the sleeve and matches the rectangle on the front armhole.", sBodyText)
+        AppendBulletItemArrow("green", "The circle marks the BACK of the sleeve and matches the circle on the back armhole.", sBodyText)
+        AppendBulletItemArrow("gold", "The shoulder notch at the top of the sleeve cap matches the shoulder seam.", sBodyText)
+        AppendBulletItemArrow("gray", "The small empty circles mark the ends of the ease stitching.", sBodyText)
+        CreateBulletList(sBodyText)
+        sImageName = udtImagePath.GuideSheets & "SLEEVES\SleeveMarkings.png"
+        PlaceImageWithCaptionAbove(sImageName, "")
+    End Sub
+    ''' <summary>
+    ''' Places pictures only. Gathered and circle sleeves get their own cap picture; every other
+    ''' sleeve gets the ease and set-in pictures side by side.
+    ''' </summary>
+    Friend Sub SetInSleevePics(ByRef sBodyText As String)
+        Select Case udtStyle.SleeveStyle
+            Case 8, 14, 18, 35, 43
+                sImageName = udtImagePath.GuideSheets & "SLEEVES\SleeveCapGathered.png"
+                PlaceImageWithCaptionAbove(sImageName, "")
+            Case 12, 13, 28
+                sImageName = udtImagePath.GuideSheets & "SLEEVES\SleeveCapCircle.png"
+                PlaceImageWithCaptionAbove(sImageName, "")
+            Case Else
+                sImageName1 = udtImagePath.GuideSheets & "SLEEVES\SleeveEase.png"
+                sImageName2 = udtImagePath.GuideSheets & "SLEEVES\SleeveCapSetIn.png"
+                PlaceImagesTwoWithCaption(sImageName1, sImageName2, "", "")
+        End Select
+    End Sub
+    ''' <summary>
+    ''' The cuff picture is named by the cuff code, for example cuff 4 gives "SLEEVES\CUFFS\Cuff4.png".
+    ''' </summary>
+    Friend Sub SleeveCuffPics(ByRef sBodyText As String)
+        sImageName = udtImagePath.GuideSheets & "SLEEVES\CUFFS\Cuff" & CStr(udtStyle.SleeveCuff) & ".png"
+        PlaceImageWithCaptionAbove(sImageName, "")
+    End Sub
+    ''' <summary>
+    ''' Hem shape 7: the godets go into the sleeve while it is still flat, ahead of the sleeve
+    ''' construction.
+    ''' </summary>
+    Friend Sub SleeveHemShapeGodet(ByRef sBodyText As String)
+        giStepCounter += 1
+        sStepTitle = "Sew Sleeve Godets"
+        InsertImageDivider()
+        InsertStepTitle(sStepTitle, sBodyText)
+        SetListCounter(True, sColSpan, sBodyText)
+        AppendListItem("Reinforce the point of each godet slash with small stitches along the marked lines and slash to the point.", sBodyText)
+        AppendListItem("With RIGHT sides together, pin one side of the godet to one side of the slash and stitch from the hemline to the point.", sBodyText)
+        AppendListItem("Stitch the other side of the godet from the point to the hemline.", sBodyText)
+        AppendListItem("Press the seam allowances toward the sleeve.", sBodyText)
+        CreateNumberedList(sBodyText)
+        sImageName = udtImagePath.GuideSheets & "SLEEVES\HEMS\SleeveGodets.png"
+        PlaceImageWithCaptionAbove(sImageName, "")
+    End Sub
+    ''' <summary>
+    ''' Cuff 21: the sleeve hem is bound instead of cuffed.
+    ''' </summary>
+    Friend Sub BoundSleeveHem(ByRef sBodyText As String)
+        giStepCounter += 1
+        sStepTitle = "Bind Sleeve Hem"
+        InsertImageDivider()
+        InsertStepTitle(sStepTitle, sBodyText)
+        SetListCounter(True, sColSpan, sBodyText)
+        AppendListItem("With RIGHT sides together, stitch the short ends of the binding together to fit the sleeve hem.", sBodyText)
+        AppendListItem("With RIGHT sides together, pin the binding to the sleeve hem matching the binding seam to the underarm seam and stitch.", sBodyText)
+        AppendListItem("Trim the seam allowances and press the binding away from the sleeve.", sBodyText)
+        AppendListItem("Fold the binding over the seam allowances to the inside, turn under the raw edge and slip stitch over the seam.", sBodyText)
+        CreateNumberedList(sBodyText)
+        sImageName = udtImagePath.GuideSheets & "SLEEVES\CUFFS\BoundSleeveHem.png"
+        PlaceImageWithCaptionAbove(sImageName, "")
+    End Sub
 End Module
