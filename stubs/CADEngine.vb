@@ -43,8 +43,8 @@ Namespace CADEngine.NET
         Friend Shared Function Identity() As Affine
             Return New Affine(1, 0, 0, 1, 0, 0)
         End Function
-        Friend Function Apply(dX As Double, dY As Double) As PointD
-            Return New PointD(M11 * dX + M12 * dY + DX, M21 * dX + M22 * dY + DY)
+        Friend Function Apply(x As Double, y As Double) As PointD
+            Return New PointD(M11 * x + M12 * y + DX, M21 * x + M22 * y + DY)
         End Function
         ''' <summary>This map applied after m.</summary>
         Friend Function Times(m As Affine) As Affine
