@@ -143,7 +143,7 @@ Namespace CADEngine.NET
         Private m_dK As Double = 1, m_dOx, m_dOy As Double
         Private WithEvents m_tmrZoom As New System.Windows.Forms.Timer
 
-        Private m_bConstPoints, m_bHandlePoints, m_bForceExplode, m_bAutoFocus, m_bPreview As Boolean
+        Private m_bConstPoints, m_bHandlePoints, m_bForceExplode, m_bAutoFocus As Boolean
         Private m_lToolId As Long
         Private m_colSeam As Color = Color.Black
         Private m_lSeamLayer As Long
@@ -1215,8 +1215,8 @@ Namespace CADEngine.NET
             Invalidate()
         End Sub
 
+        ''' <summary>The stand-in always keeps and paints its drawing (the CAD system's retained mode).</summary>
         Public Sub SetPreviewMode(bPreview As Boolean)
-            m_bPreview = bPreview
         End Sub
 
         Public Sub SetConstructionPoint(bShow As Boolean)
@@ -1267,7 +1267,7 @@ Namespace CADEngine.NET
                                   Dim st As GraphicsState = g.Save()
                                   g.TranslateTransform(pts(0).X, pts(0).Y)
                                   g.RotateTransform(CSng(Math.Atan2(pts(1).Y - pts(0).Y, pts(1).X - pts(0).X) * 180 / Math.PI))
-                                  Using f As New Font(e.FontName, hPx, GraphicsUnit.Pixel), br As New SolidBrush(col)
+                                  Using f As New Font(If(String.IsNullOrEmpty(e.FontName), Font.FontFamily.Name, e.FontName), hPx, GraphicsUnit.Pixel), br As New SolidBrush(col)
                                       g.DrawString(e.Text, f, br, 0, -hPx * 1.15F)
                                   End Using
                                   g.Restore(st)
@@ -1434,11 +1434,10 @@ Namespace CADEngine.NET
         Public Sub SetReprint(bReprint As Boolean)
         End Sub
 
-        ''' <summary>Prints the drawing saved in sFile, fitted to the page.</summary>
+        ''' <summary>Prints the drawing saved in sFile, fitted to the page; without a printer it says so and returns False.</summary>
         Public Function PrintFile(sFile As String) As Boolean
-            Dim oFile As New CADControl
-            If Not oFile.LoadLAS(sFile) Then Return False
-            Using doc As New Printing.PrintDocument
+            Using oFile As New CADControl, doc As New Printing.PrintDocument
+                If Not oFile.LoadLAS(sFile) Then Return False
                 doc.DocumentName = Path.GetFileNameWithoutExtension(sFile)
                 If m_bPrintSetup Then
                     Using dlg As New PrintDialog With {.Document = doc}
@@ -1449,7 +1448,12 @@ Namespace CADEngine.NET
                                               Dim b() As Double = If(oFile.BoxOf(oFile.m_colEntities), New Double() {0, 0, 1, 1})
                                               oFile.Render(pe.Graphics, pe.MarginBounds, b, m_bPrintAllToBlack, m_iPrintLineWidth)
                                           End Sub
-                doc.Print()
+                Try
+                    doc.Print()
+                Catch ex As Printing.InvalidPrinterException
+                    MessageBox.Show(ex.Message, doc.DocumentName)
+                    Return False
+                End Try
             End Using
             Return True
         End Function
