@@ -4,4 +4,9 @@
 ''' </summary>
 Public Class frmMain
 
+    Private Sub tbGarmentType_ButtonClick(sender As Object, e As ToolBarButtonClickEventArgs) Handles tbGarmentType.ButtonClick
+        ' Each button is named after the toolbar command GarmentToolbars runs for it.
+        GarmentToolbars(e.Button.Name)
+    End Sub
+
 End Class

@@ -465,6 +465,9 @@ Module modStartUp
                 frmFullScreen.MdiParent = frmMain
                 frmFullScreen.WindowState = FormWindowState.Maximized
                 frmFullScreen.Show()
+            Case "frmGuideSheet"
+                frmGuideSheet.MdiParent = frmMain
+                frmGuideSheet.Show()
             Case "frmCatalog"
                 frmCatalog.MdiParent = frmMain
                 frmCatalog.WindowState = FormWindowState.Maximized

@@ -1,0 +1,18 @@
+''' <summary>
+''' The program's message box. CustomBox (modUtilties) shows the buttons of its style and the text
+''' in lblInfo, then reads the pressed button from intMsgReturn: btn0 OK (0), btn1 No (1), btn2 Yes
+''' (2) and btn3 Cancel (3), the values its callers test.
+''' </summary>
+Public Class frmDialog
+
+    Private Sub frmDialog_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.Text = udtGlobal.ProgramTitle
+    End Sub
+
+    Private Sub btn_Click(sender As Object, e As EventArgs) Handles btn0.Click, btn1.Click, btn2.Click, btn3.Click
+        ' Each button's Tag holds the value CustomBox returns for it.
+        intMsgReturn = CInt(CType(sender, DevExpress.XtraEditors.SimpleButton).Tag)
+        Me.Close()
+    End Sub
+
+End Class
