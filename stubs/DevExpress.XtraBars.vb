@@ -8,13 +8,10 @@ Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraBars
 
-    ''' <summary>The sides keep the values of System.Windows.Forms.DockStyle.</summary>
+    ''' <summary>Top keeps the value of System.Windows.Forms.DockStyle.Top.</summary>
     Public Enum BarDockStyle
         None = 0
         Top = 1
-        Bottom = 2
-        Left = 3
-        Right = 4
     End Enum
 
     Public Enum BarCanDockStyle
@@ -23,12 +20,10 @@ Namespace DevExpress.XtraBars
     End Enum
 
     Public Enum BarLinkUserDefines
-        None
         PaintStyle
     End Enum
 
     Public Enum BarItemPaintStyle
-        Standard
         CaptionGlyph
         CaptionInMenu
     End Enum
@@ -75,27 +70,18 @@ Namespace DevExpress.XtraBars
         End Sub
 
         ''' <summary>
-        ''' Puts each bar, as a ToolStrip, into the dock control of its side; the first bar is the
-        ''' outermost. The dock control takes the height or width of its bars.
+        ''' Puts each bar, as a ToolStrip, into the dock control of its side (the first bar outermost);
+        ''' the dock control takes the height of its bars.
         ''' </summary>
         Public Sub EndInit() Implements ISupportInitialize.EndInit
             For Each oBar In Bars
                 Dim bdcSide = DockControls.Find(Function(bdc) bdc.Dock = CType(oBar.DockStyle, DockStyle))
                 If bdcSide Is Nothing Then Continue For
-                Dim tsBar As New ToolStrip With {.Dock = DockStyle.Top, .GripStyle = ToolStripGripStyle.Hidden,
-                                                 .Text = oBar.Text, .AutoSize = True}
-                If bdcSide.Dock = DockStyle.Left OrElse bdcSide.Dock = DockStyle.Right Then
-                    tsBar.Dock = DockStyle.Left
-                    tsBar.LayoutStyle = ToolStripLayoutStyle.VerticalStackWithOverflow
-                End If
-                For Each lpiLink In oBar.LinksPersistInfo
-                    tsBar.Items.AddRange(lpiLink.CreateItems(False))
-                Next
+                Dim tsBar As New ToolStrip With {.Dock = DockStyle.Top, .GripStyle = ToolStripGripStyle.Hidden, .Text = oBar.Text}
+                LinkPersistInfo.AddLinks(tsBar.Items, oBar.LinksPersistInfo, False)
                 bdcSide.Controls.Add(tsBar)
                 tsBar.BringToFront()
-                Dim szBars = bdcSide.Controls.Cast(Of Control).Aggregate(Size.Empty,
-                    Function(sz, ctl) sz + ctl.GetPreferredSize(Size.Empty))
-                If tsBar.Dock = DockStyle.Top Then bdcSide.Height = szBars.Height Else bdcSide.Width = szBars.Width
+                bdcSide.Height = bdcSide.Controls.Cast(Of Control).Sum(Function(ctl) ctl.GetPreferredSize(Size.Empty).Height)
             Next
         End Sub
     End Class
@@ -117,11 +103,11 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class BarOptions
-        Public Property AllowQuickCustomization As Boolean = True
+        Public Property AllowQuickCustomization As Boolean
         Public Property DisableClose As Boolean
         Public Property DisableCustomization As Boolean
-        Public Property DrawDragBorder As Boolean = True
-        Public Property DrawBorder As Boolean = True
+        Public Property DrawDragBorder As Boolean
+        Public Property DrawBorder As Boolean
         Public Property UseWholeRow As Boolean
     End Class
 
@@ -163,12 +149,16 @@ Namespace DevExpress.XtraBars
             bBeginGroup = beginGroup
         End Sub
 
-        ''' <summary>The item, after a separator when the link begins a group.</summary>
-        Friend Function CreateItems(bInMenu As Boolean) As ToolStripItem()
-            If Not bVisible Then Return {}
-            If bBeginGroup Then Return {New ToolStripSeparator, biItem.CreateItem(bInMenu)}
-            Return {biItem.CreateItem(bInMenu)}
-        End Function
+        ''' <summary>
+        ''' Shows the items of the visible links, with a separator before a link that begins a group
+        ''' (but the first).
+        ''' </summary>
+        Friend Shared Sub AddLinks(tsicItems As ToolStripItemCollection, lstLinks As List(Of LinkPersistInfo), bInMenu As Boolean)
+            For Each lpiLink In lstLinks.Where(Function(lpi) lpi.bVisible)
+                If lpiLink.bBeginGroup AndAlso tsicItems.Count > 0 Then tsicItems.Add(New ToolStripSeparator)
+                tsicItems.Add(lpiLink.biItem.CreateItem(bInMenu))
+            Next
+        End Sub
     End Class
 
     Public Class BarItemAppearances
@@ -282,9 +272,7 @@ Namespace DevExpress.XtraBars
         Friend Overrides Function NewToolStripItem(bInMenu As Boolean) As ToolStripItem
             Dim tsdiShown As ToolStripDropDownItem
             If bInMenu Then tsdiShown = New ToolStripMenuItem Else tsdiShown = New ToolStripDropDownButton
-            For Each lpiLink In LinksPersistInfo
-                tsdiShown.DropDownItems.AddRange(lpiLink.CreateItems(True))
-            Next
+            LinkPersistInfo.AddLinks(tsdiShown.DropDownItems, LinksPersistInfo, True)
             Return tsdiShown
         End Function
     End Class
@@ -300,6 +288,7 @@ Namespace DevExpress.XtraBars
 
         Friend Overrides Function NewToolStripItem(bInMenu As Boolean) As ToolStripItem
             Dim tstbEdit As New ToolStripTextBox
+            tstbEdit.TextBox.MinimumSize = New Size(100, 0)
             If TypeOf Edit Is RepositoryItemCalcEdit Then
                 AddHandler tstbEdit.KeyDown,
                     Sub(sender, e)

@@ -140,6 +140,8 @@ Namespace DevExpress.XtraEditors
             Properties = New RepositoryItemSpinEdit(Me)
         End Sub
 
+        Private bParsing As Boolean
+
         Public ReadOnly Property Properties As RepositoryItemSpinEdit
         Public Property MenuManager As Object
 
@@ -149,6 +151,20 @@ Namespace DevExpress.XtraEditors
             End Get
             Set(value As Object)
                 Me.Value = Convert.ToDecimal(value)
+            End Set
+        End Property
+
+        ''' <summary>Text given to the editor is its value at once.</summary>
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                MyBase.Text = value
+                If bParsing Then Return
+                bParsing = True
+                ValidateEditText()
+                bParsing = False
             End Set
         End Property
 
@@ -301,6 +317,7 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property LookAndFeel As New Global.DevExpress.LookAndFeel.UserLookAndFeel
     End Class
 
+    ''' <summary>A list box whose items may name a picture; the screens give it no pictures to show.</summary>
     Public Class ImageListBoxControl
         Inherits ListBox
         Implements ISupportInitialize
@@ -310,6 +327,16 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Public ReadOnly Property Appearance As AppearanceObject
+
+        Public Shadows ReadOnly Property Items As ImageListBoxItemCollection
+            Get
+                Return CType(MyBase.Items, ImageListBoxItemCollection)
+            End Get
+        End Property
+
+        Protected Overrides Function CreateItemCollection() As ObjectCollection
+            Return New ImageListBoxItemCollection(Me)
+        End Function
 
         Public Property SortOrder As SortOrder
             Get
@@ -325,6 +352,18 @@ Namespace DevExpress.XtraEditors
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
+    End Class
+
+    Public Class ImageListBoxItemCollection
+        Inherits ListBox.ObjectCollection
+
+        Friend Sub New(lstOwner As ImageListBoxControl)
+            MyBase.New(lstOwner)
+        End Sub
+
+        Public Overloads Function Add(oItem As Object, iImageIndex As Integer) As Integer
+            Return Add(oItem)
+        End Function
     End Class
 
     Public Class XtraMessageBox

@@ -66,7 +66,7 @@ Namespace DevExpress.XtraNavBar
             Items = New NavBarItemCollection(Me)
             AutoScroll = True
             DoubleBuffered = True
-            SetStyle(ControlStyles.ResizeRedraw, True)
+            SetStyle(ControlStyles.ResizeRedraw Or ControlStyles.SupportsTransparentBackColor, True)
         End Sub
 
         Public ReadOnly Property Groups As NavBarGroupCollection
