@@ -134,13 +134,13 @@ Namespace DevExpress.XtraEditors
     Public Class SpinEdit
         Inherits NumericUpDown
 
+        Private bParsing As Boolean
+
         Public Sub New()
             Minimum = Decimal.MinValue
             Maximum = Decimal.MaxValue
             Properties = New RepositoryItemSpinEdit(Me)
         End Sub
-
-        Private bParsing As Boolean
 
         Public ReadOnly Property Properties As RepositoryItemSpinEdit
         Public Property MenuManager As Object
