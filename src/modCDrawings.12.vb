@@ -1,3 +1,10 @@
+Imports cyneRia.modEnumerations.enumNeckline
+Imports cyneRia.modEnumerations.enumCollarStyle
+Imports cyneRia.modEnumerations.enumClosures
+Imports cyneRia.modEnumerations.eShawlType
+Imports cyneRia.modEnumerations.eNotchType
+Imports cyneRia.modEnumerations.eGarmentType
+Imports cyneRia.modEnumerations.eULength
 Partial Module modCDrawings
 
     Private Sub GetNecklineDrawing()
@@ -984,7 +991,7 @@ Partial Module modCDrawings
                                     'start of the 2nd pattern.
                                     sShape = "FOpenWingTip"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
-                                Case KnitBand
+                                Case enumCollarStyle.KnitBand
                                     'start of the 2nd pattern.
                                     sShape = "FOpenKnitBand"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
@@ -996,7 +1003,7 @@ Partial Module modCDrawings
                                     'start of the 2nd pattern.
                                     sShape = "FOpenTieCollar"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
-                                Case WrappedTieCollar
+                                Case enumCollarStyle.WrappedTieCollar
                                     'start of the 2nd pattern.
                                     sShape = "FOpenWrappedTieCollar"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
@@ -1008,7 +1015,7 @@ Partial Module modCDrawings
                                     'start of the 2nd pattern.
                                     sShape = "FOpenRuffle"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
-                                Case FlatCollar
+                                Case enumCollarStyle.FlatCollar
                                     'start of the 2nd pattern.
                                     sShape = "FOpenFlat"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
@@ -1016,15 +1023,15 @@ Partial Module modCDrawings
                                     'start of the 2nd pattern.
                                     sShape = "FOpenPeterPan"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
-                                Case SquareCollar
+                                Case enumCollarStyle.SquareCollar
                                     'start of the 2nd pattern.
                                     sShape = "FOpenSquareCollar"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
-                                Case FittedHood
+                                Case enumCollarStyle.FittedHood
                                     'start of the 2nd pattern.
                                     sShape = "FOpenFittedHood"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
-                                Case DrapedHood
+                                Case enumCollarStyle.DrapedHood
                                     'start of the 2nd pattern.
                                     sShape = "FOpenHood"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
@@ -1042,7 +1049,7 @@ Partial Module modCDrawings
                                             sShape = "FOpenRibbing"
                                             PlaceDrawingSymbolBP(sShape, pInsert)
                                     End Select
-                                Case VNeckCollar
+                                Case enumCollarStyle.VNeckCollar
                                     'start of the 2nd pattern.
                                     sShape = "FOpenVNeckCollar"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
@@ -1054,7 +1061,7 @@ Partial Module modCDrawings
                                     'start of the 2nd pattern.
                                     sShape = "FOpenSailorInset"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
-                                Case ItalianCollar
+                                Case enumCollarStyle.ItalianCollar
                                     'start of the 2nd pattern.
                                     sShape = "FOpenItalianCollar"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
@@ -1069,7 +1076,7 @@ Partial Module modCDrawings
                                             sShape = "FOpenFlounce"
                                             PlaceDrawingSymbolBP(sShape, pInsert)
                                     End Select
-                                Case BellCollar
+                                Case enumCollarStyle.BellCollar
                                     'start of the 2nd pattern.
                                     sShape = "FOpenBell"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
@@ -1077,7 +1084,7 @@ Partial Module modCDrawings
                                     'start of the 2nd pattern.
                                     sShape = "FOpenScoopCollar"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
-                                Case SquareNeckCollar
+                                Case enumCollarStyle.SquareNeckCollar
                                     'start of the 2nd pattern.
                                     sShape = "FOpenSquareNeckCollar"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
@@ -1343,7 +1350,7 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "DiaWingTip"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case KnitBand
+                        Case enumCollarStyle.KnitBand
                             'start of the 2nd pattern.
                             sShape = "DiaKnitBand"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -1351,7 +1358,7 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "DiaRuffle"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case FlatCollar
+                        Case enumCollarStyle.FlatCollar
                             'start of the 2nd pattern.
                             sShape = "DiaFlat"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -1359,15 +1366,15 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "DiaPeterPan"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case SquareCollar
+                        Case enumCollarStyle.SquareCollar
                             'start of the 2nd pattern.
                             sShape = "DiaSquare"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case FittedHood
+                        Case enumCollarStyle.FittedHood
                             'start of the 2nd pattern.
                             sShape = "DiaFittedHood"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case DrapedHood
+                        Case enumCollarStyle.DrapedHood
                             'start of the 2nd pattern.
                             sShape = "DiaDrapedHood"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -1686,7 +1693,7 @@ Partial Module modCDrawings
                                     sShape = "SngWingTip"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case KnitBand
+                        Case enumCollarStyle.KnitBand
                             Select Case udtStyle.FNeckline
                                 Case NecklineJeweledVee
                                     'start of the 2nd pattern.
@@ -1734,7 +1741,7 @@ Partial Module modCDrawings
                                     sShape = "SngTieCollar"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case WrappedTieCollar
+                        Case enumCollarStyle.WrappedTieCollar
                             'start of the 2nd pattern.
                             sShape = "SngWrappedTieCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -1755,7 +1762,7 @@ Partial Module modCDrawings
                                     sShape = "SngRuffle"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case FlatCollar
+                        Case enumCollarStyle.FlatCollar
                             Select Case udtStyle.FNeckline
                                 Case NecklineJeweledVee
                                     'start of the 2nd pattern.
@@ -1781,7 +1788,7 @@ Partial Module modCDrawings
                                     sShape = "SngPeterPan"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case SquareCollar
+                        Case enumCollarStyle.SquareCollar
                             Select Case udtStyle.FNeckline
                                 Case NecklineJeweledVee
                                     'start of the 2nd pattern.
@@ -1794,7 +1801,7 @@ Partial Module modCDrawings
                                     sShape = "SngSquareCollar"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case FittedHood
+                        Case enumCollarStyle.FittedHood
                             Select Case udtStyle.FNeckline
                                 Case NecklineTriangle
                                     'start of the 2nd pattern.
@@ -1819,7 +1826,7 @@ Partial Module modCDrawings
                                     sShape = "SngFittedHood"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case DrapedHood
+                        Case enumCollarStyle.DrapedHood
                             Select Case udtStyle.FNeckline
                                 Case NecklineTriangle
                                     'start of the 2nd pattern.
@@ -1858,7 +1865,7 @@ Partial Module modCDrawings
                                     sShape = "SngRibbing"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case VNeckCollar
+                        Case enumCollarStyle.VNeckCollar
                             'start of the 2nd pattern.
                             sShape = "SngVNeckCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -1870,7 +1877,7 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "InsetSailor"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case ItalianCollar
+                        Case enumCollarStyle.ItalianCollar
                             'start of the 2nd pattern.
                             sShape = "SngItalianCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -1891,7 +1898,7 @@ Partial Module modCDrawings
                                     sShape = "SngFlounce"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case BellCollar
+                        Case enumCollarStyle.BellCollar
                             'start of the 2nd pattern.
                             sShape = "SngBellCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -1899,7 +1906,7 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "SngScoopCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case SquareNeckCollar
+                        Case enumCollarStyle.SquareNeckCollar
                             'start of the 2nd pattern.
                             sShape = "SngSquareNeckCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -2107,7 +2114,7 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "BpWingTip"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case KnitBand
+                        Case enumCollarStyle.KnitBand
                             'start of the 2nd pattern.
                             sShape = "BpKnitBand"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -2119,7 +2126,7 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "BpTieCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case WrappedTieCollar
+                        Case enumCollarStyle.WrappedTieCollar
                             'start of the 2nd pattern.
                             sShape = "BpWrappedTieCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -2127,7 +2134,7 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "BpRuffle"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case FlatCollar
+                        Case enumCollarStyle.FlatCollar
                             'start of the 2nd pattern.
                             sShape = "BpFlat"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -2135,7 +2142,7 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "BpPeterPan"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case SquareCollar
+                        Case enumCollarStyle.SquareCollar
                             'start of the 2nd pattern.
                             sShape = "BpSquareCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -2143,11 +2150,11 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "BpJewelFlounce"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case FittedHood
+                        Case enumCollarStyle.FittedHood
                             'start of the 2nd pattern.
                             sShape = "BpFittedHood"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case DrapedHood
+                        Case enumCollarStyle.DrapedHood
                             'start of the 2nd pattern.
                             sShape = "BpHood"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -2155,7 +2162,7 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "BpRibbing"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case BellCollar
+                        Case enumCollarStyle.BellCollar
                             'start of the 2nd pattern.
                             sShape = "BpBellCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -2474,7 +2481,7 @@ Partial Module modCDrawings
                                     sShape = "DblWingTip"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case KnitBand
+                        Case enumCollarStyle.KnitBand
                             Select Case udtStyle.FNeckline
                                 Case NecklineJeweledVee
                                     'start of the 2nd pattern.
@@ -2522,7 +2529,7 @@ Partial Module modCDrawings
                                     sShape = "DblTieCollar"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case WrappedTieCollar
+                        Case enumCollarStyle.WrappedTieCollar
                             'start of the 2nd pattern.
                             sShape = "DblWrappedTieCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -2543,7 +2550,7 @@ Partial Module modCDrawings
                                     sShape = "DblRuffle"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case FlatCollar
+                        Case enumCollarStyle.FlatCollar
                             Select Case udtStyle.FNeckline
                                 Case NecklineJeweledVee
                                     'start of the 2nd pattern.
@@ -2569,7 +2576,7 @@ Partial Module modCDrawings
                                     sShape = "DblPeterPan"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case SquareCollar
+                        Case enumCollarStyle.SquareCollar
                             Select Case udtStyle.FNeckline
                                 Case NecklineJeweledVee
                                     'start of the 2nd pattern.
@@ -2582,7 +2589,7 @@ Partial Module modCDrawings
                                     sShape = "DblSquareCollar"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case FittedHood
+                        Case enumCollarStyle.FittedHood
                             Select Case udtStyle.FNeckline
                                 Case NecklineTriangle
                                     'start of the 2nd pattern.
@@ -2607,7 +2614,7 @@ Partial Module modCDrawings
                                     sShape = "DblFittedHood"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case DrapedHood
+                        Case enumCollarStyle.DrapedHood
                             Select Case udtStyle.FNeckline
                                 Case NecklineTriangle
                                     'start of the 2nd pattern.
@@ -2646,7 +2653,7 @@ Partial Module modCDrawings
                                     sShape = "DblRibbing"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case VNeckCollar
+                        Case enumCollarStyle.VNeckCollar
                             'start of the 2nd pattern.
                             sShape = "DblVNeckCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -2658,7 +2665,7 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "InsetSailor"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case ItalianCollar
+                        Case enumCollarStyle.ItalianCollar
                             'start of the 2nd pattern.
                             sShape = "DblItalianCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -2679,7 +2686,7 @@ Partial Module modCDrawings
                                     sShape = "DblFlounce"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case BellCollar
+                        Case enumCollarStyle.BellCollar
                             'start of the 2nd pattern.
                             sShape = "DblBellCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -2687,7 +2694,7 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "DblScoopCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case SquareNeckCollar
+                        Case enumCollarStyle.SquareNeckCollar
                             'start of the 2nd pattern.
                             sShape = "DblSquareNeckCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -3159,7 +3166,7 @@ Partial Module modCDrawings
                                     sShape = "ZipWingTip"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case KnitBand
+                        Case enumCollarStyle.KnitBand
                             Select Case udtStyle.FNeckline
                                 Case NecklineJeweledVee
                                     'start of the 2nd pattern.
@@ -3212,7 +3219,7 @@ Partial Module modCDrawings
                                     sShape = "ZipTieCollar"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case WrappedTieCollar
+                        Case enumCollarStyle.WrappedTieCollar
                             'start of the 2nd pattern.
                             sShape = "ZipWrappedTieCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -3234,7 +3241,7 @@ Partial Module modCDrawings
                                     sShape = "ZipRuffle"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case FlatCollar
+                        Case enumCollarStyle.FlatCollar
                             Select Case udtStyle.FNeckline
                                 Case NecklineJeweledVee
                                     'start of the 2nd pattern.
@@ -3262,7 +3269,7 @@ Partial Module modCDrawings
                                     sShape = "ZipPeterPan"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case SquareCollar
+                        Case enumCollarStyle.SquareCollar
                             Select Case udtStyle.FNeckline
                                 Case NecklineJeweledVee
                                     'start of the 2nd pattern.
@@ -3276,7 +3283,7 @@ Partial Module modCDrawings
                                     sShape = "ZipSquare"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case FittedHood
+                        Case enumCollarStyle.FittedHood
                             Select Case udtStyle.FNeckline
                                 Case NecklineTriangle
                                     'start of the 2nd pattern.
@@ -3304,7 +3311,7 @@ Partial Module modCDrawings
                                     sShape = "ZipFittedHood"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case DrapedHood
+                        Case enumCollarStyle.DrapedHood
                             Select Case udtStyle.FNeckline
                                 Case NecklineTriangle
                                     'start of the 2nd pattern.
@@ -3346,7 +3353,7 @@ Partial Module modCDrawings
                                     sShape = "ZipRibbing"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case VNeckCollar
+                        Case enumCollarStyle.VNeckCollar
                             'start of the 2nd pattern.
                             sShape = "ZipVNeckCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -3358,7 +3365,7 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "InsetSailor"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case ItalianCollar
+                        Case enumCollarStyle.ItalianCollar
                             'start of the 2nd pattern.
                             sShape = "ZipItalianCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -3379,7 +3386,7 @@ Partial Module modCDrawings
                                     sShape = "ZipFlounce"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case BellCollar
+                        Case enumCollarStyle.BellCollar
                             'start of the 2nd pattern.
                             sShape = "ZipBellCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -3387,7 +3394,7 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "ZipScoopCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case SquareNeckCollar
+                        Case enumCollarStyle.SquareNeckCollar
                             'start of the 2nd pattern.
                             sShape = "ZipSquareNeckCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -3867,7 +3874,7 @@ Partial Module modCDrawings
                                     sShape = "HidWingTip"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case KnitBand
+                        Case enumCollarStyle.KnitBand
                             Select Case udtStyle.FNeckline
                                 Case NecklineJeweledVee
                                     'start of the 2nd pattern.
@@ -3919,7 +3926,7 @@ Partial Module modCDrawings
                                     sShape = "HidTieCollar"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case WrappedTieCollar
+                        Case enumCollarStyle.WrappedTieCollar
                             'start of the 2nd pattern.
                             sShape = "HidWrappedTieCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -3940,7 +3947,7 @@ Partial Module modCDrawings
                                     sShape = "HidRuffle"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case FlatCollar
+                        Case enumCollarStyle.FlatCollar
                             Select Case udtStyle.FNeckline
                                 Case NecklineJeweledVee
                                     'start of the 2nd pattern.
@@ -3966,7 +3973,7 @@ Partial Module modCDrawings
                                     sShape = "HidPeterPan"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case SquareCollar
+                        Case enumCollarStyle.SquareCollar
                             Select Case udtStyle.FNeckline
                                 Case NecklineJeweledVee
                                     'start of the 2nd pattern.
@@ -3979,7 +3986,7 @@ Partial Module modCDrawings
                                     sShape = "HidSquareCollar"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case FittedHood
+                        Case enumCollarStyle.FittedHood
                             Select Case udtStyle.FNeckline
                                 Case NecklineTriangle
                                     'start of the 2nd pattern.
@@ -4007,7 +4014,7 @@ Partial Module modCDrawings
                                     sShape = "HidFittedHood"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case DrapedHood
+                        Case enumCollarStyle.DrapedHood
                             Select Case udtStyle.FNeckline
                                 Case NecklineTriangle
                                     'start of the 2nd pattern.
@@ -4049,7 +4056,7 @@ Partial Module modCDrawings
                                     sShape = "HidRibbing"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case VNeckCollar
+                        Case enumCollarStyle.VNeckCollar
                             'start of the 2nd pattern.
                             sShape = "HidVNeckCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4061,7 +4068,7 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "InsetSailor"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case ItalianCollar
+                        Case enumCollarStyle.ItalianCollar
                             'start of the 2nd pattern.
                             sShape = "HidItalianCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4082,7 +4089,7 @@ Partial Module modCDrawings
                                     sShape = "HidFlounce"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                             End Select
-                        Case BellCollar
+                        Case enumCollarStyle.BellCollar
                             'start of the 2nd pattern.
                             sShape = "HidBellCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4090,7 +4097,7 @@ Partial Module modCDrawings
                             'start of the 2nd pattern.
                             sShape = "HidScoopCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
-                        Case SquareNeckCollar
+                        Case enumCollarStyle.SquareNeckCollar
                             'start of the 2nd pattern.
                             sShape = "HidSquareNeckCollar"
                             PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4352,7 +4359,7 @@ Partial Module modCDrawings
                                 'start of the 2nd pattern.
                                 sShape = "FOpenWingTip"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
-                            Case KnitBand
+                            Case enumCollarStyle.KnitBand
                                 'start of the 2nd pattern.
                                 sShape = "FOpenKnitBand"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4364,7 +4371,7 @@ Partial Module modCDrawings
                                 'start of the 2nd pattern.
                                 sShape = "FOpenTieCollar"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
-                            Case WrappedTieCollar
+                            Case enumCollarStyle.WrappedTieCollar
                                 'start of the 2nd pattern.
                                 sShape = "BackWrapTieCollar"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4376,7 +4383,7 @@ Partial Module modCDrawings
                                 'start of the 2nd pattern.
                                 sShape = "FOpenRuffle"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
-                            Case FlatCollar
+                            Case enumCollarStyle.FlatCollar
                                 'start of the 2nd pattern.
                                 sShape = "FOpenFlat"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4384,15 +4391,15 @@ Partial Module modCDrawings
                                 'start of the 2nd pattern.
                                 sShape = "FOpenPeterPan"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
-                            Case SquareCollar
+                            Case enumCollarStyle.SquareCollar
                                 'start of the 2nd pattern.
                                 sShape = "FOpenSquareCollar"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
-                            Case FittedHood
+                            Case enumCollarStyle.FittedHood
                                 'start of the 2nd pattern.
                                 sShape = "FOpenFittedHood"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
-                            Case DrapedHood
+                            Case enumCollarStyle.DrapedHood
                                 'start of the 2nd pattern.
                                 sShape = "FOpenHood"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4410,7 +4417,7 @@ Partial Module modCDrawings
                                         sShape = "FOpenRibbing"
                                         PlaceDrawingSymbolBP(sShape, pInsert)
                                 End Select
-                            Case VNeckCollar
+                            Case enumCollarStyle.VNeckCollar
                                 'start of the 2nd pattern.
                                 sShape = "FOpenVNeckCollar"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4422,7 +4429,7 @@ Partial Module modCDrawings
                                 'start of the 2nd pattern.
                                 sShape = "FOpenSailorInset"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
-                            Case ItalianCollar
+                            Case enumCollarStyle.ItalianCollar
                                 'start of the 2nd pattern.
                                 sShape = "FOpenItalianCollar"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4437,7 +4444,7 @@ Partial Module modCDrawings
                                         sShape = "FOpenFlounce"
                                         PlaceDrawingSymbolBP(sShape, pInsert)
                                 End Select
-                            Case BellCollar
+                            Case enumCollarStyle.BellCollar
                                 'start of the 2nd pattern.
                                 sShape = "FOpenBell"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4445,7 +4452,7 @@ Partial Module modCDrawings
                                 'start of the 2nd pattern.
                                 sShape = "FOpenScoopCollar"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
-                            Case SquareNeckCollar
+                            Case enumCollarStyle.SquareNeckCollar
                                 'start of the 2nd pattern.
                                 sShape = "FOpenSquareNeckCollar"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4753,7 +4760,7 @@ Partial Module modCDrawings
                                         sShape = "BackWingTip"
                                         PlaceDrawingSymbolBP(sShape, pInsert)
                                 End Select
-                            Case KnitBand
+                            Case enumCollarStyle.KnitBand
                                 Select Case udtStyle.FNeckline
                                     Case NecklineJeweledVee
                                         'start of the 2nd pattern.
@@ -4801,7 +4808,7 @@ Partial Module modCDrawings
                                         sShape = "BackTieCollar"
                                         PlaceDrawingSymbolBP(sShape, pInsert)
                                 End Select
-                            Case WrappedTieCollar
+                            Case enumCollarStyle.WrappedTieCollar
                                 'start of the 2nd pattern.
                                 sShape = "BackWrapTieCollar"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4822,7 +4829,7 @@ Partial Module modCDrawings
                                         sShape = "BackRuffle"
                                         PlaceDrawingSymbolBP(sShape, pInsert)
                                 End Select
-                            Case FlatCollar
+                            Case enumCollarStyle.FlatCollar
                                 Select Case udtStyle.FNeckline
                                     Case NecklineJeweledVee
                                         'start of the 2nd pattern.
@@ -4848,7 +4855,7 @@ Partial Module modCDrawings
                                         sShape = "BackPeterPan"
                                         PlaceDrawingSymbolBP(sShape, pInsert)
                                 End Select
-                            Case SquareCollar
+                            Case enumCollarStyle.SquareCollar
                                 Select Case udtStyle.FNeckline
                                     Case NecklineJeweledVee
                                         'start of the 2nd pattern.
@@ -4861,7 +4868,7 @@ Partial Module modCDrawings
                                         sShape = "BackSquareCollar"
                                         PlaceDrawingSymbolBP(sShape, pInsert)
                                 End Select
-                            Case FittedHood
+                            Case enumCollarStyle.FittedHood
                                 'start of the 2nd pattern.
                                 sShape = "BackFittedHood"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4879,7 +4886,7 @@ Partial Module modCDrawings
                                         sShape = "BackKeyholeForCollar"
                                         PlaceDrawingSymbolBP(sShape, pInsert)
                                 End Select
-                            Case DrapedHood
+                            Case enumCollarStyle.DrapedHood
                                 'start of the 2nd pattern.
                                 sShape = "BackHood"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4911,7 +4918,7 @@ Partial Module modCDrawings
                                         sShape = "BackRibbing"
                                         PlaceDrawingSymbolBP(sShape, pInsert)
                                 End Select
-                            Case VNeckCollar
+                            Case enumCollarStyle.VNeckCollar
                                 'start of the 2nd pattern.
                                 sShape = "BackVNeckCollar"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4923,7 +4930,7 @@ Partial Module modCDrawings
                                 'start of the 2nd pattern.
                                 sShape = "InsetSailor"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
-                            Case ItalianCollar
+                            Case enumCollarStyle.ItalianCollar
                                 'start of the 2nd pattern.
                                 sShape = "BackItalianCollar"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4944,7 +4951,7 @@ Partial Module modCDrawings
                                         sShape = "BackFlounce"
                                         PlaceDrawingSymbolBP(sShape, pInsert)
                                 End Select
-                            Case BellCollar
+                            Case enumCollarStyle.BellCollar
                                 'start of the 2nd pattern.
                                 sShape = "BackBellCollar"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
@@ -4952,7 +4959,7 @@ Partial Module modCDrawings
                                 'start of the 2nd pattern.
                                 sShape = "BackScoopCollar"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
-                            Case SquareNeckCollar
+                            Case enumCollarStyle.SquareNeckCollar
                                 'start of the 2nd pattern.
                                 sShape = "BackSquareNeckCollar"
                                 PlaceDrawingSymbolBP(sShape, pInsert)
@@ -5154,7 +5161,7 @@ Partial Module modCDrawings
                 Select Case udtStyle.ULength
                     Case 4
                         Select Case udtStyle.LStyle
-                            Case PantyButtDart ' second pattern only
+                            Case enumSkirtStyle.PantyButtDart ' second pattern only
                                 Select Case udtStyle.UClosure
                                     Case ClosureSingleBtn
                                         sShape = "SngExtension"

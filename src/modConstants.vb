@@ -101,6 +101,79 @@ Module modConstants
     Friend Const gtToddlers As Integer = 14
     '==========================================================
     '==========================================================
+    '     Drafting Constants named by the pattern modules
+    '==========================================================
+    '==========================================================
+    ''' <summary>Entity handle -1: the entity just added, for SetLayer and SetColor.</summary>
+    Friend Const CAD_ACTIVE_MAIN As Integer = -1
+    Friend Const ACTIVE_CAD As Integer = -1
+    ''' <summary>Belted front or back (udtStyle.BeltedFront, BeltedBack).</summary>
+    Friend Const gYES As Boolean = True
+    Friend Const gNO As Boolean = False
+    ''' <summary>Peplum waist arch by upper length (udtStyle.ULength): 3 empire, 4 drop.</summary>
+    Friend Const cARCH_HIGH As Integer = 3
+    Friend Const cARCH_LOW As Integer = 4
+    ''' <summary>Fixed offsets in inches.</summary>
+    Friend Const ch2 As Double = 0.5
+    Friend Const ch4 As Double = 0.25
+    Friend Const HALFINCH As Double = 0.5
+    Friend Const CASING_HEIGHT As Double = 0.25
+    ''' <summary>
+    ''' The front raglan armscye reference point, in from and down from the shoulder point; the
+    ''' back raglans use the same 0.5 and 2.5.
+    ''' </summary>
+    Friend Const ARMSCYEREFX0 As Double = 0.5
+    Friend Const ARMSCYEREFY As Double = 2.5
+    ''' <summary>Raglan sheath side waist by waist fit (udtStyle.WaistFit).</summary>
+    Friend Const FROMSIDE As Integer = 1
+    Friend Const FROMARMDEPTH As Integer = 2
+    ''' <summary>Raglan sheath garment types (giGarmentType) and the long skirt length (udtStyle.ULength).</summary>
+    Friend Const BLOUSE As Integer = 2
+    Friend Const GOWN As Integer = 7
+    Friend Const LEGSK As Integer = 4
+    ''' <summary>
+    ''' Garment types (giGarmentType) of the skirt length calculations: the dress lengths serve the
+    ''' upper garments drawn in one piece to the hem (type 2), the underskirt the skirts (8), then
+    ''' knitwear (activewear 10) and swimwear (11).
+    ''' </summary>
+    Friend Const constDress As Integer = 2
+    Friend Const constUnderskirt As Integer = 8
+    Friend Const constKnitwear As Integer = 10
+    Friend Const constSwimwear As Integer = 11
+    ''' <summary>Skirt hem shapes (udtStyle.HemShape) of the skirt length calculations.</summary>
+    Friend Const constSWEEP As Integer = 2
+    Friend Const constPanel As Integer = 3
+    Friend Const constPegged As Integer = 4
+    Friend Const constHighLow As Integer = 5
+    Friend Const constFishTail As Integer = 6
+    ''' <summary>Lower style (udtStyle.LStyle) of the mermaid fishtail skirt.</summary>
+    Friend Const constFishTailMermaid As Integer = 5
+    ''' <summary>Body side (giFBodySide): 0 right, 1 left.</summary>
+    Friend Const frRIGHT As Integer = 0
+    Friend Const frLEFT As Integer = 1
+    ''' <summary>Hemline sweep (udtStyle.HemlineSweep): 1 straight, 2 flared, 3 tapered (cone), 4 bubble.</summary>
+    Friend Const blnStraight As Integer = 1
+    Friend Const blnFlared As Integer = 2
+    Friend Const constFLARED As Integer = 2
+    Friend Const CODE_FLAIRED As Integer = 2
+    Friend Const FLARE As Integer = 2
+    Friend Const CONE As Integer = 3
+    Friend Const BUBBLE As Integer = 4
+    ''' <summary>Yoke style (udtStyle.YokeStyle): 2 curved yoke.</summary>
+    Friend Const YOKE_YOKE As Integer = 2
+    ''' <summary>
+    ''' Slack codes: pants hemline 5 rolled cuff, lower closure 9 zipper fly, leg cut 2 tapered
+    ''' (American), 3 wide (Shanghai), 4 straight, lower waist 3 casing, lower darts 2 pleats.
+    ''' </summary>
+    Friend Const cRolled As Integer = 5
+    Friend Const cOnFly As Integer = 9
+    Friend Const cAmerican As Integer = 2
+    Friend Const cShanghai As Integer = 3
+    Friend Const cStraight As Integer = 4
+    Friend Const cCasing As Integer = 3
+    Friend Const cPleated As Integer = 2
+    '==========================================================
+    '==========================================================
     '             Pattern Piece Generation Constants
     '==========================================================
     '==========================================================

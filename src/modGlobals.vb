@@ -232,6 +232,58 @@ Module modGlobals
    Friend gbLoadCatalogStyle As Boolean
    Friend gbLoadStyle As Boolean
    Friend gbCalcMeasures As Boolean
+   ''' <summary>
+   ''' The picture file that the pattern screens save the front and back drawings to.
+   ''' </summary>
+   Friend gsImageName As String
+   ''' <summary>
+   ''' Set when a warning has been given for the current pattern; printing then stops quietly.
+   ''' Nothing sets it yet, so it stays False.
+   ''' </summary>
+   Friend gbWarningFlag As Boolean
+
+   ''' <summary>
+   ''' Garment type (giGarmentType) as the guide sheets and knit patterns name it, and the body
+   ''' type (udtGlobal.BodyType) of an individual's chart: 0 women. Kinds that are not a garment
+   ''' type of the styles databases get codes from 100 up.
+   ''' </summary>
+   Friend Enum GarmentType
+      Individual = 0
+      Blouse = 2
+      Dress = 3
+      DressCloth = 3
+      Tailored = 4
+      Vest = 4
+      Jumpsuit = 5
+      Coveralls = 5
+      Pants = 6
+      Pant = 6
+      Skirt = 8
+      intGown = 9
+      Bodysuit = 10
+      Accessories = 12
+      Aprons = 12
+      Bustier = 13
+      Briefs = 13
+      NightGown = 107
+      DollClothes = 108
+   End Enum
+
+   ''' <summary>Hemline sweep (udtStyle.HemlineSweep): 1 straight, 2 flared.</summary>
+   Friend Enum HemSweep
+      Straight = 1
+      Flared = 2
+   End Enum
+
+   ''' <summary>
+   ''' Body side (giFBodySide, giBBodySide) a pattern half is drawn on: 0 the first half of the
+   ''' front or back; 1 is the mirrored half.
+   ''' </summary>
+   Friend Enum eSides
+      sFront = 0
+      sBack = 0
+   End Enum
+
 
    Friend giMeasIndex As Integer
    Friend giPrintSaveFlag As Integer

@@ -1387,6 +1387,31 @@ Module modStructures
         Public Photo3 As String
     End Structure
 
+    ''' <summary>Pants hemline (udtStyle.PantsHemline), in the order of the pants hem symbols.</summary>
+    Friend Enum eHems
+        NoHem = 0
+        Stirrups = 1
+        Band = 2
+        Godet = 3
+        Flounce = 4
+        Cuffs = 5
+        Ruffles = 6
+        Scallops = 7
+        Points = 8
+        Handkerchief = 9
+        Ribbing = 10
+        Image21 = 11
+    End Enum
+
+    ''' <summary>Leotard leg style (udtStyle.LeotardLegStyle), codes of SetLeotardLegStyleOption.</summary>
+    Friend Enum enumLeotardLegStyle
+        Normal = 1
+        HighHip = 2
+        HighCut = 3
+        ThighCut = 4
+        LittleBoy = 5
+    End Enum
+
     ''' <summary>
     ''' A value type with Double coordinates. Copying a point copies both values, so changing the
     ''' copy leaves the original unchanged.

@@ -1,3 +1,5 @@
+Imports cyneRia.modEnumerations.eSkirtLen
+Imports cyneRia.modEnumerations.eHemlineSweep
 Partial Module modWDrawingsBack
 
     ''' <summary>
