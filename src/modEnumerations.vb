@@ -92,18 +92,18 @@ Module modEnumerations
         POLO = 10
     End Enum
 
-    ''' <summary>Closures (udtStyle.UClosure, LClosure, BClosure), codes of SetClosures; a number in the name is its code.</summary>
+    ''' <summary>Closures (udtStyle.UClosure, LClosure, BClosure), codes of SetClosures (back closures: 1 zipper, 3 buttons); a number in the name is its code.</summary>
     Friend Enum Closure
         cloNone = 0
         CFNone = 0
         cloNoneOpenBack = 0
         cloButtonFront = 1
+        cloBackZip = 1
+        Zipper22CB = 1
         cloButtonOpenBack = 3
         cloFrontZip = 3
         CFZipperOL = 3
-        cloBackZip = 4
         cloZipper_4 = 4
-        Zipper22CB = 4
         cloSideZip = 5
         cloTabClosure = 7
         cloButtonFly_8 = 8
@@ -1792,6 +1792,20 @@ Module modEnumerations
     ''' <summary>User tool of the CAD commands (glCurrUserTool): 0 the pointer, no command running.</summary>
     Friend Enum saveUserTool
         userPointer = 0
+    End Enum
+
+    ''' <summary>Pattern pieces by their layer (AddSeams, DrawText, SeparatePieces): the number in each name is its layer.</summary>
+    Friend Enum eGarmentPieces
+        ID_101 = 101
+        ID_107 = 107
+        ID_108 = 108
+        ID_109 = 109
+        ID_110 = 110
+        ID_111 = 111
+        ID_112 = 112
+        ID_113 = 113
+        ID_114 = 114
+        ID_115 = 115
     End Enum
 
 End Module
