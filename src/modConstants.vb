@@ -132,11 +132,11 @@ Module modConstants
     Friend Const GOWN As Integer = 7
     Friend Const LEGSK As Integer = 4
     ''' <summary>
-    ''' Garment types (giGarmentType) of the skirt length calculations: the dress lengths serve the
-    ''' upper garments drawn in one piece to the hem (type 2), the underskirt the skirts (8), then
-    ''' knitwear (activewear 10) and swimwear (11).
+    ''' Garment types (giGarmentType) of the skirt length calculations: dresses (3), the underskirt
+    ''' of the skirts (8), knitwear (activewear, 10) and swimwear (11). The upper garments 1, 2, 4
+    ''' and 7 take the lengths of the Case Else branches.
     ''' </summary>
-    Friend Const constDress As Integer = 2
+    Friend Const constDress As Integer = 3
     Friend Const constUnderskirt As Integer = 8
     Friend Const constKnitwear As Integer = 10
     Friend Const constSwimwear As Integer = 11
@@ -163,14 +163,14 @@ Module modConstants
     Friend Const YOKE_YOKE As Integer = 2
     ''' <summary>
     ''' Slack codes: pants hemline 5 rolled cuff, lower closure 9 zipper fly, leg cut 2 tapered
-    ''' (American), 3 wide (Shanghai), 4 straight, lower waist 3 casing, lower darts 2 pleats.
+    ''' (American), 3 wide (Shanghai), 4 straight, lower waist 10 drawstring casing, lower darts 2 pleats.
     ''' </summary>
     Friend Const cRolled As Integer = 5
     Friend Const cOnFly As Integer = 9
     Friend Const cAmerican As Integer = 2
     Friend Const cShanghai As Integer = 3
     Friend Const cStraight As Integer = 4
-    Friend Const cCasing As Integer = 3
+    Friend Const cCasing As Integer = 10
     Friend Const cPleated As Integer = 2
     '==========================================================
     '==========================================================

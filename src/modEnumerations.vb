@@ -155,7 +155,7 @@ Module modEnumerations
         COWL = 10
         SLV_BR41_CIR = 12
         SLV_BR42_CIR = 13
-        SLV_Slvd13 = 13
+        SLV_Slvd13 = 55
         SLV_JU = 14
         SLV_SHIRR_EL = 15
         SLV_2PC_TOP = 16
@@ -410,7 +410,7 @@ Module modEnumerations
         MockFlat = 13
         MockFlatCollar = 13
         PeterPan = 14
-        RoundCollar = 14
+        RoundCollar = 61
         PetersonCollar = 14
         SquareCollar = 15
         FittedHood = 16
@@ -501,13 +501,13 @@ Module modEnumerations
         csTombstone = 57
     End Enum
 
-    ''' <summary>Collar style (udtStyle.CollarStyle) as the guide sheets name it; codes of SetCollars where it has the node.</summary>
+    ''' <summary>Collar style (udtStyle.CollarStyle) as the guide sheets name it; codes of SetCollars where it has the node; 34 and 52 to 54 are the collars the guide sheets test by number, 60 the funnel.</summary>
     Friend Enum cboCollar
         None = 0
         Convertible = 1
         Mao = 4
-        Chinese = 6
         Band = 5
+        Chinese = 6
         YogaRib = 8
         Ruffle = 12
         PeterPan = 14
@@ -528,18 +528,18 @@ Module modEnumerations
         OneFacing = 49
         NoOpeningFacing = 50
         BoundNoOpening = 51
-        TabPlacket = 52
-        Bateau = 53
-        Boat = 54
-        DiamondNeck = 55
-        Surplice = 56
-        WideFacing = 57
-        Amy = 58
-        FL = 61
-        FR = 62
-        SFL = 63
+        TabPlacket = 55
+        Bateau = 56
+        Boat = 57
+        DiamondNeck = 58
+        Surplice = 59
         Funnel = 60
-        ColoniaL = 64
+        WideFacing = 61
+        Amy = 62
+        FL = 63
+        FR = 64
+        SFL = 65
+        ColoniaL = 66
     End Enum
 
     ''' <summary>Shawl collar shape (udtStyle.ShawlType).</summary>
@@ -655,7 +655,7 @@ Module modEnumerations
     Friend Enum eBNeckline
         Scoop = 2
         VNeck = 3
-        Vee = 3
+        Vee = 5
         Square = 6
     End Enum
 
@@ -743,8 +743,8 @@ Module modEnumerations
     ''' <summary>Closures (udtStyle.UClosure and LClosure), codes of SetClosures; closures it has no node for follow on from 14.</summary>
     Friend Enum enumClosures
         None = 0
-        NonClosure = 0
-        Pull_on = 0
+        NonClosure = 17
+        Pull_on = 18
         ClosureNone = 0
         Button = 1
         ClosureSingleBtn = 1
@@ -940,7 +940,7 @@ Module modEnumerations
         Tops = 2
         Blouse = 2
         Dress_Shirt = 2
-        Tunic = 2
+        Tunic = 115
         Ponso = 2
         Dress = 3
         DressDrop = 3
@@ -950,11 +950,11 @@ Module modEnumerations
         RompersOveralls = 5
         Pants = 6
         Chepcaw_Pants = 6
-        Shorts = 6
+        Shorts = 111
         Sheath = 7
         Chemise = 7
         Skirt = 8
-        PantSkirt = 8
+        PantSkirt = 110
         Activewear = 10
         Leotard = 10
         Body = 10
@@ -979,7 +979,7 @@ Module modEnumerations
         enumDress = 3
         enumJacket = 4
         enumJumpsuit = 5
-        enumRomper = 5
+        enumRomper = 113
         enumPants = 6
         enumSkirt = 8
         enumSleeper = 9
@@ -987,7 +987,7 @@ Module modEnumerations
         enumCorset = 13
         enumCamisole = 13
         enumBra = 13
-        enumSlipPajamas = 13
+        enumSlipPajamas = 114
     End Enum
 
     ''' <summary>Garment type (giGarmentType), as eGarmentType numbers it; Skirt2 and Skirt3 are the side-front and side-back skirt layers.</summary>
@@ -998,7 +998,7 @@ Module modEnumerations
         Jacket = 4
         Jumpsuit = 5
         Pants = 6
-        Shorts = 6
+        Shorts = 111
         Sheath = 7
         Skirt = 8
         Belt = 12
@@ -1103,10 +1103,10 @@ Module modEnumerations
         bdyJacket = 4
         bdyJumpsuit = 5
         bdyPants = 6
-        bdyPantyhose = 6
+        bdyPantyhose = 112
         bdySkirt = 8
         bdyInfants = 9
-        bdyToddlers = 9
+        bdyToddlers = 14
         bdySwimwear = 11
         bdyAccessory = 12
     End Enum
@@ -1346,10 +1346,10 @@ Module modEnumerations
     ''' <summary>Lower waistline (udtStyle.LWaist) of the knit skirts, codes of SetLWaist.</summary>
     Friend Enum enumSkirtWaist
         Band = 1
-        Set_in = 1
+        Set_in = 6
         Facing = 2
         Elastic = 3
-        Casing = 3
+        Casing = 10
         ElasticLine = 4
         Gathered = 7
     End Enum
@@ -1528,7 +1528,7 @@ Module modEnumerations
     Friend Enum eDartStyle
         Flat = 0
         Dart = 1
-        BackShoulderSiDrt = 1
+        BackShoulderSiDrt = 15
         BackArmscyeDrt = 3
         EasedFWD = 10
         EasedSide = 11
