@@ -113,17 +113,8 @@ Module modConstants
     ''' <summary>Peplum waist arch by upper length (udtStyle.ULength): 3 empire, 4 drop.</summary>
     Friend Const cARCH_HIGH As Integer = 3
     Friend Const cARCH_LOW As Integer = 4
-    ''' <summary>Fixed offsets in inches.</summary>
-    Friend Const ch2 As Double = 0.5
-    Friend Const ch4 As Double = 0.25
-    Friend Const HALFINCH As Double = 0.5
+    ''' <summary>Fixed offset in inches.</summary>
     Friend Const CASING_HEIGHT As Double = 0.25
-    ''' <summary>
-    ''' The front raglan armscye reference point, in from and down from the shoulder point; the
-    ''' back raglans use the same 0.5 and 2.5.
-    ''' </summary>
-    Friend Const ARMSCYEREFX0 As Double = 0.5
-    Friend Const ARMSCYEREFY As Double = 2.5
     ''' <summary>Raglan sheath side waist by waist fit (udtStyle.WaistFit).</summary>
     Friend Const FROMSIDE As Integer = 1
     Friend Const FROMARMDEPTH As Integer = 2

@@ -1794,18 +1794,9 @@ Module modEnumerations
         userPointer = 0
     End Enum
 
-    ''' <summary>Pattern pieces by their layer (AddSeams, DrawText, SeparatePieces): the number in each name is its layer.</summary>
-    Friend Enum eGarmentPieces
-        ID_101 = 101
-        ID_107 = 107
-        ID_108 = 108
-        ID_109 = 109
-        ID_110 = 110
-        ID_111 = 111
-        ID_112 = 112
-        ID_113 = 113
-        ID_114 = 114
-        ID_115 = 115
+    ''' <summary>Crotch cut (udtStyle.CrotchCut) as SetCrotchCut sets it: 4 the culotte cut.</summary>
+    Friend Enum Crotch
+        FaceCut = 4
     End Enum
 
 End Module

@@ -223,6 +223,13 @@ Module modLayerConstants
         PLUS_SAMPLE_LAYER = -1
     End Enum
 
+    ''' <summary>
+    ''' Text = -1: the settings for the entities added next, as CADLayerNumber above.
+    ''' </summary>
+    Friend Enum ItemType
+        Text = -1
+    End Enum
+
     Friend Structure NewLayers
         Dim Cutline As Integer
     End Structure

@@ -1,5 +1,5 @@
+Imports DevExpress.XtraPrinting
 Imports DevExpress.XtraRichEdit
-Imports DevExpress.XtraRichEdit.API.Native
 
 ''' <summary>
 ''' Loads a summary, guide sheet or measurement chart page into the shared rich edit control and
@@ -7,11 +7,6 @@ Imports DevExpress.XtraRichEdit.API.Native
 ''' must have run first; the link's component is that same control.
 ''' </summary>
 Module modRTF
-
-    ''' <summary>
-    ''' Page margins in document units (1/300 inch): half an inch on each side.
-    ''' </summary>
-    Private Const dMargin As Single = 150
 
     Friend Sub RTFLoadDocument(ByVal sFile As String)
         Try
@@ -22,17 +17,11 @@ Module modRTF
     End Sub
 
     ''' <summary>
-    ''' Sets the page margins of the loaded document; call it after RTFLoadDocument, which replaces
-    ''' the document.
+    ''' Sets the page margins of the printed document: half an inch on each side.
     ''' </summary>
     Friend Sub SetRTFPageStyle()
         Try
-            With rtfEdit.Document.Sections(0).Margins
-                .Left = dMargin
-                .Right = dMargin
-                .Top = dMargin
-                .Bottom = dMargin
-            End With
+            ctrlPrintLink.Margins = New System.Drawing.Printing.Margins(50, 50, 50, 50)
         Catch excep As Exception
             GeneralError(System.Reflection.MethodBase.GetCurrentMethod().Name, excep)
         End Try
@@ -42,21 +31,10 @@ Module modRTF
     ''' Writes the footer of every page: the title, then "Page n of m" when bPageNumbers is set.
     ''' </summary>
     Friend Sub RTFAddPaginationFooter(ByVal sTitle As String, ByVal bPageNumbers As Boolean)
-        Dim oSection As Section
-        Dim oFooter As SubDocument
-
         Try
-            oSection = rtfEdit.Document.Sections(0)
-            oFooter = oSection.BeginUpdateFooter()
-            If sTitle <> "" Then oFooter.AppendText(sTitle & "     ")
-            If bPageNumbers = True Then
-                oFooter.AppendText("Page ")
-                oFooter.Fields.Create(oFooter.Range.End, "PAGE")
-                oFooter.AppendText(" of ")
-                oFooter.Fields.Create(oFooter.Range.End, "NUMPAGES")
-                oFooter.Fields.Update()
-            End If
-            oSection.EndUpdateFooter(oFooter)
+            Dim sPages As String = If(bPageNumbers, "Page [Page #] of [Pages #]", "")
+            ctrlPrintLink.PageHeaderFooter = New PageHeaderFooter(Nothing,
+                New PageFooterArea(New String() {sTitle, sPages}, rtfEdit.Font, BrickAlignment.Near))
         Catch excep As Exception
             GeneralError(System.Reflection.MethodBase.GetCurrentMethod().Name, excep)
         End Try

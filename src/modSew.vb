@@ -39,10 +39,16 @@ Module modSew
     End Enum
 
     ''' <summary>
-    ''' Front dart codes (FDarts).
+    ''' Front dart codes (FDarts), as SetUpperFrontDarts sets them. The codes from Diamond on belong
+    ''' to styles that the style tree no longer offers; they follow the last code it sets.
     ''' </summary>
     Friend Enum eFDarts
         Blouson = 11
+        Diamond = 16
+        Side_Dart_Crotch = 17
+        Diamond_Wedge_Mid_Hip = 18
+        Modified_Side_Darts = 19
+        No_CF_Dart = 20
     End Enum
 
     ''' <summary>

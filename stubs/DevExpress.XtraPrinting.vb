@@ -39,16 +39,78 @@ Namespace DevExpress.XtraPrinting
 
         Public Property Component As Control
         Public Property PrintingSystemBase As PrintingSystem
+        ''' <summary>Page margins in hundredths of an inch.</summary>
+        Public Property Margins As New Margins(100, 100, 100, 100)
+        ''' <summary>The footer printed on every page; Nothing for none.</summary>
+        Public Property PageHeaderFooter As PageHeaderFooter
+
+        Private ReadOnly Property FooterText As String
+            Get
+                If PageHeaderFooter Is Nothing OrElse PageHeaderFooter.Footer Is Nothing Then Return ""
+                Return String.Join("     ", PageHeaderFooter.Footer.Content.Where(Function(s) s <> ""))
+            End Get
+        End Property
 
         Public Sub ExportToPdf(sFile As String)
-            DocumentExport.WritePdf(sFile, Component.Text)
+            DocumentExport.WritePdf(sFile, Component.Text, FooterText)
+        End Sub
+
+        ''' <summary>The pages are laid out when they are printed.</summary>
+        Public Sub CreateDocument()
         End Sub
 
         ''' <summary>Shows the pages in a print preview, from which the user prints them.</summary>
         Public Sub ShowPreviewDialog()
-            DocumentExport.PreviewText(Component.Text, Component.Font)
+            Using pdText = DocumentExport.TextDocument(Component.Text, Component.Font, Margins, FooterText)
+                Using ppdText As New PrintPreviewDialog With {.Document = pdText}
+                    ppdText.ShowDialog()
+                End Using
+            End Using
+        End Sub
+
+        ''' <summary>Asks for the printer, then prints the pages.</summary>
+        Public Sub PrintDlg()
+            Using pdText = DocumentExport.TextDocument(Component.Text, Component.Font, Margins, FooterText)
+                Using dlgPrint As New PrintDialog With {.Document = pdText}
+                    If dlgPrint.ShowDialog() = DialogResult.OK Then pdText.Print()
+                End Using
+            End Using
+        End Sub
+
+        Public Sub Print()
+            Using pdText = DocumentExport.TextDocument(Component.Text, Component.Font, Margins, FooterText)
+                pdText.Print()
+            End Using
         End Sub
     End Class
+
+    ''' <summary>A page header and footer; "[Page #]" and "[Pages #]" in their text give the page number and count.</summary>
+    Public Class PageHeaderFooter
+        Public Sub New(header As PageHeaderArea, footer As PageFooterArea)
+            Me.Header = header
+            Me.Footer = footer
+        End Sub
+        Public ReadOnly Property Header As PageHeaderArea
+        Public ReadOnly Property Footer As PageFooterArea
+    End Class
+
+    Public Class PageHeaderArea
+        Public ReadOnly Property Content As New List(Of String)
+    End Class
+
+    Public Class PageFooterArea
+        Public Sub New(content As String(), font As Font, lineAlignment As BrickAlignment)
+            Me.Content.AddRange(content)
+        End Sub
+        Public ReadOnly Property Content As New List(Of String)
+    End Class
+
+    Public Enum BrickAlignment
+        None
+        Near
+        Center
+        Far
+    End Enum
 
     Friend Module DocumentExport
 
@@ -81,9 +143,10 @@ Namespace DevExpress.XtraPrinting
         End Function
 
         ''' <summary>Writes the text as a PDF of Letter pages in 10 point Helvetica.</summary>
-        Friend Sub WritePdf(sFile As String, sText As String)
+        Friend Sub WritePdf(sFile As String, sText As String, Optional sFooter As String = "")
             Const iLinesPerPage As Integer = 56
             Dim lstLines = WrapLines(sText, 95)
+            Dim iPages = Math.Max(1, (lstLines.Count + iLinesPerPage - 1) \ iLinesPerPage)
             Dim lstObjects As New List(Of String) From {"<< /Type /Catalog /Pages 2 0 R >>", "",
                 "<< /Type /Font /Subtype /Type1 /BaseFont /Helvetica /Encoding /WinAnsiEncoding >>"}
             Dim lstKids As New List(Of String)
@@ -93,6 +156,9 @@ Namespace DevExpress.XtraPrinting
                     Dim sShown = New String(sLine.Select(Function(c) If(AscW(c) < 256, c, "?"c)).ToArray())
                     sbPage.Append("(").Append(sShown.Replace("\", "\\").Replace("(", "\(").Replace(")", "\)")).Append(") '" & vbLf)
                 Next
+                If sFooter <> "" Then
+                    sbPage.Append("ET BT /F1 9 Tf 54 36 Td (").Append(PageText(sFooter, lstKids.Count + 1, iPages).Replace("\", "\\").Replace("(", "\(").Replace(")", "\)")).Append(") Tj" & vbLf)
+                End If
                 sbPage.Append("ET")
                 lstKids.Add(CStr(lstObjects.Count + 1) & " 0 R")
                 lstObjects.Add("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 612 792] /Resources << /Font << /F1 3 0 R >> >> /Contents " &
@@ -143,30 +209,70 @@ Namespace DevExpress.XtraPrinting
             End Using
         End Sub
 
-        ''' <summary>Shows the text, page by page within the margins, in a print preview that prints it.</summary>
-        Friend Sub PreviewText(sText As String, fntText As Font)
+        ''' <summary>The footer with its page number and page count filled in.</summary>
+        Friend Function PageText(sFooter As String, iPage As Integer, iPages As Integer) As String
+            Return sFooter.Replace("[Page #]", CStr(iPage)).Replace("[Pages #]", CStr(iPages))
+        End Function
+
+        ''' <summary>
+        ''' The text, page by page within the margins, with the footer at the foot of each page. The
+        ''' pages are laid out before printing so that the footer can give their count.
+        ''' </summary>
+        Friend Function TextDocument(sText As String, fntText As Font, mgPage As Margins, sFooter As String) As PrintDocument
             Dim sLines = sText.Replace(vbCrLf, vbLf).Split(CChar(vbLf))
-            Dim iNext As Integer = 0
-            Using pdText As New PrintDocument
-                AddHandler pdText.BeginPrint, Sub() iNext = 0
-                AddHandler pdText.PrintPage,
-                    Sub(sender As Object, e As PrintPageEventArgs)
-                        Dim sngTop As Single = e.MarginBounds.Top
-                        Do While iNext < sLines.Length
-                            Dim szLine = e.Graphics.MeasureString(sLines(iNext), fntText, e.MarginBounds.Width)
-                            If sngTop + szLine.Height > e.MarginBounds.Bottom AndAlso sngTop > e.MarginBounds.Top Then Exit Do
-                            e.Graphics.DrawString(sLines(iNext), fntText, Brushes.Black,
-                                                  New RectangleF(e.MarginBounds.Left, sngTop, e.MarginBounds.Width, szLine.Height))
-                            sngTop += szLine.Height
-                            iNext += 1
-                        Loop
-                        e.HasMorePages = iNext < sLines.Length
-                    End Sub
-                Using ppdText As New PrintPreviewDialog With {.Document = pdText}
-                    ppdText.ShowDialog()
-                End Using
-            End Using
-        End Sub
+            Dim pdText As New PrintDocument
+            pdText.DefaultPageSettings.Margins = mgPage
+            Dim lstFirst As New List(Of Integer)
+            Dim iPage As Integer = 0
+            Dim LayOut = Function(g As Graphics, rcBounds As Rectangle, iFrom As Integer) As Integer
+                             Dim sngTop As Single = rcBounds.Top
+                             Dim iLine = iFrom
+                             Do While iLine < sLines.Length
+                                 Dim szLine = g.MeasureString(sLines(iLine), fntText, rcBounds.Width)
+                                 If sngTop + szLine.Height > rcBounds.Bottom AndAlso sngTop > rcBounds.Top Then Exit Do
+                                 sngTop += szLine.Height
+                                 iLine += 1
+                             Loop
+                             Return iLine
+                         End Function
+            AddHandler pdText.BeginPrint,
+                Sub()
+                    lstFirst.Clear()
+                    iPage = 0
+                    Using bmMeasure As New Bitmap(1, 1)
+                        Using g = Graphics.FromImage(bmMeasure)
+                            g.PageUnit = GraphicsUnit.Document
+                            g.PageScale = 3
+                            Dim psPage = pdText.DefaultPageSettings
+                            Dim rcBounds As New Rectangle(mgPage.Left, mgPage.Top, psPage.Bounds.Width - mgPage.Left - mgPage.Right,
+                                                          psPage.Bounds.Height - mgPage.Top - mgPage.Bottom)
+                            Dim iLine = 0
+                            Do
+                                lstFirst.Add(iLine)
+                                iLine = LayOut(g, rcBounds, iLine)
+                            Loop While iLine < sLines.Length
+                        End Using
+                    End Using
+                End Sub
+            AddHandler pdText.PrintPage,
+                Sub(sender As Object, e As PrintPageEventArgs)
+                    Dim iLast = If(iPage + 1 < lstFirst.Count, lstFirst(iPage + 1), sLines.Length)
+                    Dim sngTop As Single = e.MarginBounds.Top
+                    For iLine = lstFirst(iPage) To iLast - 1
+                        Dim szLine = e.Graphics.MeasureString(sLines(iLine), fntText, e.MarginBounds.Width)
+                        e.Graphics.DrawString(sLines(iLine), fntText, Brushes.Black,
+                                              New RectangleF(e.MarginBounds.Left, sngTop, e.MarginBounds.Width, szLine.Height))
+                        sngTop += szLine.Height
+                    Next
+                    If sFooter <> "" Then
+                        e.Graphics.DrawString(PageText(sFooter, iPage + 1, lstFirst.Count), fntText, Brushes.Black,
+                                              e.MarginBounds.Left, e.MarginBounds.Bottom + 10)
+                    End If
+                    iPage += 1
+                    e.HasMorePages = iPage < lstFirst.Count
+                End Sub
+            Return pdText
+        End Function
 
     End Module
 
