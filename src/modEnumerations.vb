@@ -1615,11 +1615,6 @@ Module modEnumerations
         Princess = 4
     End Enum
 
-    ''' <summary>Lower darts (udtStyle.LDarts), codes of SetLDarts: 4 princess (gored) seams.</summary>
-    Friend Enum StandSkirtLWaistDarts
-        Gored = 4
-    End Enum
-
     ''' <summary>Lower darts (udtStyle.LDarts): the body-line seams follow on.</summary>
     Friend Enum enumStyle
         geBodyLineYMJX = 5
