@@ -194,9 +194,9 @@ Friend Module modMenuItems
                         gsPrevFormLoadedFlag = gsFormFlag
                         gbPrintStyle = True
                         gbSaveStyle = False : gbOpenStyle = False
-                        ' Printing opens the style name form, with gbPrintStyle telling it which
-                        ' action to finish.
-                        gsFormFlag = "frmStyleName"
+                        ' Printing opens the print screen, as the style screens' own Print buttons
+                        ' do; its Back button clears gbPrintStyle.
+                        gsFormFlag = "frmPrint"
                         ShowForm()
 
                     Catch ex As Exception
