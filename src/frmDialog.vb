@@ -15,4 +15,15 @@ Public Class frmDialog
         Me.Close()
     End Sub
 
+    ''' <summary>
+    ''' Grows the box to the text that CustomBox puts in lblInfo, with the buttons below it.
+    ''' </summary>
+    Private Sub lblInfo_TextChanged(sender As Object, e As EventArgs) Handles lblInfo.TextChanged
+        lblInfo.Height = Math.Max(90, TextRenderer.MeasureText(lblInfo.Text, lblInfo.Font, New Size(lblInfo.Width, 0), TextFormatFlags.WordBreak).Height)
+        For Each btnShown In {btn0, btn1, btn2, btn3}
+            btnShown.Top = lblInfo.Bottom + 15
+        Next
+        Me.ClientSize = New Size(Me.ClientSize.Width, lblInfo.Bottom + 60)
+    End Sub
+
 End Class
