@@ -5,8 +5,12 @@ Public Class StartTests
     <Fact>
     Public Sub StartWithoutALicenceOpensTheActivationScreenInTheMainWindow()
         EnterProgram()
+        DialogTexts.Clear()
         StartProgram()
         Pump()
+        ' No connection here: IsConnectionAvailable fails without a dialog, and the start goes on.
+        Assert.False(gbInternetConnection)
+        Assert.Empty(DialogTexts)
         Assert.True(Forms.frmMain.IsMdiContainer)
         Assert.Equal(udtGlobal.ProgramTitle, Forms.frmMain.Text)
         Assert.True(Forms.frmLicense.Visible)

@@ -1,0 +1,101 @@
+Imports System.Reflection
+Imports cyneRia
+
+''' <summary>
+''' The home screen frmWelcome (body type, garment type and the screens it opens) and frmMain's
+''' garment toolbar.
+''' </summary>
+Public Class HomeTests
+
+    ''' <summary>Closes every screen and opens the one sFormFlag names, as ShowForm does for the screens' buttons.</summary>
+    Private Sub OpenScreen(Optional sFormFlag As String = "frmWelcome")
+        EnterProgram()
+        CloseScreens()
+        gsFormFlag = sFormFlag
+        ShowForm()
+        Pump()
+        DialogTexts.Clear()
+    End Sub
+
+    Private Sub CloseScreens()
+        For Each frmChild In Forms.frmMain.MdiChildren
+            frmChild.Dispose()
+        Next
+        Forms.frmHelp.Dispose()
+    End Sub
+
+    Private Function ShownScreen() As String
+        Return Forms.frmMain.MdiChildren.Single(Function(frmChild) frmChild.Visible).Name
+    End Function
+
+    <Fact>
+    Public Sub GarmentAndBodyTypeOpenTheStyleScreenWithTheBodyTypesData()
+        Try
+            giGarmentType = 0
+            OpenScreen()
+            Forms.frmWelcome.cboGarment.SelectedIndex = 5
+            Pump()
+            Assert.Equal(6, giGarmentType)
+            Assert.Equal("frmPants", gsFormFlag)
+            Assert.Equal("frmPants", ShownScreen())
+
+            OpenScreen()
+            Forms.frmWelcome.cboCollection.SelectedIndex = 1
+            Pump()
+            Assert.Equal(1, udtGlobal.BodyType)
+            Assert.Equal("Men", udtGlobal.sBodyType)
+            Assert.EndsWith("\Databases\eMStyles.sdf;Password =YOUR_SHARED_DB_PASSWORD;", gsStylesData)
+            Assert.EndsWith("\Drawings\Men\", gsDrawingsPath)
+            Assert.Equal("frmPants", ShownScreen())
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtGlobal.BodyType = 0
+            SetBodyTypeName()
+            GetDataSources()
+            UpdateSettings()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HomeButtonsOpenTheirScreensInTheMainWindow()
+        For Each sButtonScreen In {"btnCatalog frmCatalog", "btnMeasure frmMeasure", "btnReprint frmReprint",
+                                   "btnYardage frmYardage", "btnSettings frmSettings", "btnPatterns frmSettings"}
+            Dim sPair = sButtonScreen.Split(" "c)
+            OpenScreen()
+            Dim frmHome = Forms.frmWelcome
+            DirectCast(frmHome.Controls.Find(sPair(0), True).Single(), Button).PerformClick()
+            Pump()
+            Assert.True(frmHome.IsDisposed, sPair(0))
+            Assert.Equal(sPair(1), gsFormFlag)
+            Assert.Equal(sPair(1), ShownScreen())
+            Assert.Empty(DialogTexts)
+            Assert.Equal("", TakeLoggedErrors())
+        Next
+        ' Add Patterns opens the settings on their Patterns tab.
+        Assert.Equal(1, Forms.frmSettings.tabAll.SelectedTabPageIndex)
+        CloseScreens()
+    End Sub
+
+    <Fact>
+    Public Sub GarmentToolbarButtonsReachWhatGarmentToolbarsDoesFromAStyleScreen()
+        Dim mClick = GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        ' Button, the screen shown after it, and the start of the dialog it shows.
+        For Each sCase In {"tbHome frmWelcome", "tbCharts frmMeasure", "tbDefaults frmDefaults",
+                           "tbSave frmPants This program is running in evaluation mode.", "tbPrint frmPrint",
+                           "tbGuideSheet frmGuideSheet", "tbZoomAll frmPants", "tbZoomWin frmPants",
+                           "tbFullScreen frmFullScreen", "tbDecimal frmPants Decimal Chart",
+                           "tbEase frmPants Ease Chart", "tbHelp frmPants"}
+            Dim sPart = sCase.Split({" "c}, 3)
+            OpenScreen("frmPants")
+            mClick.Invoke(Forms.frmMain.tbGarmentType, {New ToolBarButtonClickEventArgs(Forms.frmMain.tbGarmentType.Buttons(sPart(0)))})
+            Pump()
+            Assert.Equal(sPart(1), ShownScreen())
+            If sPart.Length = 3 Then Assert.StartsWith(sPart(2), DialogTexts.Single()) Else Assert.Empty(DialogTexts)
+            Assert.Equal("", TakeLoggedErrors())
+        Next
+        Assert.True(Forms.frmHelp.Visible)
+        CloseScreens()
+        gbFullScreenFlag = False
+    End Sub
+
+End Class
