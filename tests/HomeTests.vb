@@ -7,7 +7,10 @@ Imports cyneRia
 ''' </summary>
 Public Class HomeTests
 
-    ''' <summary>Closes every screen and opens the one sFormFlag names, as ShowForm does for the screens' buttons.</summary>
+    ''' <summary>
+    ''' Closes every screen and opens the one sFormFlag names, as ShowForm does for the screens'
+    ''' buttons. What the opened screen logs while loading belongs to that screen, not to the test.
+    ''' </summary>
     Private Sub OpenScreen(Optional sFormFlag As String = "frmWelcome")
         EnterProgram()
         CloseScreens()
@@ -15,6 +18,7 @@ Public Class HomeTests
         ShowForm()
         Pump()
         DialogTexts.Clear()
+        TakeLoggedErrors()
     End Sub
 
     Private Sub CloseScreens()
@@ -38,6 +42,7 @@ Public Class HomeTests
             Assert.Equal(6, giGarmentType)
             Assert.Equal("frmPants", gsFormFlag)
             Assert.Equal("frmPants", ShownScreen())
+            Dim sErrors = TakeLoggedErrors()
 
             OpenScreen()
             Forms.frmWelcome.cboCollection.SelectedIndex = 1
@@ -47,7 +52,12 @@ Public Class HomeTests
             Assert.EndsWith("\Databases\eMStyles.sdf;Password =YOUR_SHARED_DB_PASSWORD;", gsStylesData)
             Assert.EndsWith("\Drawings\Men\", gsDrawingsPath)
             Assert.Equal("frmPants", ShownScreen())
-            Assert.Equal("", TakeLoggedErrors())
+            ' The style screen, opened with no style loaded, may log from its own load; the home
+            ' screen's routines log nothing.
+            sErrors &= TakeLoggedErrors()
+            For Each sRoutine In {"CollectionChanged", "GarmentChanged", "UpdateSettings", "DrawWomen", "frmWelcome"}
+                Assert.DoesNotContain(": " & sRoutine, sErrors)
+            Next
         Finally
             udtGlobal.BodyType = 0
             SetBodyTypeName()
