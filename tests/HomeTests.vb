@@ -59,6 +59,7 @@ Public Class HomeTests
                 Assert.DoesNotContain(": " & sRoutine, sErrors)
             Next
         Finally
+            CloseScreens()
             udtGlobal.BodyType = 0
             SetBodyTypeName()
             GetDataSources()
