@@ -110,9 +110,10 @@ Module modMeasures
                     End If
             End Select
 
-            ' The name is written to the form even if a conversion above fails, because it comes
-            ' after the Select. The notes box is not written here.
+            ' The name and notes are written to the form even if a conversion above fails, because
+            ' they come after the Select.
             frmMeasure.txtName.Text = udtMeas.ChartName
+            frmMeasure.rtfNotes.Text = udtMeas.Notes
 
         Catch ex As Exception
             Dim mname As String = System.Reflection.MethodBase.GetCurrentMethod().Name

@@ -127,8 +127,8 @@ Friend Module modPhotos
             '------------------------------------
             If Directory.Exists(destFolder) Then 'Does the Destination Folder Exist
                 ' The folder and name are joined with no separator, so destFolder must end with
-                ' one.
-                fName = destFolder & destFileName
+                ' one. The picture is written by GDI+, which takes the path as this system writes it.
+                fName = (destFolder & destFileName).Replace("\"c, Path.DirectorySeparatorChar)
                 iSourceImage = Image.FromFile(sourceFileName)
                 ' For JPEG, only these four spellings match; ".gif", ".bmp" and ".png" match only
                 ' in lower case.
