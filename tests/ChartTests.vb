@@ -70,7 +70,6 @@ Public Class ChartTests
         udtMeas.Photo1 = "TestChart_Photo1.png"
         OpenMeasPhoto(1, gsSystemPath & "\Charts\Photos\", udtMeas.Photo1, sPicked)
         Click(frm, frm.btnSave)
-        Pump()
         Assert.Equal("", TakeLoggedErrors())
         Assert.Contains("TestChart", ListedCharts(frm))
 
@@ -98,7 +97,6 @@ Public Class ChartTests
             frm.lstCharts.SelectedItem = "TestChart"
             DialogAnswers.Enqueue(2)
             Click(frm, frm.btnDelete)
-            Pump()
         Finally
             gbRetailMode = False
         End Try
@@ -113,10 +111,12 @@ Public Class ChartTests
         Click(frm, frm.btnOpen)
         CloseChartScreen()
         File.Delete(Path.Combine(gsSystemPath, "Charts", "TestChart_Chart.pdf"))
+        File.Delete(Path.Combine(gsSystemPath, "Charts", "Photos", "TestChart_Photo1.png"))
+        File.Delete(sPicked)
     End Sub
 
     <Fact>
-    Public Sub SaveRefusesSampleNamesAndGapsAndUpdatesANameAlreadyThere()
+    Public Sub SaveRefusesSampleNamesAndGapsAndUpdatesANameAlreadyThereInItsUnits()
         Dim frm = OpenChartScreen()
         DialogTexts.Clear()
         EnterChart(frm, "MySample", 36)
@@ -130,14 +130,19 @@ Public Class ChartTests
         Assert.Contains("A measurement must be entered in every text box.", DialogTexts)
         Assert.False(CheckForMeasurementRecord())
 
-        EnterChart(frm, "TestChart2", 36)
+        ' Entered in centimetres: listed with the centimetre charts only, and saved in inches.
+        Click(frm, frm.lblUnits)
+        EnterChart(frm, "TestChart2", 90)
         Click(frm, frm.btnSave)
-        EnterChart(frm, "TestChart2", 38)
+        Assert.Equal({"TestChart2"}, ListedCharts(frm))
+        EnterChart(frm, "TestChart2", 95)
         Click(frm, frm.btnSave)
-        Assert.Equal(1, ListedCharts(frm).FindAll(Function(s) s = "TestChart2").Count)
+        Click(frm, frm.lblUnits)
+        Assert.Equal({"TestChart2"}, ListedCharts(frm))
         udtMeas = New Measures With {.ChartName = "TestChart2"}
         LoadMeasurementChart()
         Assert.Equal(38.0, udtMeas.ChestCir)
+        Assert.Equal(1, udtMeas.Units)
 
         ' Without a licence the chart stays.
         frm.lstCharts.SelectedItem = "TestChart2"
