@@ -132,4 +132,24 @@ Partial Public Class frmActivewear
 
     End Sub
 
+    ''' <summary>
+    ''' Applies the option picked in the style tree and redraws, as the other style screens do.
+    ''' The chosen option gets image 2 and its siblings image 1.
+    ''' </summary>
+    Private Sub tvStyleOptions_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles tvStyleOptions.AfterSelect
+        Try
+            ' Selections made while loading, and category (root) nodes, change nothing.
+            If bIsLoading Or tvStyleOptions.SelectedNode.Parent Is Nothing Then Exit Sub
+            Dim sRootNode As String = tvStyleOptions.SelectedNode.Parent.Tag
+            For Each Nodx As TreeNode In tvStyleOptions.SelectedNode.Parent.Nodes
+                Nodx.ImageIndex = If(Nodx.IsSelected, 2, 1)
+            Next
+            SetTreeListOptions(sRootNode, tvStyleOptions.SelectedNode.Tag, tvStyleOptions.SelectedNode.Index)
+            EnableStyleTreeOptions(sRootNode)
+            UpdateStyle()
+        Catch ex As Exception
+            GeneralError(System.Reflection.MethodBase.GetCurrentMethod().Name, ex)
+        End Try
+    End Sub
+
 End Class

@@ -672,9 +672,18 @@ Partial Class frmJumpsuits
         Me.tabPants.Controls.Add(Me.grpCrotchShape)
         Me.tabPants.Controls.Add(Me.grpHemSettings)
         Me.tabPants.Controls.Add(Me.grpPantSettings)
+        Me.tabPants.Controls.Add(Me.chkSfBoxPleat)
         Me.tabPants.Name = "tabPants"
         Me.tabPants.Size = New System.Drawing.Size(556, 707)
         Me.tabPants.Text = "Pants"
+        '
+        'chkSfBoxPleat
+        '
+        Me.chkSfBoxPleat = New DevExpress.XtraEditors.CheckEdit
+        Me.chkSfBoxPleat.Location = New System.Drawing.Point(20, 330)
+        Me.chkSfBoxPleat.Name = "chkSfBoxPleat"
+        Me.chkSfBoxPleat.Properties.Caption = "Side Box Pleat"
+        Me.chkSfBoxPleat.Size = New System.Drawing.Size(157, 19)
         '
         'grpCrotchShape
         '

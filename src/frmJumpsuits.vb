@@ -17,6 +17,7 @@ Partial Public Class frmJumpsuits
     Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
     Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
     Friend WithEvents grpCrotchShape As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents chkSfBoxPleat As DevExpress.XtraEditors.CheckEdit
     Friend WithEvents XtraScrollableControl6 As DevExpress.XtraEditors.XtraScrollableControl
     ''' <summary>
     ''' SpinEdit.Value is a Decimal. Mixing it with Double arithmetic needs an explicit conversion

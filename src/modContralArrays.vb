@@ -680,6 +680,8 @@ Module modContralArrays
         CAD3 = frmJumpsuits.CAD3
         CADSleeve = frmJumpsuits.CADSleeve
         CADCollar = frmJumpsuits.CADCollar
+        CADUPocket = frmJumpsuits.CADUPocket
+        CADLPocket = frmJumpsuits.CADLPocket
 
         tvStyleOptions = frmJumpsuits.tvStyleOptions
         picStyleFront = frmJumpsuits.picStylePicFront
@@ -719,6 +721,7 @@ Module modContralArrays
         cmbHipShape = frmJumpsuits.cmbHipShape
         cmbKneeDepth = frmJumpsuits.cmbKneeDepth
         cmbFlare = frmJumpsuits.cmbFlare
+        chkSfBoxPleat = frmJumpsuits.chkSfBoxPleat
 
         cmbUPocketWidth = frmJumpsuits.cmbUPocketWidth
         cmbUPocketHeight = frmJumpsuits.cmbUPocketHeight

@@ -22,10 +22,21 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property Name As String
         Public Property AutoHeight As Boolean = True
 
+        Private iLoading As Integer
+
+        ''' <summary>True between BeginInit and EndInit: the editor raises no change events then.</summary>
+        Public ReadOnly Property IsLoading As Boolean
+            Get
+                Return iLoading > 0
+            End Get
+        End Property
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            iLoading += 1
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            iLoading -= 1
         End Sub
     End Class
 

@@ -215,6 +215,7 @@ Namespace DevExpress.XtraEditors
         End Property
 
         Protected Overrides Sub OnCheckedChanged(e As EventArgs)
+            If Properties.IsLoading Then Return
             If Checked AndAlso Properties.RadioGroupIndex >= 0 AndAlso Parent IsNot Nothing Then
                 For Each ctl As Control In Parent.Controls
                     Dim chkOther = TryCast(ctl, CheckEdit)
