@@ -34,7 +34,7 @@ Public Class StyleScreensTests
             Case "frmSkirts"
                 sStyle = "S1100-W" : iGarment = 8 : iBody = 0
                 sCodes = "LWaist=1,NumFWaistDarts=1,NumBWaistDarts=1,HemlineSweep=1,FHemShape=1"
-                sRoot = "LWaist" : sTextColumn = "LWaistline" : sText = "Waistband" : sOptions = "Waistband,Elastic,"
+                sRoot = "NumFWaistDarts" : sTextColumn = "NumFWaistDarts" : sText = "1 Dart" : sOptions = "1 Dart,2 Darts,3 Darts,"
             Case "frmJumpsuits"
                 sStyle = "D1101-C" : iGarment = 5 : iBody = 2 : sCodes = ""
                 sRoot = "CrotchCut" : sTextColumn = "CrotchCut" : sText = "Slack Cut" : sOptions = "Slack Cut,Culotte Cut,"
@@ -165,6 +165,65 @@ Public Class StyleScreensTests
             Pump(300)
             Assert.Equal("", TakeLoggedErrors())
         Finally
+            CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>The item of a bar (or of a bar's menu) that shows sCaption.</summary>
+    Private Shared Function ShownItem(ctlParent As Control, sCaption As String) As ToolStripItem
+        For Each ctlChild As Control In ctlParent.Controls
+            Dim tsBar = TryCast(ctlChild, ToolStrip)
+            Dim tsiShown = If(tsBar Is Nothing, ShownItem(ctlChild, sCaption), InItems(tsBar.Items, sCaption))
+            If tsiShown IsNot Nothing Then Return tsiShown
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Function InItems(tsicItems As ToolStripItemCollection, sCaption As String) As ToolStripItem
+        For Each tsiItem As ToolStripItem In tsicItems
+            If tsiItem.Text = sCaption Then Return tsiItem
+            Dim tsiMenu = TryCast(tsiItem, ToolStripDropDownItem)
+            Dim tsiFound = If(tsiMenu Is Nothing, Nothing, InItems(tsiMenu.DropDownItems, sCaption))
+            If tsiFound IsNot Nothing Then Return tsiFound
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Each bar item of the screen, clicked where its bar shows it, reaches its routine: the zoom
+    ''' items and Help leave the screen up, the others open their screen in its place.
+    ''' </summary>
+    <Theory>
+    <InlineData("frmSkirts")>
+    <InlineData("frmJumpsuits")>
+    <InlineData("frmActivewear")>
+    <InlineData("frmSwimwear")>
+    <InlineData("frmInfants")>
+    <InlineData("frmAccessories")>
+    Public Sub BarItemsReachTheirRoutines(sForm As String)
+        Dim frm = OpenScreen(sForm)
+        Dim dicOpens As New Dictionary(Of String, String) From {
+            {"tbZoomAll", sForm}, {"tbZoomWin", sForm}, {"tbHelp", sForm}, {"tbHome", "frmWelcome"},
+            {"tbCatalog", "frmCatalog"}, {"tbCharts", "frmMeasure"}, {"tbDefaults", "frmDefaults"},
+            {"tbGuideSheet", "frmGuideSheet"}, {"tbFullScreen", "frmFullScreen"}, {"tbSave", "frmSave"}, {"tbPrint", "frmPrint"}}
+        Try
+            For Each sItem In dicOpens.Keys
+                Dim fldItem = frm.GetType().GetField("_" & sItem, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                If fldItem Is Nothing Then Continue For
+                If frm.IsDisposed OrElse Not frm.Visible Then frm = OpenScreen(sForm)
+                ShownItem(frm, DirectCast(fldItem.GetValue(frm), DevExpress.XtraBars.BarItem).Caption).PerformClick()
+                Pump(200)
+                Assert.Equal(dicOpens(sItem), gsFormFlag)
+                Assert.True(sItem <> "tbHelp" OrElse Forms.frmHelp.Visible)
+                Assert.Equal("", TakeLoggedErrors())
+                If gsFormFlag <> sForm Then
+                    Application.OpenForms(gsFormFlag).Dispose()
+                    frm.Dispose()
+                    gsFormFlag = "" : gsPrevFormLoadedFlag = ""
+                End If
+            Next
+        Finally
+            Forms.frmHelp.Close()
             CloseScreen(frm)
         End Try
     End Sub

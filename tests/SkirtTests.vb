@@ -1,0 +1,45 @@
+Imports cyneRia
+
+''' <summary>The skirt as drafted from the sample chart (issue 7's check).</summary>
+Public Class SkirtTests
+
+    ''' <summary>The length of the lines of a layer that lie on the line y = dY.</summary>
+    Private Shared Function SeamAt(cad As CADEngine.NET.CADControl, lLayer As Long, dY As Double) As Double
+        Dim lHandle As Long, x1, y1, x2, y2 As Double
+        Dim bMore = cad.First(lHandle)
+        While bMore
+            If cad.GetKind(lHandle) = 1 AndAlso cad.GetLayer(lHandle) = lLayer AndAlso cad.GetPoint(lHandle, 0, x1, y1) AndAlso
+               cad.GetPoint(lHandle, 1, x2, y2) AndAlso Math.Abs(y1 - dY) < 0.0001 AndAlso Math.Abs(y2 - dY) < 0.0001 Then
+                SeamAt += Math.Abs(x2 - x1)
+            End If
+            bMore = cad.Next(lHandle)
+        End While
+    End Function
+
+    ''' <summary>
+    ''' The waist seam of the skirt front and back (layers 108 and 112), the darts taken out,
+    ''' measures half the chart's waist plus the waist ease picked on the screen, with one to three
+    ''' front darts picked in the style tree.
+    ''' </summary>
+    <Theory>
+    <InlineData(1)>
+    <InlineData(2)>
+    <InlineData(3)>
+    Public Sub DraftedWaistSeamMeasuresTheChartWaistAndEase(iFrontDarts As Integer)
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Try
+            Forms.frmSkirts.cmbWaistEase.SelectedIndex = Forms.frmSkirts.cmbWaistEase.Properties.Items.Count - 1
+            Forms.frmSkirts.tvStyleOptions.SelectedNode = Forms.frmSkirts.tvStyleOptions.Nodes(0).Nodes(iFrontDarts - 1)
+            Assert.Equal(iFrontDarts, udtStyle.NumFWaistDarts)
+
+            Dim cad = Forms.frmSkirts.CAD1
+            Dim dFront = SeamAt(cad, 108, udtSetting.FinLength - udtSetting.CfDrop)
+            Dim dBack = SeamAt(cad, 112, udtSetting.FinLength - udtSetting.CbDrop)
+            Assert.Equal((udtMeas.WaistCir + udtSetting.WaistEase) / 2, dFront + dBack, 3)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+End Class
