@@ -704,6 +704,8 @@ Module modContralArrays
         cmbSideWaistPoint = frmJumpsuits.cmbSideWaistPoint
         cmbSideHipPoint = frmJumpsuits.cmbSideHipPoint
         cmbShoulderLength = frmJumpsuits.cmbShoulderLength
+        cmbShoulderPoint = frmJumpsuits.cmbShoulderPoint
+        cmbCfLength = frmJumpsuits.cmbCfLength
         cmbArmhole = frmJumpsuits.cmbArmhole
         cmbShoulderHeight = frmJumpsuits.cmbShoulderHeight
         cmbDartOverride = frmJumpsuits.cmbDartOverride
@@ -721,10 +723,20 @@ Module modContralArrays
         cmbHipShape = frmJumpsuits.cmbHipShape
         cmbKneeDepth = frmJumpsuits.cmbKneeDepth
         cmbFlare = frmJumpsuits.cmbFlare
+        cmbFlareDepth = frmJumpsuits.cmbFlareDepth
+        cmbKneeWidth = frmJumpsuits.cmbKneeWidth
+        cmbHemCir = frmJumpsuits.cmbHemCir
+        cmbGodetHeight = frmJumpsuits.cmbGodetHeight
+        cmbGodetWidth = frmJumpsuits.cmbGodetWidth
         chkSfBoxPleat = frmJumpsuits.chkSfBoxPleat
 
         cmbUPocketWidth = frmJumpsuits.cmbUPocketWidth
         cmbUPocketHeight = frmJumpsuits.cmbUPocketHeight
+        cmbLPocketWidth = frmJumpsuits.cmbLPocketWidth
+        cmbLPocketHeight = frmJumpsuits.cmbLPocketHeight
+        cmbPktOpen = frmJumpsuits.cmbPktOpen
+        cmbPktDepth = frmJumpsuits.cmbPktDepth
+        cmbPktBag = frmJumpsuits.cmbPktBag
         cmbSleeveHemCir = frmJumpsuits.cmbSleeveHem
         cmbSleeveCuffWidth = frmJumpsuits.cmbSleeveCuffWidth
         cmbSleeveCapHeight = frmJumpsuits.cmbSleeveCap
@@ -899,7 +911,7 @@ Module modContralArrays
         cmbCfExtension = frmSkirts.cmbCfExtension
         cmbCbExtension = frmSkirts.cmbCbExtension
 
-        cmbLowWaist = frmPants.cmbLowWaist
+        cmbLowWaist = frmSkirts.cmbLowWaist
 
         cmbFlare = frmSkirts.cmbFlare
         cmbFlareDepth = frmSkirts.cmbFlareDepth

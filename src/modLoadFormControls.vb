@@ -608,10 +608,17 @@ Module modLoadFormControls
             FillWholeComboBox(cmbBlousing, 0, 4, udtSetting.Blousing)
             FillWholeComboBox(cmbFlare, 0, 12, udtSetting.HemFlare)
             FillWholeComboBox(cmbFlareDepth, 0, udtSetting.FinLength, udtSetting.FlareDepth)
-            ' The jumpsuit screen's length is the pant length; the others show the length from the
-            ' back neck, Cb plus FinLength.
+            ' The jumpsuit screen's length is the pant length, and it has the pants' leg settings
+            ' and hem trims; the others show the length from the back neck, Cb plus FinLength.
             If giGarmentType = 5 Then
                 FillWholeComboBox(cmbLength, 1, gdSideseam, udtSetting.PantsFinLength)
+                FillComboBox(cmbHipShape, -1, 1, 0.125, udtSetting.HipShape)
+                FillComboBox(cmbFCrotchExt, -1, 3, 0.25, udtSetting.FCrotchExt)
+                FillComboBox(cmbBCrotchExt, -1, 3, 0.25, udtSetting.BCrotchExt)
+                FillComboBox(cmbKneeDepth, gdSideseam / 3, gdSideseam / 1.5, 0.5, udtSetting.KneeDepth)
+                FillComboBox(cmbKneeWidth, 10, 30, 0.5, udtSetting.KneeCir)
+                FillWholeComboBox(cmbHemCir, 8, 40, udtSetting.PantHemCir)
+                FillTrimComboBoxes()
             Else
                 FillWholeComboBox(cmbLength, udtMeas.Cb - 6, udtMeas.Cb + gdSideseam, udtMeas.Cb + udtSetting.FinLength)
             End If

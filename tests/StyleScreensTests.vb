@@ -113,6 +113,19 @@ Public Class StyleScreensTests
         Return If(sForm = "frmActivewear", "CAD2", "CAD1")
     End Function
 
+    Private Shared Iterator Function AllControls(ctlParent As Control) As IEnumerable(Of Control)
+        For Each ctlChild As Control In ctlParent.Controls
+            Yield ctlChild
+            For Each ctlInner In AllControls(ctlChild)
+                Yield ctlInner
+            Next
+        Next
+    End Function
+
+    ''' <summary>
+    ''' The screen opens in the main window with its pieces drawn and every setting it offers
+    ''' (an enabled cmb... drop-down) listed by the loaders.
+    ''' </summary>
     <Theory>
     <InlineData("frmSkirts")>
     <InlineData("frmJumpsuits")>
@@ -127,6 +140,9 @@ Public Class StyleScreensTests
             Assert.Same(Forms.frmMain, frm.MdiParent)
             Assert.Equal(sForm, gsFormFlag)
             Assert.False(Cad(frm, PiecesCad(sForm)).IsDrawingEmpty())
+            Assert.Empty(From cmbSetting In AllControls(frm).OfType(Of DevExpress.XtraEditors.ComboBoxEdit)()
+                         Where cmbSetting.Name.StartsWith("cmb") AndAlso cmbSetting.Enabled AndAlso cmbSetting.Properties.Items.Count = 0
+                         Select cmbSetting.Name)
             Assert.Equal("", TakeLoggedErrors())
         Finally
             CloseScreen(frm)
