@@ -36,7 +36,7 @@ Public Class StyleScreensTests
                 sCodes = "LWaist=1,NumFWaistDarts=1,NumBWaistDarts=1,HemlineSweep=1,FHemShape=1"
                 sRoot = "NumFWaistDarts" : sTextColumn = "NumFWaistDarts" : sText = "1 Dart" : sOptions = "1 Dart,2 Darts,3 Darts,"
             Case "frmJumpsuits"
-                sStyle = "D1101-C" : iGarment = 5 : iBody = 2 : sCodes = ""
+                sStyle = "D1101-C" : iGarment = 5 : iBody = 2 : sCodes = "LegCut=1"
                 sRoot = "CrotchCut" : sTextColumn = "CrotchCut" : sText = "Slack Cut" : sOptions = "Slack Cut,Culotte Cut,"
             Case "frmActivewear"
                 sStyle = "Sweatshirt" : iGarment = 10 : iBody = 0 : sCodes = "FNeckline=1,ArmholeType=1"
