@@ -680,6 +680,8 @@ Module modContralArrays
         CAD3 = frmJumpsuits.CAD3
         CADSleeve = frmJumpsuits.CADSleeve
         CADCollar = frmJumpsuits.CADCollar
+        CADUPocket = frmJumpsuits.CADUPocket
+        CADLPocket = frmJumpsuits.CADLPocket
 
         tvStyleOptions = frmJumpsuits.tvStyleOptions
         picStyleFront = frmJumpsuits.picStylePicFront
@@ -702,6 +704,8 @@ Module modContralArrays
         cmbSideWaistPoint = frmJumpsuits.cmbSideWaistPoint
         cmbSideHipPoint = frmJumpsuits.cmbSideHipPoint
         cmbShoulderLength = frmJumpsuits.cmbShoulderLength
+        cmbShoulderPoint = frmJumpsuits.cmbShoulderPoint
+        cmbCfLength = frmJumpsuits.cmbCfLength
         cmbArmhole = frmJumpsuits.cmbArmhole
         cmbShoulderHeight = frmJumpsuits.cmbShoulderHeight
         cmbDartOverride = frmJumpsuits.cmbDartOverride
@@ -719,9 +723,20 @@ Module modContralArrays
         cmbHipShape = frmJumpsuits.cmbHipShape
         cmbKneeDepth = frmJumpsuits.cmbKneeDepth
         cmbFlare = frmJumpsuits.cmbFlare
+        cmbFlareDepth = frmJumpsuits.cmbFlareDepth
+        cmbKneeWidth = frmJumpsuits.cmbKneeWidth
+        cmbHemCir = frmJumpsuits.cmbHemCir
+        cmbGodetHeight = frmJumpsuits.cmbGodetHeight
+        cmbGodetWidth = frmJumpsuits.cmbGodetWidth
+        chkSfBoxPleat = frmJumpsuits.chkSfBoxPleat
 
         cmbUPocketWidth = frmJumpsuits.cmbUPocketWidth
         cmbUPocketHeight = frmJumpsuits.cmbUPocketHeight
+        cmbLPocketWidth = frmJumpsuits.cmbLPocketWidth
+        cmbLPocketHeight = frmJumpsuits.cmbLPocketHeight
+        cmbPktOpen = frmJumpsuits.cmbPktOpen
+        cmbPktDepth = frmJumpsuits.cmbPktDepth
+        cmbPktBag = frmJumpsuits.cmbPktBag
         cmbSleeveHemCir = frmJumpsuits.cmbSleeveHem
         cmbSleeveCuffWidth = frmJumpsuits.cmbSleeveCuffWidth
         cmbSleeveCapHeight = frmJumpsuits.cmbSleeveCap
@@ -896,7 +911,7 @@ Module modContralArrays
         cmbCfExtension = frmSkirts.cmbCfExtension
         cmbCbExtension = frmSkirts.cmbCbExtension
 
-        cmbLowWaist = frmPants.cmbLowWaist
+        cmbLowWaist = frmSkirts.cmbLowWaist
 
         cmbFlare = frmSkirts.cmbFlare
         cmbFlareDepth = frmSkirts.cmbFlareDepth
