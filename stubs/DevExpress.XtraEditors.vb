@@ -29,6 +29,28 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property Appearance As AppearanceObject
         Public ReadOnly Property LookAndFeel As New Global.DevExpress.LookAndFeel.UserLookAndFeel
         Public ReadOnly Property IconOptions As FormIconOptions
+
+        ''' <summary>
+        ''' Under Mono without a browser engine, every WebBrowser that has not yet been asked for
+        ''' its navigation stops working (Navigate throws) once any browser is disposed, until a new
+        ''' browser is made; one that has been asked keeps working. So before the screen's own Load
+        ''' handlers run, a new browser is made (never finalized, which would stop them again) and
+        ''' each browser of the screen is asked once.
+        ''' </summary>
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            GC.SuppressFinalize(New WebBrowser())
+            Dim stkControls As New Stack(Of Control)(Controls.Cast(Of Control)())
+            Do While stkControls.Count > 0
+                Dim ctl = stkControls.Pop()
+                If TypeOf ctl Is WebBrowser Then
+                    Dim bCanGoBack = DirectCast(ctl, WebBrowser).CanGoBack
+                End If
+                For Each ctlChild As Control In ctl.Controls
+                    stkControls.Push(ctlChild)
+                Next
+            Loop
+            MyBase.OnLoad(e)
+        End Sub
     End Class
 
     Public Class FormIconOptions

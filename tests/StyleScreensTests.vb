@@ -124,7 +124,8 @@ Public Class StyleScreensTests
 
     ''' <summary>
     ''' The screen opens in the main window with its pieces drawn and every setting it offers
-    ''' (an enabled cmb... drop-down) listed by the loaders.
+    ''' (an enabled cmb... drop-down) listed by the loaders; each of its tabs (the style summary
+    ''' and the fit defaults among them) comes to the front without an error.
     ''' </summary>
     <Theory>
     <InlineData("frmSkirts")>
@@ -143,6 +144,11 @@ Public Class StyleScreensTests
             Assert.Empty(From cmbSetting In AllControls(frm).OfType(Of DevExpress.XtraEditors.ComboBoxEdit)()
                          Where cmbSetting.Name.StartsWith("cmb") AndAlso cmbSetting.Enabled AndAlso cmbSetting.Properties.Items.Count = 0
                          Select cmbSetting.Name)
+            Dim tabPatterns = DirectCast(frm.Controls.Find("tabPatterns", True)(0), DevExpress.XtraTab.XtraTabControl)
+            For Each tpShown As DevExpress.XtraTab.XtraTabPage In tabPatterns.TabPages
+                tabPatterns.SelectedTabPage = tpShown
+                Pump(100)
+            Next
             Assert.Equal("", TakeLoggedErrors())
         Finally
             CloseScreen(frm)
