@@ -245,6 +245,9 @@ Module modDefaultSettingsHTML
                 InsertTextWithLabel(sLabel, sData, sBodyText)
         End Select
 
+        EndHTMLTableHTML(sBodyText)
+        EndHTMLDoc(sBodyText)
+
         'open file
         Using sw As New IO.StreamWriter(gsSystemPath & "\Contents\HTML\Defaults.html", False)
             sw.WriteLine(sBodyText)

@@ -626,7 +626,7 @@ Module modGuideSheets
             Dim sTitle As String = "Front View"
             sImageName = udtImagePath.Temp & "Temp_Front.png"
             If File.Exists(sImageName) = True Then
-                Dim b As New Bitmap(sImageName)
+                Dim b As New Bitmap(New MemoryStream(File.ReadAllBytes(sImageName)))
                 sBodyText = sBodyText & "<tr>" & vbCrLf
                 sBodyText = sBodyText & "<td align=""center"" colspan=""1"">" & vbCrLf
                 sBodyText = sBodyText & "<div><img src=""" & sImageName & """" & "alt="""" width=""" & b.Width / iWidth & """ height=""" & b.Height / iWidth & """ /></div>" & vbCrLf
@@ -639,7 +639,7 @@ Module modGuideSheets
                 sTitle = "Back View"
                 sImageName = udtImagePath.Temp & "Temp_Back.png"
                 If File.Exists(sImageName) = True Then
-                    Dim b As New Bitmap(sImageName)
+                    Dim b As New Bitmap(New MemoryStream(File.ReadAllBytes(sImageName)))
                     sBodyText = sBodyText & "<td align=""center"" colspan=""1"">" & vbCrLf
                     sBodyText = sBodyText & "<div><img src=""" & sImageName & """" & "alt="""" width=""" & b.Width / iWidth & """ height=""" & b.Height / iWidth & """ /></div>" & vbCrLf
                     InsertBlankLine(sBodyText)

@@ -1,3 +1,5 @@
+Imports System.Text.RegularExpressions
+
 ''' <summary>
 ''' Page, table, list and picture writers shared by the help pages, articles, summaries, catalog and
 ''' measurement sheets. Each appends to the sBodyText passed ByRef, in document order, with the same
@@ -20,10 +22,14 @@ Module modHTML
 
     ''' <summary>
     ''' Opens a table with a title row spanning sColSpan columns and the divider under the title.
-    ''' The table is left open for the caller's rows; EndHTMLTableHTML closes it.
+    ''' The table is left open for the caller's rows; EndHTMLTableHTML closes it. Where the page's
+    ''' table is open already (a section of a summary, a caller that opened its own), the title row
+    ''' goes into that table.
     ''' </summary>
     Friend Sub InsertTableHeadingHTML(ByVal sTitle As String, ByVal sDivider As String, ByVal sColSpan As String, ByRef sBodyText As String)
-        sBodyText = sBodyText & "<table>" & vbCrLf
+        If Regex.Matches(sBodyText, "<table\b").Count <= Regex.Matches(sBodyText, "</table>").Count Then
+            sBodyText = sBodyText & "<table>" & vbCrLf
+        End If
         sBodyText = sBodyText & "<tr>" & vbCrLf
         sBodyText = sBodyText & "<td colspan=""" & sColSpan & """>" & vbCrLf
         sBodyText = sBodyText & "<div class=""textHeader"">" & sTitle & "</div>" & vbCrLf

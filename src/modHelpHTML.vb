@@ -14,11 +14,11 @@ Module modHelpHTML
 		sBodyText = sBodyText & "<td>" & vbNewLine
 
 		If gbPrintDoc = True Then
-			sBodyText = sBodyText & "<div>&nbsp;"
+			sBodyText = sBodyText & "<div>&nbsp;</div>"
 		End If
 		sBodyText = sBodyText & "<h1>" & sLabel & "</h1>" & vbNewLine
 		If gbPrintDoc = True Then
-			sBodyText = sBodyText & "<div>&nbsp;"
+			sBodyText = sBodyText & "<div>&nbsp;</div>"
 		End If
 
 		sBodyText = sBodyText & "</td>" & vbNewLine
@@ -29,11 +29,11 @@ Module modHelpHTML
 		sBodyText = sBodyText & "<td>" & vbNewLine
 
 		If gbPrintDoc = True Then
-			sBodyText = sBodyText & "<div>&nbsp;"
+			sBodyText = sBodyText & "<div>&nbsp;</div>"
 		End If
 		sBodyText = sBodyText & "<h2>" & sLabel & "</h2>" & vbNewLine
 		If gbPrintDoc = True Then
-			sBodyText = sBodyText & "<div>&nbsp;"
+			sBodyText = sBodyText & "<div>&nbsp;</div>"
 		End If
 
 		sBodyText = sBodyText & "</td>" & vbNewLine
@@ -48,7 +48,7 @@ Module modHelpHTML
 		sBodyText = sBodyText & "<td>" & vbNewLine
 		sBodyText = sBodyText & "<h3>" & sLabel & "</h3>" & vbNewLine
 		If gbPrintDoc = True Then
-			sBodyText = sBodyText & "<div>&nbsp;"
+			sBodyText = sBodyText & "<div>&nbsp;</div>"
 		End If
 		sBodyText = sBodyText & "</td>" & vbNewLine
 		sBodyText = sBodyText & "</tr>" & vbNewLine
@@ -58,7 +58,7 @@ Module modHelpHTML
 		sBodyText = sBodyText & "<td>" & vbNewLine
 		sBodyText = sBodyText & "<h4>" & sLabel & "</h4>" & vbNewLine
 		If gbPrintDoc = True Then
-			sBodyText = sBodyText & "<div>&nbsp;"
+			sBodyText = sBodyText & "<div>&nbsp;</div>"
 		End If
 		sBodyText = sBodyText & "</td>" & vbNewLine
 		sBodyText = sBodyText & "</tr>" & vbNewLine
@@ -70,10 +70,9 @@ Module modHelpHTML
 	Friend Sub InsertHelpRow(ByVal sText As String, ByRef sBodyText As String)
 		sBodyText = sBodyText & "<tr>" & vbNewLine
 		sBodyText = sBodyText & "<td>" & vbNewLine
-		sBodyText = sBodyText & "<div class=""textHelpBody"">" & sText & ""
+		sBodyText = sBodyText & "<div class=""textHelpBody"">" & sText & "</div>"
 		sBodyText = sBodyText & "</td>" & vbNewLine
 		sBodyText = sBodyText & "</tr>" & vbNewLine
-		sBodyText = sBodyText & "<td>" & vbNewLine
 	End Sub
 	''' <summary>
 	''' Note rows span three columns to line up with the image rows written by the image helpers.
@@ -81,9 +80,9 @@ Module modHelpHTML
 	Friend Sub InsertHelpNoteHTML(ByVal sNote As String, ByRef sBodyText As String)
 		sBodyText = sBodyText & "<tr>" & vbNewLine
 		sBodyText = sBodyText & "<td colspan=""3"">" & vbNewLine
-		sBodyText = sBodyText & "<div class=""textHelpBody""><span class=""txt-dkredbold"">NOTE: </span>" & sNote & ""
+		sBodyText = sBodyText & "<div class=""textHelpBody""><span class=""txt-dkredbold"">NOTE: </span>" & sNote & "</div>"
 		If gbPrintDoc = True Then
-			sBodyText = sBodyText & "<div>&nbsp;"
+			sBodyText = sBodyText & "<div>&nbsp;</div>"
 		End If
 
 		sBodyText = sBodyText & "</td>" & vbNewLine
@@ -98,9 +97,9 @@ Module modHelpHTML
 		sBodyText = sBodyText & "<tr>" & vbNewLine
 		sBodyText = sBodyText & "<td>" & vbNewLine
 		sBodyText = sBodyText & gsGrayDivider & vbNewLine
-		sBodyText = sBodyText & "<div class=""textFooter"">Copyright: 1995-Present Contoso Pattern Works Ltd.  All rights reserved."
-		sBodyText = sBodyText & "<div class=""textFooter"">No part of this document may be reproduced or distributed in any form or format"
-		sBodyText = sBodyText & "<div class=""textFooter"">without the express written consent of Contoso Pattern Works Ltd."
+		sBodyText = sBodyText & "<div class=""textFooter"">Copyright: 1995-Present Contoso Pattern Works Ltd.  All rights reserved.</div>" & vbNewLine
+		sBodyText = sBodyText & "<div class=""textFooter"">No part of this document may be reproduced or distributed in any form or format</div>" & vbNewLine
+		sBodyText = sBodyText & "<div class=""textFooter"">without the express written consent of Contoso Pattern Works Ltd.</div>" & vbNewLine
 		sBodyText = sBodyText & "</td>" & vbNewLine
 		sBodyText = sBodyText & "</tr>" & vbNewLine
 		sBodyText = sBodyText & "</table>" & vbNewLine
@@ -111,17 +110,17 @@ Module modHelpHTML
 	''' them between BeginHelpRow and EndHelpRow or inside a cell that is already open.
 	''' </summary>
 	Friend Sub InsertInlineNote(ByVal sNote As String, ByRef sBodyText As String)
-		sBodyText = sBodyText & "<div><span class=""txt-dkred""><strong>NOTE:  </strong></span>" & sNote & ""
+		sBodyText = sBodyText & "<div><span class=""txt-dkred""><strong>NOTE:  </strong></span>" & sNote & "</div>"
 	End Sub
 	Friend Sub InsertHelpLabel(ByVal sLabel As String, ByRef sBodyText As String)
 		sBodyText = sBodyText & "<tr>" & vbNewLine
 		sBodyText = sBodyText & "<td>" & vbNewLine
-		sBodyText = sBodyText & "<div><strong>" & sLabel & "</strong>" & ""
+		sBodyText = sBodyText & "<div><strong>" & sLabel & "</strong></div>"
 		sBodyText = sBodyText & "</td>" & vbNewLine
 		sBodyText = sBodyText & "</tr>" & vbNewLine
 	End Sub
 	Friend Sub InsertImageCaption(ByVal sLabel As String, ByRef sBodyText As String)
-		sBodyText = sBodyText & "<div><strong>" & sLabel & "</strong>" & ""
+		sBodyText = sBodyText & "<div><strong>" & sLabel & "</strong></div>"
 	End Sub
 
 	''' <summary>
@@ -131,11 +130,11 @@ Module modHelpHTML
 		'Insert a label and text in a table cell
 		sBodyText = sBodyText & "<tr>" & vbNewLine
 		sBodyText = sBodyText & "<td>" & vbNewLine
-		sBodyText = sBodyText & "<div class=""textLabel"">" & sLabel & ""
+		sBodyText = sBodyText & "<div class=""textLabel"">" & sLabel & "</div>"
 		sBodyText = sBodyText & "</td>" & vbNewLine
 
 		sBodyText = sBodyText & "<td>" & vbNewLine
-		sBodyText = sBodyText & "<div class=""textData"">" & sData & ""
+		sBodyText = sBodyText & "<div class=""textData"">" & sData & "</div>"
 		sBodyText = sBodyText & "</td>" & vbNewLine
 
 		sBodyText = sBodyText & "</tr>" & vbNewLine
@@ -144,7 +143,7 @@ Module modHelpHTML
 		'A label to denote the start of a new section
 		sBodyText = sBodyText & "<tr>" & vbNewLine
 		sBodyText = sBodyText & "<td>" & vbNewLine
-		sBodyText = sBodyText & "<div class=""textLabel"">" & sLabel & ""
+		sBodyText = sBodyText & "<div class=""textLabel"">" & sLabel & "</div>"
 		sBodyText = sBodyText & "</td>" & vbNewLine
 		sBodyText = sBodyText & "</tr>" & vbNewLine
 	End Sub
@@ -152,7 +151,7 @@ Module modHelpHTML
 		sBodyText = sBodyText & "<tr>" & vbNewLine
 		sBodyText = sBodyText & "<td>" & vbNewLine
 		sBodyText = sBodyText & "<br />" & vbNewLine
-		sBodyText = sBodyText & "<div class=""textLabel"">" & sLabel & ""
+		sBodyText = sBodyText & "<div class=""textLabel"">" & sLabel & "</div>"
 		sBodyText = sBodyText & "</td>" & vbNewLine
 		sBodyText = sBodyText & "</tr>" & vbNewLine
 	End Sub
@@ -161,7 +160,7 @@ Module modHelpHTML
 
 		'cell used for data
 		sBodyText = sBodyText & "<td>" & vbNewLine
-		sBodyText = sBodyText & "<div class=""textData"">" & sData & ""
+		sBodyText = sBodyText & "<div class=""textData"">" & sData & "</div>"
 		sBodyText = sBodyText & "</td>" & vbNewLine
 
 		sBodyText = sBodyText & "</tr>" & vbNewLine
@@ -171,14 +170,14 @@ Module modHelpHTML
 
 		'cell used for data
 		sBodyText = sBodyText & "<td>" & vbNewLine
-		sBodyText = sBodyText & "<div class=""textNotes"">" & sData & ""
+		sBodyText = sBodyText & "<div class=""textNotes"">" & sData & "</div>"
 		sBodyText = sBodyText & "</td>" & vbNewLine
 
 		sBodyText = sBodyText & "</tr>" & vbNewLine
 	End Sub
 	Friend Sub InsertHelpLine(ByVal sText As String, ByRef sBodyText As String)
 		'Insert body text
-		sBodyText = sBodyText & "<div>" & sText & ""
+		sBodyText = sBodyText & "<div>" & sText & "</div>"
 	End Sub
 
 	''' <summary>
@@ -205,7 +204,7 @@ Module modHelpHTML
 		sBodyText = sBodyText & "<table>" & vbNewLine
 		sBodyText = sBodyText & "<tr>" & vbNewLine
 		sBodyText = sBodyText & "<td colspan=""2"">" & vbNewLine
-		sBodyText = sBodyText & "<div class=""textHeader"">" & sTitle & vbNewLine
+		sBodyText = sBodyText & "<div class=""textHeader"">" & sTitle & "</div>" & vbNewLine
 		sBodyText = sBodyText & "</td>" & vbNewLine
 		sBodyText = sBodyText & "</tr>" & vbNewLine
 		sBodyText = sBodyText & "<tr>" & vbNewLine

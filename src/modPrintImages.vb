@@ -94,7 +94,7 @@ Module modPrintImages
         sBodyText &= "<tr>" & vbCrLf
         If IO.File.Exists(sFile) Then
 
-            bm = New Bitmap(sFile)
+            bm = New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(sFile)))
             sBodyText &= "<td align=""center"" colspan=""1"">" & vbCrLf
             ' The divisor of 1.25 prints sketches at 80% size, so 500 px becomes 400. The Double
             ' result is written unrounded.
@@ -116,7 +116,7 @@ Module modPrintImages
 
             If IO.File.Exists(sFile) Then
 
-                bm = New Bitmap(sFile)
+                bm = New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(sFile)))
                 sBodyText &= "<td align=""center"" colspan=""1"">" & vbCrLf
                 sBodyText &= "<div><img src=""" & sFile & """alt="""" width=""" & bm.Width / dDiv & """ height=""" & bm.Height / dDiv & """ /></div>" & vbCrLf
 
@@ -173,7 +173,7 @@ Module modPrintImages
 
             sBodyText &= "<tr>" & vbCrLf
             sBodyText &= "<td colspan=""3"">" & vbCrLf
-            sBodyText &= "<div><img src=""" & sImageName & """class=""center""alt="""" width=""" & CInt(bm.Width / dDiv) & """ height=""" & CInt(bm.Height / dDiv) & """ />"
+            sBodyText &= "<div><img src=""" & sImageName & """class=""center""alt="""" width=""" & CInt(bm.Width / dDiv) & """ height=""" & CInt(bm.Height / dDiv) & """ /></div>"
             sBodyText &= "</td>" & vbCrLf
             sBodyText &= "</tr>" & vbCrLf
 
@@ -215,15 +215,15 @@ Module modPrintImages
                 sBodyText &= "<td colspan=""3"">" & vbCrLf
 
                 If gbPrintDoc Then
-                    sBodyText &= "<div class=""textCenter""><img src=""" & sImageName & """alt="""" width=""" & CInt(bm.Width / dDiv) & """ height=""" & CInt(bm.Height / dDiv) & """ />"
+                    sBodyText &= "<div class=""textCenter""><img src=""" & sImageName & """alt="""" width=""" & CInt(bm.Width / dDiv) & """ height=""" & CInt(bm.Height / dDiv) & """ /></div>"
                 Else
-                    sBodyText &= "<div><img src=""" & sImageName & """class=""center""alt="""" width=""" & CInt(bm.Width / dDiv) & """ height=""" & CInt(bm.Height / dDiv) & """ />"
+                    sBodyText &= "<div><img src=""" & sImageName & """class=""center""alt="""" width=""" & CInt(bm.Width / dDiv) & """ height=""" & CInt(bm.Height / dDiv) & """ /></div>"
                 End If
 
                 ' The caption block is added only for a non-empty title.
                 If sImageTitle <> String.Empty Then
                     sBodyText &= "<br />" & vbCrLf
-                    sBodyText &= "<div class=""textCaption"">" & sImageTitle & ""
+                    sBodyText &= "<div class=""textCaption"">" & sImageTitle & "</div>"
                     sBodyText &= "<br />" & vbCrLf
                 End If
 

@@ -1263,7 +1263,7 @@ Namespace CADEngine.NET
                               If top.Selected Then pen.DashStyle = DashStyle.Dash : pen.Width += 1
                               If e.Kind = CADObjectKind.CADTextKind Then
                                   Dim hPx As Single = CSng(Math.Sqrt((pts(3).X - pts(0).X) ^ 2 + (pts(3).Y - pts(0).Y) ^ 2))
-                                  If hPx < 2 OrElse hPx > 2000 OrElse e.Text = "" Then Return
+                                  If Not (hPx >= 2 AndAlso hPx <= 2000) OrElse e.Text = "" Then Return
                                   Dim st As GraphicsState = g.Save()
                                   g.TranslateTransform(pts(0).X, pts(0).Y)
                                   g.RotateTransform(CSng(Math.Atan2(pts(1).Y - pts(0).Y, pts(1).X - pts(0).X) * 180 / Math.PI))
@@ -1313,7 +1313,11 @@ Namespace CADEngine.NET
                         Case ".bmp" : fmt = Imaging.ImageFormat.Bmp
                         Case ".gif" : fmt = Imaging.ImageFormat.Gif
                     End Select
-                    bmp.Save(sFile, fmt)
+                    ' Through a managed stream, so that a path written with backslashes is mapped as
+                    ' every other file the program opens (Bitmap.Save of a path is not).
+                    Using fsPicture As New FileStream(sFile, FileMode.Create)
+                        bmp.Save(fsPicture, fmt)
+                    End Using
                 End Using
                 Return True
             Catch ex As Exception

@@ -29,6 +29,26 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property Appearance As AppearanceObject
         Public ReadOnly Property LookAndFeel As New Global.DevExpress.LookAndFeel.UserLookAndFeel
         Public ReadOnly Property IconOptions As FormIconOptions
+
+        ''' <summary>
+        ''' Under Mono a WebBrowser without an engine looks its engine up the first time it is asked for
+        ''' anything, and the engine forgets being set up whenever any WebBrowser is disposed; a browser
+        ''' first asked after that throws on Navigate, and when a dialog disables its form. So each
+        ''' browser of the screen is asked once as the screen loads.
+        ''' </summary>
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            AskBrowsers(Me)
+            MyBase.OnLoad(e)
+        End Sub
+
+        Private Shared Sub AskBrowsers(ctlParent As Control)
+            For Each ctlChild As Control In ctlParent.Controls
+                If TypeOf ctlChild Is WebBrowser Then
+                    Dim bCanGoBack = DirectCast(ctlChild, WebBrowser).CanGoBack
+                End If
+                AskBrowsers(ctlChild)
+            Next
+        End Sub
     End Class
 
     Public Class FormIconOptions

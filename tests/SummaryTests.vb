@@ -1,0 +1,81 @@
+Imports System.IO
+Imports cyneRia
+
+''' <summary>
+''' A style's design summary and defaults summary: written to Contents\HTML for the chosen style and
+''' shown and printed on frmPrint; frmSave writes its documents in retail mode only.
+''' </summary>
+Public Class SummaryTests
+
+    Private ReadOnly Property sHTMLFolder As String
+        Get
+            Return Path.Combine(gsSystemPath, "Contents", "HTML")
+        End Get
+    End Property
+
+    <Fact>
+    Public Sub PrintScreensSummaryTabWritesTheStylesSummaryAndPrintsIt()
+        GuideSheetTests.OpenStyle("T1100-W", 2)
+        Dim sSummary = Path.Combine(sHTMLFolder, "Summary.html")
+        File.Delete(sSummary)
+        File.Delete(Path.Combine(gsSystemPath, "Contents", "Images", "Temp_Back.png"))
+        GuideSheetTests.ClickBarItem(Forms.frmTops, Forms.frmTops.tbPrint)
+        Dim frmShown = Forms.frmPrint
+        frmShown.tabAll.SelectedTabPage = frmShown.tabSummary
+        Pump()
+
+        Assert.Equal("", TakeLoggedErrors())
+        Dim sPage = File.ReadAllText(sSummary)
+        For Each sSetting In {"Style Summary: T1100-W", ">Front Neckline:<", ">Jewel<", ">Sleeve Style:<", ">Set In<", ">" & udtMeas.ChartName & "<"}
+            Assert.Contains(sSetting, sPage)
+        Next
+        Assert.Matches("<img src=""[^""]*Temp_Back\.png""", sPage)
+        Assert.Equal("", GuideSheetTests.MarkupFaults(sSummary))
+
+        Dim sChart = udtMeas.ChartName
+        udtMeas.ChartName = "Jane Doe"
+        Try
+            GuideSheetTests.ClickBarItem(frmShown, frmShown.btnPrintSummary)
+        Finally
+            udtMeas.ChartName = sChart
+        End Try
+        Assert.Equal("", TakeLoggedErrors())
+        Assert.StartsWith("Print", DialogTexts.Last)
+        Assert.Contains("Style Summary: T1100-W", frmShown.rtfEdit.Text)
+        Assert.Contains("Jane Doe", frmShown.rtfEdit.Text)
+        Assert.Equal({"T1100-W", "Page [Page #] of [Pages #]"}, frmShown.PrintableComponentLink1.PageHeaderFooter.Footer.Content.ToArray())
+        GuideSheetTests.LeaveStyle(frmShown, frmShown.btnBack, Forms.frmTops, Forms.frmTops.tbHome)
+    End Sub
+
+    <Fact>
+    Public Sub StyleScreensDefaultsTabWritesTheDefaultsSummary()
+        GuideSheetTests.OpenStyle("T1100-W", 2)
+        Dim sDefaults = Path.Combine(sHTMLFolder, "Defaults.html")
+        File.Delete(sDefaults)
+        Forms.frmTops.tabPatterns.SelectedTabPageIndex = 2
+
+        Assert.Equal("", TakeLoggedErrors())
+        Dim sPage = File.ReadAllText(sDefaults)
+        Assert.Contains("Defaults Summary: T1100-W", sPage)
+        Assert.Contains(">Armhole Depth:<", sPage)
+        Assert.Equal("", GuideSheetTests.MarkupFaults(sDefaults))
+        Forms.frmTops.tabPatterns.SelectedTabPageIndex = 0
+        GuideSheetTests.ClickBarItem(Forms.frmTops, Forms.frmTops.tbHome)
+    End Sub
+
+    ''' <summary>Behind the licence gate the program runs in evaluation mode: Save writes no documents.</summary>
+    <Fact>
+    Public Sub SaveScreenWritesNoDocumentsInEvaluationMode()
+        GuideSheetTests.OpenStyle("T1100-W", 2)
+        Assert.False(gbRetailMode)
+        GuideSheetTests.ClickBarItem(Forms.frmTops, Forms.frmTops.tbSave)
+        GuideSheetTests.ClickBarItem(Forms.frmSave, Forms.frmSave.btnSave)
+
+        Assert.Equal("", TakeLoggedErrors())
+        Assert.Empty(Directory.GetFiles(Path.Combine(gsSystemPath, "Summaries"), "T1100-W*"))
+        Assert.False(Forms.frmSaveNext.Visible)
+        GuideSheetTests.LeaveStyle(Forms.frmSave, Forms.frmSave.btnCancel, Forms.frmTops, Forms.frmTops.tbHome)
+        Assert.Equal("", TakeLoggedErrors())
+    End Sub
+
+End Class
