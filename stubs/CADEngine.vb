@@ -542,7 +542,8 @@ Namespace CADEngine.NET
 
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             MyBase.OnMouseDown(e)
-            If e.Button <> MouseButtons.Left Then Return
+            ' While a tool waits for the mouse, the click is the tool's and leaves the selection.
+            If e.Button <> MouseButtons.Left OrElse m_lToolId <> 0 Then Return
             Dim lHandle As Long = FindEntity((e.X - m_dOx) / m_dK, (m_dOy - e.Y) / m_dK)
             If (ModifierKeys And Keys.Shift) = 0 Then DeSelectAll()
             If lHandle <> 0 Then SetSelected(lHandle)
@@ -1148,6 +1149,8 @@ Namespace CADEngine.NET
             For Each e As CADEntity In col
                 If e.Erased Then Continue For
                 Dim c() As Double = EntityBox(e)
+                ' An entity placed at an undefined point (NaN) shows nowhere and sizes nothing.
+                If c.Any(AddressOf Double.IsNaN) Then Continue For
                 If b Is Nothing Then b = c Else b = {Math.Min(b(0), c(0)), Math.Min(b(1), c(1)), Math.Max(b(2), c(2)), Math.Max(b(3), c(3))}
             Next
             Return b
@@ -1208,6 +1211,13 @@ Namespace CADEngine.NET
             Dim b() As Double = If(m_dWin, BoxOf(m_colEntities))
             If b Is Nothing Then Return False
             dMinX = b(0) : dMinY = b(1) : dMaxX = b(2) : dMaxY = b(3)
+            ' Fitted to the control, the window shows a margin around b; that whole view is returned.
+            If ClientSize.Width > 0 AndAlso ClientSize.Height > 0 Then
+                Dim k, ox, oy As Double
+                Fit(ClientRectangle, b, k, ox, oy)
+                dMinX = -ox / k : dMaxX = (ClientSize.Width - ox) / k
+                dMinY = (oy - ClientSize.Height) / k : dMaxY = oy / k
+            End If
             Return True
         End Function
 
@@ -1263,7 +1273,7 @@ Namespace CADEngine.NET
                               If top.Selected Then pen.DashStyle = DashStyle.Dash : pen.Width += 1
                               If e.Kind = CADObjectKind.CADTextKind Then
                                   Dim hPx As Single = CSng(Math.Sqrt((pts(3).X - pts(0).X) ^ 2 + (pts(3).Y - pts(0).Y) ^ 2))
-                                  If hPx < 2 OrElse hPx > 2000 OrElse e.Text = "" Then Return
+                                  If Single.IsNaN(hPx) OrElse hPx < 2 OrElse hPx > 2000 OrElse e.Text = "" Then Return
                                   Dim st As GraphicsState = g.Save()
                                   g.TranslateTransform(pts(0).X, pts(0).Y)
                                   g.RotateTransform(CSng(Math.Atan2(pts(1).Y - pts(0).Y, pts(1).X - pts(0).X) * 180 / Math.PI))

@@ -29,6 +29,29 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property Appearance As AppearanceObject
         Public ReadOnly Property LookAndFeel As New Global.DevExpress.LookAndFeel.UserLookAndFeel
         Public ReadOnly Property IconOptions As FormIconOptions
+
+        ''' <summary>
+        ''' Under Mono the WebBrowser has no engine, and refreshing it throws; Mono refreshes it when
+        ''' a modal dialog disables the screens behind it. The screen's web browsers are taken out of
+        ''' that first (disabled once, its one refresh failing), so dialogs open over every screen.
+        ''' </summary>
+        Protected Overrides Sub OnEnabledChanged(e As EventArgs)
+            If Not Enabled AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
+                Dim stkControls As New Stack(Of Control)({Me})
+                Do While stkControls.Count > 0
+                    For Each ctlChild As Control In stkControls.Pop().Controls
+                        If TypeOf ctlChild Is WebBrowser Then
+                            Try
+                                ctlChild.Enabled = False
+                            Catch exRefresh As NullReferenceException
+                            End Try
+                        End If
+                        stkControls.Push(ctlChild)
+                    Next
+                Loop
+            End If
+            MyBase.OnEnabledChanged(e)
+        End Sub
     End Class
 
     Public Class FormIconOptions
