@@ -55,10 +55,23 @@ Public Class frmFullScreen
         Dim dpMin As Point2d
         Dim dpMax As Point2d
 
+        Dim dpClick As Point2d
+        Dim sText As String
+
         ' The zoom window fills the control, so the click in pixels maps linearly into it.
         GetCurrentZoomBP(dpMin, dpMax)
-        CADMouseDown(dpMin.X + e.X * (dpMax.X - dpMin.X) / CADAll.ClientSize.Width,
-                     dpMax.Y - e.Y * (dpMax.Y - dpMin.Y) / CADAll.ClientSize.Height)
+        dpClick.X = dpMin.X + e.X * (dpMax.X - dpMin.X) / CADAll.ClientSize.Width
+        dpClick.Y = dpMax.Y - e.Y * (dpMax.Y - dpMin.Y) / CADAll.ClientSize.Height
+        If glCurrUserTool = 2241 Then
+            ' The text tool waits for this click: the text the user types goes where it fell.
+            sText = InputBox("Enter the text to place on the pattern.", udtGlobal.ProgramTitle)
+            If sText <> "" Then AddTextBP(dpClick, sText)
+            CADAll.AbortTool()
+            glCurrUserTool = 0
+            lblCmd.Text = String.Empty
+        Else
+            CADMouseDown(dpClick.X, dpClick.Y)
+        End If
     End Sub
 
 End Class

@@ -100,6 +100,33 @@ Public Class frmYardage
     End Sub
 
     ''' <summary>
+    ''' The text tool (2241) waits for this click: the text the user types goes where the click fell.
+    ''' </summary>
+    Private Sub CAD1_MouseDown(sender As Object, e As MouseEventArgs) Handles CAD1.MouseDown
+        Dim dpMin, dpMax, dpText As Point2d
+        Dim sText As String
+
+        If glCurrUserTool <> 2241 Then Exit Sub
+        Try
+            ' The zoom window fills the control, so the click in pixels maps linearly into it.
+            GetCurrentZoomBP(dpMin, dpMax)
+            dpText.X = dpMin.X + e.X * (dpMax.X - dpMin.X) / CAD1.ClientSize.Width
+            dpText.Y = dpMax.Y - e.Y * (dpMax.Y - dpMin.Y) / CAD1.ClientSize.Height
+            sText = InputBox("Enter the text to place on the layout.", udtGlobal.ProgramTitle)
+            If sText <> "" Then
+                CAD1.SetTextHeight(-1, 1.0#)
+                AddTextBP(dpText, sText)
+            End If
+            CAD1.AbortTool()
+            glCurrUserTool = 0
+        Catch excep As Exception
+            Dim exError As Exception = excep
+            Dim sRoutine As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
+            GeneralError(sRoutine, exError)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Takes the fabric from the setup panel, in display units, and draws its rectangle.
     ''' </summary>
     Private Sub btnApply_Click(sender As Object, e As EventArgs) Handles btnApply.Click

@@ -93,11 +93,13 @@ Module modSettings
             udtGlobal.RoundUnits = 1
             udtGlobal.sUnits = "Centimeters"
             udtGlobal.sUnitsAbr = "cm"
+            udtGlobal.sYdUnits = "Meters"
         Else
             udtGlobal.dUnits = 1
             udtGlobal.RoundUnits = 3
             udtGlobal.sUnits = "Inches"
             udtGlobal.sUnitsAbr = "in"
+            udtGlobal.sYdUnits = "Yards"
         End If
 
         ' AutoBackupFiles only proceeds if this folder already exists. It never creates it.

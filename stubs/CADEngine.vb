@@ -145,6 +145,8 @@ Namespace CADEngine.NET
 
         Private m_bConstPoints, m_bHandlePoints, m_bForceExplode, m_bAutoFocus As Boolean
         Private m_lToolId As Long
+        ''' <summary>Where the drag of the selection is, in drawing units, while the mouse button is held.</summary>
+        Private m_dDrag() As Double
         Private m_colSeam As Color = Color.Black
         Private m_lSeamLayer As Long
         Private m_bPrintAllToBlack, m_bPrintSetup As Boolean
@@ -547,8 +549,23 @@ Namespace CADEngine.NET
             Dim lHandle As Long = FindEntity((e.X - m_dOx) / m_dK, (m_dOy - e.Y) / m_dK)
             If (ModifierKeys And Keys.Shift) = 0 Then DeSelectAll()
             If lHandle <> 0 Then SetSelected(lHandle)
+            ' Pressing on an entity picks it up: dragging moves the selection.
+            If lHandle <> 0 Then m_dDrag = {(e.X - m_dOx) / m_dK, (m_dOy - e.Y) / m_dK}
             Invalidate()
             RaiseEvent SelectObjectEvent()
+        End Sub
+
+        Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
+            MyBase.OnMouseMove(e)
+            If m_dDrag Is Nothing OrElse e.Button <> MouseButtons.Left Then Return
+            Dim dTo() As Double = {(e.X - m_dOx) / m_dK, (m_dOy - e.Y) / m_dK}
+            MoveSelected(m_dDrag(0), m_dDrag(1), dTo(0), dTo(1))
+            m_dDrag = dTo
+        End Sub
+
+        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+            MyBase.OnMouseUp(e)
+            m_dDrag = Nothing
         End Sub
 
         Protected Overrides Sub OnMouseEnter(e As EventArgs)
@@ -923,7 +940,7 @@ Namespace CADEngine.NET
 
         ''' <summary>Arc through three points: centre, radius, start angle and signed span (radians, + counter-clockwise).</summary>
         Private Shared Function ArcFrom3(x1 As Double, y1 As Double, x2 As Double, y2 As Double, x3 As Double, y3 As Double, ByRef cx As Double, ByRef cy As Double, ByRef r As Double, ByRef a0 As Double, ByRef span As Double) As Boolean
-            If Not Circle3(x1, y1, x2, y2, x3, y3, cx, cy, r) Then Return False
+            If Not Circle3(x1, y1, x2, y2, x3, y3, cx, cy, r) OrElse Double.IsNaN(r) Then Return False
             a0 = Math.Atan2(y1 - cy, x1 - cx)
             Dim a2 As Double = Math.Atan2(y3 - cy, x3 - cx)
             If (x2 - x1) * (y3 - y2) - (y2 - y1) * (x3 - x2) > 0 Then span = Norm(a2 - a0) Else span = -Norm(a0 - a2)

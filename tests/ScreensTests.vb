@@ -95,4 +95,92 @@ Public Class ScreensTests
         Assert.Equal("Yes, no or cancel", DialogTexts.Last())
     End Sub
 
+    ''' <summary>The pixel of a drawing point on a CAD control, from the view it shows.</summary>
+    Private Shared Function ToPixel(cadShown As CADEngine.NET.CADControl, dX As Double, dY As Double) As Point
+        Dim dMinX, dMinY, dMaxX, dMaxY As Double
+        cadShown.GetCurrentZoom(dMinX, dMinY, dMaxX, dMaxY)
+        Return New Point(CInt((dX - dMinX) / (dMaxX - dMinX) * cadShown.ClientSize.Width),
+                         CInt((dMaxY - dY) / (dMaxY - dMinY) * cadShown.ClientSize.Height))
+    End Function
+
+    ''' <summary>Drags with the left button held from one pixel to another.</summary>
+    Private Shared Sub DragOn(ctlDragged As Control, ptFrom As Point, ptTo As Point)
+        Dim fiFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        ClickAt(ctlDragged, ptFrom.X, ptFrom.Y)
+        GetType(Control).GetMethod("OnMouseMove", fiFlags).Invoke(ctlDragged, {New MouseEventArgs(MouseButtons.Left, 0, ptTo.X, ptTo.Y, 0)})
+        GetType(Control).GetMethod("OnMouseUp", fiFlags).Invoke(ctlDragged, {New MouseEventArgs(MouseButtons.Left, 1, ptTo.X, ptTo.Y, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub YardageLaysOutTheSavedStyleAndSavesAndOpensTheLayout()
+        OpenStyle()
+        ' Behind the gate (StatusChanged after a good licence), with a chart of the user's own.
+        gbRetailMode = True
+        udtMeas.ChartName = "Test Chart"
+        Dim sPattern = Path.Combine(gsSystemPath, "Patterns", "T1100-W_Test Chart.las")
+        Dim sLayout = Path.Combine(gsSystemPath, "Layouts", "T1100-W_45.lyt")
+        Try
+            ' Saving the style leads on to the yardage calculator with its patterns.
+            ClickBar(Forms.frmTops.tbSave)
+            ClickBar(Forms.frmSave.btnSave)
+            Assert.True(File.Exists(sPattern))
+            Forms.frmSaveNext.btnYardage.PerformClick()
+            Pump()
+            Dim frmYC = Forms.frmYardage
+            Dim cadYC = frmYC.CAD1
+            Assert.False(cadYC.IsDrawingEmpty())
+
+            frmYC.cboFabricWidth.Text = "45"
+            frmYC.cboGoalLength.Text = "90"
+            frmYC.btnApply.PerformClick()
+            Assert.True(frmYC.btnCopy.Enabled)
+
+            ' Drag the first piece onto the fabric, from a point of its outline along its bottom.
+            Pump()
+            Dim lPiece As Long, dMinX, dMinY, dMaxX, dMaxY As Double
+            cadYC.First(lPiece)
+            Do Until cadYC.GetKind(lPiece) = CADEngine.NET.CADObjectKind.CADSymbolKind
+                cadYC.Next(lPiece)
+            Loop
+            cadYC.GetEntityExtents(lPiece, dMinX, dMinY, dMaxX, dMaxY)
+            Dim dEdgeX = Enumerable.Range(0, 100).Select(Function(i) dMinX + (dMaxX - dMinX) * i / 100).First(Function(x) cadYC.FindEntity(x, dMinY) = lPiece)
+            DragOn(cadYC, ToPixel(cadYC, dEdgeX, dMinY), ToPixel(cadYC, dEdgeX - dMinX + 1, dMinY - dMaxY - 1))
+            ' The dragged piece stays selected: rotate and copy it.
+            ClickItem(frmYC.btnRotate)
+            Assert.Equal(Math.PI / 4, cadYC.GetSymAngle(lPiece) - Math.PI / 2, 6)
+            ClickItem(frmYC.btnCopy)
+            Dim lLast As Long
+            cadYC.Last(lLast)
+            Assert.Equal(CLng(CADEngine.NET.CADObjectKind.CADSymbolKind), cadYC.GetKind(lLast))
+
+            ' The fabric's length reaches the pieces on it.
+            ClickItem(frmYC.btnCalculate)
+            Assert.Matches("^Length: [1-9][0-9.]* Inches / [0-9.]+ Yards$", frmYC.lblCurrLengthIns.Caption)
+
+            ' The text tool asks for its text where the user clicks.
+            ClickItem(frmYC.btnText)
+            ClickAt(cadYC, 40, 40)
+            Assert.Contains(DialogTexts, Function(s) s.Contains("Enter the text to place on the layout."))
+
+            ClickItem(frmYC.btnSave)
+            Assert.True(File.Exists(sLayout))
+            Assert.Equal("T1100-W_45.lyt has been saved to Layouts folder.", DialogTexts.Last())
+
+            ' Opened again, keeping its fabric.
+            cadYC.ClearDrawing()
+            Forms.frmYCOpen.Show()
+            Forms.frmYCOpen.lstLayouts.SelectedItem = "T1100-W_45.lyt"
+            DialogAnswers.Enqueue(MsgNo)
+            Forms.frmYCOpen.btnOpen.PerformClick()
+            Pump()
+            Assert.True(cadYC.GetLayerHasData(194))
+            Assert.Equal("Drawing Name: T1100-W_45", frmYC.sbDrawingName.Caption)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            gbRetailMode = False
+            File.Delete(sPattern)
+            File.Delete(sLayout)
+        End Try
+    End Sub
+
 End Class
