@@ -149,7 +149,8 @@ Namespace CADEngine.NET
         Private m_dDrag() As Double
         Private m_colSeam As Color = Color.Black
         Private m_lSeamLayer As Long
-        Private m_bPrintAllToBlack, m_bPrintSetup As Boolean
+        Private m_bPrintAllToBlack, m_bPrintSetup, m_bReprint As Boolean
+        Private m_sRestoreFolder As String = ""
         Private m_iPrintLineWidth As Integer
         Private m_eBorder As System.Windows.Forms.BorderStyle = System.Windows.Forms.BorderStyle.None
 
@@ -1449,6 +1450,7 @@ Namespace CADEngine.NET
         Public Sub SetPrintHelpFile(sFile As String)
         End Sub
         Public Sub SetRestorePrintFolder(sFolder As String)
+            m_sRestoreFolder = sFolder
         End Sub
         Public Sub EnablePrintScale(bEnable As Boolean)
         End Sub
@@ -1458,13 +1460,21 @@ Namespace CADEngine.NET
         End Sub
         Public Sub SetPrintReferenceMarkStyle(iStyle As Integer)
         End Sub
+        ''' <summary>The next PrintFile prints again a file of the restore folder, and keeps no new copy.</summary>
         Public Sub SetReprint(bReprint As Boolean)
+            m_bReprint = bReprint
         End Sub
 
         ''' <summary>Prints the drawing saved in sFile, fitted to the page; without a printer it says so and returns False.</summary>
         Public Function PrintFile(sFile As String) As Boolean
             Using oFile As New CADControl, doc As New Printing.PrintDocument
                 If Not oFile.LoadLAS(sFile) Then Return False
+                ' Each new print is kept in the restore folder, from where it can be printed again.
+                If m_bReprint Then
+                    m_bReprint = False
+                ElseIf m_sRestoreFolder <> "" Then
+                    File.Copy(sFile, Path.Combine(m_sRestoreFolder, Path.GetFileName(sFile.Replace("\"c, Path.DirectorySeparatorChar))), True)
+                End If
                 doc.DocumentName = Path.GetFileNameWithoutExtension(sFile)
                 If m_bPrintSetup Then
                     Using dlg As New PrintDialog With {.Document = doc}

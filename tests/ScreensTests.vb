@@ -115,6 +115,7 @@ Public Class ScreensTests
     Public Sub YardageLaysOutTheSavedStyleAndSavesAndOpensTheLayout()
         OpenStyle()
         ' Behind the gate (StatusChanged after a good licence), with a chart of the user's own.
+        Dim sChart = udtMeas.ChartName
         gbRetailMode = True
         udtMeas.ChartName = "Test Chart"
         Dim sPattern = Path.Combine(gsSystemPath, "Patterns", "T1100-W_Test Chart.las")
@@ -178,8 +179,45 @@ Public Class ScreensTests
             Assert.Equal("", TakeLoggedErrors())
         Finally
             gbRetailMode = False
+            udtMeas.ChartName = sChart
+            UpdateSettings()
             File.Delete(sPattern)
             File.Delete(sLayout)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub APrintedStyleIsReprintedFromTheReprintScreen()
+        OpenStyle()
+        Dim sChart = udtMeas.ChartName
+        gbRetailMode = True
+        udtMeas.ChartName = "Test Chart"
+        Dim sReprint = Path.Combine(gsReprintsPath.Replace("\", "/"), "T1100-W.epw")
+        Try
+            ' Printing keeps the print in Reprints\SE, up to the printer (there is none here).
+            ClickBar(Forms.frmTops.tbPrint)
+            ClickBar(Forms.frmPrint.btnPrintPatterns)
+            Assert.True(File.Exists(sReprint))
+            Assert.StartsWith("Print:", DialogTexts.Last())
+            ClickBar(Forms.frmPrint.btnDone)
+
+            ' From home, the reprint screen prints it again, and deletes it.
+            Forms.frmWelcome.btnReprint.PerformClick()
+            Pump()
+            Dim frmRe = Forms.frmReprint
+            frmRe.lstReprints.SelectedItem = "T1100-W.epw"
+            Dim iAsked = DialogTexts.Count
+            ClickBar(frmRe.btnPrint)
+            Assert.StartsWith("Print:", DialogTexts(iAsked))
+            DialogAnswers.Enqueue(MsgYes)
+            ClickBar(frmRe.btnDelete)
+            Assert.False(File.Exists(sReprint))
+            Assert.Equal(0, frmRe.lstReprints.Items.Count)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            gbRetailMode = False
+            udtMeas.ChartName = sChart
+            UpdateSettings()
         End Try
     End Sub
 
