@@ -7,6 +7,21 @@ Imports cyneRia
 ''' the program's dialog and the small dialogs.
 ''' </summary>
 Public Class ScreensTests
+    Implements IDisposable
+
+    ''' <summary>Each test leaves no screen open behind it.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseScreens()
+    End Sub
+
+    Private Shared Sub CloseScreens()
+        For Each frmChild In Forms.frmMain.MdiChildren
+            frmChild.Dispose()
+        Next
+        gsPrevFormLoadedFlag = ""
+        gsFormFlag = ""
+        Pump()
+    End Sub
 
     ''' <summary>As a mouse click on a toolbar or menu item: its tool strip's ItemClicked, then its Click.</summary>
     Private Shared Sub ClickItem(tsiItem As ToolStripItem)
@@ -34,10 +49,7 @@ Public Class ScreensTests
     ''' </summary>
     Private Shared Sub OpenStyle()
         EnterProgram()
-        For Each frmChild In Forms.frmMain.MdiChildren
-            frmChild.Dispose()
-        Next
-        gsPrevFormLoadedFlag = ""
+        CloseScreens()
         gsFormFlag = "frmWelcome"
         ShowForm()
         Forms.frmWelcome.btnCatalog.PerformClick()
@@ -45,6 +57,12 @@ Public Class ScreensTests
         Forms.frmCatalog.GetStyleName("T1100-W", 2)
         Pump()
         Assert.Equal("frmTops", gsFormFlag)
+    End Sub
+
+    ''' <summary>A left click (press and release) on a control at a point.</summary>
+    Private Shared Sub ClickOn(ctlClicked As Control, ptAt As Point)
+        ClickAt(ctlClicked, ptAt.X, ptAt.Y)
+        GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctlClicked, {New MouseEventArgs(MouseButtons.Left, 1, ptAt.X, ptAt.Y, 0)})
     End Sub
 
     <Fact>
@@ -112,7 +130,7 @@ Public Class ScreensTests
     End Sub
 
     <Fact>
-    Public Sub YardageLaysOutTheSavedStyleAndSavesAndOpensTheLayout()
+    Public Sub ASavedStyleIsSentAndLaidOutInTheYardageCalculatorWhoseLayoutIsSavedAndOpened()
         OpenStyle()
         ' Behind the gate (StatusChanged after a good licence), with a chart of the user's own.
         Dim sChart = udtMeas.ChartName
@@ -125,6 +143,12 @@ Public Class ScreensTests
             ClickBar(Forms.frmTops.tbSave)
             ClickBar(Forms.frmSave.btnSave)
             Assert.True(File.Exists(sPattern))
+            ' The next screen offers the summary PDF that the save exported to send by e-mail.
+            gsSendFlag = ""
+            Forms.frmSaveNext.btnSend.PerformClick()
+            Assert.Equal("frmSaveNext", gsSendFlag)
+            Assert.Equal("T1100-W.pdf", Forms.frmEmail.lblAttachment.Text)
+            Assert.True(File.Exists(Path.Combine(gsSystemPath, "Summaries", "T1100-W.pdf")))
             Forms.frmSaveNext.btnYardage.PerformClick()
             Pump()
             Dim frmYC = Forms.frmYardage
@@ -181,8 +205,9 @@ Public Class ScreensTests
             gbRetailMode = False
             udtMeas.ChartName = sChart
             UpdateSettings()
-            File.Delete(sPattern)
-            File.Delete(sLayout)
+            For Each sFile In {sPattern, sLayout, Path.Combine(gsSystemPath, "Summaries", "T1100-W.pdf"), Path.Combine(gsSystemPath, "Summaries", "T1100-W.docx")}
+                File.Delete(sFile)
+            Next
         End Try
     End Sub
 
@@ -218,6 +243,58 @@ Public Class ScreensTests
             gbRetailMode = False
             udtMeas.ChartName = sChart
             UpdateSettings()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheLoadingScreenShowsWhileACatalogStyleLoadsAndClosesItself()
+        OpenStyle()
+        ClickBar(Forms.frmTops.tbCatalog)
+        Dim frmLoad = Forms.frmLoading
+        Dim nbBar = Forms.frmCatalog.navbarGarments
+        Dim nbLink = Forms.frmCatalog.barBlouses.ItemLinks.First(Function(l) CStr(l.Item.Tag) = "T1100-W")
+        nbLink.Group.Expanded = True
+        Dim iRow = Enumerable.Range(0, nbBar.Height).First(Function(y) nbBar.CalcHitInfo(New Point(40, y)).Link Is nbLink)
+        ClickOn(nbBar, New Point(40, iRow))
+        Assert.Equal("frmTops", gsFormFlag)
+        Assert.True(frmLoad.Visible)
+        Pump(500)
+        Assert.True(frmLoad.IsDisposed)
+        Assert.Equal("", TakeLoggedErrors())
+    End Sub
+
+    <Fact>
+    Public Sub TheDecimalAndEaseChartsOpenAsDialogsFromTheStyle()
+        OpenStyle()
+        ClickBar(Forms.frmTops.tbDecimal)
+        Assert.StartsWith("Decimal Chart", DialogTexts.Last())
+        Dim lviLast = Forms.frmDecimal.lvChart.Items(15)
+        Assert.Equal({"1", "1.0000", "2.540"}, lviLast.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(si) si.Text))
+        ClickBar(Forms.frmTops.tbEase)
+        Assert.StartsWith("Ease Chart", DialogTexts.Last())
+        Assert.Equal("2.5 in", Forms.frmEase.lvChart.Items(0).SubItems(1).Text)
+    End Sub
+
+    <Fact>
+    Public Sub TheFullScreenOpensAPatternFilePickedInTheOpenScreen()
+        OpenStyle()
+        ClickBar(Forms.frmTops.tbFullScreen)
+        Dim cadAll = Forms.frmFullScreen.CADAll
+        Dim sFile = Path.Combine(udtGlobal.LastOpenPath.Replace("\", "/"), "Open Test.las")
+        cadAll.SaveLAS(sFile)
+        Try
+            ClickItem(Forms.frmFullScreen.btnOpen)
+            Assert.StartsWith(Forms.frmOpen.Text, DialogTexts.Last())
+            cadAll.ClearDrawing()
+            Forms.frmOpen.Show()
+            Forms.frmOpen.lstFiles.SelectedItem = "Open Test.las"
+            Assert.False(Forms.frmOpen.CADPreview.IsDrawingEmpty())
+            Forms.frmOpen.btnOpen.PerformClick()
+            Assert.False(cadAll.IsDrawingEmpty())
+            Assert.False(Forms.frmOpen.Visible)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            File.Delete(sFile)
         End Try
     End Sub
 
