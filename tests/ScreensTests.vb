@@ -89,6 +89,11 @@ Public Class ScreensTests
         frmFull.CADAll.GetEntityExtents(lHandle, dMinX, dMovedY, dMaxX, dMaxY)
         Assert.True(dMovedY < dMinY, "moved " & dMinY & " " & dMovedY)
 
+        ' The text tool asks for its text where the user clicks.
+        ClickItem(frmFull.btnText)
+        ClickAt(frmFull.CADAll, 150, 150)
+        Assert.Contains(DialogTexts, Function(s) s.Contains("Enter the text to place on the pattern."))
+
         ' The menu runs the garment toolbar commands, and Back returns to the style.
         ClickItem(frmFull.tbDecimal)
         Assert.Contains(DialogTexts, Function(s) s.StartsWith(Forms.frmDecimal.Text))
@@ -209,6 +214,34 @@ Public Class ScreensTests
                 File.Delete(sFile)
             Next
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheYardageCalculatorWaitsForAFabricAndASelectionAndSavesNothingInEvaluation()
+        EnterProgram()
+        CloseScreens()
+        gsFormFlag = "frmWelcome"
+        ShowForm()
+        Forms.frmWelcome.btnYardage.PerformClick()
+        Pump()
+        Dim frmYC = Forms.frmYardage
+        Assert.False(frmYC.btnFlipH.Enabled)
+        frmYC.cboFabricWidth.Text = "0"
+        frmYC.btnApply.PerformClick()
+        Assert.Equal("Please enter a fabric width and a goal length greater than 0.", DialogTexts.Last())
+        Assert.False(frmYC.btnFlipH.Enabled)
+
+        frmYC.cboFabricWidth.Text = "45"
+        frmYC.cboGoalLength.Text = "90"
+        frmYC.btnApply.PerformClick()
+        ClickItem(frmYC.btnFlipH)
+        Assert.Equal("Please select object(s) first and then choose the tool.", DialogTexts.Last())
+
+        Dim iLayouts = Directory.GetFiles(Path.Combine(gsSystemPath, "Layouts")).Length
+        ClickItem(frmYC.btnSave)
+        Assert.Equal("This program is running in evaluation mode.  This feature has been disabled.", DialogTexts.Last())
+        Assert.Equal(iLayouts, Directory.GetFiles(Path.Combine(gsSystemPath, "Layouts")).Length)
+        Assert.Equal("", TakeLoggedErrors())
     End Sub
 
     <Fact>
