@@ -145,9 +145,12 @@ Namespace CADEngine.NET
 
         Private m_bConstPoints, m_bHandlePoints, m_bForceExplode, m_bAutoFocus As Boolean
         Private m_lToolId As Long
+        ''' <summary>Where the drag of the selection is, in drawing units, while the mouse button is held.</summary>
+        Private m_dDrag() As Double
         Private m_colSeam As Color = Color.Black
         Private m_lSeamLayer As Long
-        Private m_bPrintAllToBlack, m_bPrintSetup As Boolean
+        Private m_bPrintAllToBlack, m_bPrintSetup, m_bReprint As Boolean
+        Private m_sRestoreFolder As String = ""
         Private m_iPrintLineWidth As Integer
         Private m_eBorder As System.Windows.Forms.BorderStyle = System.Windows.Forms.BorderStyle.None
 
@@ -542,12 +545,28 @@ Namespace CADEngine.NET
 
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             MyBase.OnMouseDown(e)
-            If e.Button <> MouseButtons.Left Then Return
+            ' While a tool waits for the mouse, the click is the tool's and leaves the selection.
+            If e.Button <> MouseButtons.Left OrElse m_lToolId <> 0 Then Return
             Dim lHandle As Long = FindEntity((e.X - m_dOx) / m_dK, (m_dOy - e.Y) / m_dK)
             If (ModifierKeys And Keys.Shift) = 0 Then DeSelectAll()
             If lHandle <> 0 Then SetSelected(lHandle)
+            ' Pressing on an entity picks it up: dragging moves the selection.
+            If lHandle <> 0 Then m_dDrag = {(e.X - m_dOx) / m_dK, (m_dOy - e.Y) / m_dK}
             Invalidate()
             RaiseEvent SelectObjectEvent()
+        End Sub
+
+        Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
+            MyBase.OnMouseMove(e)
+            If m_dDrag Is Nothing OrElse e.Button <> MouseButtons.Left Then Return
+            Dim dTo() As Double = {(e.X - m_dOx) / m_dK, (m_dOy - e.Y) / m_dK}
+            MoveSelected(m_dDrag(0), m_dDrag(1), dTo(0), dTo(1))
+            m_dDrag = dTo
+        End Sub
+
+        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+            MyBase.OnMouseUp(e)
+            m_dDrag = Nothing
         End Sub
 
         Protected Overrides Sub OnMouseEnter(e As EventArgs)
@@ -922,7 +941,7 @@ Namespace CADEngine.NET
 
         ''' <summary>Arc through three points: centre, radius, start angle and signed span (radians, + counter-clockwise).</summary>
         Private Shared Function ArcFrom3(x1 As Double, y1 As Double, x2 As Double, y2 As Double, x3 As Double, y3 As Double, ByRef cx As Double, ByRef cy As Double, ByRef r As Double, ByRef a0 As Double, ByRef span As Double) As Boolean
-            If Not Circle3(x1, y1, x2, y2, x3, y3, cx, cy, r) Then Return False
+            If Not Circle3(x1, y1, x2, y2, x3, y3, cx, cy, r) OrElse Double.IsNaN(r) Then Return False
             a0 = Math.Atan2(y1 - cy, x1 - cx)
             Dim a2 As Double = Math.Atan2(y3 - cy, x3 - cx)
             If (x2 - x1) * (y3 - y2) - (y2 - y1) * (x3 - x2) > 0 Then span = Norm(a2 - a0) Else span = -Norm(a0 - a2)
@@ -1148,6 +1167,8 @@ Namespace CADEngine.NET
             For Each e As CADEntity In col
                 If e.Erased Then Continue For
                 Dim c() As Double = EntityBox(e)
+                ' An entity placed at an undefined point (NaN) shows nowhere and sizes nothing.
+                If c.Any(AddressOf Double.IsNaN) Then Continue For
                 If b Is Nothing Then b = c Else b = {Math.Min(b(0), c(0)), Math.Min(b(1), c(1)), Math.Max(b(2), c(2)), Math.Max(b(3), c(3))}
             Next
             Return b
@@ -1208,6 +1229,13 @@ Namespace CADEngine.NET
             Dim b() As Double = If(m_dWin, BoxOf(m_colEntities))
             If b Is Nothing Then Return False
             dMinX = b(0) : dMinY = b(1) : dMaxX = b(2) : dMaxY = b(3)
+            ' Fitted to the control, the window shows a margin around b; that whole view is returned.
+            If ClientSize.Width > 0 AndAlso ClientSize.Height > 0 Then
+                Dim k, ox, oy As Double
+                Fit(ClientRectangle, b, k, ox, oy)
+                dMinX = -ox / k : dMaxX = (ClientSize.Width - ox) / k
+                dMinY = (oy - ClientSize.Height) / k : dMaxY = oy / k
+            End If
             Return True
         End Function
 
@@ -1426,6 +1454,7 @@ Namespace CADEngine.NET
         Public Sub SetPrintHelpFile(sFile As String)
         End Sub
         Public Sub SetRestorePrintFolder(sFolder As String)
+            m_sRestoreFolder = sFolder
         End Sub
         Public Sub EnablePrintScale(bEnable As Boolean)
         End Sub
@@ -1435,13 +1464,21 @@ Namespace CADEngine.NET
         End Sub
         Public Sub SetPrintReferenceMarkStyle(iStyle As Integer)
         End Sub
+        ''' <summary>The next PrintFile prints again a file of the restore folder, and keeps no new copy.</summary>
         Public Sub SetReprint(bReprint As Boolean)
+            m_bReprint = bReprint
         End Sub
 
         ''' <summary>Prints the drawing saved in sFile, fitted to the page; without a printer it says so and returns False.</summary>
         Public Function PrintFile(sFile As String) As Boolean
             Using oFile As New CADControl, doc As New Printing.PrintDocument
                 If Not oFile.LoadLAS(sFile) Then Return False
+                ' Each new print is kept in the restore folder, from where it can be printed again.
+                If m_bReprint Then
+                    m_bReprint = False
+                ElseIf m_sRestoreFolder <> "" Then
+                    File.Copy(sFile, Path.Combine(m_sRestoreFolder, Path.GetFileName(sFile.Replace("\"c, Path.DirectorySeparatorChar))), True)
+                End If
                 doc.DocumentName = Path.GetFileNameWithoutExtension(sFile)
                 If m_bPrintSetup Then
                     Using dlg As New PrintDialog With {.Document = doc}
