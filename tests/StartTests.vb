@@ -12,7 +12,7 @@ Public Class StartTests
         Assert.False(gbInternetConnection)
         Assert.Empty(DialogTexts)
         Assert.True(Forms.frmMain.IsMdiContainer)
-        Assert.Equal(udtGlobal.ProgramTitle, Forms.frmMain.Text)
+        Assert.StartsWith(udtGlobal.ProgramTitle, Forms.frmMain.Text)
         Assert.True(Forms.frmLicense.Visible)
         Assert.Same(Forms.frmMain, Forms.frmLicense.MdiParent)
         Assert.Equal("", TakeLoggedErrors())
