@@ -345,9 +345,10 @@ Module modEnumerations
         Princess = 4
     End Enum
 
-    ''' <summary>Sleeve style (udtStyle.SleeveStyle): 2 set-in.</summary>
+    ''' <summary>Sleeve style (udtStyle.SleeveStyle): 27 the cap cut on with the bodice, whose
+    ''' armhole runs out past the shoulder and which gets no separate sleeve (DrawBlouse).</summary>
     Friend Enum eSleeveStyle
-        ClassicSet = 2
+        ClassicSet = 27
     End Enum
 
     ''' <summary>Sleeve style (udtStyle.SleeveStyle), codes of SetSleeves.</summary>

@@ -99,11 +99,13 @@ Module modNecklines
 
                     Else
 
-                        ' Outside garment type 3, the centre back is drawn only for these exact
-                        ' style names. Every other style gets none.
+                        ' Outside garment type 3 the centre back loses CbExtension, as the
+                        ' front loses CfExtension.
                         Select Case udtStyle.StyleName
 
                             Case "18th Early Gown", "17th Mantua", "18th Late Gown", "19th Early Gown" 'CenterBack Has An FIT Extension/ Seamjoin
+                                DrawCenterBack(BackFinLength - udtSetting.CbExtension, HemAllowance, BExtension, iLayerNum, LayerColor)
+                            Case Else
                                 DrawCenterBack(BackFinLength - udtSetting.CbExtension, HemAllowance, BExtension, iLayerNum, LayerColor)
                         End Select
                     End If

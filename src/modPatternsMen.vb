@@ -136,10 +136,10 @@ Module modPatternsMen
       End If
     End If
 
-    ' Shirts leave out SleeveStyle 0, which jackets and jumpsuits include, so 0 draws no sleeve
-    ' here.
+    ' Styles -1, 22 and 23 have no separate sleeve piece, as in DrawBlouse.
     Select Case udtStyle.SleeveStyle
       Case -1, 22, 23
+      Case Else
         Call DrawSleeve()
     End Select
     Call DrawCollar()

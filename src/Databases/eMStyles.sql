@@ -4,9 +4,9 @@
 .read Styles.sql
 
 INSERT INTO StyleOptions (StyleName, GarmentType, Active, ShortDesc, Description, DateEntered,
-    FNeckline, BNeckline, SleeveStyle, SleeveLengthOption) VALUES
+    FNeckline, BNeckline, SleeveStyle, SleeveLengthOption, ArmholeType, WaistFit, HemlineSweep, SleeveSeam, SleeveHemShape) VALUES
     ('T1100-M', 2, 1, 'Basic Top', 'Pullover top with a crew neckline and set-in sleeves.', '2024-03-08',
-     33, 1, 2, 1);
+     33, 1, 2, 1, 1, 3, 1, 1, 1);
 
 INSERT INTO StyleSettings (StyleName, FNeckDepth, BNeckDepth, ChestEase, WaistEase, HipEase, SleeveHemCir) VALUES
     ('T1100-M', 2.5, 0.75, 4, 4, 4, 14);

@@ -5,13 +5,15 @@
 
 INSERT INTO StyleOptions (StyleName, GarmentType, Active, ShortDesc, Description, DateEntered,
     FNeckline, BNeckline, UClosure, LClosure, BClosure, SleeveStyle, SleeveLengthOption,
-    NumFWaistDarts, NumBWaistDarts, NumFTorsoDarts, NumBTorsoDarts) VALUES
+    NumFWaistDarts, NumBWaistDarts, NumFTorsoDarts, NumBTorsoDarts,
+    ArmholeType, WaistFit, HemlineSweep, FHemShape, SleeveSeam, SleeveHemShape) VALUES
     ('T1100-W', 2, 1, 'Fitted Top', 'Fitted top with a jewel neckline, set-in sleeves and a back zipper.', '2024-03-08',
-     1, 1, 0, 4, 1, 2, 1, 1, 1, 1, 1);
+     1, 1, 0, 4, 1, 2, 1, 1, 1, 1, 1,
+     1, 1, 1, 1, 1, 1);
 INSERT INTO StyleOptions (StyleName, GarmentType, Active, ShortDesc, Description, DateEntered,
-    LWaist, UClosure, LClosure, CrotchCut, PantLengthOption, NumFWaistDarts, NumBWaistDarts) VALUES
+    LWaist, UClosure, LClosure, CrotchCut, PantLengthOption, NumFWaistDarts, NumBWaistDarts, LegCut) VALUES
     ('P1100-W', 6, 1, 'Fitted Pants', 'Fitted pants with a waistband, front and back darts and a side zipper.', '2024-03-08',
-     1, 5, 5, 1, 6, 1, 1);
+     1, 5, 5, 1, 6, 1, 1, 4);
 
 INSERT INTO StyleSettings (StyleName, FNeckDepth, BNeckDepth, ChestEase, WaistEase, HipEase, SleeveHemCir) VALUES
     ('T1100-W', 3, 0.75, 3, 3, 3, 12.5);
