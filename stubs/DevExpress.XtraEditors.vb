@@ -121,6 +121,12 @@ Namespace DevExpress.XtraEditors
             MyBase.OnKeyPress(e)
         End Sub
 
+        ''' <summary>A disposed editor, one of a closed screen, raises no more changes.</summary>
+        Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
+            If IsDisposed Then Return
+            MyBase.OnSelectedIndexChanged(e)
+        End Sub
+
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
             If Properties.TextEditStyle <> TextEditStyles.Standard AndAlso e.KeyCode = Keys.Delete Then e.Handled = True
             MyBase.OnKeyDown(e)
