@@ -631,22 +631,24 @@ Module modEnumerations
         Placket_2_Button_One_Piece = 44
     End Enum
 
-    ''' <summary>Front neckline (udtStyle.FNeckline) of the draped bodies; codes of SetFNeckline where it has the node.</summary>
+    ''' <summary>Front neckline (udtStyle.FNeckline) of the draped bodies; the cowls are codes of
+    ''' SetFNeckline, the draped shapes (drawn from gdpDrapedFNeckPt) have no node and follow on
+    ''' after the knit bodies' codes.</summary>
     Friend Enum eNeckline
-        Scoop_Round_Neckline = 2
-        VNeckCF = 3
+        Scoop_Round_Neckline = 48
+        VNeckCF = 49
         Cowl1 = 20
         Cowl2 = 21
-        FPleatsFoldUP = 24
+        FPleatsFoldUP = 50
         OffTheShoulderStyle = 34
         StrapLess_V_Neckline = 45
         TrapezeStyle = 46
         BackNeckScoop = 47
     End Enum
 
-    ''' <summary>Back neckline (udtStyle.BNeckline) of the draped bodies.</summary>
+    ''' <summary>Back neckline (udtStyle.BNeckline) of the draped bodies, none a code of SetBNeckline.</summary>
     Friend Enum eBackNeckline
-        BackNeckScoop = 2
+        BackNeckScoop = 47
         OffTheShoulderStyle = 34
         StrapLess_V_Neckline = 45
         BackNeckScoopPleatsFoldUP = 48
