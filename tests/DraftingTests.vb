@@ -1,0 +1,243 @@
+Imports cyneRia
+Imports CADEngine.NET
+Imports System.Data.SqlServerCe
+Imports DevExpress.XtraBars
+Imports DevExpress.XtraNavBar
+
+''' <summary>The built-in styles opened from the catalog and drafted on their style screens.</summary>
+Public Class DraftingTests
+
+    Private Structure Entity
+        Public Kind, Layer As Long
+        Public X1, Y1, X2, Y2, X3, Y3, Length As Double
+    End Structure
+
+    ''' <summary>The entities the drafting code added to a CAD control.</summary>
+    Private Shared Function Entities(cad As CADControl) As List(Of Entity)
+        Dim lstFound As New List(Of Entity)
+        Dim lHandle As Long
+        If Not cad.First(lHandle) Then Return lstFound
+        Do
+            Dim entFound As New Entity With {.Kind = cad.GetKind(lHandle), .Layer = cad.GetLayer(lHandle)}
+            cad.GetPoint(lHandle, 0, entFound.X1, entFound.Y1)
+            cad.GetPoint(lHandle, 1, entFound.X2, entFound.Y2)
+            cad.GetPoint(lHandle, 2, entFound.X3, entFound.Y3)
+            cad.EntityLength(lHandle, entFound.Length)
+            lstFound.Add(entFound)
+        Loop While cad.Next(lHandle)
+        Return lstFound
+    End Function
+
+    ''' <summary>The layers that hold lines or arcs.</summary>
+    Private Shared Function PieceLayers(cad As CADControl) As List(Of Long)
+        Return Entities(cad).Where(Function(e) e.Kind = 1 OrElse e.Kind = 8).Select(Function(e) e.Layer).Distinct().OrderBy(Function(l) l).ToList()
+    End Function
+
+    ''' <summary>Home, the catalog, and a click on the style's link in its nav bar.</summary>
+    Private Shared Sub OpenFromCatalog(sStyle As String)
+        gsFormFlag = "frmWelcome"
+        ShowForm()
+        Pump()
+        Forms.frmWelcome.btnCatalog.PerformClick()
+        Pump()
+        Dim nbcBar = Forms.frmCatalog.navbarGarments
+        Dim nbilLink = nbcBar.Groups.Cast(Of NavBarGroup)().SelectMany(Function(g) g.ItemLinks.Cast(Of NavBarItemLink)()).
+            First(Function(l) CStr(l.Item.Tag) = sStyle)
+        GetType(frmCatalog).GetMethod("navbarGarments_LinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(Forms.frmCatalog, {nbcBar, New NavBarLinkEventArgs(nbilLink)})
+        Pump()
+    End Sub
+
+    ''' <summary>A click on a bar item as the bar shows it.</summary>
+    Private Shared Sub ClickBarItem(biItem As BarItem)
+        Dim lstShown = CType(GetType(BarItem).GetField("lstShown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(biItem), List(Of ToolStripItem))
+        lstShown(0).PerformClick()
+        Pump()
+    End Sub
+
+    ''' <summary>Closes every screen but the main window, as the tests found it.</summary>
+    Private Shared Sub CloseScreens()
+        For Each frmOpen In Application.OpenForms.Cast(Of Form)().ToList()
+            If frmOpen IsNot Forms.frmMain Then frmOpen.Dispose()
+        Next
+        gsPrevFormLoadedFlag = ""
+        Pump()
+    End Sub
+
+    Private Shared Function QueryValue(sConnection As String, sSql As String, sName As String) As Double
+        Dim da As New SqlCeDataAdapter(sSql, New SqlCeConnection(sConnection))
+        Dim dt As New DataTable
+        da.SelectCommand.Parameters.AddWithValue("@Name", sName)
+        da.Fill(dt)
+        Return CDbl(dt.Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub TheFittedTopOpensOnTheTopsScreenAndDrawsFrontBackAndSleeve()
+        EnterProgram()
+        TakeLoggedErrors()
+        Dim iDialogs = DialogTexts.Count
+        OpenFromCatalog("T1100-W")
+        Try
+            Assert.Equal("frmTops", gsFormFlag)
+            Assert.True(Forms.frmTops.Visible)
+            Assert.Equal("Chart Name: Women Sample", Forms.frmTops.txtChartName.Caption)
+            Assert.Equal({100L, 104L}, PieceLayers(Forms.frmTops.CAD1))
+            Assert.Equal({119L}, PieceLayers(Forms.frmTops.CADSleeve))
+            ' The back has its centre back and every piece is finite.
+            Dim lstFront = Entities(Forms.frmTops.CAD1)
+            Assert.Contains(lstFront, Function(e) e.Layer = 104 AndAlso e.Kind = 1 AndAlso e.X1 = e.X2 AndAlso e.Length > 20)
+            Assert.All(lstFront.Concat(Entities(Forms.frmTops.CADSleeve)), Sub(e) Assert.False(Double.IsNaN(e.Length)))
+            Assert.Equal("", TakeLoggedErrors())
+            Assert.Equal(iDialogs, DialogTexts.Count)
+        Finally
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThePantsOpenOnThePantsScreenAndDrawFrontBackAndWaistband()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("P1100-W")
+        Try
+            Assert.Equal("frmPants", gsFormFlag)
+            Assert.True(Forms.frmPants.Visible)
+            Assert.Equal({108L, 112L, 135L}, PieceLayers(Forms.frmPants.CAD1))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            ClickBarItem(Forms.frmPants.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheMensTopOpensOnTheTopsScreenWithTheMensChart()
+        EnterProgram()
+        TakeLoggedErrors()
+        udtGlobal.BodyType = 1
+        SetBodyTypeName()
+        GetDataSources()
+        udtMeas.ChartName = "Men Sample"
+        LoadMeasurementChart()
+        Try
+            OpenFromCatalog("T1100-M")
+            Assert.Equal("frmTops", gsFormFlag)
+            Assert.Equal("Chart Name: Men Sample", Forms.frmTops.txtChartName.Caption)
+            Assert.Equal({100L, 104L}, PieceLayers(Forms.frmTops.CAD1))
+            Assert.Equal({119L}, PieceLayers(Forms.frmTops.CADSleeve))
+            ' The unfitted side seam runs from the underarm straight down to the hem.
+            Assert.Contains(Entities(Forms.frmTops.CAD1), Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso e.X1 < -5 AndAlso e.X1 = e.X2 AndAlso e.Length > 10)
+            Assert.Equal("", TakeLoggedErrors())
+            ClickBarItem(Forms.frmTops.tbHome)
+        Finally
+            udtGlobal.BodyType = 0
+            SetBodyTypeName()
+            GetDataSources()
+            udtMeas.ChartName = "Women Sample"
+            LoadMeasurementChart()
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>The centre front line of the top: the vertical line at X 0 on the front's layer.</summary>
+    Private Shared Function CentreFront() As Entity
+        Return Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso e.X1 = 0 AndAlso e.X2 = 0).
+            OrderByDescending(Function(e) e.Length).First()
+    End Function
+
+    ''' <summary>The height of the front neckline's end away from the centre front.</summary>
+    Private Shared Function NecklineEndHeight() As Double
+        Dim entNeck = Entities(Forms.frmTops.CAD1).First(Function(e) e.Layer = 100 AndAlso e.Kind = 8 AndAlso (e.X1 = 0 OrElse e.X3 = 0))
+        Return If(entNeck.X1 = 0, entNeck.Y3, entNeck.Y1)
+    End Function
+
+    <Fact>
+    Public Sub OptionChangesOnTheTopsScreenRedrawTheTop()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Try
+            ' A longer length lowers the hem by as much.
+            Dim entBefore = CentreFront()
+            Dim cmbLength = Forms.frmTops.cmbLength
+            cmbLength.SelectedIndex = cmbLength.Properties.Items.IndexOf(CInt(cmbLength.Text) + 2)
+            Dim entLonger = CentreFront()
+            Assert.Equal(entBefore.Length + 2, entLonger.Length, 6)
+            ' The scoop neckline ends lower on the shoulder than the jewel neckline.
+            Dim dJewelEnd = NecklineEndHeight()
+            Dim tnScoop = Forms.frmTops.tvStyleOptions.Nodes.Cast(Of TreeNode)().First(Function(n) CStr(n.Tag) = "FNeckline").
+                Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Scoop")
+            Forms.frmTops.tvStyleOptions.SelectedNode = tnScoop
+            Assert.True(NecklineEndHeight() < dJewelEnd - 1)
+            Assert.Equal("Scoop", udtStyleText.FNeckline)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>The lengths of the pants' horizontal lines at a height, on a layer.</summary>
+    Private Shared Function LinesAt(lLayer As Long, dY As Double) As Double
+        Return Entities(Forms.frmPants.CAD1).Where(Function(e) e.Layer = lLayer AndAlso e.Kind = 1 AndAlso Math.Abs(e.Y1 - dY) < 0.0001 AndAlso Math.Abs(e.Y2 - dY) < 0.0001).
+            Sum(Function(e) e.Length)
+    End Function
+
+    <Fact>
+    Public Sub ThePantsWaistAndHipFollowTheChartAndTheStyleEase()
+        EnterProgram()
+        TakeLoggedErrors()
+        Dim dWaist = QueryValue(gsChartsData, "SELECT Waist FROM Charts WHERE ChartName = @Name", "Women Sample")
+        Dim dHip = QueryValue(gsChartsData, "SELECT Hip FROM Charts WHERE ChartName = @Name", "Women Sample")
+        ' The top opened first leaves its own ease behind, which the pants must not take.
+        OpenFromCatalog("T1100-W")
+        ClickBarItem(Forms.frmTops.tbHome)
+        OpenFromCatalog("P1100-W")
+        Try
+            Dim dWaistEase = QueryValue(gsStylesData, "SELECT WaistEase FROM StyleSettings WHERE StyleName = @Name", "P1100-W")
+            Dim dHipEase = QueryValue(gsStylesData, "SELECT HipEase FROM StyleSettings WHERE StyleName = @Name", "P1100-W")
+            ' Waist and hip lines of front (108) and back (112): the waist at the side seam's top,
+            ' the hip HipDepth below it, each a quarter of the body with its ease.
+            For Each lLayer In {108L, 112L}
+                Assert.Equal((dWaist + dWaistEase) / 4, LinesAt(lLayer, gdSideseam), 6)
+                Assert.Equal((dHip + dHipEase) / 4, LinesAt(lLayer, gdSideseam - udtSetting.HipDepth), 6)
+            Next
+            ' A change of hip ease widens each hip line by a quarter of it.
+            Dim cmbHipEase = Forms.frmPants.cmbHipEase
+            cmbHipEase.SelectedIndex = cmbHipEase.Properties.Items.IndexOf(Math.Round(dHipEase + 2, 2))
+            Assert.Equal((dHip + dHipEase + 2) / 4, LinesAt(108, gdSideseam - udtSetting.HipDepth), 6)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            ClickBarItem(Forms.frmPants.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheBarItemsOfTheStyleScreensReachTheirScreens()
+        EnterProgram()
+        TakeLoggedErrors()
+        Dim dicItems As New Dictionary(Of String, String) From {
+            {"tbZoomAll", ""}, {"tbZoomWin", ""}, {"tbHelp", "frmHelp"}, {"tbGuideSheet", "frmGuideSheet"},
+            {"tbFullScreen", "frmFullScreen"}, {"tbSave", "frmSave"}, {"tbPrint", "frmPrint"}, {"tbDefaults", "frmDefaults"},
+            {"tbCharts", "frmMeasure"}, {"tbCatalog", "frmCatalog"}, {"tbHome", "frmWelcome"}}
+        For Each sStyle In {"T1100-W", "P1100-W"}
+            For Each kvItem In dicItems
+                OpenFromCatalog(sStyle)
+                Dim frmStyle As Form = If(sStyle = "T1100-W", CType(Forms.frmTops, Form), Forms.frmPants)
+                Dim sScreen = gsFormFlag
+                ClickBarItem(CType(frmStyle.GetType().GetProperty(kvItem.Key, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmStyle), BarItem))
+                If kvItem.Value = "frmHelp" Then
+                    Assert.True(Forms.frmHelp.Visible, kvItem.Key)
+                Else
+                    Assert.Equal(If(kvItem.Value = "", sScreen, kvItem.Value), gsFormFlag)
+                End If
+                Assert.Equal(kvItem.Key & ": ", kvItem.Key & ": " & TakeLoggedErrors())
+                CloseScreens()
+            Next
+        Next
+    End Sub
+
+End Class
