@@ -626,7 +626,7 @@ Module modLoadFormControls
             FillComboBox(cmbSleeveLength, 2, gdShWrist + 4, 0.5, udtSetting.SleeveLength)
             FillComboBox(cmbSleeveHemCir, 6, 30, 0.5, udtSetting.SleeveHemCir)
             FillComboBox(cmbSleeveCuffWidth, 0.5, 4, 0.25, udtSetting.SleeveCuffWidth)
-            FillComboBox(cmbSleeveCapHeight, 3, 8, 0.25, udtSetting.SleeveCapHeight)
+            FillComboBox(cmbSleeveCapHeight, -1, 1, 0.125, udtSetting.SleeveCapHeight)
             FillComboBox(cmbSleeveElbowCir, 8, 20, 0.25, udtSetting.SleeveElbowCir)
             FillComboBox(cmbSleeveElbowDepth, 8, 16, 0.25, udtSetting.SleeveElbowDepth)
         Catch ex As Exception
