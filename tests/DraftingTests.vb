@@ -105,6 +105,10 @@ Public Class DraftingTests
             Assert.Equal("frmPants", gsFormFlag)
             Assert.True(Forms.frmPants.Visible)
             Assert.Equal({108L, 112L, 135L}, PieceLayers(Forms.frmPants.CAD1))
+            ' The front leg's side seam and inseam (and their allowances) run down to the hem.
+            Dim lstFront = Entities(Forms.frmPants.CAD1).Where(Function(e) e.Layer = 108 AndAlso e.Kind = 1).ToList()
+            Dim dHem = lstFront.Min(Function(e) Math.Min(e.Y1, e.Y2))
+            Assert.True(lstFront.Where(Function(e) e.Length > 20 AndAlso Math.Min(e.Y1, e.Y2) = dHem).Count() >= 2)
             Assert.Equal("", TakeLoggedErrors())
         Finally
             ClickBarItem(Forms.frmPants.tbHome)
@@ -172,6 +176,11 @@ Public Class DraftingTests
             Forms.frmTops.tvStyleOptions.SelectedNode = tnScoop
             Assert.True(NecklineEndHeight() < dJewelEnd - 1)
             Assert.Equal("Scoop", udtStyleText.FNeckline)
+            ' The highest sleeve cap on the list still drafts a whole sleeve.
+            Dim cmbCap = Forms.frmTops.cmbSleeveCap
+            cmbCap.SelectedIndex = cmbCap.Properties.Items.Count - 1
+            Assert.Equal(CDbl(cmbCap.Text), udtSetting.SleeveCapHeight)
+            Assert.All(Entities(Forms.frmTops.CADSleeve), Sub(e) Assert.False(Double.IsNaN(e.X1 + e.Y1 + e.X2 + e.Y2)))
             Assert.Equal("", TakeLoggedErrors())
         Finally
             ClickBarItem(Forms.frmTops.tbHome)
