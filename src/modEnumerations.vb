@@ -345,9 +345,10 @@ Module modEnumerations
         Princess = 4
     End Enum
 
-    ''' <summary>Sleeve style (udtStyle.SleeveStyle): 2 set-in.</summary>
+    ''' <summary>Sleeve style (udtStyle.SleeveStyle): 27 the cap cut on with the bodice, whose
+    ''' armhole runs out past the shoulder and which gets no separate sleeve (DrawBlouse).</summary>
     Friend Enum eSleeveStyle
-        ClassicSet = 2
+        ClassicSet = 27
     End Enum
 
     ''' <summary>Sleeve style (udtStyle.SleeveStyle), codes of SetSleeves.</summary>
@@ -630,22 +631,24 @@ Module modEnumerations
         Placket_2_Button_One_Piece = 44
     End Enum
 
-    ''' <summary>Front neckline (udtStyle.FNeckline) of the draped bodies; codes of SetFNeckline where it has the node.</summary>
+    ''' <summary>Front neckline (udtStyle.FNeckline) of the draped bodies; the cowls are codes of
+    ''' SetFNeckline, the draped shapes (drawn from gdpDrapedFNeckPt) have no node and follow on
+    ''' after the knit bodies' codes.</summary>
     Friend Enum eNeckline
-        Scoop_Round_Neckline = 2
-        VNeckCF = 3
+        Scoop_Round_Neckline = 48
+        VNeckCF = 49
         Cowl1 = 20
         Cowl2 = 21
-        FPleatsFoldUP = 24
+        FPleatsFoldUP = 50
         OffTheShoulderStyle = 34
         StrapLess_V_Neckline = 45
         TrapezeStyle = 46
         BackNeckScoop = 47
     End Enum
 
-    ''' <summary>Back neckline (udtStyle.BNeckline) of the draped bodies.</summary>
+    ''' <summary>Back neckline (udtStyle.BNeckline) of the draped bodies, none a code of SetBNeckline.</summary>
     Friend Enum eBackNeckline
-        BackNeckScoop = 2
+        BackNeckScoop = 47
         OffTheShoulderStyle = 34
         StrapLess_V_Neckline = 45
         BackNeckScoopPleatsFoldUP = 48
