@@ -7,9 +7,13 @@ Imports cyneRia
 ''' </summary>
 Public Class ChartTests
 
-    ''' <summary>Opens the chart screen as the main window's Charts button does.</summary>
+    ''' <summary>
+    ''' Opens the chart screen as the main window's Charts button does from home, before a garment
+    ''' is chosen (a garment type asks only for its own measurements).
+    ''' </summary>
     Private Shared Function OpenChartScreen() As frmMeasure
         EnterProgram()
+        giGarmentType = 0
         GarmentToolbars("tbCharts")
         Pump()
         Return Forms.frmMeasure
