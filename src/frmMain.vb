@@ -15,6 +15,17 @@ Public Class frmMain
         Me.WindowState = CType(udtGlobal.WindowState, FormWindowState)
     End Sub
 
+    ''' <summary>The screens that draft a style, whose commands the garment toolbar runs.</summary>
+    Private ReadOnly sStyleScreens() As String = {"frmTops", "frmPants", "frmSkirts", "frmJumpsuits", "frmActivewear", "frmSwimwear", "frmInfants", "frmAccessories"}
+
+    ''' <summary>
+    ''' The garment toolbar's commands work on the style being drafted, so it shows only while a
+    ''' style screen is in front.
+    ''' </summary>
+    Private Sub frmMain_MdiChildActivate(sender As Object, e As EventArgs) Handles Me.MdiChildActivate
+        tbGarmentType.Visible = ActiveMdiChild IsNot Nothing AndAlso sStyleScreens.Contains(ActiveMdiChild.Name)
+    End Sub
+
     Private Sub tbGarmentType_ButtonClick(sender As Object, e As ToolBarButtonClickEventArgs) Handles tbGarmentType.ButtonClick
         ' Each button is named after the toolbar command GarmentToolbars runs for it.
         GarmentToolbars(e.Button.Name)

@@ -98,6 +98,7 @@ Public Class HomeTests
                            "tbEase frmPants Ease Chart", "tbHelp frmPants"}
             Dim sPart = sCase.Split({" "c}, 3)
             OpenScreen("frmPants")
+            Assert.True(Forms.frmMain.tbGarmentType.Visible)
             mClick.Invoke(Forms.frmMain.tbGarmentType, {New ToolBarButtonClickEventArgs(Forms.frmMain.tbGarmentType.Buttons(sPart(0)))})
             Pump()
             Assert.Equal(sPart(1), ShownScreen())
@@ -105,6 +106,9 @@ Public Class HomeTests
             Assert.Equal("", TakeLoggedErrors())
         Next
         Assert.True(Forms.frmHelp.Visible)
+        GarmentToolbars("tbHome")
+        Pump()
+        Assert.False(Forms.frmMain.tbGarmentType.Visible)
         CloseScreens()
         gbFullScreenFlag = False
     End Sub
