@@ -40,6 +40,11 @@ Public Class DraftingTests
         Pump()
         Forms.frmWelcome.btnCatalog.PerformClick()
         Pump()
+        ClickStyleLink(sStyle)
+    End Sub
+
+    ''' <summary>A click on the style's link in the catalog's nav bar.</summary>
+    Private Shared Sub ClickStyleLink(sStyle As String)
         Dim nbcBar = Forms.frmCatalog.navbarGarments
         Dim nbilLink = nbcBar.Groups.Cast(Of NavBarGroup)().SelectMany(Function(g) g.ItemLinks.Cast(Of NavBarItemLink)()).
             First(Function(l) CStr(l.Item.Tag) = sStyle)
@@ -141,6 +146,25 @@ Public Class DraftingTests
             GetDataSources()
             udtMeas.ChartName = "Women Sample"
             LoadMeasurementChart()
+            CloseScreens()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheTopOpensFromTheCatalogAfterThePants()
+        EnterProgram()
+        ' As at the program's start: no tops screen has given the sleeve its canvas yet.
+        CADSleeve = Nothing
+        OpenFromCatalog("P1100-W")
+        ClickBarItem(Forms.frmPants.tbCatalog)
+        TakeLoggedErrors()
+        Try
+            ' The closed pants screen's ease boxes, which the top's settings are shown in, redraw nothing.
+            ClickStyleLink("T1100-W")
+            Assert.Equal("", TakeLoggedErrors())
+            Assert.Equal({119L}, PieceLayers(Forms.frmTops.CADSleeve))
+        Finally
+            ClickBarItem(Forms.frmTops.tbHome)
             CloseScreens()
         End Try
     End Sub
