@@ -89,10 +89,10 @@ Public Class DraftingTests
             Assert.Equal("Chart Name: Women Sample", Forms.frmTops.txtChartName.Caption)
             Assert.Equal({100L, 104L}, PieceLayers(Forms.frmTops.CAD1))
             Assert.Equal({119L}, PieceLayers(Forms.frmTops.CADSleeve))
-            ' The back has its centre back and every piece is finite.
+            ' The back has its centre back and every piece and label stands at finite points.
             Dim lstFront = Entities(Forms.frmTops.CAD1)
             Assert.Contains(lstFront, Function(e) e.Layer = 104 AndAlso e.Kind = 1 AndAlso e.X1 = e.X2 AndAlso e.Length > 20)
-            Assert.All(lstFront.Concat(Entities(Forms.frmTops.CADSleeve)), Sub(e) Assert.False(Double.IsNaN(e.Length)))
+            Assert.All(lstFront.Concat(Entities(Forms.frmTops.CADSleeve)), Sub(e) Assert.False(Double.IsNaN(e.Length + e.X1 + e.Y1 + e.X2 + e.Y2 + e.X3 + e.Y3)))
             Assert.Equal("", TakeLoggedErrors())
             Assert.Equal(iDialogs, DialogTexts.Count)
         Finally

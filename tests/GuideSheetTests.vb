@@ -52,7 +52,10 @@ Public Class GuideSheetTests
         LeaveStyle(Forms.frmGuideSheet, Forms.frmGuideSheet.btnBack, Forms.frmTops, Forms.frmTops.tbHome)
     End Sub
 
-    ''' <summary>The next style's guide sheet carries nothing over from the one before.</summary>
+    ''' <summary>
+    ''' The next style's guide sheet carries nothing over from the one before: P1100-W is the
+    ''' fitting pants, whose pieces and steps come from its own UStyle, not the top's.
+    ''' </summary>
     <Fact>
     Public Sub PantsGuideSheetAfterATopsOneHasThePantsSteps()
         OpenStyle("T1100-W", 2)
@@ -65,8 +68,11 @@ Public Class GuideSheetTests
         Assert.Equal("", TakeLoggedErrors())
         Dim sShown = Forms.frmGuideSheet.rtfEdit.Text
         Assert.Contains("Guide Sheet: P1100-W", sShown)
-        Assert.Contains("Sew Sideseams and Inseam", sShown)
+        Assert.Contains("Pants Waistband: Cut 1", sShown)
+        Assert.Contains("Fit Garment Seams", sShown)
+        Assert.Contains("pin the front and back along the inseams", sShown)
         Assert.Contains("Sew Waistband", sShown)
+        Assert.DoesNotContain("Sleeve: Cut 2", sShown)
         Assert.DoesNotContain("Set In Sleeve", sShown)
         LeaveStyle(Forms.frmGuideSheet, Forms.frmGuideSheet.btnBack, Forms.frmPants, Forms.frmPants.tbHome)
     End Sub

@@ -31,6 +31,10 @@ Public Class SummaryTests
         Next
         Assert.Matches("<img src=""[^""]*Temp_Back\.png""", sPage)
         Assert.Equal("", GuideSheetTests.MarkupFaults(sSummary))
+        ' The sleeve rows: its hem shape's name, and a cap a little longer than the armhole it is set in.
+        Assert.Matches(">Sleeve Hemline Shape:<.*\s*<td>\s*<div class=""textData"">Straight<", sPage)
+        Dim dCapEase = CDbl(Text.RegularExpressions.Regex.Match(sPage, ">Sleeve Cap Ease:<.*\s*<td>\s*<div class=""textData"">([^<]*)<").Groups(1).Value)
+        Assert.InRange(dCapEase, 0.5, 2)
 
         Dim sChart = udtMeas.ChartName
         udtMeas.ChartName = "Jane Doe"

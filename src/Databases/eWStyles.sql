@@ -22,10 +22,10 @@ INSERT INTO StyleSettings (StyleName, WaistEase, HipEase, CrotchEase, KneeCir, P
 
 INSERT INTO StyleSettings2 (StyleName) VALUES ('T1100-W'), ('P1100-W');
 
-INSERT INTO StyleText (StyleName, FNeckline, BNeckline, UClosure, SleeveStyle, SleeveLength) VALUES
-    ('T1100-W', 'Jewel', 'Jewel', 'Back Zipper', 'Set In', 'Short');
-INSERT INTO StyleText (StyleName, LStyle, UClosure, LClosure, LWaistline, CrotchCut, PantLength) VALUES
-    ('P1100-W', 'Classic', 'Side Zipper', 'Side Zipper', 'Waistband', 'Slack Cut', 'Pant');
+INSERT INTO StyleText (StyleName, FNeckline, BNeckline, UClosure, SleeveStyle, SleeveLength, SleeveHemShape) VALUES
+    ('T1100-W', 'Jewel', 'Jewel', 'Back Zipper', 'Set In', 'Short', 'Straight');
+INSERT INTO StyleText (StyleName, UStyle, LStyle, UClosure, LClosure, LWaistline, CrotchCut, PantLength) VALUES
+    ('P1100-W', 'Fitting Pants', 'Classic', 'Side Zipper', 'Side Zipper', 'Waistband', 'Slack Cut', 'Pant');
 
 INSERT INTO StyleComboCounts (StyleName, FNeckline, BNeckline, UClosure, SleeveStyle, SleeveLenOption) VALUES
     ('T1100-W', 3, 2, 2, 2, 4);
