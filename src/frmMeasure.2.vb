@@ -378,11 +378,11 @@ Partial Public Class frmMeasure
 
         Try
 
-            ' This only shows a message; it does not stop the printing below.
             If Not gbRetailMode Then
 
                 sMsg = "This program is running in evaluation mode.  Printing has been disabled."
                 Call CustomBox(sMsg, 1)
+                Exit Sub
 
             End If
 

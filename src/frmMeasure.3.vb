@@ -36,10 +36,10 @@ Partial Public Class frmMeasure
         If udtGlobal.iUnits = 0 Then
             udtGlobal.iUnits = 1
             udtGlobal.dUnits = 2.5
-            btnMyUnits.Text = "Units: CM"
+            lblUnits.Caption = "Units: CM"
         Else
             udtGlobal.iUnits = 0
-            btnMyUnits.Text = "Units: IN"
+            lblUnits.Caption = "Units: IN"
             udtGlobal.dUnits = 1
         End If
 

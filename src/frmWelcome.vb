@@ -1,9 +1,10 @@
 ''' <summary>
-''' The home screen. The body type (collection) and garment type picked here open the style
-''' screen through CollectionChanged and GarmentChanged (modMenuItems). The buttons open the other
-''' screens the way each screen's Home button comes back here: record the current flag, unload,
-''' set the new flag and call ShowForm. giMenuFlag keeps the menu picked (the mnuFlag constants),
-''' which frmSettings reads to open on its Patterns tab.
+''' The home screen. The body type (collection) and garment type picked here open the Style
+''' Catalog of that body type and garment type, where the style picked opens its style screen (as
+''' the Help's Home Screen page has it). The buttons open the other screens the way each screen's
+''' Home button comes back here: record the current flag, unload, set the new flag and call
+''' ShowForm. giMenuFlag keeps the menu picked (the mnuFlag constants), which frmSettings reads to
+''' open on its Patterns tab.
 ''' </summary>
 Public Class frmWelcome
 
@@ -53,13 +54,13 @@ Public Class frmWelcome
         SetBodyTypeName()
         ' The styles database and drawings folder follow the body type.
         GetDataSources()
-        CollectionChanged()
+        OpenScreen("frmCatalog")
     End Sub
 
     Private Sub cboGarment_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboGarment.SelectedIndexChanged
         If bIsLoading Then Exit Sub
         giGarmentType = cboGarment.SelectedIndex + 1
-        GarmentChanged()
+        OpenScreen("frmCatalog")
     End Sub
 
     Private Sub btnCatalog_Click(sender As Object, e As EventArgs) Handles btnCatalog.Click

@@ -93,6 +93,7 @@ Partial Class frmYardage
         '
         Me.tsYC.Font = New System.Drawing.Font("Verdana", 9.0!)
         Me.tsYC.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnOpen, Me.btnSave, Me.btnPrint, Me.btnReprint, Me.btnSetup, Me.btnUndo, Me.btnSelectAll, Me.btnErase, Me.btnCopy, Me.btnFlipH, Me.btnFlipV, Me.btnRotate, Me.btnGroup, Me.btnUngroup, Me.btnConstPts, Me.btnText, Me.btnCalculate, Me.btnRedraw, Me.btnZoomAll, Me.btnZoomIn, Me.btnZoomOut, Me.btnZoomWin, Me.btnZoomPrev, Me.btnZoomSel, Me.btnHelp, Me.btnHome, Me.btnExit})
+        Me.tsYC.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.Flow
         Me.tsYC.Location = New System.Drawing.Point(0, 33)
         Me.tsYC.Name = "tsYC"
         Me.tsYC.Size = New System.Drawing.Size(1200, 25)

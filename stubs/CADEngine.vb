@@ -147,6 +147,8 @@ Namespace CADEngine.NET
         Private m_lToolId As Long
         ''' <summary>Where the drag of the selection is, in drawing units, while the mouse button is held.</summary>
         Private m_dDrag() As Double
+        ''' <summary>The first corner of the zoom window (tool 109), in pixels, once pressed.</summary>
+        Private m_ptZoomFrom As Point?
         Private m_colSeam As Color = Color.Black
         Private m_lSeamLayer As Long
         Private m_bPrintAllToBlack, m_bPrintSetup, m_bReprint As Boolean
@@ -545,6 +547,7 @@ Namespace CADEngine.NET
 
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             MyBase.OnMouseDown(e)
+            If m_lToolId = 109 AndAlso e.Button = MouseButtons.Left AndAlso Not m_ptZoomFrom.HasValue Then m_ptZoomFrom = e.Location
             ' While a tool waits for the mouse, the click is the tool's and leaves the selection.
             If e.Button <> MouseButtons.Left OrElse m_lToolId <> 0 Then Return
             Dim lHandle As Long = FindEntity((e.X - m_dOx) / m_dK, (m_dOy - e.Y) / m_dK)
@@ -567,6 +570,16 @@ Namespace CADEngine.NET
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
             MyBase.OnMouseUp(e)
             m_dDrag = Nothing
+            ' The zoom window is dragged out, or clicked corner to corner: it then shows the
+            ' rectangle and the tool ends.
+            If m_lToolId = 109 AndAlso m_ptZoomFrom.HasValue Then
+                Dim p As Point = m_ptZoomFrom.Value
+                If Math.Abs(e.X - p.X) > 2 AndAlso Math.Abs(e.Y - p.Y) > 2 Then
+                    StartTool(0)
+                    SetWindow({(Math.Min(p.X, e.X) - m_dOx) / m_dK, (m_dOy - Math.Max(p.Y, e.Y)) / m_dK,
+                               (Math.Max(p.X, e.X) - m_dOx) / m_dK, (m_dOy - Math.Min(p.Y, e.Y)) / m_dK})
+                End If
+            End If
         End Sub
 
         Protected Overrides Sub OnMouseEnter(e As EventArgs)
@@ -1503,9 +1516,11 @@ Namespace CADEngine.NET
 
 #Region "Tools"
 
-        ' Tools that wait for the mouse in the CAD system: here they only become the current tool.
+        ' Tools that wait for the mouse in the CAD system: here they only become the current tool
+        ' (the zoom window, 109, also takes its rectangle from the mouse: OnMouseUp).
         Private Sub StartTool(lTool As Long)
             m_lToolId = lTool
+            m_ptZoomFrom = Nothing
         End Sub
 
         Public Sub UserTool(iTool As Integer)

@@ -163,6 +163,27 @@ Public Class ChartTests
     End Sub
 
     <Fact>
+    Public Sub UnitsItemShowsTheUnitsItSwitchesTo()
+        Dim frm = OpenChartScreen()
+        Click(frm, frm.lblUnits)
+        Assert.Equal(1, udtGlobal.iUnits)
+        Assert.Equal("Units: CM", frm.lblUnits.Caption)
+        Click(frm, frm.lblUnits)
+        Assert.Equal(0, udtGlobal.iUnits)
+        Assert.Equal("Units: IN", frm.lblUnits.Caption)
+        CloseChartScreen()
+    End Sub
+
+    <Fact>
+    Public Sub PrintInEvaluationModeSaysItIsDisabledAndPrintsNothing()
+        Dim frm = OpenChartScreen()
+        DialogTexts.Clear()
+        Click(frm, frm.btnPrint)
+        Assert.Equal({"This program is running in evaluation mode.  Printing has been disabled."}, DialogTexts)
+        CloseChartScreen()
+    End Sub
+
+    <Fact>
     Public Sub AChartDatabaseWithoutATableOrColumnShowsTheErrorAndTheScreensGoOn()
         EnterProgram()
         Dim sOld = Path.Combine(Path.GetTempPath(), "p2data_old.sdf")

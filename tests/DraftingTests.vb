@@ -225,6 +225,29 @@ Public Class DraftingTests
     End Sub
 
     <Fact>
+    Public Sub ZoomWindowShowsTheRectangleDraggedOnThePatterns()
+        EnterProgram()
+        OpenFromCatalog("T1100-W")
+        Dim cadPatterns = Forms.frmTops.CAD1
+        cadPatterns.ZoomAllTool()
+        Pump()
+        Dim dMinX, dMinY, dMaxX, dMaxY As Double
+        cadPatterns.GetCurrentZoom(dMinX, dMinY, dMaxX, dMaxY)
+        Dim dAllWidth = dMaxX - dMinX
+        ClickBarItem(Forms.frmTops.tbZoomWin)
+        Dim fiFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim iW = cadPatterns.ClientSize.Width, iH = cadPatterns.ClientSize.Height
+        GetType(Control).GetMethod("OnMouseDown", fiFlags).Invoke(cadPatterns, {New MouseEventArgs(MouseButtons.Left, 1, iW \ 4, iH \ 4, 0)})
+        GetType(Control).GetMethod("OnMouseUp", fiFlags).Invoke(cadPatterns, {New MouseEventArgs(MouseButtons.Left, 1, iW \ 2, iH \ 2, 0)})
+        ' A quarter of the view's width, dragged out, fills the view; the tool then ends.
+        cadPatterns.GetCurrentZoom(dMinX, dMinY, dMaxX, dMaxY)
+        Assert.InRange((dMaxX - dMinX) / dAllWidth, 0.2, 0.35)
+        Assert.Equal(0L, cadPatterns.GetCurrentToolId())
+        Assert.Equal("", TakeLoggedErrors())
+        CloseScreens()
+    End Sub
+
+    <Fact>
     Public Sub TheBarItemsOfTheStyleScreensReachTheirScreens()
         EnterProgram()
         TakeLoggedErrors()

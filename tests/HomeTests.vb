@@ -33,16 +33,14 @@ Public Class HomeTests
     End Function
 
     <Fact>
-    Public Sub GarmentAndBodyTypeOpenTheStyleScreenWithTheBodyTypesData()
+    Public Sub GarmentAndBodyTypeOpenTheStyleCatalogOfTheBodyType()
         Try
             giGarmentType = 0
             OpenScreen()
             Forms.frmWelcome.cboGarment.SelectedIndex = 5
             Pump()
-            Assert.Equal(6, giGarmentType)
-            Assert.Equal("frmPants", gsFormFlag)
-            Assert.Equal("frmPants", ShownScreen())
-            Dim sErrors = TakeLoggedErrors()
+            Assert.Equal("frmCatalog", ShownScreen())
+            Assert.Contains("P1100-W", Forms.frmCatalog.navbarGarments.Items.Cast(Of DevExpress.XtraNavBar.NavBarItem)().Select(Function(nbi) CStr(nbi.Tag)))
 
             OpenScreen()
             Forms.frmWelcome.cboCollection.SelectedIndex = 1
@@ -51,13 +49,10 @@ Public Class HomeTests
             Assert.Equal("Men", udtGlobal.sBodyType)
             Assert.EndsWith("\Databases\eMStyles.sdf;Password =YOUR_SHARED_DB_PASSWORD;", gsStylesData)
             Assert.EndsWith("\Drawings\Men\", gsDrawingsPath)
-            Assert.Equal("frmPants", ShownScreen())
-            ' The style screen, opened with no style loaded, may log from its own load; the home
-            ' screen's routines log nothing.
-            sErrors &= TakeLoggedErrors()
-            For Each sRoutine In {"CollectionChanged", "GarmentChanged", "UpdateSettings", "DrawWomen", "frmWelcome"}
-                Assert.DoesNotContain(": " & sRoutine, sErrors)
-            Next
+            Assert.Equal("frmCatalog", ShownScreen())
+            Assert.Equal({"T1100-M"}, Forms.frmCatalog.navbarGarments.Items.Cast(Of DevExpress.XtraNavBar.NavBarItem)().Select(Function(nbi) CStr(nbi.Tag)))
+            ' No style screen opens without a style: nothing is logged.
+            Assert.Equal("", TakeLoggedErrors())
         Finally
             CloseScreens()
             udtGlobal.BodyType = 0

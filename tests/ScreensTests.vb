@@ -245,6 +245,19 @@ Public Class ScreensTests
     End Sub
 
     <Fact>
+    Public Sub TheYardageToolbarShowsEveryCommandOnTheScreen()
+        EnterProgram()
+        CloseScreens()
+        gsFormFlag = "frmWelcome"
+        ShowForm()
+        Forms.frmWelcome.btnYardage.PerformClick()
+        Pump()
+        ' An item left to the overflow menu does nothing when clicked there (its click does not
+        ' reach tsYC's ItemClicked under Mono): Home, Help and Exit were among them.
+        Assert.All(Forms.frmYardage.tsYC.Items.Cast(Of ToolStripItem)(), Sub(tsi) Assert.Equal(ToolStripItemPlacement.Main, tsi.Placement))
+    End Sub
+
+    <Fact>
     Public Sub APrintedStyleIsReprintedFromTheReprintScreen()
         OpenStyle()
         Dim sChart = udtMeas.ChartName
