@@ -7,6 +7,8 @@ Public Class frmDialog
 
     Private Sub frmDialog_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Text = udtGlobal.ProgramTitle
+        ' Once more after the first show's scaling to the screen's font, which sized the box anew.
+        lblInfo_TextChanged(lblInfo, EventArgs.Empty)
     End Sub
 
     Private Sub btn_Click(sender As Object, e As EventArgs) Handles btn0.Click, btn1.Click, btn2.Click, btn3.Click

@@ -118,6 +118,14 @@ Public Class ScreensTests
         Assert.Equal("Yes, no or cancel", DialogTexts.Last())
     End Sub
 
+    <Fact>
+    Public Sub TheDialogShownTheFirstTimeHoldsItsButtonsWhole()
+        EnterProgram()
+        Forms.frmDialog.Dispose()
+        CustomBox("Please enter your product key. ", 1)
+        Assert.InRange(Forms.frmDialog.btn0.Bottom, 0, Forms.frmDialog.ClientSize.Height)
+    End Sub
+
     ''' <summary>The pixel of a drawing point on a CAD control, from the view it shows.</summary>
     Private Shared Function ToPixel(cadShown As CADEngine.NET.CADControl, dX As Double, dY As Double) As Point
         Dim dMinX, dMinY, dMaxX, dMaxY As Double
