@@ -1237,6 +1237,8 @@ Module modMarkings
         ' The total is scaled by dUnits and rounded to 3 places before the unit abbreviation is
         ' appended. For example, 12.3456 with dUnits 1 gives "12.346" followed by sUnitsAbr.
         Reading = CStr(Math.Round(dTotalLength * udtGlobal.dUnits, 3).ToString & " " & udtGlobal.sUnitsAbr).ToString
+        ' Shown under the full screen's toolbar, where its Measure button asks for it.
+        frmFullScreen.lblCmd.Text = Reading
 
     End Sub
 

@@ -104,6 +104,22 @@ Public Class ScreensTests
     End Sub
 
     <Fact>
+    Public Sub MeasureOnTheFullScreenShowsTheLengthOfTheSelection()
+        OpenStyle()
+        ClickBar(Forms.frmTops.tbFullScreen)
+        Dim cadAll = Forms.frmFullScreen.CADAll
+        Dim lLine As Long, dLength As Double
+        cadAll.First(lLine)
+        Do Until cadAll.GetKind(lLine) = CADEngine.NET.CADObjectKind.CADLineKind
+            cadAll.Next(lLine)
+        Loop
+        cadAll.EntityLength(lLine, dLength)
+        cadAll.SetSelected(lLine)
+        ClickItem(Forms.frmFullScreen.btnMeasure)
+        Assert.Equal(Math.Round(dLength, 3) & " in", Forms.frmFullScreen.lblCmd.Text)
+    End Sub
+
+    <Fact>
     Public Sub CustomBoxReturnsTheButtonOfEachStyle()
         EnterProgram()
         DialogAnswers.Enqueue(0)
