@@ -104,6 +104,22 @@ Public Class ScreensTests
     End Sub
 
     <Fact>
+    Public Sub MeasureOnTheFullScreenShowsTheLengthOfTheSelection()
+        OpenStyle()
+        ClickBar(Forms.frmTops.tbFullScreen)
+        Dim cadAll = Forms.frmFullScreen.CADAll
+        Dim lLine As Long, dLength As Double
+        cadAll.First(lLine)
+        Do Until cadAll.GetKind(lLine) = CADEngine.NET.CADObjectKind.CADLineKind
+            cadAll.Next(lLine)
+        Loop
+        cadAll.EntityLength(lLine, dLength)
+        cadAll.SetSelected(lLine)
+        ClickItem(Forms.frmFullScreen.btnMeasure)
+        Assert.Equal(Math.Round(dLength, 3) & " in", Forms.frmFullScreen.lblCmd.Text)
+    End Sub
+
+    <Fact>
     Public Sub CustomBoxReturnsTheButtonOfEachStyle()
         EnterProgram()
         DialogAnswers.Enqueue(0)
@@ -116,6 +132,14 @@ Public Class ScreensTests
         Assert.Equal(MsgCancel, CustomBox("Yes, no or cancel", 3))
         Assert.False(Forms.frmDialog.btn0.Visible)
         Assert.Equal("Yes, no or cancel", DialogTexts.Last())
+    End Sub
+
+    <Fact>
+    Public Sub TheDialogShownTheFirstTimeHoldsItsButtonsWhole()
+        EnterProgram()
+        Forms.frmDialog.Dispose()
+        CustomBox("Please enter your product key. ", 1)
+        Assert.InRange(Forms.frmDialog.btn0.Bottom, 0, Forms.frmDialog.ClientSize.Height)
     End Sub
 
     ''' <summary>The pixel of a drawing point on a CAD control, from the view it shows.</summary>
@@ -242,6 +266,19 @@ Public Class ScreensTests
         Assert.Equal("This program is running in evaluation mode.  This feature has been disabled.", DialogTexts.Last())
         Assert.Equal(iLayouts, Directory.GetFiles(Path.Combine(gsSystemPath, "Layouts")).Length)
         Assert.Equal("", TakeLoggedErrors())
+    End Sub
+
+    <Fact>
+    Public Sub TheYardageToolbarShowsEveryCommandOnTheScreen()
+        EnterProgram()
+        CloseScreens()
+        gsFormFlag = "frmWelcome"
+        ShowForm()
+        Forms.frmWelcome.btnYardage.PerformClick()
+        Pump()
+        ' An item left to the overflow menu does nothing when clicked there (its click does not
+        ' reach tsYC's ItemClicked under Mono): Home, Help and Exit were among them.
+        Assert.All(Forms.frmYardage.tsYC.Items.Cast(Of ToolStripItem)(), Sub(tsi) Assert.Equal(ToolStripItemPlacement.Main, tsi.Placement))
     End Sub
 
     <Fact>
