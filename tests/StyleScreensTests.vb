@@ -1,55 +1,30 @@
 Imports System.Data.SqlServerCe
 Imports System.IO
 Imports cyneRia
+Imports DevExpress.XtraNavBar
 
 ''' <summary>
-''' The style screens other than tops and pants, opened as the catalog's click opens a style (style
-''' name and garment type, then CreateStyle). Their styles are licensed ones that the shipped
-''' databases do not hold, so the test writes the style's rows into the test copy of the styles
-''' database while the screen opens, and takes them out again.
+''' The style screens other than tops and pants, opened from the Style Catalog. Their styles ship in
+''' the styles databases and are listed only when licensed, so the test adds the style's Licenses
+''' row to the test copy of zalvaNia.sdf, as the pattern download does, and takes it out again.
 ''' </summary>
 Public Class StyleScreensTests
 
-    ''' <summary>Runs one statement on the current styles database, with the values as @p0, @p1, ...</summary>
-    Private Shared Sub Exec(sSql As String, ParamArray oValues() As Object)
-        Dim conn As New SqlCeConnection(gsStylesData)
-        conn.Open()
-        Dim cmd As New SqlCeCommand(sSql, conn)
-        For i = 0 To oValues.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, oValues(i))
-        Next
-        cmd.ExecuteNonQuery()
-        conn.Close()
-    End Sub
-
     ''' <summary>
-    ''' Opens the screen sForm with a style of its kind: the style's row (garment type and the codes
-    ''' "Column=n,..."), and one style tree group (sRoot) with its options and the chosen one.
-    ''' Children's styles are drafted with the children's sample chart. Returns the screen shown.
+    ''' Opens the screen sForm with the shipped style of its kind: the catalog of the style's body
+    ''' type lists the licensed style, and its link opens it as the link's click does (style name
+    ''' and the group's garment type). Children's styles are drafted with the children's sample
+    ''' chart. Returns the screen shown.
     ''' </summary>
     Friend Shared Function OpenScreen(sForm As String) As Form
-        Dim sStyle, sCodes, sRoot, sTextColumn, sText, sOptions As String
-        Dim iGarment, iBody As Integer
+        Dim sStyle As String, iBody As Integer
         Select Case sForm
-            Case "frmSkirts"
-                sStyle = "S1100-W" : iGarment = 8 : iBody = 0
-                sCodes = "LWaist=1,NumFWaistDarts=1,NumBWaistDarts=1,HemlineSweep=1,FHemShape=1"
-                sRoot = "NumFWaistDarts" : sTextColumn = "NumFWaistDarts" : sText = "1 Dart" : sOptions = "1 Dart,2 Darts,3 Darts,"
-            Case "frmJumpsuits"
-                sStyle = "D1101-C" : iGarment = 5 : iBody = 2 : sCodes = "LegCut=1"
-                sRoot = "CrotchCut" : sTextColumn = "CrotchCut" : sText = "Slack Cut" : sOptions = "Slack Cut,Culotte Cut,"
-            Case "frmActivewear"
-                sStyle = "Sweatshirt" : iGarment = 10 : iBody = 0 : sCodes = "FNeckline=1,ArmholeType=1"
-                sRoot = "FNeckline" : sTextColumn = "FNeckline" : sText = "Jewel" : sOptions = "Jewel,Scoop,"
-            Case "frmSwimwear"
-                sStyle = "W1101-W" : iGarment = 11 : iBody = 0 : sCodes = ""
-                sRoot = "PantyStyle" : sTextColumn = "PantyStyle" : sText = "String Bikini" : sOptions = "String Bikini,Thong,"
-            Case "frmInfants"
-                sStyle = "I1101-C" : iGarment = 9 : iBody = 2 : sCodes = ""
-                sRoot = "HemlineTreatment" : sTextColumn = "HemlineTreatment" : sText = "None" : sOptions = "None,Ribbing,"
-            Case Else
-                sStyle = "Y1101-A" : iGarment = 12 : iBody = 3 : sCodes = "Length=12,Width=14,Height=3,StrapWidth=1,StrapLength=24"
-                sRoot = "" : sTextColumn = "" : sText = "" : sOptions = ""
+            Case "frmSkirts" : sStyle = "S1100-W" : iBody = 0
+            Case "frmJumpsuits" : sStyle = "D1101-C" : iBody = 2
+            Case "frmActivewear" : sStyle = "Sweatshirt" : iBody = 0
+            Case "frmSwimwear" : sStyle = "W1101-W" : iBody = 0
+            Case "frmInfants" : sStyle = "I1101-C" : iBody = 2
+            Case Else : sStyle = "Y1101-A" : iBody = 3
         End Select
 
         EnterProgram()
@@ -57,31 +32,22 @@ Public Class StyleScreensTests
         GetDataSources()
         udtMeas.ChartName = If(iBody = 2, "Children Sample", "Women Sample")
         LoadMeasurementChart()
-
-        Dim sCols = "StyleName, GarmentType", sValues = "@p0, @p1"
-        Dim colValues As New List(Of Object) From {sStyle, iGarment}
-        For Each sCode In sCodes.Split({","c}, StringSplitOptions.RemoveEmptyEntries)
-            sCols &= ", " & sCode.Split("="c)(0)
-            sValues &= ", @p" & colValues.Count
-            colValues.Add(CInt(sCode.Split("="c)(1)))
-        Next
-        Exec("INSERT INTO StyleOptions (" & sCols & ") VALUES (" & sValues & ")", colValues.ToArray())
-        If sRoot <> "" Then
-            Exec("INSERT INTO StyleText (StyleName, " & sTextColumn & ") VALUES (@p0, @p1)", sStyle, sText)
-            Exec("INSERT INTO StyleComboCounts (StyleName, " & sRoot & ") VALUES (@p0, @p1)", sStyle, sOptions.Split(","c).Length - 1)
-            Exec("INSERT INTO StyleCombos (StyleName, " & sRoot & ") VALUES (@p0, @p1)", sStyle, sOptions)
-        End If
+        UpdateLicenseDB(sStyle)
         Try
-            ' The catalog's load starts the style structures from their defaults; its listing
-            ' leaves the garment type of the styles listed in udtStyle.
-            InitializeStructures()
-            udtStyle.GarmentType = iGarment
-            Forms.frmCatalog.GetStyleName(sStyle, iGarment)
+            gsFormFlag = "frmCatalog"
+            ShowForm()
+            Pump()
+            Dim lnkStyle = Forms.frmCatalog.navbarGarments.Groups.Cast(Of NavBarGroup)().Where(Function(g) g.Visible).
+                SelectMany(Function(g) g.ItemLinks.Cast(Of NavBarItemLink)()).Single(Function(l) CStr(l.Item.Tag) = sStyle)
+            Forms.frmCatalog.GetStyleName(sStyle, CInt(lnkStyle.Group.Tag))
             Pump(300)
         Finally
-            For Each sTable In {"StyleOptions", "StyleText", "StyleComboCounts", "StyleCombos"}
-                Exec("DELETE FROM " & sTable & " WHERE StyleName = @p0", sStyle)
-            Next
+            Dim conn As New SqlCeConnection(gsPatternsConn)
+            conn.Open()
+            Dim cmd As New SqlCeCommand("DELETE FROM Licenses WHERE StyleName = @StyleName", conn)
+            cmd.Parameters.AddWithValue("@StyleName", sStyle)
+            cmd.ExecuteNonQuery()
+            conn.Close()
         End Try
         Return Application.OpenForms(sForm)
     End Function
