@@ -1198,10 +1198,10 @@ Module modEnumerations
         CenterBackLength = 1
         BackWidth = 2
         Neck = 3
-        Waist = 4
-        Hip = 5
-        CrotchLength = 6
-        Bicep = 7
+        Bicep = 4
+        Waist = 5
+        Hip = 6
+        CrotchLength = 7
         Height = 8
         BraSize = 9
         CenterFrontLength = 10

@@ -115,7 +115,7 @@ Module modMeasureHelp
         ' If the picture file is missing, no picture row is written and the heading and text stand
         ' alone.
         If System.IO.File.Exists(sImageName) Then
-            Dim bm As New Drawing.Bitmap(sImageName)
+            Dim bm As New Drawing.Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(sImageName)))
 
             sBodyText = sBodyText & "<tr>" & vbNewLine
             If bm.Width > 700 Then

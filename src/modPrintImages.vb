@@ -201,7 +201,7 @@ Module modPrintImages
 
             If IO.File.Exists(sImageName) Then
 
-                bm = New Bitmap(sImageName)
+                bm = New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(sImageName)))
 
                 If bm.Width > iMaxWidth Then
                     ' This divisor works out to bm.Width / iMaxWidth, so wide images end up

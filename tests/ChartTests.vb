@@ -3,7 +3,8 @@ Imports cyneRia
 
 ''' <summary>
 ''' The measurement chart screen (frmMeasure): the list of charts, a new chart saved, opened and
-''' deleted, each read back as a new start reads it (LoadSettings, the chart list, the Charts row).
+''' deleted, each read back as a new start reads it (LoadSettings, the chart list, the Charts row),
+''' and the help of the measurement box in focus.
 ''' </summary>
 Public Class ChartTests
 
@@ -76,6 +77,7 @@ Public Class ChartTests
         Click(frm, frm.btnSave)
         Assert.Equal("", TakeLoggedErrors())
         Assert.Contains("TestChart", ListedCharts(frm))
+        Assert.Contains("<img src=""" & gsSystemPath & "\Charts\Photos\TestChart_Photo1.png""", File.ReadAllText(gsMeasChartHTML))
 
         ' A new start: the settings name the chart, and LoadSettings reads its row.
         CloseChartScreen()
@@ -160,6 +162,17 @@ Public Class ChartTests
         Click(frm, frm.btnOpen)
         CloseChartScreen()
         File.Delete(Path.Combine(gsSystemPath, "Charts", "TestChart2_Chart.pdf"))
+    End Sub
+
+    <Fact>
+    Public Sub FocusingAMeasurementBoxShowsItsHelp()
+        Dim frm = OpenChartScreen()
+        For Each udtBox In {(frm.txtBicep, "Bicep Circumference"), (frm.txtWaist, "Natural Waist Circumference"), (frm.txtHip, "Hip Circumference"), (frm.txtCrotchLength, "Crotch Length")}
+            udtBox.Item1.Focus()
+            Pump()
+            Assert.Contains("<h1>" & udtBox.Item2 & "</h1>", File.ReadAllText(gsMeasHelpHTML))
+        Next
+        CloseChartScreen()
     End Sub
 
     <Fact>
