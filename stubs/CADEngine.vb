@@ -546,10 +546,12 @@ Namespace CADEngine.NET
         End Function
 
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            Dim lTool As Long = m_lToolId
             MyBase.OnMouseDown(e)
             If m_lToolId = 109 AndAlso e.Button = MouseButtons.Left AndAlso Not m_ptZoomFrom.HasValue Then m_ptZoomFrom = e.Location
-            ' While a tool waits for the mouse, the click is the tool's and leaves the selection.
-            If e.Button <> MouseButtons.Left OrElse m_lToolId <> 0 Then Return
+            ' While a tool waits for the mouse, the click is the tool's and leaves the selection,
+            ' also when the program's MouseDown ends the tool (the text tool places its text, shown).
+            If e.Button <> MouseButtons.Left OrElse lTool <> 0 Then Invalidate() : Return
             Dim lHandle As Long = FindEntity((e.X - m_dOx) / m_dK, (m_dOy - e.Y) / m_dK)
             If (ModifierKeys And Keys.Shift) = 0 Then DeSelectAll()
             If lHandle <> 0 Then SetSelected(lHandle)

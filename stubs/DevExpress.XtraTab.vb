@@ -65,6 +65,9 @@ Namespace DevExpress.XtraTab
                     If Not bShown Then MyBase.TabPages.Insert(iShown, tpPage)
                     iShown += 1
                 ElseIf bShown Then
+                    ' The selected page first hands the front to the next one, which TabControl
+                    ' would leave hidden when it moves into the removed page's place.
+                    If tpPage Is SelectedTab AndAlso iShown + 1 < MyBase.TabPages.Count Then SelectedIndex = iShown + 1
                     MyBase.TabPages.Remove(tpPage)
                 End If
             Next

@@ -41,4 +41,20 @@ Public Class DefaultsTests
         udtDefault = udtBefore
     End Sub
 
+    ''' <summary>
+    ''' The pants' defaults (garment type 6, which hides the first page) open on the pants page,
+    ''' shown and to the front with its controls.
+    ''' </summary>
+    <Fact>
+    Public Sub PantsDefaultsOpenOnThePantsPageShown()
+        GuideSheetTests.OpenStyle("P1100-W", 6)
+        GuideSheetTests.ClickBarItem(Forms.frmPants, Forms.frmPants.tbDefaults)
+        Dim frm = Forms.frmDefaults
+        Assert.Same(frm.tabHemline, frm.tabAll.SelectedTabPage)
+        Assert.True(frm.tabHemline.Visible, "page")
+        Assert.True(frm.grpCrotch.Visible, "controls")
+        Assert.Equal("", TakeLoggedErrors())
+        GuideSheetTests.LeaveStyle(frm, frm.tbDone, Forms.frmPants, Forms.frmPants.tbHome)
+    End Sub
+
 End Class

@@ -18,6 +18,8 @@ Friend Module ProgramHarness
     Friend ReadOnly DialogTexts As New List(Of String)
     ''' <summary>The button (0 to 3) that each next CustomBox dialog gets; 0 (OK) when empty.</summary>
     Friend ReadOnly DialogAnswers As New Queue(Of Integer)
+    ''' <summary>The text that each next InputBox gets, typed and accepted; closed when empty.</summary>
+    Friend ReadOnly InputAnswers As New Queue(Of String)
 
     Private WithEvents tmrDialogs As Timer
     Private bEntered As Boolean
@@ -71,7 +73,13 @@ Friend Module ProgramHarness
                 End Select
             Else
                 DialogTexts.Add(frmOpen.Text & ": " & String.Join(" ", frmOpen.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
-                frmOpen.Close()
+                Dim txtInput = frmOpen.Controls.OfType(Of TextBox)().FirstOrDefault()
+                If txtInput IsNot Nothing AndAlso InputAnswers.Count > 0 Then
+                    txtInput.Text = InputAnswers.Dequeue()
+                    frmOpen.AcceptButton.PerformClick()
+                Else
+                    frmOpen.Close()
+                End If
             End If
         Next
     End Sub

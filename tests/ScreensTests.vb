@@ -158,6 +158,29 @@ Public Class ScreensTests
         GetType(Control).GetMethod("OnMouseUp", fiFlags).Invoke(ctlDragged, {New MouseEventArgs(MouseButtons.Left, 1, ptTo.X, ptTo.Y, 0)})
     End Sub
 
+    ''' <summary>
+    ''' A text placed with the full screen's text tool stays where it was placed through the next
+    ''' zoom window drag (the press places it; its release goes to the text's dialog).
+    ''' </summary>
+    <Fact>
+    Public Sub APlacedTextStaysPutThroughTheNextZoomWindowDrag()
+        OpenStyle()
+        ClickBar(Forms.frmTops.tbFullScreen)
+        Dim cadAll = Forms.frmFullScreen.CADAll
+        ClickItem(Forms.frmFullScreen.btnText)
+        InputAnswers.Enqueue("Notch")
+        ClickAt(cadAll, 150, 150)
+        Dim lText As Long, dX, dY, dAfterX, dAfterY As Double
+        cadAll.Last(lText)
+        Assert.Equal("Notch", cadAll.GetTextString(lText))
+        cadAll.GetPoint(lText, 0, dX, dY)
+        ClickItem(Forms.frmFullScreen.btnZoomWin)
+        DragOn(cadAll, New Point(100, 100), New Point(300, 250))
+        cadAll.GetPoint(lText, 0, dAfterX, dAfterY)
+        Assert.Equal({dX, dY}, {dAfterX, dAfterY})
+        Assert.Equal("", TakeLoggedErrors())
+    End Sub
+
     <Fact>
     Public Sub ASavedStyleIsSentAndLaidOutInTheYardageCalculatorWhoseLayoutIsSavedAndOpened()
         OpenStyle()
