@@ -341,6 +341,12 @@ Partial Public Class frmActivewear
         ShowForm()
     End Sub
 
+    ''' <summary>Show Overlay turns the sloper overlay on or off and redraws the pattern.</summary>
+    Private Sub tbSloper_ItemClick(sender As Object, e As ItemClickEventArgs) Handles tbSloper.ItemClick
+        udtGlobal.ShowSloper = Not udtGlobal.ShowSloper
+        UpdateStyle()
+    End Sub
+
     Private Sub tabPatterns_SelectedPageChanged(sender As Object, e As TabPageChangedEventArgs) Handles tabPatterns.SelectedPageChanged
         Try
             Dim sURL As String

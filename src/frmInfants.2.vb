@@ -358,7 +358,7 @@ Partial Public Class frmInfants
                 ' Body type 2 is children, 1 is men, and anything else is women.
                 Select Case udtGlobal.BodyType
                     Case 2
-                        HTMLDesignSettingsChildren()
+                        InfantHTMLDesignSettings()
                     Case 1
                         HTMLDesignSettingsMen()
                     Case Else

@@ -379,6 +379,12 @@ Partial Public Class frmJumpsuits
         Call ShowForm()
     End Sub
 
+    ''' <summary>Show Overlay turns the sloper overlay on or off and redraws the pattern.</summary>
+    Private Sub tbSloper_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbSloper.ItemClick
+        udtGlobal.ShowSloper = Not udtGlobal.ShowSloper
+        Call UpdateStyle()
+    End Sub
+
     Private Sub tbZoomAll_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbZoomAll.ItemClick
         ' Zoom All applies to the active CAD and to both the front and back drawings.
         gActiveCAD.ZoomAllTool()

@@ -197,7 +197,7 @@ Module modGSSettings
                     Case "Trouser Pleats"
                         bMakeLowerDarts = True
                         bBMakeLowerDarts = True
-                    Case "Classic", "Convertible", "No Sideseam", "Boyfriend", "No Ss Boyfriend", "Culottes"
+                    Case "Classic", "Convertible", "No Sideseam", "Boyfriend", "No Ss Boyfriend", "Culottes", "Fitting Pants"
                         ' LWaist 7 gives back darts only, and 4 gives front darts only. LDarts 100
                         ' turns either into princess seams on both sides instead.
                         Select Case udtStyle.LWaist

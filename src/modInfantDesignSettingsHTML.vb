@@ -2,9 +2,9 @@ Option Strict Off
 Option Explicit On
 Imports System.IO
 ''' <summary>
-''' Every sub here reads and writes the module-level sLabel, sData and sBodyText, so output from one
-''' summary stays in sBodyText until InfantHTMLDesignSettings clears it at the start of the next
-''' one.
+''' Every sub here reads and writes the module-level sLabel and sData and the page's sBodyText, so
+''' output from one summary stays in sBodyText until InfantHTMLDesignSettings clears it at the
+''' start of the next one.
 ''' </summary>
 Module modInfantDesignSettingsHTML
 	'******************************************************
@@ -21,11 +21,8 @@ Module modInfantDesignSettingsHTML
 	'into sBodyText
 	
 	Dim iFinLength As Integer
-	''' <summary>
-	''' All the section subs append to this one string, so calling a section sub on its own adds to
-	''' whatever the last summary left behind.
-	''' </summary>
-	Dim sBodyText As String 'To pass the entire Body of html file back
+	' The page is built in modWDesignSettingsHTML's sBodyText, where the women's sections called
+	' here (pockets, measurements, neck and arm shapes) append their rows too.
     Dim sLabel As String
     Dim sData As String
     ReadOnly sCssFile As String = "css\summary.css"

@@ -11,7 +11,8 @@ Module modWDesignSettingsHTML
     ''' Hem length in whole units after CInt, shared by the skirt and upper-garment sections.
     ''' </summary>
     Private iFinLength As Integer
-    Private sBodyText As String
+    ''' <summary>The page being built; the infants' summary writer builds its page here too.</summary>
+    Friend sBodyText As String
     Private sLabel As String
     Private sData As String
     Private ReadOnly sCssFile As String = "css\summary.css"

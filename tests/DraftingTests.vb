@@ -296,4 +296,32 @@ Public Class DraftingTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' Show Overlay turns the sloper overlay on and redraws: the jumpsuit's pattern gets the sloper
+    ''' (layers 195 to 199) over it; a second click takes it off. Activewear's item flips it too.
+    ''' </summary>
+    <Fact>
+    Public Sub ShowOverlayDrawsTheSloperOverThePatternAndTakesItOff()
+        udtGlobal.ShowSloper = False
+        For Each sForm In {"frmJumpsuits", "frmActivewear"}
+            Dim frm = StyleScreensTests.OpenScreen(sForm)
+            Try
+                Dim fiFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                Dim biSloper = CType(frm.GetType().GetProperty("tbSloper", fiFlags).GetValue(frm), BarItem)
+                Dim cadPattern = CType(frm.GetType().GetProperty("CAD1", fiFlags).GetValue(frm), CADControl)
+                Dim fnOverlay = Function() Entities(cadPattern).Where(Function(e) e.Layer >= 195 AndAlso e.Layer <= 199).Count()
+                ClickBarItem(biSloper)
+                Assert.True(udtGlobal.ShowSloper)
+                Assert.True(sForm = "frmActivewear" OrElse fnOverlay() > 0)
+                ClickBarItem(biSloper)
+                Assert.False(udtGlobal.ShowSloper)
+                Assert.Equal(0, fnOverlay())
+                Assert.Equal("", TakeLoggedErrors())
+            Finally
+                udtGlobal.ShowSloper = False
+                StyleScreensTests.CloseScreen(frm)
+            End Try
+        Next
+    End Sub
+
 End Class

@@ -69,6 +69,8 @@ Public Class GuideSheetTests
         Dim sShown = Forms.frmGuideSheet.rtfEdit.Text
         Assert.Contains("Guide Sheet: P1100-W", sShown)
         Assert.Contains("Pants Waistband: Cut 1", sShown)
+        ' Its front and back darts, drawn for its waistband, are sewn first.
+        Assert.True(sShown.IndexOf("Sew Darts") > 0 AndAlso sShown.IndexOf("Sew Darts") < sShown.IndexOf("Fit Garment Seams"))
         Assert.Contains("Fit Garment Seams", sShown)
         Assert.Contains("pin the front and back along the inseams", sShown)
         Assert.Contains("Sew Waistband", sShown)

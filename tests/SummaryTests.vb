@@ -67,6 +67,26 @@ Public Class SummaryTests
         GuideSheetTests.ClickBarItem(Forms.frmTops, Forms.frmTops.tbHome)
     End Sub
 
+    ''' <summary>The infants' Style Summary tab writes the infant style's own summary.</summary>
+    <Fact>
+    Public Sub InfantsSummaryTabWritesTheInfantStylesSettings()
+        Dim frm = DirectCast(StyleScreensTests.OpenScreen("frmInfants"), frmInfants)
+        Try
+            Dim sSummary = Path.Combine(sHTMLFolder, "Summary.html")
+            File.Delete(sSummary)
+            frm.tabPatterns.SelectedTabPage = frm.tabSummary
+
+            Assert.Equal("", TakeLoggedErrors())
+            Dim sPage = File.ReadAllText(sSummary)
+            Assert.Equal("", GuideSheetTests.MarkupFaults(sSummary))
+            For Each sSetting In {"Style Summary: " & udtStyle.StyleName, ">Garment Type:<", ">Infants<", ">Elastic Width:<", ">Seam Allowance:<", "Body Measurements"}
+                Assert.Contains(sSetting, sPage)
+            Next
+        Finally
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
     ''' <summary>Behind the licence gate the program runs in evaluation mode: Save writes no documents.</summary>
     <Fact>
     Public Sub SaveScreenWritesNoDocumentsInEvaluationMode()
