@@ -1,7 +1,8 @@
 Option Explicit On
 
 Module modCDesignSettingsHTML
-    Private sBodyText As String
+    ' The page is built in modWDesignSettingsHTML's sBodyText, where the women's sections called
+    ' here append their rows too.
     Private sLabel As String
     Private sData As String
 

@@ -8,9 +8,10 @@ Module modMDesignSettingsHTML
     Private iFinLength As Integer
     ''' <summary>
     ''' These fields are shared by every routine in this module, so only one summary can be built at
-    ''' a time. sLabel and sData are scratch values that each row overwrites before use.
+    ''' a time. sLabel and sData are scratch values that each row overwrites before use. The page is
+    ''' built in modWDesignSettingsHTML's sBodyText, where the women's sections called here append too.
     ''' </summary>
-    Private sBodyText, sLabel, sData As String
+    Private sLabel, sData As String
     Private ReadOnly sCssFile As String = "css\summary.css"
 
     ''' <summary>

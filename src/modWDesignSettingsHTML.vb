@@ -11,7 +11,7 @@ Module modWDesignSettingsHTML
     ''' Hem length in whole units after CInt, shared by the skirt and upper-garment sections.
     ''' </summary>
     Private iFinLength As Integer
-    ''' <summary>The page being built; the infants' summary writer builds its page here too.</summary>
+    ''' <summary>The page being built; the men's, children's and infants' summary writers build theirs here too.</summary>
     Friend sBodyText As String
     Private sLabel As String
     Private sData As String

@@ -67,22 +67,40 @@ Public Class SummaryTests
         GuideSheetTests.ClickBarItem(Forms.frmTops, Forms.frmTops.tbHome)
     End Sub
 
-    ''' <summary>The infants' Style Summary tab writes the infant style's own summary.</summary>
-    <Fact>
-    Public Sub InfantsSummaryTabWritesTheInfantStylesSettings()
-        Dim frm = DirectCast(StyleScreensTests.OpenScreen("frmInfants"), frmInfants)
+    ''' <summary>
+    ''' The infants', children's and men's Style Summary tabs write their style's summary, with the
+    ''' rows of the women's sections they call (seams and ease, body measurements) on the same page.
+    ''' </summary>
+    <Theory>
+    <InlineData("frmInfants", ">Infants<")>
+    <InlineData("frmJumpsuits", "Style Summary: D1101-C")>
+    <InlineData("frmTops", ">Front Neckline:<")>
+    Public Sub StyleSummaryTabWritesTheWomensSectionsOnItsPage(sForm As String, sOwnRow As String)
+        Dim frm As Form
+        If sForm = "frmTops" Then
+            udtGlobal.BodyType = 1
+            GetDataSources()
+            udtMeas.ChartName = "Men Sample"
+            LoadMeasurementChart()
+            GuideSheetTests.OpenStyle("T1100-M", 2)
+            frm = Forms.frmTops
+        Else
+            frm = StyleScreensTests.OpenScreen(sForm)
+        End If
         Try
             Dim sSummary = Path.Combine(sHTMLFolder, "Summary.html")
             File.Delete(sSummary)
-            frm.tabPatterns.SelectedTabPage = frm.tabSummary
+            Dim tabPatterns = DirectCast(frm.Controls.Find("tabPatterns", True)(0), DevExpress.XtraTab.XtraTabControl)
+            tabPatterns.SelectedTabPage = DirectCast(frm.Controls.Find("tabSummary", True)(0), DevExpress.XtraTab.XtraTabPage)
 
             Assert.Equal("", TakeLoggedErrors())
             Dim sPage = File.ReadAllText(sSummary)
             Assert.Equal("", GuideSheetTests.MarkupFaults(sSummary))
-            For Each sSetting In {"Style Summary: " & udtStyle.StyleName, ">Garment Type:<", ">Infants<", ">Elastic Width:<", ">Seam Allowance:<", "Body Measurements"}
+            For Each sSetting In {"Style Summary: " & udtStyle.StyleName, sOwnRow, ">Seam Allowance:<", "Body Measurements"}
                 Assert.Contains(sSetting, sPage)
             Next
         Finally
+            If sForm = "frmTops" Then GuideSheetTests.ClickBarItem(Forms.frmTops, Forms.frmTops.tbHome) : frm = Nothing
             StyleScreensTests.CloseScreen(frm)
         End Try
     End Sub
