@@ -200,7 +200,7 @@ Module modVests
         CbWaist = (Depth + 1) - (udtMeas.Cb / 2)
 
         'JACKET LINING
-        BWDart = (BHip - 0.75 - FWaist) / 2
+        BWDart = (BHip - 0.75 - BWaist) / 2
 
         DrawNecklineBack(FinLength, HemAllowance, LayerConstants.LAYER_UBACK, colUBack)
 
@@ -436,7 +436,7 @@ Module modVests
             dpP0.X = FArmDepth.X + 2
             dpP0.Y = FArmDepth.Y
             dpP1.X = FArmDepth.X + 2
-            dpP1.Y = FSideWaist.Y + 1
+            dpP1.Y = FSideHem.Y + 1
             Call DrawGrainline(dpP0, dpP1)
 
             dpP0.X = -3
@@ -465,9 +465,9 @@ Module modVests
 
     End Sub
     ''' <summary>
-    ''' This reads BWDart, CbHem and BSideHem without setting them here, so they keep the values
-    ''' from the last ClassicVestBack run. It also needs gdFShLth and gdpFArmDepth from a front
-    ''' routine.
+    ''' This sets BWDart, CbHem and BSideHem the same way as ClassicVestBack (BWDart as
+    ''' ChildrenClassicVestBack for T1104-C). It also needs
+    ''' gdFShLth and gdpFArmDepth from a front routine.
     ''' </summary>
     Friend Sub ClassicVestLiningBack()
         gActiveCAD.SetLayer(CADLayerNumber.PLUS_SAMPLE_LAYER, LayerConstants.LAYER_FACING_BACK)
@@ -482,6 +482,15 @@ Module modVests
 
         Depth = (udtMeas.Cf / 3) * 2
         CbWaist = (Depth + 1) - (udtMeas.Cb / 2)
+
+        'JACKET LINING
+        BWDart = (BHip - 0.75 - BWaist) / 2
+        ' The children's vest takes the dart width setting, as ChildrenClassicVestBack does.
+        If udtStyle.StyleName = "T1104-C" Then BWDart = udtSetting.DartWidth
+        CbHem.X = -gdBodyWidth
+        CbHem.Y = FinLength
+        BSideHem.X = -(gdBodyWidth - BChest)
+        BSideHem.Y = FinLength
 
         BNeckPt.X = gdpBNeckPt.X
         BNeckPt.Y = gdpBNeckPt.Y
@@ -876,7 +885,7 @@ Module modVests
             CbWaist = (Depth + 1) - (udtMeas.Cb / 2)
 
             'JACKET LINING
-            FWDart = (FHip - 0.75 - FWaist) / 2
+            FWDart = udtSetting.DartWidth
 
             FUDartPoint.X = -udtSetting.FTorsoDartPosition
             FUDartPoint.Y = udtSetting.UFDartLength
@@ -983,7 +992,7 @@ Module modVests
 
             dpP1.X = FArmDepth.X + 0.15
             dpP1.Y = 0.5
-            dpP2.X = FArmDepth.X
+            dpP2.X = -FChest
             dpP2.Y = FinLength
             Call AddArcBP(FArmDepth, dpP1, dpP2)
 
