@@ -569,10 +569,10 @@ Partial Module modSleeves
                 CapDiff = System.Math.Round((gdFCapDiff - gdBCapDiff) / 2, 3)   'BALANCED TO BEST ADVANTAGE ACROSS JACKET AND LINING TO GET IT AS CLOSE AS POSSIBLE
                 gdCapDiff = gdFCapDiff + gdBCapDiff
             Case 1                                                      'CENTIMETERS
-                ' Differences are scaled by dUnits for centimetres before CapDiff is taken.
+                ' Differences are scaled by dUnits for centimetres. CapDiff stays in drawing units.
                 gdCapDiff = ((gdFCapLength - gdFArmLength) * udtGlobal.dUnits)
                 gdBCapDiff = ((gdBCapLength - gdBArmLength) * udtGlobal.dUnits)
-                CapDiff = System.Math.Round((gdCapDiff - gdBCapDiff) / 2, 3)    'BALANCED TO BEST ADVANTAGE ACROSS JACKET AND LINING TO GET IT AS CLOSE AS POSSIBLE
+                CapDiff = System.Math.Round(((gdFCapLength - gdFArmLength) - (gdBCapLength - gdBArmLength)) / 2, 3)    'BALANCED TO BEST ADVANTAGE ACROSS JACKET AND LINING TO GET IT AS CLOSE AS POSSIBLE
                 gdCapDiff = System.Math.Round(gdCapDiff + gdBCapDiff, 2)
         End Select
 

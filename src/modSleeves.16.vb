@@ -210,7 +210,7 @@ Partial Module modSleeves
                 Case 1
                     gdCapDiff = ((gdFCapLength - gdFArmLength) * udtGlobal.dUnits)
                     gdBCapDiff = ((gdBCapLength - gdBArmLength) * udtGlobal.dUnits)
-                    CapDiff = System.Math.Round(((gdCapDiff - gdBCapDiff) / 2), 3)
+                    CapDiff = System.Math.Round((((gdFCapLength - gdFArmLength) - (gdBCapLength - gdBArmLength)) / 2), 3)
                     gdCapDiff = System.Math.Round((gdCapDiff + gdBCapDiff), 2)
             End Select
             gdSleeveSloperYOffset = SlvLength
@@ -394,7 +394,7 @@ Partial Module modSleeves
                 Case 1
                     gdCapDiff = ((gdFCapLength - gdFArmLength) * udtGlobal.dUnits)
                     gdBCapDiff = ((gdBCapLength - gdBArmLength) * udtGlobal.dUnits)
-                    CapDiff = System.Math.Round(((gdCapDiff - gdBCapDiff) / 2), 3)
+                    CapDiff = System.Math.Round((((gdFCapLength - gdFArmLength) - (gdBCapLength - gdBArmLength)) / 2), 3)
                     gdCapDiff = System.Math.Round((gdCapDiff + gdBCapDiff), 2)
             End Select
             ' With ArmholeType 3 the grainline and notch stay on the centre line, although the cap

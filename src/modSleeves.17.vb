@@ -165,7 +165,7 @@ Partial Friend Module modSleeves
 
             ' Ease is cap length minus armhole length for each half. In inches, front 9.6 - 9.1 =
             ' 0.5 and back 10.0 - 9.6 = 0.4 give CapDiff 0.05 and a total gdCapDiff of 0.9. For
-            ' centimetres the result is scaled by dUnits. Any other unit setting leaves all three
+            ' centimetres gdCapDiff is scaled by dUnits. Any other unit setting leaves all three
             ' values as they were.
             Select Case udtGlobal.iUnits
                 Case Units.InchesDecimal
@@ -176,7 +176,7 @@ Partial Friend Module modSleeves
                 Case Units.Centimeters
                     gdCapDiff = (gdFCapLength - gdFArmLength) * udtGlobal.dUnits
                     gdBCapDiff = (gdBCapLength - gdBArmLength) * udtGlobal.dUnits
-                    CapDiff = Round((gdCapDiff - gdBCapDiff) / 2, 3)
+                    CapDiff = Round(((gdFCapLength - gdFArmLength) - (gdBCapLength - gdBArmLength)) / 2, 3)
                     gdCapDiff = Round(gdCapDiff + gdBCapDiff, 2)
             End Select
 
@@ -575,7 +575,7 @@ Partial Friend Module modSleeves
                 Case Units.Centimeters
                     gdCapDiff = (gdFCapLength - gdFArmLength) * udtGlobal.dUnits
                     gdBCapDiff = (gdBCapLength - gdBArmLength) * udtGlobal.dUnits
-                    CapDiff = Round((gdCapDiff - gdBCapDiff) / 2, 3)
+                    CapDiff = Round(((gdFCapLength - gdFArmLength) - (gdBCapLength - gdBArmLength)) / 2, 3)
                     gdCapDiff = Round(gdCapDiff + gdBCapDiff, 2)
             End Select
 

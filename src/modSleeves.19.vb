@@ -224,7 +224,7 @@ Partial Module modSleeves
                 Case 1 'cm
                     gdCapDiff = CDbl((gdFCapLength - gdFArmLength) * udtGlobal.dUnits)
                     gdBCapDiff = CDbl((gdBCapLength - gdBArmLength) * udtGlobal.dUnits)
-                    CapDiff = System.Math.Round(((gdCapDiff - gdBCapDiff) / 2), 3)
+                    CapDiff = System.Math.Round((((gdFCapLength - gdFArmLength) - (gdBCapLength - gdBArmLength)) / 2), 3)
                     gdCapDiff = System.Math.Round(CDbl(gdCapDiff + gdBCapDiff), 2)
 
             End Select
@@ -510,7 +510,7 @@ Partial Module modSleeves
                 Case 1 'cm
                     gdCapDiff = CDbl((gdFCapLength - gdFArmLength) * udtGlobal.dUnits)
                     gdBCapDiff = CDbl((gdBCapLength - gdBArmLength) * udtGlobal.dUnits)
-                    CapDiff = System.Math.Round(((gdCapDiff - gdBCapDiff) / 2), 3)
+                    CapDiff = System.Math.Round((((gdFCapLength - gdFArmLength) - (gdBCapLength - gdBArmLength)) / 2), 3)
                     gdCapDiff = System.Math.Round(CDbl(gdCapDiff + gdBCapDiff), 2)
 
             End Select

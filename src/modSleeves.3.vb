@@ -604,7 +604,7 @@ Partial Module modSleeves
                 Case UnitType.Metric
                     gdCapDiff = (gdFCapLength - gdFArmLength) * udtGlobal.dUnits
                     gdBCapDiff = (gdBCapLength - gdBArmLength) * udtGlobal.dUnits
-                    CapDiff = Math.Round(((gdCapDiff - gdBCapDiff) / 2), 3)
+                    CapDiff = Math.Round((((gdFCapLength - gdFArmLength) - (gdBCapLength - gdBArmLength)) / 2), 3)
                     gdCapDiff = Math.Round(gdCapDiff + gdBCapDiff, 2)
             End Select
 

@@ -209,7 +209,7 @@ Partial Module modSleeves
 				Case eUnits.Metric
 					gdCapDiff = CDbl((gdFCapLength - gdFArmLength) * udtGlobal.dUnits)
 					gdBCapDiff = CDbl((gdBCapLength - gdBArmLength) * udtGlobal.dUnits)
-					CapDiff = System.Math.Round((gdCapDiff - gdBCapDiff) / 2, 3)
+					CapDiff = System.Math.Round(((gdFCapLength - gdFArmLength) - (gdBCapLength - gdBArmLength)) / 2, 3)
 					gdCapDiff = System.Math.Round(CDbl(gdCapDiff + gdBCapDiff), 2)
 			End Select
 			gdSleeveSloperYOffset = CDbl(SlvLength)

@@ -223,7 +223,7 @@ Partial Module modSleeves
                 Case 1
                     gdCapDiff = (gdFCapLength - gdFArmLength) * udtGlobal.dUnits
                     gdBCapDiff = (gdBCapLength - gdBArmLength) * udtGlobal.dUnits
-                    CapDiff = Math.Round((gdCapDiff - gdBCapDiff) / 2, 3)
+                    CapDiff = Math.Round(((gdFCapLength - gdFArmLength) - (gdBCapLength - gdBArmLength)) / 2, 3)
                     gdCapDiff = Math.Round((gdCapDiff + gdBCapDiff), 2)
             End Select
             ' The single-arc cap has no front/back split, so neither the notch shift nor the total
