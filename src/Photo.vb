@@ -16,7 +16,8 @@ Public Class Photo
 
         'now we are ready to create our thumbnail
         g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
-        g.DrawImage(outputPhoto, 0, 0, newSize.Width, newSize.Height)
+        g.DrawImage(isourcePhoto, 0, 0, newSize.Width, newSize.Height)
+        g.Dispose()
 
         Return outputPhoto
     End Function
