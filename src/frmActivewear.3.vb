@@ -136,7 +136,7 @@ Partial Public Class frmActivewear
                 ' For hemline styles 4 and 6 the ruffle width is taken off the inseam. CInt rounds
                 ' half to even, so text "30" with a RuffleWidth of 1.5 gives 28.5, which becomes
                 ' 28 before the division.
-                udtSetting.PantsFinLength = CInt(CInt(cmbInseamLength.Text) - udtSetting.RuffleWidth) / udtGlobal.dUnits
+                udtSetting.PantsFinLength = CInt(CInt(cmbInseamLength.Text) - udtSetting.RuffleWidth * udtGlobal.dUnits) / udtGlobal.dUnits
 
             Case Else
                 ' CInt keeps only whole numbers, so "30.5" is stored as 30 / dUnits.
