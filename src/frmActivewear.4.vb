@@ -111,7 +111,7 @@ Partial Public Class frmActivewear
         Else
             udtStyle.ArmholeType = 1
         End If
-
+        UpdateStyle()
     End Sub
 
     Private Sub cmbShoulderHeight_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbShoulderHeight.SelectedIndexChanged

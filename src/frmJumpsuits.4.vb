@@ -17,6 +17,7 @@ Partial Public Class frmJumpsuits
     Private Sub cmbShoulderLength_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbShoulderLength.SelectedIndexChanged
         If Not bIsLoading Then
             udtSetting.ShoulderLength = cmbShoulderLength.Text / udtGlobal.dUnits
+            UpdateStyle()
         End If
     End Sub
 
