@@ -107,6 +107,7 @@ Partial Public Class frmActivewear
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             GeneralError(sProcName, ex)
         Finally
+            bIsLoading = False
             ' Cursors are restored whether loading succeeded or failed.
             frmMain.Cursor = Cursors.Default
             Me.Cursor = Cursors.Default

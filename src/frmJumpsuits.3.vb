@@ -94,7 +94,8 @@ Partial Public Class frmJumpsuits
         Catch ex As Exception
             GeneralError(System.Reflection.MethodBase.GetCurrentMethod().Name, ex)
         Finally
-            ' Runs even after an error, so the wait cursor is never left showing.
+            ' Runs even after an error, so neither the wait cursor nor the loading flag is left set.
+            bIsLoading = False
             frmMain.Cursor = Cursors.Default
             Me.Cursor = Cursors.Default
         End Try

@@ -75,6 +75,7 @@ Partial Public Class frmPants
         Catch ex As Exception
             GeneralError(Reflection.MethodBase.GetCurrentMethod().Name, ex)
         Finally
+            bIsLoading = False
             ' Both cursors are reset here too, so an error during loading doesn't leave a wait
             ' cursor.
             frmMain.Cursor = Cursors.Default

@@ -92,6 +92,7 @@ Partial Public Class frmSkirts
         Catch ex As Exception
             GeneralError(System.Reflection.MethodBase.GetCurrentMethod.Name, ex)
         Finally
+            bIsLoading = False
             ' Cursors are reset here too, so an error during load never leaves a busy cursor.
             frmMain.Cursor = Cursors.Default
             Me.Cursor = Cursors.Default

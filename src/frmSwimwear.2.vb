@@ -93,6 +93,7 @@ Partial Public Class frmSwimwear
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             Call GeneralError(sProcName, ex)
         Finally
+            bIsLoading = False
             frmMain.Cursor = Cursors.Default
             Me.Cursor = Cursors.Default
         End Try

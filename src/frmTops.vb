@@ -112,6 +112,7 @@ Partial Public Class frmTops
         Catch ex As Exception
             GeneralError(System.Reflection.MethodBase.GetCurrentMethod().Name, ex)
         Finally
+            bIsLoading = False
             frmMain.Cursor = Cursors.Default
             Me.Cursor = Cursors.Default
         End Try
