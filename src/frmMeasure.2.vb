@@ -173,6 +173,7 @@ Partial Public Class frmMeasure
                 txtBWidth.Enabled = True
                 txtNeck.Enabled = True
                 txtBicep.Enabled = True
+                txtCrotchLength.Enabled = True
 
                 'check the body type of the chart to override the default chart body type
                 Select Case udtGlobal.BodyType
