@@ -218,6 +218,7 @@ Partial Public Class frmMeasure
     Private Sub btnInCm_Click(sender As Object, e As EventArgs) Handles btnInCM.Click
         ' Every field must hold a number, because CDbl raises an exception on empty or non-numeric
         ' text. For example, 36 in × 2.5 = 90 before RoundQtr.
+        If Not (IsNumeric(txtChest.Text) AndAlso IsNumeric(txtCb.Text) AndAlso IsNumeric(txtBWidth.Text) AndAlso IsNumeric(txtNeck.Text) AndAlso IsNumeric(txtWaist.Text) AndAlso IsNumeric(txtHip.Text) AndAlso IsNumeric(txtCrotchLength.Text) AndAlso IsNumeric(txtBicep.Text) AndAlso IsNumeric(txtHeight.Text)) Then sMsg = "Please enter a number in every measurement field." : CustomBox(sMsg, 1) : Exit Sub
         txtChest.Text = RoundQtr(CDbl(txtChest.Text) * 2.5).ToString
         txtCb.Text = RoundQtr(CDbl(txtCb.Text) * 2.5).ToString
         txtBWidth.Text = RoundQtr(CDbl(txtBWidth.Text) * 2.5).ToString
@@ -232,6 +233,7 @@ Partial Public Class frmMeasure
     Private Sub btnCmIN_Click(sender As Object, e As EventArgs) Handles btnCmIn.Click
         ' This reverses btnInCm_Click with the same 2.5 factor. For example, 90 / 2.5 = 36 before
         ' RoundQtr.
+        If Not (IsNumeric(txtChest.Text) AndAlso IsNumeric(txtCb.Text) AndAlso IsNumeric(txtBWidth.Text) AndAlso IsNumeric(txtNeck.Text) AndAlso IsNumeric(txtWaist.Text) AndAlso IsNumeric(txtHip.Text) AndAlso IsNumeric(txtCrotchLength.Text) AndAlso IsNumeric(txtBicep.Text) AndAlso IsNumeric(txtHeight.Text)) Then sMsg = "Please enter a number in every measurement field." : CustomBox(sMsg, 1) : Exit Sub
         txtChest.Text = RoundQtr((CDbl(txtChest.Text) / 2.5)).ToString
         txtCb.Text = RoundQtr((CDbl(txtCb.Text) / 2.5)).ToString
         txtBWidth.Text = RoundQtr((CDbl(txtBWidth.Text) / 2.5)).ToString
