@@ -603,17 +603,16 @@ Partial Public Class frmActivewear
 
     End Sub
 
-    Private Sub seFArmUpDown_Click(sender As Object, e As EventArgs) Handles seFArmUpDown.Click
+    Private Sub seFArmUpDown_Click(sender As Object, e As EventArgs) Handles seFArmUpDown.EditValueChanged
         If bIsLoading = True Then Exit Sub
         ' Spin values are stored as they stand, not divided by dUnits as the combo values are.
-        ' They are read only on Click, so a change that raises no Click is not stored.
         udtSetting.FChestLevel = Convert.ToDouble(seFArmUpDown.Value)
         gbArmholeFlag = True
         UpdateStyle()
 
     End Sub
 
-    Private Sub seFArmLeftRight_Click(sender As Object, e As EventArgs) Handles seFArmLeftRight.Click
+    Private Sub seFArmLeftRight_Click(sender As Object, e As EventArgs) Handles seFArmLeftRight.EditValueChanged
         If bIsLoading = True Then Exit Sub
         udtSetting.FChestWidth = Convert.ToDouble(seFArmLeftRight.Value)
         gbArmholeFlag = True
@@ -621,7 +620,7 @@ Partial Public Class frmActivewear
 
     End Sub
 
-    Private Sub seBArmUpDown_Click(sender As Object, e As EventArgs) Handles seBArmUpDown.Click
+    Private Sub seBArmUpDown_Click(sender As Object, e As EventArgs) Handles seBArmUpDown.EditValueChanged
         If bIsLoading = True Then Exit Sub
         udtSetting.BChestLevel = Convert.ToDouble(seBArmUpDown.Value)
         gbArmholeFlag = True
@@ -629,7 +628,7 @@ Partial Public Class frmActivewear
 
     End Sub
 
-    Private Sub seBArmLeftRight_Click(sender As Object, e As EventArgs) Handles seBArmLeftRight.Click
+    Private Sub seBArmLeftRight_Click(sender As Object, e As EventArgs) Handles seBArmLeftRight.EditValueChanged
         If bIsLoading = True Then Exit Sub
         udtSetting.BChestWidth = Convert.ToDouble(seBArmLeftRight.Value)
         gbArmholeFlag = True
@@ -662,16 +661,16 @@ Partial Public Class frmActivewear
 
     End Sub
 
-    Private Sub btnFNeckUpDown_Click(sender As Object, e As EventArgs) Handles seFNeckUpDown.Click
+    Private Sub btnFNeckUpDown_Click(sender As Object, e As EventArgs) Handles seFNeckUpDown.EditValueChanged
         If bIsLoading = True Then Exit Sub
-        ' Stored as the spin value stands, not divided by dUnits, and read only on Click.
+        ' Stored as the spin value stands, not divided by dUnits.
         udtSetting.FNeckHeight = Convert.ToDouble(seFNeckUpDown.Value)
         gbNeckFlag = True
         UpdateStyle()
 
     End Sub
 
-    Private Sub btnBNeckUpDown_Click(sender As Object, e As EventArgs) Handles seBNeckUpDown.Click
+    Private Sub btnBNeckUpDown_Click(sender As Object, e As EventArgs) Handles seBNeckUpDown.EditValueChanged
         If bIsLoading = True Then Exit Sub
         udtSetting.BNeckHeight = Convert.ToDouble(seBNeckUpDown.Value)
         gbNeckFlag = True
@@ -679,7 +678,7 @@ Partial Public Class frmActivewear
 
     End Sub
 
-    Private Sub btnFNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seFNeckLeftRight.Click
+    Private Sub btnFNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seFNeckLeftRight.EditValueChanged
         If bIsLoading = True Then Exit Sub
         udtSetting.FNeckWidth = Convert.ToDouble(seFNeckLeftRight.Value)
         gbNeckFlag = True
@@ -687,7 +686,7 @@ Partial Public Class frmActivewear
 
     End Sub
 
-    Private Sub btnBNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seBNeckLeftRight.Click
+    Private Sub btnBNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seBNeckLeftRight.EditValueChanged
         If bIsLoading = True Then Exit Sub
         udtSetting.BNeckWidth = Convert.ToDouble(seBNeckLeftRight.Value)
         gbNeckFlag = True

@@ -134,31 +134,30 @@ Partial Public Class frmInfants
     End Sub
 
     ''' <summary>
-    ''' Values are taken on Click, not on value change, so typing a number without clicking does not
-    ''' update the style.
+    ''' Values are taken on value change, so a typed number also updates the style.
     ''' </summary>
-    Private Sub seFArmUpDown_Click(sender As Object, e As EventArgs) Handles seFArmUpDown.Click
+    Private Sub seFArmUpDown_Click(sender As Object, e As EventArgs) Handles seFArmUpDown.EditValueChanged
         If bIsLoading = True Then Exit Sub
         udtSetting.FChestLevel = Convert.ToDouble(seFArmUpDown.Value)
         gbArmholeFlag = True
         UpdateStyle()
     End Sub
 
-    Private Sub seFArmLeftRight_Click(sender As Object, e As EventArgs) Handles seFArmLeftRight.Click
+    Private Sub seFArmLeftRight_Click(sender As Object, e As EventArgs) Handles seFArmLeftRight.EditValueChanged
         If bIsLoading = True Then Exit Sub
         udtSetting.FChestWidth = Convert.ToDouble(seFArmLeftRight.Value)
         gbArmholeFlag = True
         UpdateStyle()
     End Sub
 
-    Private Sub seBArmUpDown_Click(sender As Object, e As EventArgs) Handles seBArmUpDown.Click
+    Private Sub seBArmUpDown_Click(sender As Object, e As EventArgs) Handles seBArmUpDown.EditValueChanged
         If bIsLoading = True Then Exit Sub
         udtSetting.BChestLevel = Convert.ToDouble(seBArmUpDown.Value)
         gbArmholeFlag = True
         UpdateStyle()
     End Sub
 
-    Private Sub seBArmLeftRight_Click(sender As Object, e As EventArgs) Handles seBArmLeftRight.Click
+    Private Sub seBArmLeftRight_Click(sender As Object, e As EventArgs) Handles seBArmLeftRight.EditValueChanged
         If bIsLoading = True Then Exit Sub
         udtSetting.BChestWidth = Convert.ToDouble(seBArmLeftRight.Value)
         gbArmholeFlag = True
@@ -185,28 +184,28 @@ Partial Public Class frmInfants
         UpdateStyle()
     End Sub
 
-    Private Sub btnFNeckUpDown_Click(sender As Object, e As EventArgs) Handles seFNeckUpDown.Click
+    Private Sub btnFNeckUpDown_Click(sender As Object, e As EventArgs) Handles seFNeckUpDown.EditValueChanged
         If bIsLoading = True Then Exit Sub
         udtSetting.FNeckHeight = Convert.ToDouble(seFNeckUpDown.Value)
         gbNeckFlag = True
         UpdateStyle()
     End Sub
 
-    Private Sub btnBNeckUpDown_Click(sender As Object, e As EventArgs) Handles seBNeckUpDown.Click
+    Private Sub btnBNeckUpDown_Click(sender As Object, e As EventArgs) Handles seBNeckUpDown.EditValueChanged
         If bIsLoading = True Then Exit Sub
         udtSetting.BNeckHeight = Convert.ToDouble(seBNeckUpDown.Value)
         gbNeckFlag = True
         UpdateStyle()
     End Sub
 
-    Private Sub btnFNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seFNeckLeftRight.Click
+    Private Sub btnFNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seFNeckLeftRight.EditValueChanged
         If bIsLoading = True Then Exit Sub
         udtSetting.FNeckWidth = Convert.ToDouble(seFNeckLeftRight.Value)
         gbNeckFlag = True
         UpdateStyle()
     End Sub
 
-    Private Sub btnBNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seBNeckLeftRight.Click
+    Private Sub btnBNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seBNeckLeftRight.EditValueChanged
         If bIsLoading = True Then Exit Sub
         udtSetting.BNeckWidth = Convert.ToDouble(seBNeckLeftRight.Value)
         gbNeckFlag = True

@@ -479,9 +479,9 @@ Partial Public Class frmJumpsuits
         End If
     End Sub
 
-    Private Sub seFArmUpDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles seFArmUpDown.Click
+    Private Sub seFArmUpDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles seFArmUpDown.EditValueChanged
         If Not bIsLoading Then
-            ' The spinner value is read on Click and stored as it is, without dividing by dUnits,
+            ' The spinner value is read on change and stored as it is, without dividing by dUnits,
             ' unlike the combo values. Any nudge sets gbArmholeFlag, which only the reset buttons
             ' clear.
             udtSetting.FChestLevel = seFArmUpDown.Value
@@ -490,7 +490,7 @@ Partial Public Class frmJumpsuits
         End If
     End Sub
 
-    Private Sub seFArmLeftRight_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles seFArmLeftRight.Click
+    Private Sub seFArmLeftRight_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles seFArmLeftRight.EditValueChanged
         If Not bIsLoading Then
             ' The left-right nudge follows the same rule: the raw spinner value is stored and
             ' gbArmholeFlag is set.
@@ -500,7 +500,7 @@ Partial Public Class frmJumpsuits
         End If
     End Sub
 
-    Private Sub seBArmUpDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles seBArmUpDown.Click
+    Private Sub seBArmUpDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles seBArmUpDown.EditValueChanged
         If Not bIsLoading Then
             udtSetting.BChestLevel = seBArmUpDown.Value
             gbArmholeFlag = True

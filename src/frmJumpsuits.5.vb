@@ -9,11 +9,11 @@ Partial Public Class frmJumpsuits
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Runs on Click rather than on a value change, so the back armhole offset is copied into
-    ''' BChestWidth only when the spin edit is clicked. Setting gbArmholeFlag tells the redraw that
+    ''' Runs on a value change, so the back armhole offset is copied into BChestWidth however the
+    ''' spin edit is changed. Setting gbArmholeFlag tells the redraw that
     ''' an armhole offset is in effect.
     ''' </summary>
-    Private Sub seBArmLeftRight_Click(sender As Object, e As EventArgs) Handles seBArmLeftRight.Click
+    Private Sub seBArmLeftRight_Click(sender As Object, e As EventArgs) Handles seBArmLeftRight.EditValueChanged
 
         ' bIsLoading suppresses every handler in this form while the controls are being filled, so
         ' loading values never writes back to udtSetting or triggers a redraw.
@@ -61,7 +61,7 @@ Partial Public Class frmJumpsuits
     ''' Each neck spin edit copies its value into one udtSetting field and marks the neck as
     ''' adjusted before redrawing. Height and width, front and back, are stored separately.
     ''' </summary>
-    Private Sub btnFNeckUpDown_Click(sender As Object, e As EventArgs) Handles seFNeckUpDown.Click
+    Private Sub btnFNeckUpDown_Click(sender As Object, e As EventArgs) Handles seFNeckUpDown.EditValueChanged
 
         If bIsLoading = False Then
 
@@ -71,7 +71,7 @@ Partial Public Class frmJumpsuits
         End If
     End Sub
 
-    Private Sub btnBNeckUpDown_Click(sender As Object, e As EventArgs) Handles seBNeckUpDown.Click
+    Private Sub btnBNeckUpDown_Click(sender As Object, e As EventArgs) Handles seBNeckUpDown.EditValueChanged
 
         If bIsLoading = False Then
 
@@ -81,7 +81,7 @@ Partial Public Class frmJumpsuits
         End If
     End Sub
 
-    Private Sub btnFNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seFNeckLeftRight.Click
+    Private Sub btnFNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seFNeckLeftRight.EditValueChanged
 
         If bIsLoading = False Then
 
@@ -91,7 +91,7 @@ Partial Public Class frmJumpsuits
         End If
     End Sub
 
-    Private Sub btnBNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seBNeckLeftRight.Click
+    Private Sub btnBNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seBNeckLeftRight.EditValueChanged
 
         If bIsLoading = False Then
 

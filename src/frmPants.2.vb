@@ -145,32 +145,32 @@ Partial Public Class frmPants
         End If
     End Sub
     ''' <summary>
-    ''' The spin editors are wired to Click, not to value change. Setting Value in the reset
-    ''' handlers therefore doesn't write back to udtSetting.
+    ''' The spin editors are wired to value change, so a typed or keyed value is stored too.
+    ''' Setting Value in the reset handlers therefore also writes back to udtSetting.
     ''' </summary>
-    Private Sub btnFPantUpDown_Click(sender As System.Object, e As System.EventArgs) Handles seFPantUpDown.Click
+    Private Sub btnFPantUpDown_Click(sender As System.Object, e As System.EventArgs) Handles seFPantUpDown.EditValueChanged
         If bIsLoading = False Then
             udtSetting.FCrotchHeight = seFPantUpDown.Value
-            ' Any editor click marks the crotch as manually adjusted before the redraw.
+            ' Any editor change marks the crotch as manually adjusted before the redraw.
             gbCrotchToolFlag = True
             UpdateStyle()
         End If
     End Sub
-    Private Sub btnBPantUpDown_Click(sender As System.Object, e As System.EventArgs) Handles seBPantUpDown.Click
+    Private Sub btnBPantUpDown_Click(sender As System.Object, e As System.EventArgs) Handles seBPantUpDown.EditValueChanged
         If bIsLoading = False Then
             udtSetting.BCrotchHeight = seBPantUpDown.Value
             gbCrotchToolFlag = True
             UpdateStyle()
         End If
     End Sub
-    Private Sub btnFPantLeftRight_Click(sender As System.Object, e As System.EventArgs) Handles seFPantLeftRight.Click
+    Private Sub btnFPantLeftRight_Click(sender As System.Object, e As System.EventArgs) Handles seFPantLeftRight.EditValueChanged
         If bIsLoading = False Then
             udtSetting.FCrotchWidth = seFPantLeftRight.Value
             gbCrotchToolFlag = True
             UpdateStyle()
         End If
     End Sub
-    Private Sub btnBPantLeftRight_Click(sender As System.Object, e As System.EventArgs) Handles seBPantLeftRight.Click
+    Private Sub btnBPantLeftRight_Click(sender As System.Object, e As System.EventArgs) Handles seBPantLeftRight.EditValueChanged
         If bIsLoading = False Then
             udtSetting.BCrotchWidth = seBPantLeftRight.Value
             gbCrotchToolFlag = True

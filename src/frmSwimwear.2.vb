@@ -186,11 +186,11 @@ Partial Public Class frmSwimwear
     End Sub
 
     'spin edit for up/down adjustments for front armhole 
-    Private Sub seFArmUpDown_Click(sender As Object, e As EventArgs) Handles seFArmUpDown.Click
+    Private Sub seFArmUpDown_Click(sender As Object, e As EventArgs) Handles seFArmUpDown.EditValueChanged
 
         If bIsLoading = False Then
 
-            ' The spin value is read when the control is clicked, and the redraw follows at once.
+            ' The spin value is read when it changes, and the redraw follows at once.
             udtSetting.FChestLevel = seFArmUpDown.Value
             gbArmholeFlag = True
             Call UpdateStyle()
@@ -200,7 +200,7 @@ Partial Public Class frmSwimwear
     End Sub
 
     'spin edit for left/right adjustments for front armhole 
-    Private Sub seFArmLeftRight_Click(sender As Object, e As EventArgs) Handles seFArmLeftRight.Click
+    Private Sub seFArmLeftRight_Click(sender As Object, e As EventArgs) Handles seFArmLeftRight.EditValueChanged
 
         If bIsLoading = False Then
 
@@ -213,7 +213,7 @@ Partial Public Class frmSwimwear
     End Sub
 
     'spin edit for up/down adjustments for back armhole 
-    Private Sub seBArmUpDown_Click(sender As Object, e As EventArgs) Handles seBArmUpDown.Click
+    Private Sub seBArmUpDown_Click(sender As Object, e As EventArgs) Handles seBArmUpDown.EditValueChanged
 
         If bIsLoading = False Then
 
@@ -226,7 +226,7 @@ Partial Public Class frmSwimwear
     End Sub
 
     'spin edit for left/right adjustments for back armhole 
-    Private Sub seBArmLeftRight_Click(sender As Object, e As EventArgs) Handles seBArmLeftRight.Click
+    Private Sub seBArmLeftRight_Click(sender As Object, e As EventArgs) Handles seBArmLeftRight.EditValueChanged
 
         If bIsLoading = False Then
 
@@ -275,7 +275,7 @@ Partial Public Class frmSwimwear
     End Sub
 
     'spin edit for up/down adjustments for front neck 
-    Private Sub btnFNeckUpDown_Click(sender As Object, e As EventArgs) Handles seFNeckUpDown.Click
+    Private Sub btnFNeckUpDown_Click(sender As Object, e As EventArgs) Handles seFNeckUpDown.EditValueChanged
 
         If bIsLoading = False Then
 
@@ -288,7 +288,7 @@ Partial Public Class frmSwimwear
     End Sub
 
     'spin edit for up/down adjustments for back neck 
-    Private Sub btnBNeckUpDown_Click(sender As Object, e As EventArgs) Handles seBNeckUpDown.Click
+    Private Sub btnBNeckUpDown_Click(sender As Object, e As EventArgs) Handles seBNeckUpDown.EditValueChanged
 
         If bIsLoading = False Then
 
@@ -301,7 +301,7 @@ Partial Public Class frmSwimwear
     End Sub
 
     'spin edit for left/right adjustments for front neck 
-    Private Sub btnFNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seFNeckLeftRight.Click
+    Private Sub btnFNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seFNeckLeftRight.EditValueChanged
 
         If bIsLoading = False Then
 
@@ -314,7 +314,7 @@ Partial Public Class frmSwimwear
     End Sub
 
     'spin edit for left/right adjustments for back neck 
-    Private Sub btnBNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seBNeckLeftRight.Click
+    Private Sub btnBNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seBNeckLeftRight.EditValueChanged
 
         If bIsLoading = False Then
 

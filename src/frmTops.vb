@@ -196,7 +196,7 @@ Partial Public Class frmTops
         End If
     End Sub
 
-    Private Sub seFArmUpDown_Click(sender As Object, e As EventArgs) Handles seFArmUpDown.Click
+    Private Sub seFArmUpDown_Click(sender As Object, e As EventArgs) Handles seFArmUpDown.EditValueChanged
         If Not bIsLoading Then
             udtSetting.FChestLevel = seFArmUpDown.Value
             gbArmholeFlag = True
@@ -204,7 +204,7 @@ Partial Public Class frmTops
         End If
     End Sub
 
-    Private Sub seFArmLeftRight_Click(sender As Object, e As EventArgs) Handles seFArmLeftRight.Click
+    Private Sub seFArmLeftRight_Click(sender As Object, e As EventArgs) Handles seFArmLeftRight.EditValueChanged
         If Not bIsLoading Then
             udtSetting.FChestWidth = seFArmLeftRight.Value
             gbArmholeFlag = True
@@ -212,7 +212,7 @@ Partial Public Class frmTops
         End If
     End Sub
 
-    Private Sub seBArmUpDown_Click(sender As Object, e As EventArgs) Handles seBArmUpDown.Click
+    Private Sub seBArmUpDown_Click(sender As Object, e As EventArgs) Handles seBArmUpDown.EditValueChanged
         If Not bIsLoading Then
             udtSetting.BChestLevel = seBArmUpDown.Value
             gbArmholeFlag = True
@@ -220,7 +220,7 @@ Partial Public Class frmTops
         End If
     End Sub
 
-    Private Sub seBArmLeftRight_Click(sender As Object, e As EventArgs) Handles seBArmLeftRight.Click
+    Private Sub seBArmLeftRight_Click(sender As Object, e As EventArgs) Handles seBArmLeftRight.EditValueChanged
         If Not bIsLoading Then
             udtSetting.BChestWidth = seBArmLeftRight.Value
             gbArmholeFlag = True
@@ -250,7 +250,7 @@ Partial Public Class frmTops
         End If
     End Sub
 
-    Private Sub seFNeckUpDown_Click(sender As Object, e As EventArgs) Handles seFNeckUpDown.Click
+    Private Sub seFNeckUpDown_Click(sender As Object, e As EventArgs) Handles seFNeckUpDown.EditValueChanged
         If Not bIsLoading Then
             udtSetting.FNeckHeight = seFNeckUpDown.Value
             gbNeckFlag = True
@@ -258,7 +258,7 @@ Partial Public Class frmTops
         End If
     End Sub
 
-    Private Sub seBNeckUpDown_Click(sender As Object, e As EventArgs) Handles seBNeckUpDown.Click
+    Private Sub seBNeckUpDown_Click(sender As Object, e As EventArgs) Handles seBNeckUpDown.EditValueChanged
         If Not bIsLoading Then
             udtSetting.BNeckHeight = seBNeckUpDown.Value
             gbNeckFlag = True
@@ -266,7 +266,7 @@ Partial Public Class frmTops
         End If
     End Sub
 
-    Private Sub seFNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seFNeckLeftRight.Click
+    Private Sub seFNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seFNeckLeftRight.EditValueChanged
         If Not bIsLoading Then
             udtSetting.FNeckWidth = seFNeckLeftRight.Value
             gbNeckFlag = True
@@ -274,7 +274,7 @@ Partial Public Class frmTops
         End If
     End Sub
 
-    Private Sub seBNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seBNeckLeftRight.Click
+    Private Sub seBNeckLeftRight_Click(sender As Object, e As EventArgs) Handles seBNeckLeftRight.EditValueChanged
         If Not bIsLoading Then
             udtSetting.BNeckWidth = seBNeckLeftRight.Value
             gbNeckFlag = True

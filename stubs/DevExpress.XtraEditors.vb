@@ -196,9 +196,13 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
+        ''' <summary>Raised with ValueChanged, whenever the value changes.</summary>
+        Public Event EditValueChanged As EventHandler
+
         Protected Overrides Sub OnValueChanged(e As EventArgs)
             DecimalPlaces = Math.Max(DecimalsOf(Value), DecimalsOf(Increment))
             MyBase.OnValueChanged(e)
+            RaiseEvent EditValueChanged(Me, e)
         End Sub
 
         Private Shared Function DecimalsOf(dNumber As Decimal) As Integer
@@ -208,6 +212,12 @@ Namespace DevExpress.XtraEditors
             Loop
             Return iPlaces
         End Function
+
+        ''' <summary>A typed value is taken when the editor loses the focus.</summary>
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            ValidateEditText()
+            MyBase.OnLeave(e)
+        End Sub
 
         Public Overrides Sub UpButton()
             MyBase.UpButton()
