@@ -157,7 +157,7 @@ Public Class frmSave
 
             ' With no Summary.html, no Word or PDF file is produced, but the dialog still moves on
             ' to the next step.
-            If (File.Exists(sHTMLName)) Then
+            If udtGlobal.BodyType <> 3 AndAlso File.Exists(sHTMLName) Then
                 webSaveSummary.Navigate(sHTMLName)
                 ' The HTML must be loaded into rtfEdit first, because the Word save and the PDF
                 ' export both write whatever document it currently holds. Files named after the
