@@ -51,7 +51,6 @@ Public Class frmSettings
 
             If udtText.TextHeight <> 0 Then
                 cboHeight.Text = (udtText.TextHeight * udtGlobal.dUnits).ToString
-                cboHeight.Text = udtText.TextHeight.ToString
             Else
                 Select Case udtGlobal.iUnits
                     Case 0
@@ -89,7 +88,6 @@ Public Class frmSettings
 
             If udtText.TextHeight <> 0 Then
                 cboHeight.Text = (udtText.TextHeight * udtGlobal.dUnits).ToString
-                cboHeight.Text = udtText.TextHeight.ToString
             Else
                 Select Case udtGlobal.iUnits
                     Case 0
@@ -366,13 +364,11 @@ Public Class frmSettings
                 If gbShowHelp Then frmHelp.Close()
                 UpdateSettings()
                 KillTempFiles()
+                End
 
             Catch ex As Exception
                 Dim sFuncName As String = Reflection.MethodBase.GetCurrentMethod.Name
-                GeneralErrorNoDialog(sFuncName, ex)
-
-            Finally
-                End
+                GeneralError(sFuncName, ex)
 
             End Try
         End If
