@@ -159,7 +159,7 @@ Module modAAConvert
             'Turn ON the selection filter
             gActiveCAD.SetSelectionFilterActive(True)
             'select all across layers but apply the selection filter
-            gActiveCAD.SelectAll()
+            bOK = gActiveCAD.SelectAll()
 
             If bOK Then
                 Call RotateSelectedBP(dpP0, gd45Angle)
@@ -200,7 +200,7 @@ Module modAAConvert
             'Turn ON the selection filter
             gActiveCAD.SetSelectionFilterActive(True)
             'select all across layers but apply the selection filter
-            gActiveCAD.SelectAll()
+            bOK = gActiveCAD.SelectAll()
 
             ' This must run after SelectAll and before the mirror. Fold labels are erased and
             ' other text is deselected, so no text is mirrored.
