@@ -64,7 +64,7 @@ Module modArmholeCalculations
                         LArmMid.Y = FArmDepth.Y
                 End Select
                 Call DrawUpperFrontArmhole(NeckPt, ShoulderPt, UarmMid, ArmscyeTop)
-                Call DrawLowerFrontArmhole(ArmscyeBottom, FArmDepth)
+                Call DrawLowerFrontArmhole(ArmscyeBottom, FArmDepth, True)
             ' ShoulderPt is ByVal here, so moving it to -dFChest at neck level changes only this
             ' call's copy. gdFArmLength is not updated for this type.
             Case 5
@@ -76,7 +76,7 @@ Module modArmholeCalculations
                 LArmMid.X = FArmDepth.X + dTest
                 LArmMid.Y = FArmDepth.Y
                 Call DrawUpperFrontArmhole(NeckPt, ShoulderPt, UarmMid, ArmscyeTop)
-                Call DrawLowerFrontArmhole(ArmscyeBottom, FArmDepth)
+                Call DrawLowerFrontArmhole(ArmscyeBottom, FArmDepth, True)
             Case Else
                 Select Case udtStyle.FDarts
                     Case 0
@@ -101,7 +101,7 @@ Module modArmholeCalculations
                         LArmMid.Y = FArmDepth.Y
                 End Select
                 Call DrawUpperFrontArmhole(NeckPt, ShoulderPt, UarmMid, ArmscyeTop)
-                Call DrawLowerFrontArmhole(ArmscyeBottom, FArmDepth)
+                Call DrawLowerFrontArmhole(ArmscyeBottom, FArmDepth, True)
         End Select
 
         ' The global copy is taken after drawing so it matches the curve that was just drawn.
@@ -164,7 +164,7 @@ Module modArmholeCalculations
                 LArmMid.X = ArmscyeTop.X
                 LArmMid.Y = ArmscyeTop.Y - 0.25
                 Call DrawUpperFrontArmhole(NeckPt, ShoulderPt, UarmMid, ArmscyeTop)
-                Call DrawLowerFrontArmhole(ArmscyeBottom, FArmDepth)
+                Call DrawLowerFrontArmhole(ArmscyeBottom, FArmDepth, True)
             Case Else
                 ArmscyeTop.X = ShoulderPt.X + 0.25 - udtSetting.FChestWidth
                 ArmscyeBottom.X = ArmscyeTop.X
@@ -172,7 +172,7 @@ Module modArmholeCalculations
                 LArmMid.X = FArmDepth.X + dTest
                 LArmMid.Y = FArmDepth.Y
                 Call DrawUpperFrontArmhole(NeckPt, ShoulderPt, UarmMid, ArmscyeTop)
-                Call DrawLowerFrontArmhole(ArmscyeBottom, FArmDepth)
+                Call DrawLowerFrontArmhole(ArmscyeBottom, FArmDepth, True)
         End Select
     End Sub
 
@@ -206,8 +206,10 @@ Module modArmholeCalculations
                     Select Case udtStyle.FNeckline
                         Case Is = 22
                             AddLineBP(ArmscyeTop, gdpFArmscyeInt)
+                            gdFArmTop = LINELENGTH(ArmscyeTop, gdpFArmscyeInt)
                         Case Else
                             AddArcBP(ShoulderPt, UarmMid, ArmscyeTop)
+                            gdFArmTop = LENGTHOFARC(ShoulderPt, UarmMid, ArmscyeTop)
                     End Select
 
                 Case 3
@@ -224,17 +226,23 @@ Module modArmholeCalculations
                     Select Case udtStyle.FNeckline
                         Case Is = 22
                             AddLineBP(ArmscyeTop, gdpFArmscyeInt)
+                            gdFArmTop = LINELENGTH(ArmscyeTop, gdpFArmscyeInt)
                         Case Else
                             AddArcBP(ShoulderPt, UarmMid, ArmscyeTop)
+                            gdFArmTop = LENGTHOFARC(ShoulderPt, UarmMid, ArmscyeTop)
                     End Select
-                    gdFArmTop = LENGTHOFARC(ShoulderPt, UarmMid, ArmscyeTop)
             End Select
         End If
     End Sub
 
-    Friend Sub DrawLowerFrontArmhole(ByRef ArmscyeBottom As modStructures.Point2d, ByRef FArmDepth As modStructures.Point2d)
+    ''' <summary>
+    ''' Callers in this module that set LArmMid by dart type pass bGuideSet True, so the guide
+    ''' point is kept unless a tummy adjustment tilts it. Other callers get the guide point from
+    ''' GetFrontLowerArmholePoint.
+    ''' </summary>
+    Friend Sub DrawLowerFrontArmhole(ByRef ArmscyeBottom As modStructures.Point2d, ByRef FArmDepth As modStructures.Point2d, Optional ByVal bGuideSet As Boolean = False)
 
-        GetFrontLowerArmholePoint(ArmscyeBottom, FArmDepth, LArmMid)
+        If udtSetting.TummyAdj > 0 Or Not bGuideSet Then GetFrontLowerArmholePoint(ArmscyeBottom, FArmDepth, LArmMid)
         AddArcBP(ArmscyeBottom, LArmMid, FArmDepth)
         gdFArmBot = LENGTHOFARC(ArmscyeBottom, LArmMid, FArmDepth)
         Call FilledRectangleMarking(ArmscyeBottom)
@@ -248,7 +256,7 @@ Module modArmholeCalculations
         Select Case udtStyle.BNeckline
             Case Is = 16
                 AddLineBP(gdpBArmscyeInt, ArmscyeTop)
-                gdBArmTop = LENGTHOFARC(ShoulderPt, UarmMid, ArmscyeTop)
+                gdBArmTop = LINELENGTH(gdpBArmscyeInt, ArmscyeTop)
             Case Else
                 If udtStyle.SleeveStyle = eSleeveStyle.ClassicSet Then
                     Locate(ShoulderPt, gdpBNeckPt, -3.0, P0)
@@ -260,6 +268,7 @@ Module modArmholeCalculations
                     Locate(P0, ArmscyeTop, 0.25, P2)
                     P2.Y = P2.Y - 0.05
                     AddArcBP(P0, P2, ArmscyeTop)
+                    gdBArmTop = LENGTHOFARC(P0, P2, ArmscyeTop)
                 Else
                     Select Case udtStyle.ArmholeType
                         Case 0
@@ -346,9 +355,8 @@ Module modArmholeCalculations
 
             MuscleRoomRatio = MuscleRoomRatio - gdCapIncrement
 
-            ' When the back and front lengths are equal, neither line assigns, so SleeveCapHt
-            ' stays 0 and the cap depths become the full lengths.
-            If ArmTopLength > FArmTopLength Then SleeveCapHt = (ArmTopLength * MuscleRoomRatio) + udtSetting.SleeveCapHeight
+            ' When the back and front lengths are equal, the back length sets SleeveCapHt.
+            If ArmTopLength >= FArmTopLength Then SleeveCapHt = (ArmTopLength * MuscleRoomRatio) + udtSetting.SleeveCapHeight
             If FArmTopLength > ArmTopLength Then SleeveCapHt = (FArmTopLength * MuscleRoomRatio) + udtSetting.SleeveCapHeight
             ' If SleeveCapHt exceeds a length, Math.Sqrt returns NaN rather than throwing, so the
             ' Catch does not run; every later comparison is then false, and DropArmHole ends up
@@ -379,7 +387,7 @@ Module modArmholeCalculations
         End Try
     End Sub
 
-    Friend Sub GetFrontLowerArmholePoint(ByVal ArmscyeTop As modStructures.Point2d, ByVal FArmDepth As modStructures.Point2d, ByRef LArmMid As modStructures.Point2d)
+    Friend Sub GetFrontLowerArmholePoint(ByVal ArmscyeTop As modStructures.Point2d, ByRef FArmDepth As modStructures.Point2d, ByRef LArmMid As modStructures.Point2d)
 
         ' A tummy adjustment tilts the lower curve by an angle derived from TummyAdj against a
         ' vertical line dropped from ArmscyeTop to -FinLength.
@@ -510,15 +518,13 @@ Module modArmholeCalculations
                 AddArcBP(ShoulderPt, ArmscyeTop, FArmDepth)
                 gdFArmLength = LENGTHOFARC(ShoulderPt, ArmscyeTop, FArmDepth)
 
-            Case 1, 2, 4
+            Case 0, 1, 2, 4, 7, 8
 
                 UarmMid.X = ShoulderPt.X + 0.125
                 UarmMid.Y = ShoulderPt.Y - 0.75
 
                 ArmscyeTop.X = ShoulderPt.X + 0.25 - udtSetting.FChestWidth
                 ArmscyeTop.Y = ShoulderPt.Y - ((ShoulderPt.Y - FArmDepth.Y) / 2) + udtSetting.FChestLevel
-
-                Call GetFrontLowerArmholePoint(ArmscyeTop, FArmDepth, LArmMid)
 
                 Call DrawUpperFrontArmhole(NeckPt, ShoulderPt, UarmMid, ArmscyeTop)
                 Call DrawLowerFrontArmhole(ArmscyeTop, FArmDepth)
@@ -547,7 +553,7 @@ Module modArmholeCalculations
                 AddArcBP(ShoulderPt, ArmscyeTop, BArmDepth)
                 gdBArmLength = LENGTHOFARC(ShoulderPt, ArmscyeTop, BArmDepth)
 
-            Case 1, 2, 4
+            Case 0, 1, 2, 4, 7, 8
 
                 UarmMid.X = ShoulderPt.X - 0.125
                 UarmMid.Y = ShoulderPt.Y - 0.75

@@ -334,8 +334,6 @@ Module modClassicGoredStyles
             ' Armdrop.
             ArmscyeTop.Y = ShoulderPt.Y - ((ShoulderPt.Y - FArmDepth.Y) / 2) + udtSetting.FChestLevel - udtSetting.Armdrop
 
-            GetFrontLowerArmholePoint(ArmscyeTop, FArmDepth, LArmMid)
-
             '==================================
             DrawUpperFrontArmhole(NeckPt, ShoulderPt, UArmMid, ArmscyeTop)
             '======================
