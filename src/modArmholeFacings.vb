@@ -62,7 +62,7 @@ Module modArmholeFacings
         gsPieceName = "Armhole Facing"
         DrawTextToAngle(dpP0, 0)
 
-        If udtSetting.SeamAll > 0 Then AddSeams(129, colFacingFront, (False))
+        If udtSetting.SeamAll > 0 Then AddSeams(119, colFacingFront, (False))
     End Sub
     Friend Sub SheathArmholeFacingFront()
 
@@ -165,8 +165,8 @@ Module modArmholeFacings
         NeckPt.X = gdpBNeckPt.X
         NeckPt.Y = gdpBNeckPt.Y
 
-        If gdFShLth < udtSetting.FacingWidth Then
-            Locate(ShoulderPt, NeckPt, gdFShLth, NeckPt)
+        If Math.Sqrt((NeckPt.X - ShoulderPt.X) ^ 2 + (NeckPt.Y - ShoulderPt.Y) ^ 2) < udtSetting.FacingWidth Then
+            Locate(ShoulderPt, NeckPt, Math.Sqrt((NeckPt.X - ShoulderPt.X) ^ 2 + (NeckPt.Y - ShoulderPt.Y) ^ 2), NeckPt)
         Else
             Locate(ShoulderPt, NeckPt, udtSetting.FacingWidth, NeckPt)
         End If
