@@ -656,11 +656,11 @@ Module modArticlesGetFit
         PlaceArticleImageBelow(sBodyText, sImageName, "Fit Garment Fabrics")
         InsertHelpImageDivider(sBodyText)
         CreateBulletListRowHTML(sColSpan, sBodyText)
-        AppendBulletItemHTMLArrow(GetArrowColor, "Mark the chest, waist, hip, and biceps level and the bust point on the fabric before sewing (as shown below).", sBodyText)
+        AppendBulletItemHTMLArrow(GetArrowColor, "Mark the waist, hip, crotch, and knee level on the fabric before sewing (as shown below).", sBodyText)
         AppendBulletItemHTMLArrow(GetArrowColor, "Use a dark marker that will be visible in a photo.", sBodyText)
         EndBulletListRowHTML(sBodyText)
         sImageName = sImageSubPath & "PantsMarkings.png"
-        PlaceArticleImageBelow(sBodyText, sImageName, "Balance Lines on Fitting Shirt")
+        PlaceArticleImageBelow(sBodyText, sImageName, "Balance Lines on Fitting Pants")
         InsertHelpImageDivider(sBodyText)
 
         CreateBulletListRowHTML(sColSpan, sBodyText)
@@ -692,21 +692,21 @@ Module modArticlesGetFit
         AppendBulletItemHTMLArrow(GetArrowColor, "<span class=""txt-dkredbold"">DO NOT</span> send close up views.", sBodyText)
         AppendBulletItemHTMLArrow(GetArrowColor, "If you need fitting assistance, contact <span class=""txt-dkgreenbold"">support@brivomex.com</span>.", sBodyText)
         EndBulletListRowHTML(sBodyText)
-        sImageName = sImagePath & "articles\draftfitgarments\.png"
+        sImageName = sImagePath & "articles\draftfitgarments\PhotosPants.png"
         PlaceArticleImageBelow(sBodyText, sImageName, "Fit Garment Photos")
 
     End Sub
 
     ''' <summary>
-    ''' Knit pants article. It writes udtGlobal.BodyType as well as the page body, so calling it
-    ''' changes what FittingLeotardArticle shows afterwards.
+    ''' Knit pants article. It sets udtGlobal.BodyType to 0 while it builds the page body and puts
+    ''' the previous value back before returning.
     ''' </summary>
     Friend Sub FittingKnitPantsArticle(ByRef sBodyText As String)
         ' Points the sub-folder at PMK before the first image below reads it.
         sImageSubPath = sImagePath & "Articles\DraftFitGarments\PMK\"
-        ' Building this article also sets the shared body type to 0. FittingLeotardArticle reads
-        ' the same field, so after this runs it takes its Case Else branch and uses the PMV
-        ' folders until something else changes the value.
+        ' Building this article sets the shared body type to 0 while it runs. The previous value
+        ' is restored at the end, so FittingLeotardArticle still sees the user's body type.
+        Dim iSavedBodyType = udtGlobal.BodyType
         udtGlobal.BodyType = 0
 
         InsertHelpH1("Drafting the Fitting Pants", sBodyText)
@@ -823,6 +823,7 @@ Module modArticlesGetFit
         EndBulletListRowHTML(sBodyText)
         sImageName = sImageSubPath & "PhotosPants.png"
         PlaceArticleImageBelow(sBodyText, sImageName, "Fit Garment Photos")
+        udtGlobal.BodyType = iSavedBodyType
 
     End Sub
 
@@ -832,7 +833,7 @@ Module modArticlesGetFit
     ''' </summary>
     Friend Sub FittingLeotardArticle(ByRef sBodyText As String)
         ' Body type 1 selects the PMT image folder, and every other value selects PMV. That
-        ' includes the 0 stored by FittingKnitPantsArticle. This must run before the first read of
+        ' includes 0. This must run before the first read of
         ' sImageSubPath below, because the field still holds the folder the previous article left
         ' in it.
         Select Case udtGlobal.BodyType
