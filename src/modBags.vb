@@ -1990,7 +1990,6 @@ Module modBags
             .Y = modStructures.udtAccess.Height - 1 - 1.5
         End With
         DrawMarkings(dpP0, dpP1)
-        AddLineBP(dpP0, dpP1)
         With dpP0
             .X = modStructures.udtAccess.Width / 2
             .Y = modStructures.udtAccess.Height / 3
