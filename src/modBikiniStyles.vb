@@ -246,7 +246,7 @@ Module modBikiniStyles
                     ' Empire styles end the side seam at the empire side waist point instead of at
                     ' FSideWaist.
                     AddLineBP(FArmDepth, gdpEmpireFSideWaist)
-                    gdFSideseamLength = LINELENGTH(FArmDepth, FSideWaist)
+                    gdFSideseamLength = LINELENGTH(FArmDepth, gdpEmpireFSideWaist)
                 Case Else
                     AddLineBP(FArmDepth, FSideWaist)
                     gdFSideseamLength = LINELENGTH(FArmDepth, FSideWaist)
