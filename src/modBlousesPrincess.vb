@@ -481,7 +481,7 @@ Module modBlousesPrincess
         BNeckPt.Y = gdpBNeckPt.Y
         ShoulderPt.X = gdpBShldPt.X
         ShoulderPt.Y = gdpBShldPt.Y
-        If udtSetting.ShoulderLength > 0 Then gdpBShldPt.Y = gdpBNeckPt.Y - 0.5
+        If udtSetting.ShoulderLength > 0 Then ShoulderPt.Y = ShoulderPt.Y + 0.25
         Locate(BNeckPt, ShoulderPt, gdFShLth, ShoulderPt)
         AddLineBP(BNeckPt, ShoulderPt)
 
