@@ -193,7 +193,7 @@ Module modBraDartCalculations
             ' at FArmDepth before FArmDepth is raised below.
             RadAngle = INCHtoRAD(FUDartPoint, FArmDepth, udtSetting.DartOverride * 2)
             LegLength = LINELENGTH(FUDartPoint, SideTop)
-            LinePt(FUDartPoint, SideTop, LegLength, -RadAngle, SideTop)
+            LinePt(FUDartPoint, SideTop, LegLength, RadAngle, SideTop)
         End If
         ' This is measured last so the angle includes the cup adjustment and any override.
         SideDartAngle = CalcAngle(FUDartPoint, SideTop, SideBottom)
