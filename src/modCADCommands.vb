@@ -451,6 +451,7 @@ Module modCADCommands
                 MirrorSelectedBP(bp0, bp1, True)
                 gActiveCAD.DeSelectAll()
                 gActiveCAD.RedrawTool()
+                glCurrUserTool = 0
         End Select
 
     End Sub
