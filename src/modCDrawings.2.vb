@@ -437,9 +437,10 @@ Partial Module modCDrawings
                 End Select
             End If
 
-            ' D1108-C and D1110-C never get a hem shape. For the rest, Godets replace it.
+            ' D1108-C and D1110-C never get a hem shape, and D1106-C gets it in the style block
+            ' above. For the rest, Godets replace it.
             Select Case udtStyle.StyleName
-                Case "D1108-C", "D1110-C"
+                Case "D1106-C", "D1108-C", "D1110-C"
                 Case Else
                     If udtStyleText.HemlineTreatment = "Godets" Then
                     Else
