@@ -488,9 +488,9 @@ Partial Module modCDrawings
             PlaceDrawingSymbolBP(sSymbol, ptAttach)
         Else
             Select Case udtStyle.StyleName
-                ' These styles get no GetNecklineDrawing call. Any style not listed, including
-                ' Warm Up, which has already called it above, reaches GetNecklineDrawing here.
-                Case "Bolero", "Shrug", "Overalapped Shrug", "Hoodie", "Asymmetrical", "Hooded Wrap"
+                ' These styles get no GetNecklineDrawing call here; Warm Up has already called it
+                ' above. Any style not listed reaches GetNecklineDrawing here.
+                Case "Bolero", "Shrug", "Overalapped Shrug", "Hoodie", "Asymmetrical", "Hooded Wrap", "Warm Up"
                 Case Else
                     GetNecklineDrawing()
             End Select
@@ -500,8 +500,8 @@ Partial Module modCDrawings
         'use to do hemline treatment drawing here, but really only do hemline treatment drawing with godets
         If udtStyle.HemlineTreatment > 0 Then GetHemlineTreatment()
 
-        'get sleeves drawing if the style has sleeves
-        If udtStyle.SleeveStyle > 0 Then GetSleeveDrawing()
+        'get sleeves drawing if the style has sleeves and its branch above has not drawn them
+        If udtStyle.SleeveStyle > 0 And udtStyle.StyleName <> "Hooded Wrap" And udtStyle.StyleName <> "Hoodie" And udtStyle.StyleName <> "Warm Up" Then GetSleeveDrawing()
 
 
         'Get any upper pockets or pocket flaps if they exist
