@@ -147,7 +147,7 @@ Partial Module modCDrawings
 
                 'Princess waist snippet image for middle waist dart, waist seam and center back seam
                 'Princess Style pant waist snippet image placement and center front, center back lines.
-                If udtStyle.ULength = 0 Then
+                If udtStyle.ULength = 0 AndAlso udtStyle.StyleName <> "Princess" Then
                     Select Case udtStyle.FDarts
                         ' Only these front dart options get the princess waist, centre front and
                         ' centre back pieces through this path. Any other value adds nothing here.
@@ -195,7 +195,7 @@ Partial Module modCDrawings
                 End If
 
                 ' Princess styles always get a waist or hip-hugger piece plus a trousers length
-                ' block here, whether or not the dart check above also placed them.
+                ' block here. The dart check above leaves Princess styles to this block.
                 If udtStyle.StyleName = "Princess" Then
                     '1 "Princess haus waist Snippet Image, center front , center back & Princess waist seam.
                     If udtSetting.SsDrop > 0.0# Then 'Principal Hip Snippet Image alloted in this area, only applicable with Hip hugger.

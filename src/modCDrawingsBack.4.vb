@@ -536,8 +536,8 @@ Partial Module modCDrawingsBack
 
                 ' With ULength 0 and BDarts 5 to 8, a princess waist or hip-hugger symbol is
                 ' added, along with the trouser shape for the pant length, whatever the crotch
-                ' cut.
-                If udtStyle.ULength = 0 Then
+                ' cut. Princess styles are left to the block below.
+                If udtStyle.ULength = 0 AndAlso udtStyle.StyleName <> "Princess" Then
                     Select Case udtStyle.BDarts
                         Case 5, 6, 7, 8
                             ' Any SsDrop above zero picks the hip-hugger outline. Zero or a
