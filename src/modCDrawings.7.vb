@@ -25,7 +25,7 @@ Partial Module modCDrawings
         ' The first Select places the body symbols shared by the fitted pant styles.
         Select Case udtStyle.StyleName
 
-            Case "P1100-C", "P1101-C", "P1103-C", "P1104-C", "P1106-C", "P1111-C"
+            Case "P1100-C", "P1101-C", "P1103-C", "P1104-C", "P1111-C"
 
                 'Draw Pant Portion
                 StyleID = "FittedLowerSide"
@@ -363,7 +363,7 @@ Partial Module modCDrawings
             ' place.
             Case 1, 4, 6, 8 'K280117B
                 'Draw WaistBand
-                If udtStyle.StyleName = "P1105-C" Or udtStyle.StyleName = "Hip Huggers" And udtStyle.SkortPanel = False Then
+                If (udtStyle.StyleName = "P1105-C" Or udtStyle.StyleName = "Hip Huggers") And udtStyle.SkortPanel = False Then
                     StyleID = "HipHuggerWaist"
                     Call PlaceDrawingSymbolBP(StyleID, PlacementLoc)
                     Select Case udtStyle.LClosure

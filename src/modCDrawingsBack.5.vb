@@ -24,7 +24,7 @@ Partial Module modCDrawingsBack
         gsDrawBackCAD.ClearDrawing()
 
         Select Case udtStyle.StyleName
-            Case "P1100-C", "P1101-C", "P1103-C", "P1104-C", "P1106-C", "P1111-C"
+            Case "P1100-C", "P1101-C", "P1103-C", "P1104-C", "P1111-C"
                 SymbolName = "FittedLowerSide"
                 ' Every symbol is placed at dpP0, so all symbols share one origin and line up
                 ' through their own geometry rather than through offsets set here.
