@@ -137,12 +137,12 @@ Partial Module modCDrawings
 
                             Case 2
                                 Select Case iLength
-                                    Case 1
+                                    Case 2
 
                                         strSymbolName = "FlaredPleatedKnee"
                                         PlaceDrawingSymbolBP(strSymbolName, pntNewPoint)
 
-                                    Case 2
+                                    Case 3
 
                                         strSymbolName = "FlaredPleatedLong"
                                         PlaceDrawingSymbolBP(strSymbolName, pntNewPoint)
