@@ -229,7 +229,7 @@ Partial Module modCDrawingsBack
                             SymbolName = "BButtonScoopCollar"
                             PlaceBackDrawingSymbolBP(SymbolName, dpP0)
                         Case 28 'Jewel
-                            SymbolName = "BJewel"
+                            SymbolName = "BButtonJewel"
                             PlaceBackDrawingSymbolBP(SymbolName, dpP0)
                         Case 30   'Darted
                             SymbolName = "BDarted"

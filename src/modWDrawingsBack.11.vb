@@ -293,7 +293,7 @@ Partial Friend Module modWDrawingsBack
                             sSymbolName = "BButtonScoopCollar"
                             PlaceBackDrawingSymbolBP(sSymbolName, udtPoint)
                         Case 28
-                            sSymbolName = "BJewel"
+                            sSymbolName = "BButtonJewel"
                             PlaceBackDrawingSymbolBP(sSymbolName, udtPoint)
                         Case 30
                             sSymbolName = "BDarted"
