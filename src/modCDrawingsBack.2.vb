@@ -454,9 +454,9 @@ Partial Module modCDrawingsBack
             '   Add the Hemline Finish Symbol, if any
             '--------------------------------------------------
             Select Case udtStyle.StyleName          ' Issue814
-                ' D1108-C and D1110-C get no hem shape, and the Godets treatment skips it for
-                ' every other style.
-                Case "D1108-C", "D1110-C"
+                ' D1108-C and D1110-C get no hem shape, D1106-C has its hem shape placed with its
+                ' bodice attachments, and the Godets treatment skips it for every other style.
+                Case "D1106-C", "D1108-C", "D1110-C"
                     ' Do Nothing
                 Case Else
                     If Not udtStyleText.HemlineTreatment = "Godets" Then    'issue 134
