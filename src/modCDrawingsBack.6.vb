@@ -103,10 +103,10 @@ Partial Module modCDrawingsBack
                                 End Select
                             Case 2
                                 Select Case iLength
-                                    Case 1
+                                    Case 2
                                         SymbolName = "FlaredPleatedKnee"
                                         PlaceBackDrawingSymbolBP(SymbolName, dpP0)
-                                    Case 2
+                                    Case 3
                                         SymbolName = "FlaredPleatedLong"
                                         PlaceBackDrawingSymbolBP(SymbolName, dpP0)
                                 End Select

@@ -102,10 +102,10 @@ Partial Module modWDrawingsBack
                                 End Select
                             Case 2
                                 Select Case iLength
-                                    Case 1
+                                    Case 2
                                         SymbolName = "FlaredPleatedKnee"
                                         PlaceBackDrawingSymbolBP(SymbolName, ptOrigin)
-                                    Case 2
+                                    Case 3
                                         SymbolName = "FlaredPleatedLong"
                                         PlaceBackDrawingSymbolBP(SymbolName, ptOrigin)
                                 End Select
