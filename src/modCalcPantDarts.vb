@@ -620,8 +620,8 @@ Module modCalcPantDarts
 
         '--- Find the Front and Back grainline  points.
         'KNITS
-        FGrain = ((((FHip + FCrotchExt) / 2)) * udtSetting.StretchReduction)
-        BGrain = (((((gdBodyWidth) + BCrotchExt - (gdBodyWidth - BHip)) / 2)) * udtSetting.StretchReduction)
+        FGrain = (((FHip + FCrotchExt) / 2))
+        BGrain = ((((gdBodyWidth) + BCrotchExt - (gdBodyWidth - BHip)) / 2))
         '
         FHem = (((udtSetting.PantHemCir / 2) - 0.25) * udtSetting.StretchReduction)
         BHem = (((udtSetting.PantHemCir / 2) + 0.25) * udtSetting.StretchReduction)
@@ -1108,10 +1108,15 @@ Module modCalcPantDarts
         FWaistLenBefore = LINELENGTH(CfWaistPt, FSideWaist)
         BWaistLenBefore = LINELENGTH(CbWaistPt, BSideWaist)
 
+        FMidHip.X = 0
+        FMidHip.Y = FSideWaist.Y - udtSetting.HipDepth
+        BMidHip.X = CbWaistPt.X
+        BMidHip.Y = BSideWaist.Y - udtSetting.HipDepth
+
         '--drop waist.
         If udtSetting.CfDrop > 0 Then
-            ' The culotte drop uses the module-level FMidHip and BMidHip, which this sub does not
-            ' set. They hold whatever an earlier dimension call left. Only positive drops are
+            ' The culotte drop uses the module-level FMidHip and BMidHip, set just above from
+            ' the centre waist points. Only positive drops are
             ' applied.
             Locate(CfWaistPt, FMidHip, udtSetting.CfDrop, CfWaistPt)
         End If
@@ -1260,13 +1265,13 @@ Module modCalcPantDarts
                 CheckPt.X = FSideHip.X
                 CheckPt.Y = FSideHip.Y + 0.25
                 Call LocatePtArc(FSideWaist, CheckPt, FSideHip, 2.5, LeftBot)
-                Call Locate(CfWaistPt, MidHip, 2.5, RightBot)
+                Call Locate(CfWaistPt, FMidHip, 2.5, RightBot)
                 Call DrawPantsFrontHighWaist(RDart1, LDart1, CfWaistPt, RightBot, FSideWaist, LeftBot)
             Case "Faced/Elastic Waist"
                 CheckPt.X = FSideHip.X
                 CheckPt.Y = FSideHip.Y + 0.25
                 Call LocatePtArc(FSideWaist, CheckPt, FSideHip, udtSetting.ElasticWidth, LeftBot)
-                Call Locate(CfWaistPt, MidHip, udtSetting.ElasticWidth, RightBot)
+                Call Locate(CfWaistPt, FMidHip, udtSetting.ElasticWidth, RightBot)
                 Call DrawPantsFrontFacedWaist(RDart1, LDart1, RDart2, LDart2, RDart3, LDart3, CfWaistPt, RightBot, FSideWaist, LeftBot)
 
         End Select
@@ -1474,7 +1479,7 @@ Module modCalcPantDarts
             dpP1.X = FSideHip.X
             dpP1.Y = FSideHip.Y + 0.25
             Call LocatePtArc(FSideWaist, dpP1, FSideHip, udtSetting.ElasticWidth, LeftBot)
-            Call Locate(CfWaistPt, MidHip, udtSetting.ElasticWidth, RightBot)
+            Call Locate(CfWaistPt, FMidHip, udtSetting.ElasticWidth, RightBot)
             Call DrawPantsFrontFacedWaist(RDart1, LDart1, RDart2, LDart2, RDart3, LDart3, CfWaistPt, RightBot, FSideWaist, LeftBot)
         End If
 
