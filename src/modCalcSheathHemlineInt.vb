@@ -131,7 +131,7 @@ Module modCalcSheathHemlineInt
         End Select
     End Sub
 
-    Friend Sub CalcFrontSideHemInt(ByVal FSideWaist As modStructures.Point2d, ByVal FSideHip As modStructures.Point2d, ByVal FSideHem As modStructures.Point2d)
+    Friend Sub CalcFrontSideHemInt(ByVal FSideWaist As modStructures.Point2d, ByVal FSideHip As modStructures.Point2d, ByRef FSideHem As modStructures.Point2d)
         ' Purpose:  This subroutine calculates the front side hem
         ' Inputs:   FSideWaist - Point at the side waist
         '           FSideHip - Point at the hip on the front side
@@ -164,7 +164,7 @@ Module modCalcSheathHemlineInt
         Call LocatePtArc(FSideWaist, ArcPt, FSideHip, System.Math.Abs(FYokeDepth), FSideHem)
     End Sub
 
-    Friend Sub CalcBackSideHemInt(ByVal BSideWaist As modStructures.Point2d, ByVal BSideHip As modStructures.Point2d, ByVal BSideHem As modStructures.Point2d)
+    Friend Sub CalcBackSideHemInt(ByVal BSideWaist As modStructures.Point2d, ByVal BSideHip As modStructures.Point2d, ByRef BSideHem As modStructures.Point2d)
         ' Purpose:  This subroutine calculates the back side hem
         ' Inputs:   BSideWaist - Point at the back side waist
         '           BSideHip - Point at the hip on the back side
