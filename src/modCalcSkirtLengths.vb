@@ -133,11 +133,13 @@ Module modCalcSkirtLengths
 								SideBackFinLength = udtSetting.RaiseWaist
 							Case Else
 								Select Case udtStyle.HemShape
-									' A sweep hem assigns only the front values, so BackFinLength
-									' and SideBackFinLength keep whatever they held on entry.
+									' A sweep hem drops the centre front a further FrontHemDepth;
+									' the back values sit at FinLength.
 									Case Is = constSWEEP
 										FrontFinLength = -(udtSetting.FinLength + udtSetting.FrontHemDepth)
 										SideFrontFinLength = -(udtSetting.FinLength)
+										BackFinLength = -(udtSetting.FinLength)
+										SideBackFinLength = -(udtSetting.FinLength)
 										HemAllowance = udtSetting.SeamAll
 									Case Is = constPanel, constPegged
 										FrontFinLength = -(udtSetting.FinLength)
@@ -199,8 +201,7 @@ Module modCalcSkirtLengths
 								If BackFinLength >= 0 Then BackFinLength = -1 / 2
 							Case 5
 								Select Case udtStyle.HemShape
-									' As in the ULength 3 sweep case, the back values are left as
-									' they were on entry.
+									' The back values are left as they were on entry.
 									Case Is = constSWEEP
 										FrontFinLength = -(udtSetting.FinLength + udtSetting.FrontHemDepth)
 										SideFrontFinLength = -(udtSetting.FinLength)
@@ -1020,7 +1021,7 @@ Module modCalcSkirtLengths
 		Select Case giGarmentType 'Calculate back hemline point
 			Case Is = constDress
 				Select Case udtStyle.ULength
-					Case 1, 2
+					Case 0, 1, 2
 						CbHem.X = -(gdBodyWidth)
 						CbHem.Y = -(udtSetting.CbExtension)
 						' High-low drops the centre back by FrontHemDepth, the same depth a sweep
