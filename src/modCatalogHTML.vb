@@ -98,7 +98,7 @@ Module modCatalogHTML
 
                         'Scale it
                         If File.Exists(sFilePath & sFileName) Then
-                            Dim MyBitmap As New Bitmap(sFilePath & sFileName)
+                            Using MyBitmap As New Bitmap(sFilePath & sFileName)
 
                             'A crude scaling technique to treat all images the same
                             dRatio = 1
@@ -111,7 +111,8 @@ Module modCatalogHTML
 
                             ' The click hands the style name and garment type to the host form
                             ' through window.external.
-                            sBodyText = sBodyText & "<div align=""center""><a href=""#"" onClick=""window.external.getstylename('" & udtStyle.StyleName & "', '" & CStr(iType) & "');"" return false""> <img src=""" & sFilePath & sFileName & """ width=""" & (MyBitmap.Width / dRatio).ToString() & """ height=""" & (MyBitmap.Height / dRatio).ToString() & """ border = ""0"" /></a></div>" & vbCrLf
+                            sBodyText = sBodyText & "<div align=""center""><a href=""#"" onClick=""window.external.getstylename('" & udtStyle.StyleName & "', '" & CStr(iType) & "'); return false;""> <img src=""" & sFilePath & sFileName & """ width=""" & (MyBitmap.Width / dRatio).ToString() & """ height=""" & (MyBitmap.Height / dRatio).ToString() & """ border = ""0"" /></a></div>" & vbCrLf
+                            End Using
                         End If
 
                         sBodyText = sBodyText & "<div class=""gray-blue-med-bold"">" & udtStyle.StyleName & "</div>" & vbCrLf
