@@ -400,8 +400,7 @@ Module modClassicGoredStyles
     End Sub
 
     ''' <summary>
-    ''' Armhole gored back. NeckPt is not assigned here, so it keeps whatever value an earlier
-    ''' routine left.
+    ''' Armhole gored back. NeckPt is taken from the stored back neck point.
     ''' </summary>
     Friend Sub ArmscyeGoredBack()
 #Region "BACK SIDE OF THE TORSO NOW"
@@ -440,6 +439,8 @@ Module modClassicGoredStyles
         WaistLeftDart.Y = 0
         'Neckpoint
 
+        NeckPt.X = gdpBNeckPt.X
+        NeckPt.Y = gdpBNeckPt.Y
         ShoulderPt.X = gdpBShldPt.X
         ShoulderPt.Y = gdpBShldPt.Y
 
