@@ -70,7 +70,7 @@ Module modClassicShirtStyles
             ShoulderPt.Y = gdpFShldPt.Y
             DrawFrontShoulderLine(NeckPt, ShoulderPt, ShoulderRight, ShoulderLeft)
 
-            ArmscyeTop.X = FShoulderPt.X + 0.25 - udtSetting.FChestWidth
+            ArmscyeTop.X = ShoulderPt.X + 0.25 - udtSetting.FChestWidth
             ' Chest level is set halfway between Depth and Cf, then moved by FChestLevel. For
             ' example, Cf 16.5 and Depth 9.5 give 13 + FChestLevel.
             ArmscyeTop.Y = (udtMeas.Cf - Depth) / 2 + Depth + udtSetting.FChestLevel
