@@ -75,7 +75,7 @@ Partial Module modCollars
         If FExtension > 0 Then
             ' This must run after the neckline arc and before the closure line, which measures
             ' from CfNeckPt.
-            LocatePtArc(ShldNeckPt, dpP1, FrontVPt, dCfNeckX, CfNeckPt)
+            LocatePtArc(ShldNeckPt, dpP1, FrontVPt, dCfNeckX - gdBNeckLength, CfNeckPt)
         End If
 
         ' Build bottom collar ater
@@ -618,7 +618,7 @@ Partial Module modCollars
         FilledRectangleMarking(FoldPt2)
 
         ' draw closures lines
-        AddLineBP(BackVPt, FoldPt1)
+        AddLineBP(BackVPt, FoldPt2)
 
         ' draw dart legs
         Dim DartTipPt As modStructures.Point2d
