@@ -367,7 +367,7 @@ Partial Module modCollars
 
         BNk.X = 0
         BNk.Y = 0
-        TNk.X = FPt.X + 3
+        TNk.X = FPt.X
         TNk.Y = FPt.Y + udtSetting.CollarBandHeight
 
         Dim FNk As Point2d
@@ -388,7 +388,7 @@ Partial Module modCollars
         dpP1.Y = 0
         dpP2.X = gdFNeckLength + gdBNeckLength + 3
         dpP2.Y = -1.25
-        FPt.X = FPt.X + 3
+        Call LocatePtArc(dpP0, dpP1, dpP2, gdFNeckLength, FPt)
         Call AddArcBP(FNk, dpP1, FPt)
 
         Call DrawCF(FPt, TNk)
@@ -700,7 +700,6 @@ Partial Module modCollars
         dpP1.X = 0.25
         dpP1.Y = udtSetting.CollarWidth
         Call FindInt(dpP0, dpP1, CfNeckPt, P1, CfStylePt)
-        CfStylePt.X = CfNeckPt.X + 2
         Call AddLineBP(CfNeckPt, CfStylePt)
 
         '- Centerfront to Bottom
