@@ -105,10 +105,10 @@ Partial Module modCollars
         Call AddArcBP(CbNeckPt, dpP1, ShldNeckPt)
 
         Call LocatePtArc(CbNeckPt, dpP1, ShldNeckPt, 0.25, P0)
-        Call LocatePtArc(ShldNeckPt, dpP1, CbNeckPt, 0.25, P0)
 
         LinePt(P0, CbNeckPt, 0.25, gdRAngle, P2)
         Call Locate(P0, P2, udtSetting.CollarWidth, P2)
+        Call LocatePtArc(ShldNeckPt, dpP1, CbNeckPt, 0.25, P0)
         P2.X = P2.X - 0.1
 
         ' Draw the collar bottom style line
