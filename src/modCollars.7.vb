@@ -883,10 +883,10 @@ Partial Module modCollars
 
         If udtSetting.CollarBandHeight = 0 Then
             AddLineBP(dpP0, BShldStylePt)
-            dStyleLineLength = LINELENGTH(dpP0, CfStylePt)
+            dStyleLineLength = LINELENGTH(dpP0, BShldStylePt)
         Else
             AddArcBP(dpP0, dpP1, BShldStylePt)
-            dStyleLineLength = LENGTHOFARC(dpP0, dpP1, CfStylePt)
+            dStyleLineLength = LENGTHOFARC(dpP0, dpP1, BShldStylePt)
         End If
         ' On this side the band ends FExtension past the other CF line instead of continuing by
         ' gdSideButtonNeckLength. P0 is that end point on the neck edge.
