@@ -125,7 +125,7 @@ Partial Module modCollars
         End If
         AddArcBP(ShldNeckPt, dpP1, ExtNeckPt)
         If FExtension > 0 Then
-            LocatePtArc(ShldNeckPt, dpP1, ExtNeckPt, ShoulderSeam, CfNeckPt)
+            LocatePtArc(ShldNeckPt, dpP1, ExtNeckPt, ShoulderSeam - gdBNeckLength, CfNeckPt)
         End If
 
         dpP0.X = 0
