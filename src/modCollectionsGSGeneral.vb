@@ -203,7 +203,7 @@ Module modCollectionsGSGeneral
         End Select
 
 
-        ' Styles not named here do not assign sImageName in this routine.
+        ' Styles not named here place no image in this routine.
         Select Case udtStyleText.UStyle
             Case "Kaftan Asymmetrical"
                 sImageName = udtImagePath.GuideSheets & "COLLECTIONS\" & sCollection & "\" & sClosureAbbr & "KaftanAsymmetrical.png"
@@ -217,6 +217,8 @@ Module modCollectionsGSGeneral
                 ' call.
                 AppendListItem("Finish sleeve hem, as desired.", sBodyText)
                 sImageName = udtImagePath.GuideSheets & "COLLECTIONS\" & sCollection & "\Kaftan23.png"
+            Case Else
+                sImageName = ""
         End Select
 
         CreateNumberedList(sBodyText)
