@@ -665,8 +665,8 @@ Module modComboSelected
                                     udtSetting.CfDrop = udtSetting.SsDrop
                                     udtSetting.CbDrop = udtSetting.SsDrop
 
-                                    cmbCfDrop.Text = udtSetting.CfDrop.ToString
-                                    cmbCbDrop.Text = udtSetting.CbDrop.ToString
+                                    cmbCfDrop.Text = CDbl(sValue).ToString
+                                    cmbCbDrop.Text = CDbl(sValue).ToString
 
                                 Case "P1111-W"
                                     If udtSetting.CfDrop = 0 And udtSetting.CbDrop = 0 And udtSetting.SsDrop = 0 Then
@@ -682,8 +682,8 @@ Module modComboSelected
                                         ' seam drop.
                                         Case 3
 
-                                            cmbCfDrop.Text = udtSetting.SsDrop.ToString
-                                            cmbCbDrop.Text = udtSetting.SsDrop.ToString
+                                            cmbCfDrop.Text = CDbl(sValue).ToString
+                                            cmbCbDrop.Text = CDbl(sValue).ToString
 
                                             udtSetting.CfDrop = udtSetting.SsDrop
                                             udtSetting.CbDrop = udtSetting.SsDrop
