@@ -1320,10 +1320,10 @@ Module modCorsets
                 If udtSetting.SeamAll > 0 Then
                     dpP1.X = CbNeckPt.X
                     dpP1.Y = CbNeckPt.Y + udtSetting.SeamAll
-                    DrawCF(CbNeckPt, dpP1)
+                    DrawCB(CbNeckPt, dpP1)
                     dpP1.X = CbHem.X
                     dpP1.Y = CbHem.Y - udtSetting.SeamAll
-                    DrawCF(CbHem, dpP1)
+                    DrawCB(CbHem, dpP1)
                 End If
         End Select
         dpP0.X = -gdBodyWidth
