@@ -375,7 +375,6 @@ Module modCulottes
             dpP0.Y = CfWaistPt.Y
             dpP1.X = CfWaistPt.X + 5 + udtSetting.FCrotchWidth
             dpP1.Y = CfWaistPt.Y - Crotch / 2 + udtSetting.FCrotchHeight
-            AddLineBP(dpP0, dpP1)
 
             Select Case udtStyle.LClosure
                 Case 9 'one on flyfront draw closure measurement
@@ -455,6 +454,11 @@ Module modCulottes
         dpP1.X = 0.0#
         dpP1.Y = 0.0#
         dAngle = INCHtoRAD(dpP0, dpP1, udtSetting.PantFlare)
+
+        CenterHem.X = CbWaistPt.X - BCrotchExt
+        CenterHem.Y = 0.0#
+        InseamDiff = LINELENGTH(CenterHem, BCrotchPt)
+        Locate(CenterHem, BCrotchPt, InseamDiff - udtSetting.PantsFinLength, CenterHem)   'moves centerhem to inseam length
 
         'Draw Fold Lines Before Moving Points
         dpP0.X = CbWaistPt.X
@@ -873,7 +877,7 @@ Module modCulottes
         ' Inseam.Y sets the center front hem level, while Ss.Y sets the side hem level.
         CfHemPt.Y = Inseam.Y
         SideHemPt.X = FSideHip.X
-        SideHemPt.Y = Inseam.Y
+        SideHemPt.Y = Ss.Y
         dpP1.X = FSideHip.X
         dpP1.Y = FSideHip.Y + 0.25
         AddArcBP(FSideWaist, dpP1, FSideHip)
