@@ -1201,7 +1201,7 @@ Module modDartCalculations
         DartPoint.X = -udtSetting.DartPtHorz
         DartPoint.Y = udtMeas.Cf + 2.75 - udtSetting.DartPtVert + BustAdj
         Dim SideWaist As Double = Depth + 1 - (udtMeas.Cb / 2)
-        FSideWaist.X = -(FHip - 0.75)
+        FSideWaist.X = FHip - 0.75
         FSideWaist.Y = SideWaist
         Point.X = -Chest
         ' Point is the DartOverride reference: chest width from centre front, midway between Cf
@@ -1697,7 +1697,7 @@ Module modDartCalculations
         DartPoint.Y = udtMeas.Cf + 2.75 - udtSetting.DartPtVert + BustAdj
         Cwd = CWDart(udtMeas.WaistCir + udtSetting.WaistEase)
         If Cwd >= DartPoint.X Then Cwd = DartPoint.X - 0.125
-        FSideWaist.X = -(FHip - 0.75)
+        FSideWaist.X = FHip - 0.75
         FSideWaist.Y = 0
         FArmDepth.X = -FChest
         FArmDepth.Y = Depth
