@@ -558,7 +558,7 @@ Module modDefaultComboBoxes
                     ' Both bounds are rounded to RoundUnits decimals first, so entries step by 1
                     ' from the rounded start.
                     Dim iBegChestCir As Double = Math.Round(udtMeas.ChestCir * udtGlobal.dUnits, udtGlobal.RoundUnits)
-                    Dim iEndChestCir As Double = Math.Round((udtMeas.ChestCir + 10) * udtGlobal.dUnits, udtGlobal.RoundUnits)
+                    Dim iEndChestCir As Double = Math.Round((udtMeas.ChestCir + 15) * udtGlobal.dUnits, udtGlobal.RoundUnits)
                     For sng As Double = iBegChestCir To iEndChestCir Step 1
                         cmbBraBustCir.Properties.Items.Add(sng)
                     Next
