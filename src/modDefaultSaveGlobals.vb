@@ -63,10 +63,11 @@ Module modDefaultSaveGlobals
             udtDefault.BCrotchWidth = CDbl(seBPantLeftRight.Text)
         Catch exc As Exception
             ' A failed CDbl ends the copy at that field, so earlier fields hold new values and
-            ' later ones keep old ones. After the error is reported the method still applies and
-            ' saves the partly updated defaults.
+            ' later ones keep old ones. After the error is reported the method returns without
+            ' applying or saving the partly updated defaults.
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             GeneralError(sProcName, exc)
+            Exit Sub
         End Try
 
         'global settings
@@ -188,7 +189,7 @@ Module modDefaultSaveGlobals
             cmbArmhole.Text = (udtDefault.ArmDrop * udtGlobal.dUnits).ToString
             cmbShoulderPoint.Text = (udtDefault.ShoulderPoint * udtGlobal.dUnits).ToString
             cmbShoulderHeight.Text = (udtDefault.ShoulderHeight * udtGlobal.dUnits).ToString
-            cmbShoulderLength.Text = (udtDefault.ShoulderLength * udtGlobal.dUnits).ToString
+            cmbPantKneeDepth.Text = (udtDefault.PantKneeDepth * udtGlobal.dUnits).ToString
             cmbNeckPoint.Text = (udtDefault.NeckPoint * udtGlobal.dUnits).ToString
             cmbFUDartLength.Text = (udtDefault.UFDartLength * udtGlobal.dUnits).ToString
             cmbBUDartLength.Text = (udtDefault.UBDartLength * udtGlobal.dUnits).ToString
