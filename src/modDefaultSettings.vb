@@ -18,7 +18,7 @@ Module modDefaultSettings
         End If
 
         udtSetting.CfExtension = udtDefault.CfExtension
-        udtSetting.CbExtension = udtDefault.CfExtension
+        udtSetting.CbExtension = udtDefault.CbExtension
         ' "/" is floating-point division in VB, so 1 / 2 stores 0.5. Integer division "\" would
         ' store 0.
         udtSetting.DartWidth = 1 / 2
