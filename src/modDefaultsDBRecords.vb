@@ -536,27 +536,27 @@ Module modDefaultsDBRecords
                 End If
 
                 If Not System.DBNull.Value.Equals(dr.Item("BraBustCir")) Then
-                    udtDefault.BraBustCir = CDbl(dr.Item("BraBustCir"))
+                    udtShell.BraBustCir = CDbl(dr.Item("BraBustCir"))
                 End If
 
                 If Not System.DBNull.Value.Equals(dr.Item("BraBustPt")) Then
-                    udtDefault.BraBustPt = CDbl(dr.Item("BraBustPt"))
+                    udtShell.BraBustPt = CDbl(dr.Item("BraBustPt"))
                 End If
 
                 If Not System.DBNull.Value.Equals(dr.Item("BraBustDepth")) Then
-                    udtDefault.BraBustDepth = CDbl(dr.Item("BraBustDepth"))
+                    udtShell.BraBustDepth = CDbl(dr.Item("BraBustDepth"))
                 End If
 
                 If Not System.DBNull.Value.Equals(dr.Item("BustCurve")) Then
-                    udtDefault.BustCurve = CDbl(dr.Item("BustCurve"))
+                    udtShell.BustCurve = CDbl(dr.Item("BustCurve"))
                 End If
 
                 If Not System.DBNull.Value.Equals(dr.Item("BustMound")) Then
-                    udtDefault.BustMound = CDbl(dr.Item("BustMound"))
+                    udtShell.BustMound = CDbl(dr.Item("BustMound"))
                 End If
 
                 If Not System.DBNull.Value.Equals(dr.Item("BustRadius")) Then
-                    udtDefault.BustRadius = CDbl(dr.Item("BustRadius"))
+                    udtShell.BustRadius = CDbl(dr.Item("BustRadius"))
                 End If
 
                 ' This is the same sign split as in LoadDefaultsRecord, but here it runs only when
@@ -723,6 +723,8 @@ Module modDefaultsDBRecords
         Catch ex As Exception
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             GeneralError(sProcName, ex)
+        Finally
+            conQuery.Close()
         End Try
     End Sub
 End Module
