@@ -52,7 +52,7 @@ Module modDesignSpecSheetsHTML
                     ' behind for any code that reads the value after the sheet is built, and
                     ' the next branch that assigns it replaces it. For example, 6.5 + 7.25 =
                     ' 13.75.
-                    gdTopElastic = Math.Round((gdFLTopBand + gdBRTopBand), udtGlobal.RoundUnits)
+                    gdTopElastic = Math.Round((gdFLTopBand + gdBRTopBand) * udtGlobal.dUnits, udtGlobal.RoundUnits)
                     sBodyText = (sBodyText & "<tr>" & vbCrLf)
                     sBodyText = (sBodyText & "<td class=""textLabel"">" & vbCrLf)
                     sBodyText = (sBodyText & "<div><strong>Bra Top Band Length:</strong></div>" & vbCrLf & vbCrLf)
@@ -71,7 +71,7 @@ Module modDesignSpecSheetsHTML
                     ' does not build up piece by piece. For example, with RoundUnits 2: 1.111
                     ' + 2.222 + 3.333 + 1.004 + 2.001 = 9.671, which becomes 9.67. Like
                     ' gdTopElastic, the result stays in a value other code can read.
-                    gdBottomElastic = Math.Round((gdFRBottomBand + gdFLBottomBand + gdBRBottomBand + gdBMidBottomBand + gdBLBottomBand), udtGlobal.RoundUnits)
+                    gdBottomElastic = Math.Round((gdFRBottomBand + gdFLBottomBand + gdBRBottomBand + gdBMidBottomBand + gdBLBottomBand) * udtGlobal.dUnits, udtGlobal.RoundUnits)
                     sBodyText = (sBodyText & "<tr>" & vbCrLf)
                     sBodyText = (sBodyText & "<td class=""textLabel"">" & vbCrLf)
                     sBodyText = (sBodyText & "<div><strong>Bra Bottom Band Length:</strong></div>" & vbCrLf)
@@ -345,7 +345,7 @@ Module modDesignSpecSheetsHTML
                     sBodyText = (sBodyText & "</tr>" & vbCrLf)
                     ' The top band sum is rounded to a fixed 3 places while the neckline row
                     ' above uses RoundUnits, so the two rows can show different precision.
-                    gdTopElastic = Math.Round((gdFLTopBand + gdBRTopBand), 3)
+                    gdTopElastic = Math.Round((gdFLTopBand + gdBRTopBand) * udtGlobal.dUnits, 3)
                     sBodyText = (sBodyText & "<tr>" & vbCrLf)
                     sBodyText = (sBodyText & "<td class=""textLabel"">" & vbCrLf)
                     sBodyText = (sBodyText & "<div><strong>Bra Top Band Length:</strong></div>" & vbCrLf & vbCrLf)
@@ -358,7 +358,7 @@ Module modDesignSpecSheetsHTML
 
                     ' The bottom sum is computed once, before the LowerBraBand test, and both
                     ' outcomes print this same value.
-                    gdBottomElastic = Math.Round((gdFRBottomBand + gdFLBottomBand + gdBRBottomBand + gdBMidBottomBand + gdBLBottomBand), udtGlobal.RoundUnits)
+                    gdBottomElastic = Math.Round((gdFRBottomBand + gdFLBottomBand + gdBRBottomBand + gdBMidBottomBand + gdBLBottomBand) * udtGlobal.dUnits, udtGlobal.RoundUnits)
                     If udtStyle.LowerBraBand = 1 Then
                         sBodyText = (sBodyText & "<tr>" & vbCrLf)
                         sBodyText = (sBodyText & "<td class=""textLabel"">" & vbCrLf)
@@ -459,7 +459,7 @@ Module modDesignSpecSheetsHTML
                 ' from the band pieces. Both results stay in gdTopElastic and gdBottomElastic
                 ' after the sub returns.
                 Case "Seamless Bra"
-                    gdTopElastic = Math.Round((gdFNeckLength + gdBNeckLength * udtGlobal.dUnits), udtGlobal.RoundUnits)
+                    gdTopElastic = Math.Round((gdFNeckLength + gdBNeckLength) * udtGlobal.dUnits, udtGlobal.RoundUnits)
                     sBodyText = (sBodyText & "<tr>" & vbCrLf)
                     sBodyText = (sBodyText & "<td class=""textLabel"">" & vbCrLf)
                     sBodyText = (sBodyText & "<div><strong>Bra Top Band Length:</strong></div>" & vbCrLf & vbCrLf)
@@ -468,7 +468,7 @@ Module modDesignSpecSheetsHTML
                     sBodyText = (sBodyText & "<div>" & gdTopElastic & "</div>" & vbCrLf)
                     sBodyText = (sBodyText & "</td>" & vbCrLf)
                     sBodyText = (sBodyText & "</tr>" & vbCrLf)
-                    gdBottomElastic = Math.Round((gdFWaistLength + gdBWaistLength * udtGlobal.dUnits), udtGlobal.RoundUnits)
+                    gdBottomElastic = Math.Round((gdFWaistLength + gdBWaistLength) * udtGlobal.dUnits, udtGlobal.RoundUnits)
                     sBodyText = (sBodyText & "<tr>" & vbCrLf)
                     sBodyText = (sBodyText & "<td class=""textLabel"">" & vbCrLf)
                     sBodyText = (sBodyText & "<div><strong>Bra Bottom Band Length:</strong></div>" & vbCrLf)
@@ -1350,7 +1350,7 @@ Module modDesignSpecSheetsHTML
                                 sBodyText = (sBodyText & "<div><strong>Front Top Band:</strong></div>" & vbCrLf & vbCrLf)
                                 sBodyText = (sBodyText & "</td>" & vbCrLf)
                                 sBodyText = (sBodyText & "<td class=""textData"">" & vbCrLf)
-                                sBodyText = (sBodyText & "<div>" & Math.Round((gdFNeckLength + gdFArmLength + (gdBNeckLength * udtGlobal.dUnits)), udtGlobal.RoundUnits) & "</div>" & vbCrLf)
+                                sBodyText = (sBodyText & "<div>" & Math.Round((gdFNeckLength + gdFArmLength + gdBNeckLength) * udtGlobal.dUnits, udtGlobal.RoundUnits) & "</div>" & vbCrLf)
                                 sBodyText = (sBodyText & "</td>" & vbCrLf)
                                 sBodyText = (sBodyText & "</tr>" & vbCrLf)
 
@@ -1361,13 +1361,14 @@ Module modDesignSpecSheetsHTML
                                 sBodyText = (sBodyText & "<td class=""textData"">" & vbCrLf)
                                 ' The three bottom band pieces are summed and rounded to a
                                 ' fixed 3 places. Example: 3.1 + 3.1 + 4.2 = 10.4.
-                                sBodyText = (sBodyText & "<div>" & Math.Round(gdFRBottomBand + gdFLBottomBand + gdBRBottomBand, 3))
+                                sBodyText = (sBodyText & "<div>" & Math.Round((gdFRBottomBand + gdFLBottomBand + gdBRBottomBand) * udtGlobal.dUnits, 3) & "</div>" & vbCrLf)
                                 sBodyText = (sBodyText & "</td>" & vbCrLf)
+                                sBodyText = (sBodyText & "</tr>" & vbCrLf)
                             ' Seamless leaves its band totals in gdTopElastic and
                             ' gdBottomElastic, which the foundation Seamless Bra branch also
                             ' writes.
                             Case "Seamless"
-                                gdTopElastic = Math.Round((gdFNeckLength * 2) + (gdBNeckLength * 2 * udtGlobal.dUnits), udtGlobal.RoundUnits)
+                                gdTopElastic = Math.Round((gdFNeckLength * 2 + gdBNeckLength * 2) * udtGlobal.dUnits, udtGlobal.RoundUnits)
                                 sBodyText = (sBodyText & "<tr>" & vbCrLf)
                                 sBodyText = (sBodyText & "<td class=""textLabel"">" & vbCrLf)
                                 sBodyText = (sBodyText & "<div><strong>Bra Top Band Length:</strong></div>" & vbCrLf & vbCrLf)
@@ -1381,11 +1382,12 @@ Module modDesignSpecSheetsHTML
                                 ' figure. ToString formats with the current culture, so the
                                 ' decimal separator follows regional settings.
                                 gsPieceName = gdTopElastic.ToString
+                                sBodyText = (sBodyText & "<div>" & gdTopElastic & "</div>" & vbCrLf)
 
 
                                 sBodyText = (sBodyText & "</td>" & vbCrLf)
                                 sBodyText = (sBodyText & "</tr>" & vbCrLf)
-                                gdBottomElastic = Math.Round((gdFWaistLength + gdBWaistLength * udtGlobal.dUnits), udtGlobal.RoundUnits)
+                                gdBottomElastic = Math.Round((gdFWaistLength + gdBWaistLength) * udtGlobal.dUnits, udtGlobal.RoundUnits)
                                 sBodyText = (sBodyText & "<tr>" & vbCrLf)
                                 sBodyText = (sBodyText & "<td class=""textLabel"">" & vbCrLf)
                                 sBodyText = (sBodyText & "<div><strong>Bra Bottom Band Length:</strong></div>" & vbCrLf)
@@ -1395,6 +1397,7 @@ Module modDesignSpecSheetsHTML
                                 ' This overwrites the top band text stored above. Only the
                                 ' last value written survives in gsPieceName.
                                 gsPieceName = gdBottomElastic.ToString
+                                sBodyText = (sBodyText & "<div>" & gdBottomElastic & "</div>" & vbCrLf)
                                 sBodyText = (sBodyText & "</td>" & vbCrLf)
                                 sBodyText = (sBodyText & "</tr>" & vbCrLf)
                         End Select
@@ -1509,9 +1512,9 @@ Module modDesignSpecSheetsHTML
                                 sBodyText = (sBodyText & "<div><strong>Bra Shelf Lower Band:</strong></div>" & vbCrLf & vbCrLf)
                                 sBodyText = (sBodyText & "</td>" & vbCrLf)
                                 sBodyText = (sBodyText & "<td class=""textData"">" & vbCrLf)
-                                ' Bra Shelf Lower Band prints gdFBottomBand rounded to a fixed
-                                ' 3 places.
-                                sBodyText = (sBodyText & "<div>" & Math.Round(gdFBottomBand, 3))
+                                ' Bra Shelf Lower Band prints gdFBottomBand converted by dUnits
+                                ' and rounded to a fixed 3 places.
+                                sBodyText = (sBodyText & "<div>" & Math.Round(gdFBottomBand * udtGlobal.dUnits, 3) & "</div>" & vbCrLf)
                                 sBodyText = (sBodyText & "</td>" & vbCrLf)
                                 sBodyText = (sBodyText & "</tr>" & vbCrLf)
                             ' The Tankini Halter has a front armhole only and doubled top
