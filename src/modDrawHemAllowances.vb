@@ -869,7 +869,7 @@ Module modDrawHemAllowances
         Dim WaistOffset As Double = 2.5  'Constant for waistline
         'Left Dart Leg
         Locate(FSideWaist, LeftBot, WaistOffset, P0)
-        dpP1.X = dpP0.X - WaistOffset
+        dpP1.X = FSideWaist.X + WaistOffset
         dpP1.Y = FSideWaist.Y
         dAngle = CalcAngle(FSideWaist, P0, dpP1)
         LinePt(FSideWaist, P0, WaistOffset, dAngle * 2, P1)
