@@ -43,8 +43,8 @@ Module modDrawHemShapes
     ''' </summary>
     Private FSideseamLength As Double
     ''' <summary>
-    ''' Filled by GetFishTailFinLength and overwritten by the shirt-tail routines. Some branches
-    ''' read these without refreshing them, so they get whatever value the last writer left.
+    ''' Filled by GetFishTailFinLength and overwritten by the shirt-tail routines. The fishtail
+    ''' branches refresh them before reading.
     ''' </summary>
     Private FrontFinLength, BackFinLength As Double
     ''' <summary>
@@ -919,8 +919,7 @@ Module modDrawHemShapes
                 AddLineBP(Int1, CfHem)
 
                 gdFHemline = LINELENGTH(FSideHem, CfHem) + gdFHemlineExt
-            ' FrontFinLength is never set in this routine. The drop below uses the value the last
-            ' fishtail or shirt-tail call left, less FrontHemDepth. The local P0, P1, P2 and Int1
+            ' The drop below sits FrontHemDepth below CfHem. The local P0, P1, P2 and Int1
             ' shadow the module fields.
             Case eHem.Asymmetric
                 GetLayer(iLayerNum, colLayerColor, eLayer.ExtraLayer4)
@@ -939,7 +938,7 @@ Module modDrawHemShapes
                 dpP0.X = FCenterHem.X
                 ' The low point lies straight below FCenterHem; the side hem and FCenterHem are
                 ' both joined to it.
-                dpP0.Y = FrontFinLength - udtSetting.FrontHemDepth
+                dpP0.Y = CfHem.Y - udtSetting.FrontHemDepth
                 AddLineBP(dpP0, FSideHem)
 
                 AddLineBP(dpP0, FCenterHem)
@@ -959,11 +958,11 @@ Module modDrawHemShapes
                 End If
 
                 dpP0.X = FCenterHem.X
-                dpP0.Y = FrontFinLength - udtSetting.FrontHemDepth
+                dpP0.Y = CfHem.Y - udtSetting.FrontHemDepth
 
-                ' The center front end of this hem sits at the fin depth, without the extra drop.
+                ' The center front end of this hem sits at hem level, without the extra drop.
                 dpP2.X = 0
-                dpP2.Y = FrontFinLength
+                dpP2.Y = CfHem.Y
 
                 AddLineBP(dpP0, dpP2)
                 AddLineBP(dpP0, FCenterHem)
@@ -1047,8 +1046,7 @@ Module modDrawHemShapes
 
                 If udtStyle.FKickPleat Then DrawFrontKickPleat(0)
 
-            ' FrontFinLength is read below, but GetFishTailFinLength is not called in this branch.
-            ' The fin depth comes from whichever routine last set it.
+            ' FrontFinLength is refreshed through GetFishTailFinLength before the fin is built.
             Case eHem.Fishtailed
                 GetLayer(iLayerNum, colLayerColor, eLayer.FrontLayer)
 
@@ -1062,8 +1060,9 @@ Module modDrawHemShapes
 
                 GetLayer(iLayerNum, colLayerColor, eLayer.SmoothLayer1)
 
-                ' Overwrites the shared component flag. On the way out it is set to
-                ' eComponent.One, not put back to the value it had on entry.
+                ' Overwrites the shared component flag; it is put back to the value it had on
+                ' entry on the way out.
+                Dim EntryComponentFlag As Integer = giComponentFlag
                 giComponentFlag = 5
                 'A little to the right
                 AddArcBP(FSideHem, dpP0, CfHem)
@@ -1075,6 +1074,7 @@ Module modDrawHemShapes
                 LocatePtArc(CfHem, dpP0, FSideHem, LegLength / 3, FrontFinPt1)
                 LocatePtArc(FSideHem, dpP0, CfHem, LegLength / 3, FrontFinPt2)
 
+                GetFishTailFinLength(FrontFinLength, BackFinLength)
 
                 P0.X = FrontFinPt1.X
                 P0.Y = FrontFinLength
@@ -1134,7 +1134,7 @@ Module modDrawHemShapes
 
                 SeparatePieces(eGarment.Skirt2, dpP0)
 
-                giComponentFlag = eComponent.One
+                giComponentFlag = EntryComponentFlag
 
                 GetLayer(iLayerNum, colLayerColor, eLayer.FrontLayer)
 
@@ -1743,7 +1743,7 @@ Module modDrawHemShapes
     ''' </summary>
     Friend Sub SheathShirtTailHemShapeFront(ByRef FSideWaist As Point2d, ByVal FHip As Double)
         Dim WBandFlare As Double
-        ' Kept in the module field, which later fishtail and asymmetric branches may read.
+        ' Kept in the module field.
         FrontFinLength = -udtSetting.FinLength
 
         ' Darted fits add 0.5 to the width at the side hem.
@@ -1796,7 +1796,7 @@ Module modDrawHemShapes
     ''' <summary>
     ''' Back shirt tail, with X measured from center back at -gdBodyWidth. BackFinLength already
     ''' subtracts CbExtension, and the level section subtracts it again: FinLength 10 and
-    ''' CbExtension 1 put it at Y -12. The arcs start at a height that subtracts CfExtension. BHip
+    ''' CbExtension 1 put it at Y -12. The first arc starts at that same height. BHip
     ''' is used as passed even for undarted fits.
     ''' </summary>
     Friend Sub SheathShirtTailHemShapeBack(ByRef BSideWaist As Point2d, ByRef BHip As Double)
@@ -1817,10 +1817,10 @@ Module modDrawHemShapes
         AddLineBP(dpP0, dpP1)
 
         dpP0.X = -(gdBodyWidth - BHip / 3)
-        dpP0.Y = BackFinLength - udtSetting.CfExtension
+        dpP0.Y = BackFinLength - udtSetting.CbExtension
 
         dpP1.X = -(gdBodyWidth - BHip / 3 - 0.25)
-        dpP1.Y = BackFinLength - udtSetting.CfExtension
+        dpP1.Y = BackFinLength - udtSetting.CbExtension
         dpP2.X = -(gdBodyWidth - BHip * 0.67)
         dpP2.Y = BackFinLength + 1.5
 
@@ -2192,10 +2192,10 @@ Module modDrawHemShapes
         AddLineBP(dpP0, dpP1)
 
         dpP0.X = -(gdBodyWidth + BHip / 3)
-        dpP0.Y = BackFinLength - udtSetting.CfExtension
+        dpP0.Y = BackFinLength - udtSetting.CbExtension
 
         dpP1.X = -(gdBodyWidth + BHip / 3 + 0.25)
-        dpP1.Y = BackFinLength - udtSetting.CfExtension
+        dpP1.Y = BackFinLength - udtSetting.CbExtension
 
         dpP2.X = -(gdBodyWidth + BHip * 0.67)
         dpP2.Y = BackFinLength + 1.5
