@@ -150,8 +150,9 @@ Friend Module modDrawChildren
                 DrawInfants()
         End Select
 
-        ' Both flags are cleared after every update, so they suppress the per-garment zoom for
-        ' this call only.
+        ' Both flags are cleared after every update, so they suppress the zoom for this call
+        ' only.
+        Dim bKeepZoom As Boolean = gbCrotchToolFlag Or gbArmholeFlag
         gbCrotchToolFlag = False
         gbArmholeFlag = False
         CAD1.Visible = True
@@ -161,9 +162,11 @@ Friend Module modDrawChildren
         If CADCollar IsNot Nothing Then CADCollar.RedrawTool()
         If CADSleeve IsNot Nothing Then CADSleeve.RedrawTool()
 
-        CAD1.ZoomAllTool()
-        If CADCollar IsNot Nothing Then CADCollar.ZoomAllTool()
-        If CADSleeve IsNot Nothing Then CADSleeve.ZoomAllTool()
+        If Not bKeepZoom Then
+            CAD1.ZoomAllTool()
+            If CADCollar IsNot Nothing Then CADCollar.ZoomAllTool()
+            If CADSleeve IsNot Nothing Then CADSleeve.ZoomAllTool()
+        End If
 
         Select Case giGarmentType
             Case 2 'Blouse

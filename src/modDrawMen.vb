@@ -177,6 +177,7 @@ Module modDrawMen
                 '
         End Select
         '
+        Dim bKeepZoom As Boolean = gbCrotchToolFlag Or gbArmholeFlag
         gbCrotchToolFlag = False
         gbArmholeFlag = False
         '
@@ -196,12 +197,14 @@ Module modDrawMen
             CADSleeve.RedrawTool()
         End If
         '
-        CAD1.ZoomAllTool()
-        If CADCollar IsNot Nothing Then
-            CADCollar.ZoomAllTool()
-        End If
-        If CADSleeve IsNot Nothing Then
-            CADSleeve.ZoomAllTool()
+        If Not bKeepZoom Then
+            CAD1.ZoomAllTool()
+            If CADCollar IsNot Nothing Then
+                CADCollar.ZoomAllTool()
+            End If
+            If CADSleeve IsNot Nothing Then
+                CADSleeve.ZoomAllTool()
+            End If
         End If
 
         Select Case giGarmentType

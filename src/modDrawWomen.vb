@@ -185,6 +185,7 @@ Module modDrawWomen
 
             ' Both tool flags are cleared after every update, so they never carry into the
             ' next redraw.
+            Dim bKeepZoom As Boolean = gbCrotchToolFlag Or gbArmholeFlag
             gbCrotchToolFlag = False
             gbArmholeFlag = False
             CAD1.Visible = True
@@ -195,9 +196,11 @@ Module modDrawWomen
             If Not CADSleeve Is Nothing Then CADSleeve.RedrawTool()
             If Not CADCollar Is Nothing Then CADCollar.RedrawTool()
 
-            CAD1.ZoomAllTool()
-            If Not CADSleeve Is Nothing Then CADSleeve.ZoomAllTool()
-            If Not CADCollar Is Nothing Then CADCollar.ZoomAllTool()
+            If Not bKeepZoom Then
+                CAD1.ZoomAllTool()
+                If Not CADSleeve Is Nothing Then CADSleeve.ZoomAllTool()
+                If Not CADCollar Is Nothing Then CADCollar.ZoomAllTool()
+            End If
 
             ' Runs after the canvases are redrawn and zoomed, and covers garment types that
             ' the drawing step above does not draw.
