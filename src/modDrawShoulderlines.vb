@@ -521,7 +521,7 @@ Module modDrawShoulderlines
                 End Select
                 'Screw up all the ease loctions.
 
-                gdFShLth = System.Math.Round(LINELENGTH(NeckPt, ShoulderRight) + LINELENGTH(ShoulderLeft, ShoulderPt))
+                gdFShLth = System.Math.Round(LINELENGTH(NeckPt, ShoulderRight) + LINELENGTH(ShoulderLeft, ShoulderPt), 3)
 
                 ' Ease circles go 0.5 in from the neck end only when three conditions hold. The
                 ' back shoulder must be longer than the rounded front length, no shoulder length
