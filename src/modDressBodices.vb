@@ -262,6 +262,7 @@ Module modDressBodices
             GetChest(FChest, BChest)
             GetHip(FHip, BHip)
             GetWaist(FWaist, BWaist)
+            HemAllowance = udtSetting.SeamAll
             Depth = udtMeas.Cf / 3 * 2
             Dim r As Double = Depth + 1 - (udtMeas.Cb / 2)
             ' Net effect: Depth becomes Cb / 2 - 0.625, whatever Cf is. With Cb 17, Depth is
@@ -546,8 +547,8 @@ Module modDressBodices
 
         ' The hem arc starts at center back. A second point 0.25 along at the same level keeps the
         ' curve nearly flat where it leaves center back.
-        dpP0.X = -gdBodyWidth : dpP0.Y = FrontFinLength - udtSetting.CbExtension
-        dpP1.X = -gdBodyWidth + 0.25 : dpP1.Y = FrontFinLength - udtSetting.CbExtension
+        dpP0.X = -gdBodyWidth : dpP0.Y = BackFinLength - udtSetting.CbExtension
+        dpP1.X = -gdBodyWidth + 0.25 : dpP1.Y = BackFinLength - udtSetting.CbExtension
 
         AddArcBP(dpP0, dpP1, BSideWaist)
 
@@ -958,10 +959,9 @@ Module modDressBodices
 
             If giGarmentType = GType.skirt Then
                 Locate(FSideWaist, FArmDepth, 1, P0)
-                ' gdFSideseamLength still holds the value set before this piece and is reassigned
-                ' just below. The markers sit 1, and half that length plus 1.25, up the seam from
-                ' the side waist.
-                Locate(FSideWaist, FArmDepth, gdFSideseamLength / 2 + 1.25, P1)
+                ' The markers sit 1, and half this piece's side seam length plus 1.25, up the seam
+                ' from the side waist.
+                Locate(FSideWaist, FArmDepth, LINELENGTH(FArmDepth, FSideWaist) / 2 + 1.25, P1)
                 CircleMarking(P0)
                 CircleMarking(P1)
             End If
@@ -1516,6 +1516,7 @@ Module modDressBodices
             SideDartAngle = CalcAngle(FUDartPoint, SideTop, SideBottom)
             FArmDepth.y += (BustAdj * 2)
 
+            HemAllowance = udtSetting.SeamAll
             GetEmpireFinLength(FrontFinLength, BackFinLength)
             ' The yoke neckline ends 2 above the bust point and gets no side dart angle.
             DrawNecklineFront(0, FUDartPoint.Y - 2, BustAdj, udtSetting.SeamAll, 131, colYFront)
@@ -1614,9 +1615,6 @@ Module modDressBodices
             gsPieceName = "Yoke"
             DrawText(dpP0, 131)
 
-            If udtSetting.SeamAll > 0 Then
-                AddSeams(100, colUFront, True)
-            End If
             If udtSetting.SeamAll > 0 Then
                 AddSeams(131, colYFront, True)
             End If
