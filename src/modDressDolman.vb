@@ -108,6 +108,7 @@ Module modDressDolman
 			ShoulderPt.x = gdpFShldPt.x
 			ShoulderPt.y = gdpFShldPt.y
 			
+			gdFShLth = LINELENGTH(NeckPt, ShoulderPt)
 			Locate(NeckPt, ShoulderPt, udtSetting.SleeveLength + 6 + gdFShLth, TopWristPt)
 			' Goes half the hem circumference back toward the neck, then turns by -gdRAngle about
 			' TopWristPt, so the wrist line leaves the shoulder line at that angle. The back
@@ -331,6 +332,9 @@ Module modDressDolman
 			
 			WaistLeftDart.x = gdpEmpireFLDart.x
 			WaistLeftDart.y = gdpEmpireFLDart.y
+			
+			WaistLeftDart.y = WaistLeftDart.y - udtSetting.Blousing
+			WaistRightDart.y = WaistRightDart.y - udtSetting.Blousing
 			
 			GetEmpireFinLength(FrontFinLength, BackFinLength)
 			DrawNecklineFront(SideDartAngle, FrontFinLength, BustAdj, HemAllowance, 100, colUFront)
@@ -1149,13 +1153,13 @@ Module modDressDolman
 		BArmDepth.x = - (gdBodyWidth - BChest)
 		BArmDepth.y = Depth - 2 - udtSetting.Armdrop
 		
+		CalcEmpireBackDarts(BArmDepth, BUDartPoint, BackFinLength, BWaist, BHip, BSideWaist)
+		GetEmpireFinLength(FrontFinLength, BackFinLength)
+		
 		DrawNecklineBack(BackFinLength, HemAllowance, 104, colUBack)
 		
 		gActiveCAD.SetLayer(- 1, 104)
 		gActiveCAD.SetColor(- 1, colUBack)
-		
-		CalcEmpireBackDarts(BArmDepth, BUDartPoint, BackFinLength, BWaist, BHip, BSideWaist)
-		GetEmpireFinLength(FrontFinLength, BackFinLength)
 		
 		' Slides BArmDepth along the side seam to the front side seam length stored by
 		' DressKimonoShoulderPrincessFront, so that front routine must run first.
@@ -1295,6 +1299,8 @@ Module modDressDolman
 		dpP1.y = BackFinLength + 2
 		DrawGrainline(dpP0, dpP1)
 		
+		gdpBSideWaist.x = BSideWaist.x
+		gdpBSideWaist.y = BSideWaist.y
 		EmpirePrincessBackWaistline()
 		
 		If udtStyle.BeltedBack Or udtStyle.ULength = 2 Then gdBWaistLength = BWaist
