@@ -497,7 +497,7 @@ Module modDressDropSkirts
                                 DrawHemlineSeam(dpP0, dpP1)
                             End If
                         End If
-                        If udtStyle.FKickPleat Then DrawFrontKickPleat(CbHem.Y)
+                        If udtStyle.FKickPleat Then DrawFrontKickPleat(CfHem.Y)
                     ' Yoke closure: same CF line and extension rectangle as the button front, but
                     ' the hem across the extension is always a hemline.
                     Case 13 'YOKE
@@ -1501,6 +1501,7 @@ Module modDressDropSkirts
     Friend Sub DropSkirtGathered()
         GetLayer(iLayerNum, colLayerColor, 1)
         GetHip(FHip, BHip)
+        GetDropFrontWaistHip(FSideWaist, FSideHip)
         CalcFrontDropSkirtHemline(CfHem, FSideHip, FSideHem)
         DropSkirtFrontSeams(CfWaistPt, CfHem)
         ' The gathered width overrides the side X from the hemline calculation, both at the waist
@@ -1541,7 +1542,6 @@ Module modDressDropSkirts
         BSideHem.X = -(gdBodyWidth - udtSetting.SkirtGathers * BHip)
         ' The side hem is squared to the CB hem level so the panel is a rectangle.
         BSideHem.Y = CbHem.Y
-        Call DropSkirtBackSeams(CbWaistPt, CbHem)
 
         AddLineBP(BSideWaist, CbWaistPt)
         FilledRectangleMarking(BSideWaist)
@@ -1982,6 +1982,7 @@ Module modDressDropSkirts
                     Case 3
                         ' For drop lengths the hem Y is -FinLength, measured downward from Y = 0.
                         FrontFinLength = -udtSetting.FinLength
+                        CfWaistPt.Y = -(udtSetting.HipDepth - udtSetting.RaiseWaist)
                         FSideWaist.X = -(udtSetting.SkirtGathers * FHip)
                         FSideWaist.Y = -(udtSetting.HipDepth - udtSetting.RaiseWaist)
                         Select Case udtStyle.NumTiers
@@ -2663,7 +2664,7 @@ Module modDressDropSkirts
         SetDoNotCopyXData(glEHandle0)
         Call SkirtBackHemShapes(CbHem, BSideHem)
 
-        gdFHemline = LINELENGTH(CbHem, BSideHem) + gdFHemlineExt
+        gdBHemline = LINELENGTH(CbHem, BSideHem) + gdBHemlineExt
 
         FSideHipPoint.X = -(gdBodyWidth - BHip)
         FSideHipPoint.Y = BSideHip.Y
@@ -2794,16 +2795,16 @@ Module modDressDropSkirts
             LegLength = (LegLength - udtSetting.BTorsoDartPosition) / 2
             Call Locate(BSideWaist, CbWaistPt, LegLength, WaistRightDart)
         Else
-            ' Flat waist: the second point is half of (waist length - BTorsoDartPosition / 2) in
-            ' from the side. For example, a 10-inch waist with position 3 gives 8.5 / 2 = 4.25.
+            ' Flat waist: the second point is half of (waist length - BTorsoDartPosition) in
+            ' from the side. For example, a 10-inch waist with position 3 gives 7 / 2 = 3.5.
             WaistLeftDart.X = -(gdBodyWidth - udtSetting.BTorsoDartPosition)
             WaistLeftDart.Y = CbWaistPt.Y
-            ' This flat-waist split subtracts only half of BTorsoDartPosition, unlike the
-            ' shaped-waist branch.
+            ' This flat-waist split subtracts the whole BTorsoDartPosition, as the
+            ' shaped-waist branch does.
             LegLength = LINELENGTH(BSideWaist, CbWaistPt)
-            LegLength = LegLength - (udtSetting.BTorsoDartPosition / 2)
+            LegLength = LegLength - udtSetting.BTorsoDartPosition
             WaistRightDart.X = BSideWaist.X - (LegLength / 2)
-            WaistRightDart.Y = CfWaistPt.Y
+            WaistRightDart.Y = CbWaistPt.Y
         End If
         ' The panel seams drop vertically to the hem level.
         BCenterHem.X = WaistLeftDart.X
@@ -2944,9 +2945,9 @@ Module modDressDropSkirts
                 LinePt(FSidePivot, FPanelHem, LegLength, -dAngle, FPanelHem)
                 AddLineBP(FSidePivot, FPanelHem) 'Draw line from DartPoint to Pivot
             Else
-                FSidePivot.X = FSideWaist.X
+                FSidePivot.X = WaistLeftDart.X
                 FSidePivot.Y = CenterPivot.Y
-                AddLineBP(FSideWaist, FSidePivot)
+                AddLineBP(WaistLeftDart, FSidePivot)
                 LegLength = LINELENGTH(FSidePivot, FPanelHem)
                 LinePt(FSidePivot, FPanelHem, LegLength, -dAngle, FPanelHem)
                 AddLineBP(FSidePivot, FPanelHem) 'Draw line from DartPoint to Pivot
@@ -3065,9 +3066,9 @@ Module modDressDropSkirts
             WaistLeftDart.X = -(gdBodyWidth - udtSetting.BTorsoDartPosition)
             WaistLeftDart.Y = CbWaistPt.Y
             LegLength = LINELENGTH(BSideWaist, CbWaistPt)
-            LegLength = LegLength - (udtSetting.BTorsoDartPosition / 2)
+            LegLength = LegLength - udtSetting.BTorsoDartPosition
             WaistRightDart.X = BSideWaist.X - (LegLength / 2)
-            WaistRightDart.Y = CfWaistPt.Y
+            WaistRightDart.Y = CbWaistPt.Y
         End If
         BCenterHem.X = WaistLeftDart.X
         BCenterHem.Y = BSideHem.Y
@@ -3103,7 +3104,7 @@ Module modDressDropSkirts
         'Draw line from WaistLeftDart to WaistRightDart
         GetLayer(iLayerNum, colLayerColor, 8)
         SideBackHem.X = WaistLeftDart.X
-        SideBackHem.Y = CfHem.Y
+        SideBackHem.Y = CbHem.Y
         AddLineBP(WaistRightDart, WaistLeftDart)
         If udtSetting.FlareDepth = 0 Then
             BSidePivot.X = WaistLeftDart.X
@@ -3145,7 +3146,7 @@ Module modDressDropSkirts
         GetLayer(iLayerNum, colLayerColor, 6)
         ' The side-back panel's inner edge starts at the second seam point and rotates -dAngle.
         AngleFromLine.X = WaistRightDart.X
-        AngleFromLine.Y = CfHem.Y
+        AngleFromLine.Y = CbHem.Y
         AddLineBP(WaistRightDart, BSideWaist)
         If udtSetting.FlareDepth = 0 Then
             BSidePivot.X = WaistRightDart.X
@@ -3179,7 +3180,7 @@ Module modDressDropSkirts
         dpP1.X = BSideHem.X - 3
         dpP1.Y = BSideHem.Y - 1 / 4
         DrawHemlineCurve(BSideHem, dpP1, AngleFromLine)
-        gdBHemline = LENGTHOFARC(BSideHem, dpP1, AngleFromLine) + gdHemLength + gdBHemlineExt
+        gdBHemline = gdBHemline + LENGTHOFARC(BSideHem, dpP1, AngleFromLine)
 
         If udtSetting.SeamAll > 0 Then
             'Draw the pivot line and seam allowance
@@ -3291,7 +3292,7 @@ Module modDressDropSkirts
         AddLineBP(CbWaistPt, BSideWaist)
         FilledRectangleMarking(BSideWaist)
         'Draw Back Scarf Panel
-        P3.X = -(gdBodyWidth - System.Math.Abs(BSideWaist.X * 2))
+        P3.X = -(gdBodyWidth - System.Math.Abs((BSideWaist.X + gdBodyWidth) * 2))
         ' The aim point uses the same 0.33 × FinLength height as the front.
         P3.Y = udtSetting.FinLength * 0.33
         ' The slanted back edge is FinLength - FlareDepth long, matching the front.
