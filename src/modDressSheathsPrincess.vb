@@ -326,11 +326,11 @@ Module modDressSheathsPrincess
 		' short-circuits, so every part is evaluated.
 		If udtStyle.FDartShape = 2 And udtStyle.FDarts = 4 Or giGarmentType = 4 Then
 
-			Locate(BNeckPt, ShoulderPt, 0.5, P1)
+			Locate(NeckPt, ShoulderPt, 0.5, P1)
 			FilledEaseCircleMarking(P1)
 
 			'marking on armscye side
-			Locate(ShoulderPt, BNeckPt, 0.5, P1)
+			Locate(ShoulderPt, NeckPt, 0.5, P1)
 			FilledEaseCircleMarking(P1)
 
 		End If
@@ -633,7 +633,7 @@ Module modDressSheathsPrincess
 		AddLineBP(gdpBNeckPt, gdpLeftBackDt)
 
 		If udtStyle.FDartShape = 2 And udtStyle.FDarts = 4 Or giGarmentType = 4 Then
-			Locate(BNeckPt, gdpLeftBackDt, 0.5, P1)
+			Locate(NeckPt, gdpLeftBackDt, 0.5, P1)
 			FilledEaseCircleMarking(P1)
 
 		End If
@@ -1178,7 +1178,7 @@ Module modDressSheathsPrincess
 			P1.Y = BackFinLength
 
 			dpP1.X = BUDartPoint.X
-			dpP1.Y = -udtSetting.LFDartLength
+			dpP1.Y = -udtSetting.LBDartLength
 			FindInt(WaistLeftDart, dpP1, P0, P1, Int1) 'function call
 
 			AddLineBP(WaistLeftDart, Int1)
@@ -1365,7 +1365,7 @@ Module modDressSheathsPrincess
 			P1.Y = FrontFinLength
 
 			dpP1.X = MidBStyleline.X
-			dpP1.Y = -udtSetting.LFDartLength
+			dpP1.Y = -udtSetting.LBDartLength
 			FindInt(WaistRightDart, dpP1, P0, P1, Int1)
 			AddLineBP(WaistRightDart, Int1)
 			MidBStyleline.X = Int1.X
