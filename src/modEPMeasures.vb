@@ -225,7 +225,6 @@ Friend Module modEPMeasures
         ' Every measurement in these articles is given in inches with a metric value in brackets.
         ' Keep both units when editing a figure.
         AppendBulletItemHTMLArrow(GetArrowColor, "The center front length will increase 3/8 inch (1 cm) per cup size for C cup and higher and decrease for the A cup.", sBodyText)
-        AppendBulletItemHTMLArrow(GetArrowColor, "", sBodyText)
         AppendBulletItemHTMLArrow(GetArrowColor, "The width across the front bodice will increase and the width across the back bodice will decrease. Bra cup size DOES NOT change the overall chest circumference only the division between the front and back bodice.", sBodyText)
         AppendBulletItemHTMLArrow(GetArrowColor, "As the size of the side bust dart increases, additional ease will be drafted across the front bodice at the bust point location.", sBodyText)
         ' This cup mapping is help text only. It does not set which cup letters the program
