@@ -343,7 +343,7 @@ Module modEmpireSkirts
                                 Else
                                     If udtStyle.HemlineTreatment > 0 And udtStyleText.HemlineTreatment <> "Godets" Then
                                         dpP1.X = 0
-                                        dpP1.Y = CfHem.Y - udtSetting.CfExtension + udtSetting.SeamAll
+                                        dpP1.Y = CfHem.Y - udtSetting.SeamAll
                                         DrawHemlineSeam(CfHem, dpP1)
                                     Else
                                         dpP1.X = 0
@@ -567,7 +567,7 @@ Module modEmpireSkirts
                                 dpP0.X = CbWaistPt.X
                                 dpP0.Y = CbHem.Y
                                 dpP1.X = CbWaistPt.X
-                                dpP1.Y = -udtSetting.SeamAll
+                                dpP1.Y = CbHem.Y - udtSetting.SeamAll
                                 DrawHemlineSeam(dpP0, dpP1)
                             Else
                                 dpP0.X = CbWaistPt.X
@@ -1844,6 +1844,10 @@ Module modEmpireSkirts
         Dim FSideHem As Point2d
 
         GetHip(FHip, BHip)
+        FSideHip.X = -FHip
+        FSideHip.Y = -udtSetting.HipDepth
+        FSideWaist.X = FSideHip.X + 0.75
+        FSideWaist.Y = 0
         CalcFrontSkirtHemline(CfHem, FSideHip, FSideHem)
 
         '   Draw the back and side seams
@@ -1911,6 +1915,10 @@ Module modEmpireSkirts
         GetHip(FHip, BHip)
 
         '   Calc the sheath hemline
+        BSideHip.X = -(gdBodyWidth - BHip)
+        BSideHip.Y = -udtSetting.HipDepth
+        BSideWaist.X = BSideHip.X - 0.75
+        BSideWaist.Y = 0
         CalcBackSkirtHemline(INITIALHEMPOINT, BSideHip, INITIALSIDEHEMPOINT)
 
         '   Pushing the cloth ending to uncut bolt edge of fabric
