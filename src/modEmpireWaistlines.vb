@@ -216,7 +216,7 @@ Module modEmpireWaistlines
 
         End Select
         WaistRightDart.Y = gdpEmpireFRDart.Y
-        WaistLeftDart.Y = WaistLeftDart.Y
+        If giFBodySide = 1 Then WaistLeftDart.X = -WaistLeftDart.X
 
         Dim LegDistance As Double = LINELENGTH(WaistRightDart, WaistLeftDart)
         CfWaistPt.X = 0
@@ -315,7 +315,7 @@ Module modEmpireWaistlines
                 P1.Y = gdpEmpireBLDart.Y
 
             Case 1 '    ******   left side   *******
-                BMidSideWaist.X = gdpBSideWaist.X
+                BMidSideWaist.X = -(gdBodyWidth - Math.Abs(gdpBSideWaist.X) + gdBodyWidth)
                 BMidSideWaist.Y = gdpBSideWaist.Y
                 ' Left back points are mirrored about the centre back line X = -gdBodyWidth,
                 ' not about X = 0. With gdBodyWidth 10 and a dart X of -3, the mirrored X is
