@@ -721,11 +721,11 @@ Module modEnableCControls
                             ' style 4, matching the LWaist rule above.
                             If Not .LWaist = 4 Then udtShowOptions.BWaistDarts = True
                             udtShowOptions.FWaistDarts = True
-                            bEnable = False
+                            bEnable = True
                             cmbFLDartLength.Enabled = bEnable
-                            cmbBLDartLength.Enabled = bEnable
+                            cmbBLDartLength.Enabled = bEnable And Not .LWaist = 4
                             cmbFDartPosition.Enabled = bEnable
-                            cmbBDartPosition.Enabled = bEnable
+                            cmbBDartPosition.Enabled = bEnable And Not .LWaist = 4
                         End If
                         SetSkirtStyleTree()
                     End If
