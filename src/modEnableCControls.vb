@@ -1107,13 +1107,18 @@ Module modEnableCControls
                     End Select
             End Select
 
-            ' For pants the pocket bag, opening and depth combos follow the upper pocket choice.
-            Select Case .UPocket
+            ' For pants the pocket bag, opening and depth combos follow the lower pocket choice,
+            ' together with the lower pocket size fields.
+            Select Case .LPocket
                 Case "No Pocket"
+                    cmbLPocketHeight.Enabled = False
+                    cmbLPocketWidth.Enabled = False
                     cmbPktBag.Enabled = False
                     cmbPktOpen.Enabled = False
                     cmbPktDepth.Enabled = False
                 Case Else
+                    cmbLPocketHeight.Enabled = True
+                    cmbLPocketWidth.Enabled = True
                     cmbPktBag.Enabled = True
                     cmbPktOpen.Enabled = True
                     cmbPktDepth.Enabled = True

@@ -679,14 +679,18 @@ Module modEnableMControls
                 cmbUPocketHeight.Enabled = True
                 cmbUPocketWidth.Enabled = True
         End Select
-        ' Bag, opening and depth follow the upper pocket choice, like the size fields above. The
-        ' lower pocket choice is not read in this routine.
-        Select Case udtStyleText.UPocket
+        ' Bag, opening and depth follow the lower pocket choice, together with the lower pocket
+        ' size fields.
+        Select Case udtStyleText.LPocket
             Case "No Pocket"
+                cmbLPocketHeight.Enabled = False
+                cmbLPocketWidth.Enabled = False
                 cmbPktBag.Enabled = False
                 cmbPktOpen.Enabled = False
                 cmbPktDepth.Enabled = False
             Case Else
+                cmbLPocketHeight.Enabled = True
+                cmbLPocketWidth.Enabled = True
                 cmbPktBag.Enabled = True
                 cmbPktOpen.Enabled = True
                 cmbPktDepth.Enabled = True
