@@ -1124,8 +1124,7 @@ Module modEnableCControls
                     cmbPktDepth.Enabled = True
             End Select
 
-            ' cmbHipShape is not changed in the Case Else, so for other leg cuts it keeps whatever
-            ' state it had before. Only Straight disables both hip depth and hip shape.
+            ' Only Straight disables both hip depth and hip shape.
             Select Case .LegCut
                 Case "Flared"
                     cmbFlare.Enabled = True
@@ -1144,7 +1143,7 @@ Module modEnableCControls
                     cmbHemCir.Enabled = False
                 Case Else
                     cmbHipDepth.Enabled = True
-                    cmbHipDepth.Enabled = True
+                    cmbHipShape.Enabled = True
                     cmbFlare.Enabled = False
                     cmbHemCir.Enabled = True
             End Select

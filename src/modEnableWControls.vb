@@ -932,10 +932,12 @@ Module modEnableWControls
               udtStyle.BNeckline = 4
               udtStyleText.BNeckline = "Boat"
               udtStyle.CollarStyle = 0    'No collar
+              udtStyleText.CollarStyle = "No Collar"
             Case 2, 3
               'Jewel Neckline zip
               udtStyle.BNeckline = 1
               udtStyle.CollarStyle = 0    'No collar
+              udtStyleText.CollarStyle = "No Collar"
               udtStyleText.BNeckline = "Jewel"
             Case Else
               'Jewel Neckline with binding
@@ -1357,7 +1359,7 @@ Module modEnableWControls
           cmbHemCir.Enabled = False
         Case Else
           cmbHipDepth.Enabled = True
-          cmbHipDepth.Enabled = True
+          cmbHipShape.Enabled = True
           cmbFlare.Enabled = False
           cmbHemCir.Enabled = True
       End Select
