@@ -1,9 +1,8 @@
 Module modGSArrays
     ''' <summary>
     ''' These flags live at module scope, so they keep their values between calls. Each Fill routine
-    ''' reads them after calling SetUpperDarts or SetLowerDarts. Where a routine skips that call, as
-    ''' FillActivewearStepsArray does for some styles, the flags still hold whatever the previous
-    ''' pattern left in them.
+    ''' reads them after calling SetUpperDarts or SetLowerDarts. FillActivewearStepsArray skips that
+    ''' call for some styles, so it clears the upper dart flags first.
     ''' </summary>
     Dim bMakeDarts As Boolean = False
     Dim bMakePrincess As Boolean = False
@@ -340,19 +339,19 @@ Module modGSArrays
 
     ''' <summary>
     ''' Appends skirt steps into the list that is already being built and never resets the counter.
-    ''' Only the front flags bMakeLowerDarts and bMakeLowerPrincess are tested here, while the pants
-    ''' and skirt routines also test the back flags.
+    ''' The front and back lower dart and princess flags are tested here, as in the pants and skirt
+    ''' routines.
     ''' </summary>
     Friend Sub FillDressSkirtStepsArray()
 
         Call SetLowerDarts(bMakeLowerDarts, bMakeLowerPrincess, bBMakeLowerDarts, bBMakeLowerPrincess)
 
-        If bMakeLowerDarts Then
+        If bMakeLowerDarts Or bBMakeLowerDarts Then
             giArrayCounter = giArrayCounter + 1
             gsStepList(giArrayCounter) = "Sew Waist Darts"
         End If
 
-        If bMakeLowerPrincess Then
+        If bMakeLowerPrincess Or bBMakeLowerPrincess Then
             giArrayCounter = giArrayCounter + 1
             gsStepList(giArrayCounter) = "Sew Gored Skirt Seams"
         End If
@@ -850,8 +849,13 @@ Module modGSArrays
         giArrayCounter = -1
         gsStepList = New String(100) {}
 
+        bMakeDarts = False
+        bMakePrincess = False
+        bBMakeDarts = False
+        bBMakePrincess = False
+
         ' SetUpperDarts runs only for these bodice styles and the UStyle list below. For any other
-        ' pair the dart flags keep the values from the previous build.
+        ' pair the dart flags stay cleared.
         Select Case udtStyleText.BodiceStyle
             Case "Classic", "Halter", "Bandeau", "Spaghetti Strap"
                 Call SetUpperDarts(bMakeDarts, bMakePrincess, bBMakeDarts, bBMakePrincess)
@@ -1386,7 +1390,7 @@ Module modGSArrays
 
         Call FillPocketArrays()
 
-        If bMakeDarts Then
+        If bMakeDarts Or bBMakeDarts Then
             giArrayCounter = giArrayCounter + 1
             gsStepList(giArrayCounter) = "Sew Upper Darts"
         End If
