@@ -1201,9 +1201,10 @@ Module modGSChildrenNumToCut
             Case "Halter"
                 Call AppendBulletItemArrow("blue", "Ties: Cut 4", sBodyText)
         End Select
-        ' Leotard adds no pants pieces. Other styles add them when ULength is nonzero.
+        ' Leotard and Skirted Leotard add no pants pieces; the skirt was listed above. Other
+        ' styles add them when ULength is nonzero.
         Select Case udtStyleText.UStyle
-            Case "Leotard"
+            Case "Leotard", "Skirted Leotard"
             Case "Skirted Letorad"
                 Call AppendBulletItemArrow("blue", "Skirt: Cut 2", sBodyText)
             Case Else
