@@ -474,6 +474,7 @@ Module modGSClosures
         ' first and then BClosure. The tests run in order and the first match wins, so a center
         ' front or side seam UClosure outranks BClosure 1. When nothing matches, sLocation stays
         ' empty and the two sentences that quote it print without a seam name.
+        sStepTitle = "Invisible Zipper"
         Select Case giGarmentType
             Case 6, 8, 18
                 If udtStyle.LClosure = 3 Then
@@ -1165,7 +1166,7 @@ Module modGSClosures
                 ' Here "&nbsp;" joins the figure to its unit abbreviation, so an HTML line break
                 ' cannot split them. The zipper-fly routines join the same pair with a plain
                 ' space.
-                AppendListItem("On the LEFT front, clip in " & dAddInZipper & "&nbsp;" & udtGlobal.sUnitsAbr & " at the marked zipper location.  The RIGHT front will overlap the RIGHT front by 1/4 inch (0.6 cm).", sBodyText)
+                AppendListItem("On the LEFT front, clip in " & dAddInZipper & "&nbsp;" & udtGlobal.sUnitsAbr & " at the marked zipper location.  The RIGHT front will overlap the LEFT front by 1/4 inch (0.6 cm).", sBodyText)
                 AppendListItem("Press the LEFT front under " & dAddInZipper & "&nbsp;" & udtGlobal.sUnitsAbr & " above the circle marking.", sBodyText)
                 AppendListItem("Lay the WRONG side of the LEFT front edge over the RIGHT side of the LEFT fly with the folded edge at center front placed along the fly seam line.", sBodyText)
                 AppendListItem("Trim the fly flush with the raw edge at the waistline, if necessary.", sBodyText)
@@ -1332,12 +1333,13 @@ Module modGSClosures
         End Select
 
         ' Only a few styles add a neckline suffix to the picture name. Halter gives
-        ' FOHalterStraightVee.png, Strapped gives FOStrappedScoop.png, and Sundress appends its
-        ' front neckline. For any other style sNeck stays empty, giving for example FOClassic.png.
+        ' FOHalterStraightVee.png, Strapped gives FOStrappedScoop.png, and Off Shoulder and Sundress
+        ' append their front neckline. For any other style sNeck stays empty, giving for example
+        ' FOClassic.png.
         Select Case sStyle
             Case "Halter"
                 sNeck = "StraightVee"
-            Case "Off Shoulder", "Sundress"
+            Case "OffShoulder", "Sundress"
                 sNeck = RemoveSpaces(udtStyleText.FNeckline)
             Case "Strapped"
                 sNeck = "Scoop"
