@@ -1225,7 +1225,7 @@ Module modGSCollars
                 modGSHTML.AppendListItem("With RIGHT SIDES together, pin the neckline binding to the neckline and stitch.", sBodyText)
             Else
                 'this is a binding collar (not a ruffle or standing collar) that is stitched over the collar
-                modGSHTML.AppendListItem("With RIGHT SIDES together, pin the neckline binding to the neckline over the " & modStructures.udtStyleText.CollarStyle & "collar and stitch.", sBodyText)
+                modGSHTML.AppendListItem("With RIGHT SIDES together, pin the neckline binding to the neckline over the " & modStructures.udtStyleText.CollarStyle & " collar and stitch.", sBodyText)
             End If
         End If
 
