@@ -54,10 +54,10 @@ Module modGSCollarsNoFacings
                             AppendListItem("With RIGHT SIDES together, pin and stitch the collar to the collar facing leaving the neck seam open. Trim and clip the seam.", sBodyText)
                             AppendListItem("Turn the collar right side out and press.", sBodyText)
                             AppendListItem("Topstitch outside edge of collar, if desired.", sBodyText)
-                            ' With closure 0, style 5 ends after the topstitching step and leaves
+                            ' With closure 0 or 5, style 5 ends after the topstitching step and leaves
                             ' out the three attach-to-neck steps. Every other closure gets them.
                             Select Case udtStyle.UClosure
-                                Case 0
+                                Case 0, 5
                                 Case Else
                                     AppendListItem("Pin the collar to the RIGHT side of the garment along the neck seam, matching center backs, diamond markings to center fronts, and the rectangle markings to the garment shoulder seams.", sBodyText)
                                     AppendListItem("Clip the garment neck seam where needed.", sBodyText)
