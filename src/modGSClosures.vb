@@ -326,7 +326,7 @@ Module modGSClosures
         ' Dolman gives CPDolmanCB.png. Bib Top borrows the Straight picture. Any other style falls
         ' back to Classic.
         Select Case udtStyleText.UStyle
-            Case "Dolman", "Raglan", "Halter", "Sundress", "Bandeau", "Strapped", "TieTop", "Strapless"
+            Case "Dolman", "Raglan", "Halter", "Sundress", "Bandeau", "Strapped", "Tie Top", "Strapless"
                 sStyle = RemoveSpaces(udtStyleText.UStyle)
             Case "Bib Top"
                 sStyle = "Straight"

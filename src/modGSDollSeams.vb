@@ -282,7 +282,7 @@ Module modGSDollSeams
                     "Back Placket", "Back Zipper")
             Case 3
                 sImageName1 = sFImagePath & "ZIP" & sFStyle & sFNeck & "CF.png"
-                sImageName2 = sFImagePath & "CP" & sBStyle & "CF.png"
+                sImageName2 = sFImagePath & "CP" & sFStyle & "CF.png"
                 sImageName3 = sBImagePath & "NC" & sBStyle & sBNeck & "CB.png"
                 PlaceImagesThreeWithCaption(sImageName1, sImageName2, sImageName3, "Front Zipper", _
                     "Front Placket", "Back")
@@ -970,7 +970,7 @@ SEWBACK:
     Friend Sub WTDCleanFinishCenterPlacket(ByRef sBodyText As String)
         Dim sUpperName As String = ""
         Select Case udtStyleText.UStyle
-            Case "Dolman", "Raglan", "Bandeau", "Halter", "Sundress", "Strapped", "Strapless", "TieTop"
+            Case "Dolman", "Raglan", "Bandeau", "Halter", "Sundress", "Strapped", "Strapless", "Tie Top", "TieTop"
                 ' Spaces are removed so the style name can be part of a file name.
                 sUpperName = RemoveSpaces(udtStyleText.UStyle)
             Case "Bib Top"
