@@ -27,9 +27,9 @@ Module modGSGeneral
 		Call AppendListItem("To reinforce the opening, machine stitch along the marking lines with small stitches.", sBodyText)
 		Call AppendListItem("Slash down the center of the opening to but not through the machine stitches.", sBodyText)
 		Call AppendListItem("With RIGHT side of bias binding to WRONG side of the garment, " _
-				& "align the reinforcement stitches along a 1/4 inch (0.1 cm) seam allowance " _
+				& "align the reinforcement stitches along a 1/4 inch (0.6 cm) seam allowance " _
 				& "on the bias binding and stitch.", sBodyText)
-		Call AppendListItem("Turn under 1/4 inch (0.1 cm) on the other long edge of the bias binding " _
+		Call AppendListItem("Turn under 1/4 inch (0.6 cm) on the other long edge of the bias binding " _
 				& "and stitch it over the seam on the RIGHT side.  ", sBodyText)
 		Call AppendListItem("Fold the bias binding in half and stitch diagonally across the upper end.", sBodyText)
 		Call CreateNumberedList(sBodyText)
