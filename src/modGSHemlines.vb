@@ -336,10 +336,9 @@ Module modGSHemlines
                 AppendListItem("Stitch the flounce along the seamline.", sBodyText)
                 AppendListItem("Trim the seam allowances and press both towards the garment.", sBodyText)
                 CreateNumberedList(sBodyText)
-                ' The image is picked from udtStyleText.HemlineTreatment, not from
-                ' sHemlineTreatment, so for pants or shorts the Graduated image appears only when
-                ' the general treatment is "Graduated"; any other value gives the flounce image.
-                Select Case udtStyleText.HemlineTreatment
+                ' The image is picked from sHemlineTreatment, so the Graduated image appears
+                ' whenever the chosen treatment is "Graduated"; any other value gives the flounce image.
+                Select Case sHemlineTreatment
                     Case "Graduated"
                         sImageName = udtImagePath.GuideSheets & "HEMLINES\HemGraduated.png"
                     Case Else
@@ -500,11 +499,11 @@ Module modGSHemlines
         ' list and places whatever path sImageName still holds from the last routine in this
         ' module that set it, or the empty string if none has run yet.
         PlaceImageWithCaptionAbove(sImageName, "")
-        ' This tests udtStyleText.HemlineTreatment, not sHemlineTreatment, so for pants and shorts
-        ' the follow-up depends on the general treatment rather than on PantsHemline. When it
+        ' This tests sHemlineTreatment, so for pants and shorts the follow-up depends on
+        ' PantsHemline rather than on the general treatment. When it
         ' fires, CleanFinishHem adds a whole second step, raising giStepCounter again and
         ' overwriting the shared sStepTitle and sImageName.
-        If udtStyleText.HemlineTreatment = "Godets" Then
+        If sHemlineTreatment = "Godets" Then
             CleanFinishHem(sBodyText)
         End If
     End Sub
