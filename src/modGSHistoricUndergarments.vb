@@ -247,7 +247,7 @@ Module modGSHistoricUndergarments
         ' A matching style is handed off whole to the gathered routine. That routine moves the
         ' step counter and inserts the title itself, so this routine must exit before doing
         ' either.
-        If udtStyleText.UStyle = "Gathered Partlet " Then
+        If udtStyleText.UStyle = "Gathered Partlet" Then
             HistoricSewGatheredPartlet(sBodyText)
             Exit Sub
         End If
