@@ -125,7 +125,7 @@ Module modGSInfants
         AppendListItem("Cut 2 pieces of elastic to comfortably fit around the ankle.", sBodyText)
         AppendListItem("Topstitch the elastic to the booty top along the elastic placement markings and matching the raw edges of the elastic with the raw edges of the piece.", sBodyText)
         AppendListItem("With RIGHT SIDES together, pin and stitch the center back seam on each of the booty top pieces.", sBodyText)
-        AppendListItem("Turn down the top hem 1 in (5 cm) and topstitch in place.", sBodyText)
+        AppendListItem("Turn down the top hem 1 in (2.5 cm) and topstitch in place.", sBodyText)
         AppendListItem("Open out each booty top section and with RIGHT SIDES together, pin the top sections to the booty bottoms matching the center front and center back.", sBodyText)
         AppendListItem("Stitch the booty tops to the booty bottoms. Trim the seams and turn the booties right side out.", sBodyText)
 
@@ -172,7 +172,7 @@ Module modGSInfants
     ''' illustrations.
     ''' </summary>
     Friend Sub SewDiapers(ByRef sBodyText As String)
-        sStepTitle = "Sew "
+        sStepTitle = "Sew Diapers"
 
         giStepCounter += 1
 
@@ -223,7 +223,7 @@ Module modGSInfants
     ''' A single thirteen-item list with no labels and no illustration.
     ''' </summary>
     Friend Sub SewDisposalCover(ByRef sBodyText As String)
-        sStepTitle = "Sew "
+        sStepTitle = "Sew Disposal Cover"
 
         giStepCounter += 1
 
