@@ -95,10 +95,10 @@ Module modGSChildrenNumToCut
         Dim iSideZip As Integer
         Dim bHasElastic As Boolean = False
         Dim dElastic As Double
-        ' iPosition picks the notions block: 0 leaves the whole Notions section out, 1 is zippers,
-        ' 2 is buttons, 3 is swimwear elastic, 4 is peasant casing. Within a branch a later
-        ' assignment overwrites an earlier one, so the order of the Select blocks below decides
-        ' which block wins.
+        ' iPosition picks the notions block: 0 is none (with no elastic waist either, the whole
+        ' Notions section is left out), 1 is zippers, 2 is buttons, 3 is swimwear elastic, 4 is
+        ' peasant casing. Within a branch a later assignment overwrites an earlier one, so the
+        ' order of the Select blocks below decides which block wins.
         Dim iPosition As Integer
 
         Select Case giGarmentType
@@ -218,8 +218,7 @@ Module modGSChildrenNumToCut
                                 iSideZip = CInt(udtSetting.HipDepth - udtSetting.CfDrop) * udtGlobal.dUnits
                                 iPosition = 1
                         End Select
-                    ' Any other skirt closure leaves iPosition at 0, which also suppresses the
-                    ' elastic bullet.
+                    ' Any other skirt closure leaves iPosition at 0.
                     Case Else
                         iPosition = 0
                 End Select
@@ -232,10 +231,8 @@ Module modGSChildrenNumToCut
                 End Select
         End Select
 
-        ' When iPosition is 0 the whole section is skipped, the elastic bullet included. A pants
-        ' or skirt style with an elastic waist but no closure that sets iPosition lists no
-        ' elastic.
-        If iPosition > 0 Then
+        ' When iPosition is 0 and no elastic waist is set, the whole section is skipped.
+        If iPosition > 0 Or bHasElastic Then
             Call InsertImageDivider()
             Call InsertGSHeading("Notions", sBodyText)
             ' Opens the notions list that CreateBulletList closes below. Every bullet in between,

@@ -153,9 +153,9 @@ Module modGSMenNumToCut
                         bIncludeElasticWaist = False
                 End Select
         End Select
-        ' When iNotionType is 0, the heading, the list and the elastic line are all skipped
-        ' together. The leotard and panty elastic below are added regardless.
-        If iNotionType > 0 Then
+        ' When iNotionType is 0 and no elastic waist is set, the heading, the list and the elastic
+        ' line are all skipped together. The leotard and panty elastic below are added regardless.
+        If iNotionType > 0 OrElse bIncludeElasticWaist Then
             InsertImageDivider()
             InsertGSHeading("Notions", sBodyText)
             SetBulletListCounter(sColSpan, sBodyText)
@@ -215,9 +215,8 @@ Module modGSMenNumToCut
                     AppendBulletItemArrow("green", "Single fold bias tape (purchased or cut from fashion fabric) or grosgrain ribbon for elastic casing", sBodyText)
                     AppendBulletItemArrow("green", "Elastic for peasant neckline", sBodyText)
             End Select
-            ' The elastic line sits inside the iNotionType check, so an elastic waist is listed
-            ' only when a closure has also raised iNotionType above 0. bIncludeElasticWaist is set
-            ' only for bottoms.
+            ' The elastic line is listed for an elastic waist whether or not a closure has raised
+            ' iNotionType above 0. bIncludeElasticWaist is set only for bottoms.
             If bIncludeElasticWaist Then
                 Select Case udtGlobal.iUnits
                     Case 0
@@ -385,7 +384,7 @@ Module modGSMenNumToCut
 
                 ' A BDarts of 100 lists no plain back here; the vent-back pieces below take its
                 ' place.
-                If udtStyle.BDarts <> 100 Then
+                If udtStyle.BDarts <> 100 AndAlso Not CBool(udtStyle.BYoke) Then
                     Select Case udtStyle.BClosure
                         Case 0
                             AppendBulletItemArrow("green", "Back: Cut 1 on fold", sBodyText)

@@ -95,7 +95,7 @@ Partial Module modGSWomenNumToCut
         Dim iZipCenterBack As Integer
         Dim iZipSide As Integer
 
-        ' A notion type of 0 suppresses the whole Notions section, including the elastic line.
+        ' A notion type of 0 suppresses the whole Notions section, unless an elastic waist is set.
         Dim iNotionType As Integer
         Dim iBackNotionType As Integer
         Dim bAddElastic As Boolean = False
@@ -233,7 +233,7 @@ Partial Module modGSWomenNumToCut
 
         End Select
 
-        If iNotionType > 0 Then
+        If iNotionType > 0 Or bAddElastic Then
             Call InsertImageDivider()
             Call InsertGSHeading("Notions", sBodyText)
 
@@ -292,8 +292,7 @@ Partial Module modGSWomenNumToCut
                     Call AppendBulletItemArrow("gold", "Elastic for peasant neckline", sBodyText)
             End Select
 
-            ' This is reached only when iNotionType > 0. An elastic waist with no other notion
-            ' prints no elastic line.
+            ' An elastic waist is listed here whether or not another notion raised iNotionType.
             If bAddElastic Then
                 Select Case udtGlobal.iUnits
                     Case eMeasUnits.iInches
