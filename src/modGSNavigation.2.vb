@@ -712,7 +712,7 @@ Partial Module modGSNavigation
         Else
 
             Select Case udtStyleText.UStyle
-                Case "Ballet", "Bandeau", "Halter", "Sundress", "Spaghetti  Strap", "Strapless", "Strapped"
+                Case "Ballet", "Bandeau", "Halter", "Sundress", "Spaghetti Strap", "Strapless", "Strapped"
                 Case "Jeans"
                     If udtStyle.SleeveStyle > 0 And gbShirtSleeve Then
                         giArrayCounter += 1
@@ -856,7 +856,7 @@ Partial Module modGSNavigation
                     gsStepList(giArrayCounter) = "Sew Insert Lining"
                 End If
 
-                If udtStyle.BeltLoops Then
+                If udtStyle.BeltLoops And (giGarmentType = 6 Or (udtStyle.LWaist <> 1 And udtStyle.LWaist <> 6 And udtStyle.LWaist <> 8)) Then
                     giArrayCounter += 1
                     gsStepList(giArrayCounter) = "Sew Belt Loops"
                 End If
