@@ -67,7 +67,7 @@ Module modGSPMKNumToCut
 
     ''' <summary>
     ''' Works out which notions the chosen style needs and writes the Notions section. Nothing is
-    ''' written when neither a zipper nor a button applies.
+    ''' written when no zipper, button or elastic applies.
     ''' </summary>
     Friend Sub GetPMKNotions(ByRef sBodyText As String)
         Dim iNotionsType As Integer = 0
@@ -184,8 +184,8 @@ Module modGSPMKNumToCut
         End Select
 
         ' iNotionsType is 0 for no notions, 1 for zipper lines and 2 for a button size. Only 1 and
-        ' 2 open a Notions section.
-        If iNotionsType > 0 Then
+        ' 2, or elastic, open a Notions section.
+        If iNotionsType > 0 Or bElastic Then
             ' The divider and heading are only written when at least one notion line follows.
             InsertImageDivider()
             'Notions Heading
@@ -229,9 +229,8 @@ Module modGSPMKNumToCut
                     'Buttons Size
                     AppendBulletItemArrow("green", "Button Size:  " & Math.Round(udtSetting.ButtonWidth * udtGlobal.dUnits, udtGlobal.RoundUnits) & " " & udtGlobal.sUnits.ToLower, sBodyText)
             End Select
-            ' Elastic is only checked inside the iNotionsType > 0 block. A pants or skirt waist
-            ' with elastic but no zipper or button closure gets no elastic line, and no Notions
-            ' section at all.
+            ' Elastic is checked after the zipper and button lines. A pants or skirt waist with
+            ' elastic but no zipper or button closure still gets its elastic line.
             If bElastic = True Then
                 Select Case udtGlobal.iUnits
                     Case 0 'english
@@ -883,10 +882,10 @@ Module modGSPMKNumToCut
                                         AppendBulletItemArrow("blue", "Yoke Skirt Style: " & udtStyleText.LYoke & " Front: Cut 2", sBodyText)
                                 End Select
                                 AppendBulletItemArrow("blue", "Yoke Skirt Style: " & udtStyleText.LYoke & " Side Front: Cut 2", sBodyText)
-                                Select Case udtStyle.UClosure
-                                    ' For six gores the back split is keyed on UClosure 4. Every
-                                    ' other style here uses the BackZipper back closure instead.
-                                    Case 4
+                                Select Case udtStyle.BClosure
+                                    ' For six gores the back split is keyed on the BackZipper back
+                                    ' closure, as in the other styles here.
+                                    Case eBackBodyClosures.BackZipper
                                         AppendBulletItemArrow("blue", "Yoke Skirt Style: " & udtStyleText.LYoke & " Back: Cut 2", sBodyText)
                                     Case Else
                                         AppendBulletItemArrow("blue", "Yoke Skirt Style: " & udtStyleText.LYoke & " Back: Cut 1 on fold", sBodyText)
@@ -1842,7 +1841,6 @@ Module modGSPMKNumToCut
                 AppendBulletItemArrow("blue", "Neck Roll: Cut 3 in fashion fabric", sBodyText)
                 AppendBulletItemArrow("blue", "Strap: Cut 1 or 2, as desired, in fashion fabric", sBodyText)
                 AppendBulletItemArrow("blue", "Fiberfill to stuff", sBodyText)
-                AppendBulletItemArrow("blue", "", sBodyText)
             Case "Neck Pillow"
                 AppendBulletItemArrow("blue", "Neck Pillow: Cut 2 of fabric", sBodyText)
                 AppendBulletItemArrow("blue", "Fiberfill: enough to stuff pillow", sBodyText)
