@@ -777,7 +777,7 @@ Module modGSPMVNumToCut
 
                         End If
 
-                        If udtStyle.ShelfBra Then AppendBulletItemArrow("green", "Shelf Bra: Cut 1 on fold", sBodyText)
+                        If udtStyle.ShelfBra And udtStyle.ULength <= 0 Then AppendBulletItemArrow("green", "Shelf Bra: Cut 1 on fold", sBodyText)
                         If udtStyle.CrotchPanel Then AppendBulletItemArrow("green", "Crotch Panel: Cut 1 on fold" & sLining1, sBodyText)
                         If udtStyleText.BodiceStyle = "Bandeau" Then
                             AppendBulletItemArrow("green", "Straps: Cut 2" & sLining2, sBodyText)
@@ -964,7 +964,7 @@ Module modGSPMVNumToCut
                                 AppendBulletItemArrow("green", "Side Back: Cut 2" & sLining2, sBodyText)
                             End If
                         End If
-                        If udtStyle.ShelfBra Then AppendBulletItemArrow("green", "Shelf Bra: Cut 1 on fold", sBodyText)
+                        If udtStyle.ShelfBra And udtStyle.ULength <= 0 Then AppendBulletItemArrow("green", "Shelf Bra: Cut 1 on fold", sBodyText)
                         If udtStyleText.BodiceStyle = "Bandeau" Then
                             AppendBulletItemArrow("green", "Straps: Cut 2" & sLining2, sBodyText)
                         ElseIf udtStyleText.BodiceStyle = "Halter" Then
@@ -1673,7 +1673,6 @@ Module modGSPMVNumToCut
                 AppendBulletItemArrow("green", "Neck Roll: Cut 3 in fashion fabric", sBodyText)
                 AppendBulletItemArrow("green", "Strap: Cut 1 or 2, as desired, in fashion fabric", sBodyText)
                 AppendBulletItemArrow("green", "Fiberfill to stuff", sBodyText)
-                AppendBulletItemArrow("green", "", sBodyText)
             Case "Neck Pillow"
                 AppendBulletItemArrow("green", "Neck Pillow: Cut 2 of fabric", sBodyText)
                 AppendBulletItemArrow("green", "Fiberfill: enough to stuff pillow", sBodyText)
