@@ -29,15 +29,15 @@ Module modGSSettings
         'check backs
         Select Case udtStyle.BDarts
             Case modConstants.BActionPleat
-                bMakeDarts = True
+                bBMakeDarts = True
             Case 1, 2, 4, 3
-                bMakeDarts = True
+                bBMakeDarts = True
             Case 5, 6, 100
-                bMakePrincess = True
-                If udtStyle.NumBTorsoDarts > 0 Then bMakeDarts = True
+                bBMakePrincess = True
+                If udtStyle.NumBTorsoDarts > 0 Then bBMakeDarts = True
 
             Case Else
-                If udtStyle.NumBTorsoDarts > 0 Then bMakeDarts = True
+                If udtStyle.NumBTorsoDarts > 0 Then bBMakeDarts = True
         End Select
 
         ' The style-name overrides run after both code checks, so they win over whatever the dart
@@ -48,7 +48,7 @@ Module modGSSettings
                 bMakePrincess = False    'don't make princess
             Case "Box", "Cape", "Hooded Wrap", "Bolero"
                 bMakeDarts = False        'don't make darts
-                bBMakePrincess = False   'don't make princess
+                bMakePrincess = False   'don't make princess
         End Select
 
     End Sub
