@@ -279,7 +279,6 @@ Module modGSSleeves
                 AppendListItem("With RIGHT sides together fold the sleeve in half matching and pinning the underarm seam lines.", sBodyText)
                 AppendListItem("Stitch the underarm seam along the seam line.", sBodyText)
                 AppendListItem("Apply desired seam finish and press the underarm seam flat.", sBodyText)
-                SewSleeveUnderarmSeam(sBodyText)
                 SewGatheredSleeveCap(sBodyText)
             Case 19 'LANTERN (continue for all possible inserts)
                 AppendListItem("With right sides together, pin and stitch the longer edge of lantern lower sleeve to bottom of lantern upper sleeve.", sBodyText)
