@@ -28,7 +28,6 @@ Partial Module modGSWomenNumToCut
                 AppendBulletItemArrow("blue", "Neck Roll: Cut 3 in fashion fabric", sBodyText)
                 AppendBulletItemArrow("blue", "Strap: Cut 1 or 2, as desired, in fashion fabric", sBodyText)
                 AppendBulletItemArrow("blue", "Fiberfill to stuff", sBodyText)
-                AppendBulletItemArrow("blue", "", sBodyText)
             Case "Neck Pillow"
                 AppendBulletItemArrow("blue", "Neck Pillow: Cut 2 of fabric", sBodyText)
                 AppendBulletItemArrow("blue", "Fiberfill: enough to stuff pillow", sBodyText)
@@ -222,7 +221,6 @@ Partial Module modGSWomenNumToCut
             Case "Diaper/Diaper Cover"
                 AppendBulletItemArrow("blue", "Diaper: Cut 2", sBodyText)
                 AppendBulletItemArrow("blue", "Soaker Pad: Cut 2", sBodyText)
-                AppendBulletItemArrow("blue", "", sBodyText)
             Case "Diaper Bag"
                 AppendBulletItemArrow("blue", "Bag Front/Back: Cut 4", sBodyText)
                 AppendBulletItemArrow("blue", "Bag Side: Cut 4", sBodyText)
