@@ -283,7 +283,9 @@ Partial Module modGSWomenNumToCut
                 'UPGRADE_WARNING: Couldn't resolve default property of object udtStyle.FNeckline. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
                 Select Case udtStyle.FNeckline
                 Case 29
-                    AppendBulletItemArrow("red", "Front " & sNeck & " Facing: Cut 2; Cut 2 interfacing", sBodyText)
+                    If udtStyle.UClosure <> 0 And udtStyle.UClosure <> 5 Then
+                        AppendBulletItemArrow("red", "Front " & sNeck & " Facing: Cut 2; Cut 2 interfacing", sBodyText)
+                    End If
                 End Select
                 'UPGRADE_WARNING: Couldn't resolve default property of object udtStyle.BClosure. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
                 Select Case udtStyle.BClosure
