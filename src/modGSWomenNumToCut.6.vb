@@ -98,10 +98,10 @@ Partial Module modGSWomenNumToCut
                                 AppendBulletItemArrow("blue", "Yoke Skirt Style " & udtStyleText.LYoke & " Front: Cut 2", sBodyText)
                         End Select
 
-                        ' Here only TIES2 splits the yoke skirt back. The other back closures that
-                        ' split the yoke back above still give a back cut on the fold.
+                        ' The same back closures that split the yoke back above also split the
+                        ' yoke skirt back.
                         Select Case udtStyle.BClosure
-                            Case B_CLOSURE.TIES2
+                            Case B_CLOSURE.TIES2, B_CLOSURE.CENTER_BACK, B_CLOSURE.BACK_OPEN, B_CLOSURE.SIDE_ZIPPER, B_CLOSURE.FULL
                                 AppendBulletItemArrow("blue", "Yoke Skirt Style " & udtStyleText.LYoke & " Back: Cut 2", sBodyText)
                             Case Else
                                 AppendBulletItemArrow("blue", "Yoke Skirt Style " & udtStyleText.LYoke & " Back: Cut 1 on fold", sBodyText)
