@@ -1226,7 +1226,7 @@ Module modGSChildrenNumToCut
                 Call AppendBulletItemArrow("blue", "Pants Front: Cut 2", sBodyText)
                 Call AppendBulletItemArrow("blue", "Pants Back: Cut 2", sBodyText)
                 Call AppendBulletItemArrow("blue", "Pants Side Front: Cut 2", sBodyText)
-                Call AppendBulletItemArrow("blue", "Side Back: Cut 2", sBodyText)
+                Call AppendBulletItemArrow("blue", "Pants Side Back: Cut 2", sBodyText)
             Case Else
                 Call AppendBulletItemArrow("blue", "Pants Front: Cut 2", sBodyText)
                 Call AppendBulletItemArrow("blue", "Pants Back: Cut 2", sBodyText)

@@ -1308,7 +1308,7 @@ Module modGSPMVNumToCut
                 AppendBulletItemArrow("green", "Pants Front: Cut 2", sBodyText)
                 AppendBulletItemArrow("green", "Pants Back: Cut 2", sBodyText)
                 AppendBulletItemArrow("green", "Pants Side Front: Cut 2", sBodyText)
-                AppendBulletItemArrow("green", "Side Back: Cut 2", sBodyText)
+                AppendBulletItemArrow("green", "Pants Side Back: Cut 2", sBodyText)
 
             Case Else
                 AppendBulletItemArrow("green", "Pants Front: Cut 2", sBodyText)

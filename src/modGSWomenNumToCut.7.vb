@@ -96,7 +96,6 @@ Partial Module modGSWomenNumToCut
                         AppendBulletItemArrow("blue", "Back: Cut 2", sBodyText)
                     Case Else
                         AppendBulletItemArrow("blue", "Back: Cut 1 on fold", sBodyText)
-                        If udtStyle.Lining = 2 Then AppendBulletItemArrow("blue", "Lining Back: Cut 2", sBodyText)
                 End Select
                 AppendBulletItemArrow("blue", "Epaulettes: Cut 4", sBodyText)
                 AppendBulletItemArrow("blue", "Belt: Cut 1 on fold", sBodyText)
@@ -350,7 +349,7 @@ Partial Module modGSWomenNumToCut
                 AppendBulletItemArrow("blue", "Pants Front: Cut 2", sBodyText)
                 AppendBulletItemArrow("blue", "Pants Back: Cut 2", sBodyText)
                 AppendBulletItemArrow("blue", "Pants Side Front: Cut 2", sBodyText)
-                AppendBulletItemArrow("blue", "Side Back: Cut 2", sBodyText)
+                AppendBulletItemArrow("blue", "Pants Side Back: Cut 2", sBodyText)
             Case Else
                 AppendBulletItemArrow("blue", "Pants Front: Cut 2", sBodyText)
                 AppendBulletItemArrow("blue", "Pants Back: Cut 2", sBodyText)
