@@ -230,12 +230,14 @@ Partial Module modGSWomenNumToCut
                 ' Back dart codes add seamed side back panels after the Back line.
                 Select Case udtStyle.BDarts
                     Case 5, 6, 7
-                        modGSHTML.AppendBulletItemArrow("blue", "Side Back: Cut 2", sBodyText)
+                        If udtStyleText.UStyle <> "Strapless" Then
+                            modGSHTML.AppendBulletItemArrow("blue", "Side Back: Cut 2", sBodyText)
 
-                        Select Case udtStyleText.UStyle
-                            Case "Sundress", "Halter", "Strapped", "Off Shoulder", "One Shoulder", "Strapless"
-                                modGSHTML.AppendBulletItemArrow("blue", "Side Back Lining: Cut 2", sBodyText)
-                        End Select
+                            Select Case udtStyleText.UStyle
+                                Case "Sundress", "Halter", "Strapped", "Off Shoulder", "One Shoulder", "Strapless"
+                                    modGSHTML.AppendBulletItemArrow("blue", "Side Back Lining: Cut 2", sBodyText)
+                            End Select
+                        End If
 
                     Case 8     '1/7/14
                         modGSHTML.AppendBulletItemArrow("blue", "Back Center Panel: Cut 2", sBodyText)
