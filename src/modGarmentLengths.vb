@@ -229,7 +229,7 @@ Module modGarmentLengths
 							Case 1, 5
 								udtStyle.PantsHemline = 0
 								udtStyleText.PantsHemline = "None"
-								HemBtns(udtStyle.PantsHemline).Checked = True
+								PantHemBtns(udtStyle.PantsHemline).Checked = True
 						End Select
 					Else
 						Select Case udtStyle.PantLegStyle
