@@ -207,7 +207,7 @@ Partial Module modHelp
             Case "Open Layout"
                 ' A help note comes before the plain row on this page. The order of these calls is
                 ' the order they appear on the page.
-                InsertHelpNoteHTML("You can open and edit or reprint existing layouts.>", sBodyText)
+                InsertHelpNoteHTML("You can open and edit or reprint existing layouts.", sBodyText)
                 InsertHelpRow("To open an existing layout choose Yardage Calculator from the Home screen", sBodyText)
                 CreateBulletListRowHTML(sColSpan, sBodyText)
                 AppendBulletItemHTMLArrow(GetArrowColor, "Choose Open from the top toolbar.", sBodyText)
