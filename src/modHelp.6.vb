@@ -140,6 +140,7 @@ Module modHelp
 			Dim Image As New Bitmap(sImageName)
 			dWidth = Image.Width
 			dHeight = Image.Height
+			Image.Dispose()
 			' Scaled works out to width / 650. For example, 1300 x 800 gives Scaled 2 and is
 			' written as 650 x 400. An image 650 or narrower keeps Scaled 1 and its own size.
 			If dWidth > 650 Then Scaled = ((dWidth - 650) / 650) + 1
@@ -179,6 +180,7 @@ Module modHelp
 
 			dWidth = Image.Width
 			dHeight = Image.Height
+			Image.Dispose()
 			' Same rule with a 700 limit: 1400 x 900 becomes 700 x 450, and anything 700 or
 			' narrower is left at its own size.
 			If dWidth > 700 Then Scaled = ((dWidth - 700) / 700) + 1
