@@ -1960,7 +1960,7 @@ Module modHelpTrees
         'Y
         RootNode = tvSettings.Nodes.Add("Y")
         RootNode.NodeFont = New Drawing.Font(tvSettings.Font, FontStyle.Bold)
-        RootNode.Tag = "Z"
+        RootNode.Tag = "Y"
         RootNode.ImageIndex = 3
         RootNode.SelectedImageIndex = 3
 
