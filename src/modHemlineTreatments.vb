@@ -653,6 +653,7 @@ Module modHemlineTreatments
 
         Dim dsx As Double = LINELENGTH(dpP0, dpP1)
         Dim ptR1 As New Point2d
+        ptR1.X = udtSetting.GodetWidth / 2
         Dim ptR2 As New Point2d
         LinePt(dpP0, dpP1, dsx, -dAng, ptR2)
         AddLineBP(dpP0, ptR2)
