@@ -633,10 +633,10 @@ Module modHemlines
                     If udtSetting.CfExtension > 0 Or udtSetting.TummyAdj > 0 Then
                         dpP0.X = FSideHem.X - udtSetting.SeamAll
                         dpP0.Y = FSideHem.Y
-                        dpP1.X = FSideHem.X - udtSetting.SeamAll - udtSetting.SeamAll
+                        dpP1.X = FSideHem.X - udtSetting.SeamAll
                         dpP1.Y = FSideHem.Y - HemAllowance
                         Call DrawHemline(dpP0, dpP1)
-                        dpP0.X = FSideHem.X - udtSetting.SeamAll - udtSetting.SeamAll
+                        dpP0.X = FSideHem.X - udtSetting.SeamAll
                         dpP0.Y = FSideHem.Y - HemAllowance
                         dpP1.X = LDartPoint.X
                         dpP1.Y = FinLength - udtSetting.CfExtension - HemAllowance
@@ -814,6 +814,7 @@ Module modHemlines
         gActiveCAD.SetColor(-1, colUFront)
 
         Call GetShirtFinLength(FinLength, HemAllowance)
+        Call GetHip(FHip, BHip)
 
         ' FSideWaist is used only by the Shirt Tail shape.
         FSideWaist.X = FArmDepth.X + 0.5
@@ -998,6 +999,7 @@ Module modHemlines
     Friend Sub GoredFlaredHemlineBack(ByVal BArmDepth As Point2d)
 
         Call GetShirtFinLength(FinLength, HemAllowance)
+        Call GetHip(FHip, BHip)
 
         dDartWidth = GetMenBackDartWidth()
         WaistRightDart.X = -(gdBodyWidth - (udtSetting.BTorsoDartPosition + dDartWidth))
@@ -1005,7 +1007,7 @@ Module modHemlines
         WaistLeftDart.X = -(gdBodyWidth - (udtSetting.BTorsoDartPosition - dDartWidth))
         WaistLeftDart.Y = 0
         LDartPoint.X = -(gdBodyWidth - udtSetting.BTorsoDartPosition)
-        LDartPoint.Y = FinLength - udtSetting.CfExtension
+        LDartPoint.Y = FinLength - udtSetting.CbExtension
 
         ' Right Side Back Hemline - Shaped.
         BSideHem.X = -(gdBodyWidth - BHip)
@@ -1035,7 +1037,7 @@ Module modHemlines
         Call FilledRectangleMarking(WaistLeftDart)
 
         dpP0.X = -gdBodyWidth
-        dpP0.Y = FinLength - udtSetting.CfExtension
+        dpP0.Y = FinLength - udtSetting.CbExtension
         Select Case udtStyle.HemShape
             Case 2, 3
                 Call AddLineBP(dpP0, LDartPoint)
@@ -1101,7 +1103,7 @@ Module modHemlines
             Case Else
                 Call AddLineBP(BArmDepth, BSideHem)
                 dpP1.X = LDartPoint.X + 0.25
-                dpP1.Y = FinLength - udtSetting.CfExtension
+                dpP1.Y = FinLength - udtSetting.CbExtension
                 Select Case udtStyle.HemShape
                     Case 3
                         Call AddArcBP(BSideHem, dpP1, LDartPoint)

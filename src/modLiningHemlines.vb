@@ -192,15 +192,14 @@ Module modLiningHemlines
                 If modStructures.udtSetting.SeamAll > 0.0# Then
                     If modStructures.udtSetting.CfExtension > 0.0# Or modStructures.udtSetting.TummyAdj > 0.0# Then
                         ' The side piece's allowances mirror the front's: plus SeamAll at the dart
-                        ' seam, minus at the side seam. The side seam line steps out a second
-                        ' SeamAll over the hem-allowance depth.
+                        ' seam, minus at the side seam.
                         dpP0.X = FSideHem.X - modStructures.udtSetting.SeamAll
                         dpP0.Y = FSideHem.Y
-                        dpP1.X = FSideHem.X - modStructures.udtSetting.SeamAll - modStructures.udtSetting.SeamAll
+                        dpP1.X = FSideHem.X - modStructures.udtSetting.SeamAll
                         dpP1.Y = FSideHem.Y - HemAllowance
                         modMarkings.DrawHemline(dpP0, dpP1)
 
-                        dpP0.X = FSideHem.X - modStructures.udtSetting.SeamAll - modStructures.udtSetting.SeamAll
+                        dpP0.X = FSideHem.X - modStructures.udtSetting.SeamAll
                         dpP0.Y = FSideHem.Y - HemAllowance
                         dpP1.X = LDartPoint.X
                         dpP1.Y = FinLength - modStructures.udtSetting.CfExtension - HemAllowance
