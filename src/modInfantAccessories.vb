@@ -82,7 +82,7 @@ Friend Module modInfantAccessories
         Length1 = LINELENGTH(Pa, dpP1)
         LinePt(Pa, dpP1, Length1, DEG2RAD(45), P0)
         Length2 = LINELENGTH(Pa, dpP2)
-        LinePt(Pa, dpP2, Length1, DEG2RAD(45), P1)
+        LinePt(Pa, dpP2, Length2, DEG2RAD(45), P1)
         AddArcBP(Pa, P0, P1)
         ' Seam
         Locate(P1, Pa, 1 / 2, P2)
@@ -1309,7 +1309,7 @@ Friend Module modInfantAccessories
 
         'Left side locate & Arc
         dpP0.X = gdAWidth / 3
-        dpP0.Y = (gdALength - (FinLength * 0.4)) / 3
+        dpP0.Y = FinLength / 3
         dpP1.X = 1
         dpP1.Y = FinLength / 6
         Length1 = LINELENGTH(dpP0, dpP1)
@@ -1578,7 +1578,7 @@ Friend Module modInfantAccessories
 
         'Left side locate & Arc
         dpP0.X = gdAWidth / 3
-        dpP0.Y = (gdALength - (FinLength * 0.4)) / 3
+        dpP0.Y = FinLength / 3
         dpP1.X = 1
         dpP1.Y = FinLength / 6
         Length1 = LINELENGTH(dpP0, dpP1)
@@ -1631,6 +1631,8 @@ Friend Module modInfantAccessories
         dpP1.Y = 0
         AddLineBP(dpP0, dpP1)
 
+        If udtSetting.SeamAll > 0 Then _
+           AddSeams(100, colUFront)
         If udtSetting.SeamAll > 0 Then _
            AddSeams(104, colUBack)
 
@@ -2424,7 +2426,7 @@ Friend Module modInfantAccessories
 
         ' Print piece name and number to cut
         dpP0.X = gdAWidth / 2
-        dpP0.Y = gdALength / 2
+        dpP0.Y = gdADepth / 2
         gsPieceName = "Stacker Base - Cut 1"
         DrawText(dpP0, 100)
 
