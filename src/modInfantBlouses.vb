@@ -628,6 +628,9 @@ Module modInfantBlouses
 				' The flared sweep is moved by four times the hem flare to clear the skirt.
 				dpP0.X = -(udtSetting.HemFlare * 4)
 				dpP0.Y = 0
+			Case Else
+				dpP0.X = -BChest
+				dpP0.Y = 0
 		End Select
 
 		SeparatePieces(104, dpP0)
@@ -1040,7 +1043,12 @@ Module modInfantBlouses
 
 			FrontFinLength = -udtSetting.FinLength
 			BackFinLength = -udtSetting.FinLength
-			HemAllowance = udtSetting.HemWidth
+			Select Case udtStyleText.HemlineTreatment
+				Case "No Cuff", "None", "Godets"
+					HemAllowance = udtSetting.HemWidth
+				Case Else
+					HemAllowance = udtSetting.SeamAll
+			End Select
 
 			GetFrontChestHip(FChest, FHip)
 
@@ -1124,6 +1132,8 @@ Module modInfantBlouses
 		gActiveCAD.SetColor(-1, colUBack)
 
 		Locate(gdpBNeckPt, gdpBShldPt, gdFShLth, gdpBShldPt)
+		UArmMid.X = gdpBShldPt.X
+		UArmMid.Y = gdpBShldPt.Y - 0.75
 		If udtStyle.LappedShoulder = True Then
 			DrawMarkings(gdpBNeckPt, gdpBShldPt)
 			DrawBackLappedShoulder(gdpBNeckPt, gdpBShldPt)
