@@ -394,8 +394,12 @@ Module modInfantBottoms
         gActiveCAD.SetColor(-1, colUBack)
 
         BackFinLength = -udtSetting.FinLength
-        ' The back always uses HemWidth here, whatever the hemline treatment.
-        HemAllowance = udtSetting.HemWidth
+        ' The back picks its hem allowance the same way as the front.
+        If udtStyle.HemlineTreatment > 0 Then
+            HemAllowance = udtSetting.SeamAll
+        Else
+            HemAllowance = udtSetting.HemWidth
+        End If
 
         CbHem.X = -gdBodyWidth
         CbHem.Y = BackFinLength
