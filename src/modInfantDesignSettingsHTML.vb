@@ -256,18 +256,18 @@ Module modInfantDesignSettingsHTML
                 Call modHelpHTML.InsertTextWithLabel(sLabel, sData, sBodyText)
 			Case Else
 				'Insert Finished Length into sBodyText
+				Dim dFinLength As Double
 				If (udtStyle.HemlineTreatment > 0) Then
-					' CInt rounds to a whole number before Cb is added, so fractions are lost;
-					' 10.4 + 1.3 = 11.7 becomes 12.
-					iFinLength = CInt(udtSetting.FinLength + udtSetting.RuffleWidth)
+					' The ruffle width is added with its fractions kept; 10.4 + 1.3 gives 11.7.
+					dFinLength = udtSetting.FinLength + udtSetting.RuffleWidth
 				Else
-					' iFinLength is an Integer, so FinLength is also rounded here, 10.4 giving 10.
-					iFinLength = udtSetting.FinLength
+					' FinLength is kept with its fractions, 10.4 staying 10.4.
+					dFinLength = udtSetting.FinLength
 				End If
 				sLabel = "Finished Cb/Hem Length:"
 				' Shown in whole units, not RoundUnits places; with a factor of 1, (12 + 8.6)
 				' gives 20.6 and shows as 21.
-				sData = CInt((iFinLength + udtMeas.Cb) * udtGlobal.dUnits).ToString
+				sData = CInt((dFinLength + udtMeas.Cb) * udtGlobal.dUnits).ToString
                 Call modHelpHTML.InsertTextWithLabel(sLabel, sData, sBodyText)
 		End Select
 		'Insert if Lapped Shoulder or Footie is desired into sBodyText

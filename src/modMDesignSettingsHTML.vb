@@ -5,7 +5,7 @@ Module modMDesignSettingsHTML
     ''   This is the procedure that builds the HTML document for the design settings page of the style summary.
     ''**********************************************************************************************************************************************************************
 
-    Private iFinLength As Integer
+    Private dFinLength As Double
     ''' <summary>
     ''' These fields are shared by every routine in this module, so only one summary can be built at
     ''' a time. sLabel and sData are scratch values that each row overwrites before use. The page is
@@ -309,18 +309,17 @@ Module modMDesignSettingsHTML
 
         ' Cb length
         If udtStyle.HemlineTreatment > 0 And udtStyle.HemlineTreatment <> 6 Then        ' hem tape adds to finished length
-            ' CInt rounds to the nearest whole number, and halves go to the even neighbour. With
-            ' FinLength 20 and RuffleWidth 1.5 the sum 21.5 becomes 22, but 22.5 also becomes 22.
-            ' Hemline treatment 6 and 0 leave the ruffle width out.
-            iFinLength = CInt(udtSetting.FinLength + udtSetting.RuffleWidth)
+            ' The ruffle width is added with its fractions kept; FinLength 20 and RuffleWidth 1.5
+            ' give 21.5. Hemline treatment 6 and 0 leave the ruffle width out.
+            dFinLength = udtSetting.FinLength + udtSetting.RuffleWidth
         Else
-            iFinLength = udtSetting.FinLength
+            dFinLength = udtSetting.FinLength
         End If
         sLabel = "Finished Cb/Hem Length:"
         ' This row is cast to a whole number instead of being rounded to RoundUnits like the other
-        ' rows. With iFinLength 22, Cb 17.25 and dUnits 1, the value (22 + 17.25) × 1 = 39.25
+        ' rows. With dFinLength 22, Cb 17.25 and dUnits 1, the value (22 + 17.25) × 1 = 39.25
         ' shows as 39.
-        sData = CInt((iFinLength + udtMeas.Cb) * udtGlobal.dUnits).ToString
+        sData = CInt((dFinLength + udtMeas.Cb) * udtGlobal.dUnits).ToString
         InsertTextWithLabel(sLabel, sData, sBodyText)
 
         ' Other variations

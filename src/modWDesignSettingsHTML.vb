@@ -8,9 +8,9 @@ Option Explicit On
 ''' </summary>
 Module modWDesignSettingsHTML
     ''' <summary>
-    ''' Hem length in whole units after CInt, shared by the skirt and upper-garment sections.
+    ''' Hem length with its fractions, shared by the skirt and upper-garment sections.
     ''' </summary>
-    Private iFinLength As Integer
+    Private dFinLength As Double
     ''' <summary>The page being built; the men's, children's and infants' summary writers build theirs here too.</summary>
     Friend sBodyText As String
     Private sLabel As String
@@ -1017,17 +1017,15 @@ Module modWDesignSettingsHTML
         Call InsertTextWithLabel(sLabel, sData, sBodyText)
         ' Every hemline treatment above 0 except 6 adds RuffleWidth to the finished length.
         ' Treatment 6 is the godet option in HemlineTreatmentSettingsHTML, which has no width row.
-        ' CInt rounds to the nearest whole number with halves going to even, e.g. 24 + 2.5 = 26.5
-        ' becomes 26.
         If (udtStyle.HemlineTreatment > 0) And (udtStyle.HemlineTreatment <> 6) Then
-            iFinLength = CInt(udtSetting.FinLength + udtSetting.RuffleWidth)
+            dFinLength = udtSetting.FinLength + udtSetting.RuffleWidth
         Else
-            iFinLength = udtSetting.FinLength
+            dFinLength = udtSetting.FinLength
         End If
         sLabel = "Finished Length:"
         ' CInt rounds the scaled length to a whole number, e.g. 68.58 shows as 69, while most rows
         ' keep udtGlobal.RoundUnits decimal places.
-        sData = CInt(iFinLength * udtGlobal.dUnits).ToString
+        sData = CInt(dFinLength * udtGlobal.dUnits).ToString
         Call InsertTextWithLabel(sLabel, sData, sBodyText)
 
         ' Button width
@@ -2211,16 +2209,15 @@ Module modWDesignSettingsHTML
 
         ' Add the hemline length
         If (udtStyle.HemlineTreatment > 0) And (udtStyle.HemlineTreatment <> 6) Then
-            ' Same rule as the skirt length: treatments other than 0 and 6 add RuffleWidth, and
-            ' CInt rounds halves to even.
-            iFinLength = CInt(udtSetting.FinLength + udtSetting.RuffleWidth)
+            ' Same rule as the skirt length: treatments other than 0 and 6 add RuffleWidth.
+            dFinLength = udtSetting.FinLength + udtSetting.RuffleWidth
         Else
-            iFinLength = udtSetting.FinLength
+            dFinLength = udtSetting.FinLength
         End If
         sLabel = "Finished Cb/Hem Length:"
-        ' The Cb/Hem length adds the center back measurement before scaling, e.g. iFinLength 22 +
+        ' The Cb/Hem length adds the center back measurement before scaling, e.g. dFinLength 22 +
         ' Cb 16.25 = 38.25, which CInt shows as 38.
-        sData = CInt((iFinLength + udtMeas.Cb) * udtGlobal.dUnits).ToString
+        sData = CInt((dFinLength + udtMeas.Cb) * udtGlobal.dUnits).ToString
         Call InsertTextWithLabel(sLabel, sData, sBodyText)
 
         ' Go around the shape
