@@ -821,7 +821,7 @@ Module modJacketGoredStyles
                 Call AddLineBP(DartPoint, dpP1)
             End If
             Select Case udtStyle.HemShape
-                Case 4
+                Case 6
                     dpP0.X = DartPoint.X
                     dpP0.Y = FinLength - udtSetting.CfExtension
                     dpP1.X = -3
@@ -885,7 +885,6 @@ Module modJacketGoredStyles
             End If
 
             Call DrawFrontShoulderLine(NeckPt, ShoulderPt, MidShlth, MidShlth)
-            Call DrawFrontArmhole(NeckPt, ShoulderPt, FChest, FArmDepth, UArmMid, ArmscyeTop, ArmscyeTop)
             Call DrawFrontArmhole(NeckPt, ShoulderPt, FChest, FArmDepth, UArmMid, ArmscyeTop, ArmscyeTop)
             dpP0.X = FArmDepth.X - 0.75
             dpP0.Y = FArmDepth.Y + 0.25
