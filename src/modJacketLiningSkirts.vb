@@ -712,7 +712,7 @@ Friend Module modJacketLiningSkirts
 			' the input and the output of LinePt.
 			dAngle = INCHtoRAD(FSideWaist, FSideHem, udtSetting.HemFlare)
 			LegLength = LINELENGTH(FSideWaist, FSideHem)
-			Call LinePt(FSideWaist, FSideHem, LegLength, -dAngle, FSideHem)
+			Call LinePt(FSideWaist, FSideHem, LegLength, If(giFBodySide = 1, dAngle, -dAngle), FSideHem)
 
 			Call AddLineBP(FSideWaist, FSideHem)
 
@@ -948,7 +948,7 @@ Friend Module modJacketLiningSkirts
 
 			LegLength = LINELENGTH(BMidHip, dpP1)
 
-			Call LinePt(BMidHip, dpP1, LegLength, dAngle, BSideHem)
+			Call LinePt(BMidHip, dpP1, LegLength, If(giBBodySide = 1, -dAngle, dAngle), BSideHem)
 
 			Call AddLineBP(BMidHip, BSideHem)
 		End If
