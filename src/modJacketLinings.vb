@@ -627,6 +627,7 @@ Module modJacketLinings
 			'//calculate skirt and cape skirt fin lengths
 			Call GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
 			If udtGlobal.BodyType = 0 Then Call BustCupAdjustment(BustAdj) '//bust adjustment for cups B-F
+			Call GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			Call GetChest(FChest, BChest)
 			Call GetHip(FHip, BHip)
 			Call GetWaist(FWaist, BWaist)
@@ -695,8 +696,7 @@ Module modJacketLinings
 			Call Locate(NeckPt, ShoulderPt, dFacingWidth, FacingTopPt)
 			AddLineBP(NeckPt, FacingTopPt)
 
-			' FUDartPoint is not set in this procedure. The facing mid point takes its height from
-			' the module value left by an earlier procedure.
+			' The facing mid point takes its height from the bust point FUDartPoint.
 			FacingMidPt.X = -dFacingWidth
 			FacingMidPt.Y = FUDartPoint.Y
 			AddLineBP(FacingTopPt, FacingMidPt)
@@ -1287,7 +1287,7 @@ Module modJacketLinings
 							dpP1.X = -udtSetting.DartPtHorz
 							dpP1.Y = FrontFinLength - udtSetting.FrontHemDepth
 							Call AddLineBP(dpP0, dpP1)
-							Call AddLineBP(FSideWaist, dpP1)
+							Call AddLineBP(FacingBotPt, dpP1)
 						Case Else
 							dpP0.X = 0
 							dpP0.Y = FrontFinLength
@@ -1414,11 +1414,11 @@ Module modJacketLinings
 		ShoulderPt.Y = gdpBShldPt.Y
 		UarmMid.X = ShoulderPt.X - 0.125
 		UarmMid.Y = ShoulderPt.Y - 0.75
-		ArmscyeTop.X = UarmMid.X - ch4 + udtSetting.BChestWidth
-		ArmscyeTop.Y = ShoulderPt.Y - ((ShoulderPt.Y - BArmDepth.Y) / 2) + udtSetting.BChestLevel
 		BArmDepth.X = -(gdBodyWidth - BChest)
 		' Depth here is Cb/2 - 0.625, the same as in the front.
 		BArmDepth.Y = Depth - udtSetting.Armdrop + ch2
+		ArmscyeTop.X = UarmMid.X - ch4 + udtSetting.BChestWidth
+		ArmscyeTop.Y = ShoulderPt.Y - ((ShoulderPt.Y - BArmDepth.Y) / 2) + udtSetting.BChestLevel
 
 		gActiveCAD.SetLayer(-1, 178)
 		gActiveCAD.SetColor(-1, colFacingSideBack)
@@ -1489,6 +1489,7 @@ Module modJacketLinings
 			gActiveCAD.SetColor(-1, colFacingFront)
 
 			FrontFinLength = -udtSetting.FinLength
+			Call GetFrontDartPoint(FUDartPoint, FLDartPoint)
 
 			Depth = (udtMeas.Cf / 3 * 2) - 2
 			FChest = ((udtMeas.ChestCir + udtSetting.ChestEase) / 4) + ch2
@@ -1672,6 +1673,7 @@ Module modJacketLinings
 			FArmDepth.Y = Depth - udtSetting.Armdrop + (BustAdj * 2) 'adjust armhole down for B cup and above
 			FrontFinLength = -udtSetting.FinLength '//same length as lower body waist to finlength
 			HemAllowance = udtSetting.HemWidth '//add hem to seams and various other allowances
+			Call GetFrontDartPoint(FUDartPoint, FLDartPoint)
 
 			Call LiningNoDartNecklines(FrontFinLength, FrontFinLength, HemAllowance)
 
@@ -1776,6 +1778,8 @@ Module modJacketLinings
 				'//****************************************************************************************************************
 				'//Draw hem allowance
 				'//****************************************************************************************************************
+				dpP0.X = FacingBotPt.X
+				dpP0.Y = FacingBotPt.Y
 				dpP1.X = sC.X - ch2
 				dpP1.Y = FrontFinLength
 				Call DrawHemline(FacingBotPt, dpP1)
@@ -2123,6 +2127,7 @@ Module modJacketLinings
 			FSideHip.X = -FHip
 			FSideHip.Y = FrontFinLength
 			Call CalcSheathSideBustDart(SideTop, SideBottom, FSideWaist, FArmDepth, SideDartCenter, SideDartPt)
+			SideDartAngle = CalcAngle(FUDartPoint, SideTop, SideBottom)
 			'//adjust depth of armhole for bust cups (B to F)
 			FArmDepth.Y = FArmDepth.Y + (BustAdj * 2)
 
@@ -2274,7 +2279,7 @@ Module modJacketLinings
 					dpP1.X = MidFStyleline.X
 					dpP1.Y = FrontFinLength
 					Call DrawHemline(FacingBotPt, dpP1)
-					gdHemLength = LINELENGTH(dpP0, dpP1)
+					gdHemLength = LINELENGTH(FacingBotPt, dpP1)
 
 					If udtSetting.SeamAll > 0 Then '//draw hemmaker
 						dpP0.X = MidFStyleline.X - udtSetting.SeamAll
@@ -2409,7 +2414,7 @@ Module modJacketLinings
 			P1.X = -BHip
 			P1.Y = BackFinLength
 			dpP1.X = BUDartPoint.X
-			dpP1.Y = -udtSetting.LFDartLength
+			dpP1.Y = -udtSetting.LBDartLength
 
 			Call FindInt(WaistLeftDart, dpP1, P0, P1, Int1)
 			AddLineBP(WaistLeftDart, Int1)
@@ -2549,6 +2554,7 @@ Module modJacketLinings
 			dpP1.X = MidFStyleline.X
 			dpP1.Y = -udtSetting.LFDartLength
 			Call FindInt(WaistLeftDart, dpP1, P0, P1, Int1)
+			AddLineBP(WaistLeftDart, Int1)
 			MidFStyleline.X = Int1.X '//dart length is longer than lining, so adjust left line
 		Else
 			'//dart length is greater than lining length set so create new location for line
@@ -2618,7 +2624,7 @@ Module modJacketLinings
 			P1.X = -BHip
 			P1.Y = FrontFinLength
 			dpP1.X = MidBStyleline.X
-			dpP1.Y = -udtSetting.LFDartLength
+			dpP1.Y = -udtSetting.LBDartLength
 
 			Call FindInt(WaistRightDart, dpP1, P0, P1, Int1)
 			AddLineBP(WaistRightDart, Int1)
