@@ -94,6 +94,7 @@ Module modJacketPeplumLinings
 
       'find the front waist (since the waist point is the waist/side dart vertex point)
       Call CalcSheathSideBustDart(SideTop, SideBottom, FSideWaist, FArmDepth, SideDartCenter, SideDartPt)
+      SideDartAngle = CalcAngle(FUDartPoint, SideTop, SideBottom)
 
       'find the FSideWaist
       'if style has no torso (front) darts then place waist style dart on the side by waist
@@ -439,6 +440,8 @@ Module modJacketPeplumLinings
       Call GetChest(FChest, BChest)
       Call GetHip(FHip, BHip)
       Call GetWaist(FWaist, BWaist)
+      Call GetFrontDartPoint(FUDartPoint, FLDartPoint)
+      FWDart = GetFrontDartWidth(FWaist, FHip)
       HemAllowance = udtSetting.SeamAll
 
       Depth = udtMeas.Cf / 3 * 2
@@ -483,6 +486,7 @@ Module modJacketPeplumLinings
       LArmMid.X = FArmDepth.X + 1 / 4
       LArmMid.Y = FArmDepth.Y
 
+      gdFShLth = LINELENGTH(NeckPt, ShoulderPt)
       If gdFShLth / 2 - 1 / 4 < udtSetting.FacingWidth Then
         dFacingWidth = gdFShLth / 2 - 1 / 4
       Else
@@ -520,7 +524,7 @@ Module modJacketPeplumLinings
       MidCfWaist.Y = FrontFinLength
       dpP0.X = -20
       dpP0.Y = FrontFinLength
-      Call FindInt(SideBottom, FSideWaist, MidCfWaist, dpP0, FSideWaist)
+      Call FindInt(FArmDepth, FSideWaist, MidCfWaist, dpP0, FSideWaist)
 
       Select Case udtStyle.StyleName
         Case "Crop Top", "Cropped"
@@ -636,18 +640,20 @@ Module modJacketPeplumLinings
     AddLineBP(FacingTopPt, ShoulderPt)
     AddArcBP(FacingTopPt, FacingMidPt, FacingBotPt)
 
+    BNeckPt.X = gdpBNeckPt.X
+    BNeckPt.Y = gdpBNeckPt.Y
     Call DrawBackArmhole(BNeckPt, ShoulderPt, BArmDepth, UarmMid, ArmscyeTop)
-
-    Select Case udtStyle.StyleName
-      Case "Crop Top", "Cropped"
-        BSideWaist.X = BArmDepth.X
-    End Select
 
     If BackFinLength <> 0 Then
       BSideWaist.X = -(gdBodyWidth - BWaist)
       BSideWaist.Y = 0
       Call Locate(BSideWaist, BArmDepth, BackFinLength, BSideWaist)
     End If
+
+    Select Case udtStyle.StyleName
+      Case "Crop Top", "Cropped"
+        BSideWaist.X = BArmDepth.X
+    End Select
 
     AddLineBP(BArmDepth, BSideWaist)
     dpP0.X = -gdBodyWidth
@@ -956,6 +962,8 @@ Module modJacketPeplumLinings
 
     AddArcBP(FacingTopPt, FacingMidPt, FacingBotPt)
 
+    BNeckPt.X = gdpBNeckPt.X
+    BNeckPt.Y = gdpBNeckPt.Y
     Call DrawBackArmhole(BNeckPt, ShoulderPt, BArmDepth, UarmMid, ArmscyeTop)
 
     AddLineBP(BArmDepth, BSideHem)
