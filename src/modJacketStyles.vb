@@ -217,6 +217,8 @@ Module modJacketStyles
                                 AddLineBP(dpP0, dpP1)
 
                                 AddLineBP(FSideWaist, dpP1)
+                                dpP0.X = dpP1.X
+                                dpP0.Y = dpP1.Y
 
                             Case Else
                                 dpP0.X = 0
@@ -846,7 +848,7 @@ Module modJacketStyles
         AddArcBP(FArmPoint, dpP1, FArmdepth)
         gdFArmBot = LENGTHOFARC(FArmPoint, dpP1, FArmdepth)
 
-        gdBArmLength = gdFArmTop + gdFArmBot
+        gdFArmLength = gdFArmTop + gdFArmBot
         FilledRectangleMarking(FArmPoint)
 
         'NOW DO ROUND ON BOTTOM OF FRONT PANEL
@@ -1199,7 +1201,7 @@ Module modJacketStyles
             End If
             SleeveLength = udtSetting.SleeveLength
 
-            dlength = (NeckPt.Y / 4)
+            dlength = (gdpFNeckPt.Y / 4)
 
             ' UClosure 1 puts the overlap 2 past center front and 2 puts it 4. Any other value
             ' leaves CfNeckX at 0, so the overlap line drops straight down 3/4.
@@ -1705,7 +1707,7 @@ Module modJacketStyles
             AddLineBP(gdpFNeckPt, ShoulderPt)
             gdFShLth = LINELENGTH(gdpFNeckPt, ShoulderPt)
             'DRAW ARMPIECE
-            DrawFrontArmhole(NeckPt, ShoulderPt, FChest, FArmdepth, UarmMid, ArmscyeTop, ArmscyeTop)
+            DrawFrontArmhole(gdpFNeckPt, ShoulderPt, FChest, FArmdepth, UarmMid, ArmscyeTop, ArmscyeTop)
             'NOW DRAW THE SIDE SEAM
             FSideWaist.X = FArmdepth.X + 1
             ' The side waist sits 1 toward center front of the armdepth, at Y = 0.
@@ -1851,7 +1853,7 @@ Module modJacketStyles
             FChest = ((udtMeas.ChestCir + udtSetting.ChestEase) / 4) + 3
 
             'new neckdrop
-            neckdrop = (NeckPt.Y) / 2
+            neckdrop = (gdpFNeckPt.Y) / 2
             ' Get the center neck to armhole distance
             ArmHoleBack = FChest - 2.5 - udtSetting.NeckWidth
 
@@ -2013,8 +2015,8 @@ Module modJacketStyles
         dpP1.X = NeckPt.X + ArmHoleBack
         dpP1.Y = BackFinLength
         AddLineBP(dpP0, dpP1)
-        ' The back hem length is written into gdFHemline.
-        gdFHemline = LINELENGTH(dpP0, dpP1)
+        ' The back hem length is written into gdBHemline.
+        gdBHemline = LINELENGTH(dpP0, dpP1)
         'draw the last side seam
         dpP0.X = NeckPt.X + ArmHoleBack
         dpP0.Y = NeckPt.Y - BArmDepth.Y
@@ -3002,6 +3004,8 @@ Module modJacketStyles
             FrontFinLength = -udtSetting.FinLength
             BackFinLength = FrontFinLength
 
+            Depth = udtMeas.Cf / 3 * 2
+
             ' 10% of the negative length. Example: FinLength 30 gives -3.
             Dim HemControl As Double = FrontFinLength * 0.1
             SideDartAngle = 0
@@ -3193,6 +3197,8 @@ Module modJacketStyles
 
             FrontFinLength = -udtSetting.FinLength
             BackFinLength = FrontFinLength
+
+            Depth = udtMeas.Cf / 3 * 2
 
             Controlpt = FrontFinLength * 0.1
 
@@ -4117,7 +4123,7 @@ Module modJacketStyles
             localbreaklineEase.Y = gdpBShldPt.Y - (gdpBShldPt.Y - BArmDepth.Y) / 2 + udtSetting.BChestLevel - udtSetting.Armdrop
 
             DrawFrontShoulderLine(NeckPt, ShoulderPt, ShoulderRight, ShoulderLeft)
-            DrawFrontArmhole(NeckPt, ShoulderPt, FChest, FArmdepth, UarmMid, ArmscyeTop, ArmscyeBottom)
+            DrawFrontArmhole(NeckPt, ShoulderPt, FChest, FArmdepth, UarmMid, ArmscyeTop, ArmscyeTop)
 
             'CALCULATE THE DIFFERENCE BACK TO FRONT AT ARMDEPTH
             If BArmDepth.X > FArmdepth.X Then
