@@ -48,11 +48,11 @@ Module modJumperStyles
             FArmDepth.X = -FChest
             FArmDepth.Y = Depth - (udtSetting.Armdrop + 2#)
 
-            ' For WaistFit 0 and 2 FSideWaist is not set here and keeps whatever value the field
-            ' already holds.
+            ' For WaistFit 0 and 2 FSideWaist is placed as for the semi-fitted case.
             Select Case udtStyle.WaistFit
-                Case 0
-                    'Do nothing at this time.
+                Case 0, 2
+                    FSideWaist.X = -(FHip - 0.75)
+                    FSideWaist.Y = 0.0#
                 Case 1 'Semi fitted  
                     ' A semi-fitted side seam ends 0.75 inside the hip width, for example FHip 10
                     ' gives X = -9.25.
@@ -194,7 +194,9 @@ Module modJumperStyles
             BSideWaist.X = BArmDepth.X
             BSideWaist.Y = BArmDepth.Y
         Else
-            BSideWaist.X = -(gdBodyWidth - (BHip - 0.75))
+            If udtStyle.NumBTorsoDarts > 0 Then
+                BSideWaist.X = -(gdBodyWidth - (BHip - 0.75))
+            End If
             BSideWaist.Y = 0.0#
 
             AddLineBP(BArmDepth, BSideWaist)
