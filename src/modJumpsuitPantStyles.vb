@@ -8,8 +8,7 @@ Module modJumpsuitPantStyles
 
     ''' <summary>
     ''' FExtension and BExtension are passed to GetExtensions by the routines that call it.
-    ''' JumpsuitCulottesFront and JumpsuitPrincessSeamPantFrontForWaist read FExtension without that
-    ''' call, so they see the value the last caller left.
+    ''' Each routine here that reads FExtension makes that call first.
     ''' </summary>
     Dim FExtension As Double
     Dim BExtension As Double
@@ -41,8 +40,7 @@ Module modJumpsuitPantStyles
     Dim SDart As Double
     ''' <summary>
     ''' Crotch is assigned only in JumpsuitCulottesFront and JumpsuitCulottesBack (gdCrotchDepth +
-    ''' CrotchEase). The roll-and-cuff branches of the other routines read whatever those last
-    ''' stored.
+    ''' CrotchEase), and read only there.
     ''' </summary>
     Dim Crotch As Double
     Dim dDartAngle As Double
@@ -376,7 +374,7 @@ Module modJumpsuitPantStyles
                         dpP0.Y = FSideHip.Y - (1 + udtSetting.HipShape)
 
                         dpP1.X = FCrotchExt - 0.75
-                        dpP1.Y = FSideWaist.Y - Crotch - FCrotchExt
+                        dpP1.Y = FCrotchPt.Y - FCrotchExt
 
                         RolledCuff(dpP0, Ss, dpP1, Inseam)
 
@@ -587,7 +585,7 @@ Module modJumpsuitPantStyles
                         dpP0.Y = FSideHip.Y - (1 + udtSetting.HipShape)
 
                         dpP1.X = FCrotchExt - 0.75
-                        dpP1.Y = FSideWaist.Y - Crotch - FCrotchExt
+                        dpP1.Y = FCrotchPt.Y - FCrotchExt
 
                         RolledCuff(dpP0, Ss, dpP1, Inseam)
 
@@ -765,7 +763,7 @@ Module modJumpsuitPantStyles
                 dpP0.X = DartPt1.X
                 dpP0.Y = FSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
                 DrawKneeline(InseamAtKnee, dpP0)
-                gdFKneeWidth = LINELENGTH(dpP0, dpP1)
+                gdFKneeWidth = LINELENGTH(InseamAtKnee, dpP0)
             End If
 
             gActiveCAD.SetLayer(-1, 109) '     Layer SF
@@ -962,10 +960,11 @@ Module modJumpsuitPantStyles
 
             CalcOneFrontPantDartPoint(RDart1, LDart1, DartPt1)
 
+            GetExtensions(FExtension, BExtension)
+
             GetFrontKneeLine(FSideWaist, FSideHip, FCrotchPt, FGrain, FHem, Ss, Inseam, SsAtKnee, InseamAtKnee)
 
-            ' Eased crotch depth, e.g. 10 + 0.5 = 10.5. The roll-and-cuff branches of other
-            ' routines also read it.
+            ' Eased crotch depth, e.g. 10 + 0.5 = 10.5.
             Crotch = gdCrotchDepth + udtSetting.CrotchEase
 
             CenterHem.X = FCrotchPt.X
@@ -1305,7 +1304,7 @@ Module modJumpsuitPantStyles
                         dpP0.Y = FSideHip.Y - (1 + udtSetting.HipShape)
 
                         dpP1.X = FCrotchExt - 0.75
-                        dpP1.Y = FSideWaist.Y - Crotch - FCrotchExt
+                        dpP1.Y = FCrotchPt.Y - FCrotchExt
 
                         RolledCuff(dpP0, Ss, dpP1, Inseam)
 
@@ -1410,6 +1409,8 @@ Module modJumpsuitPantStyles
                 AddLineBP(dpP0, Pt2)
         End Select
 
+        dpP0.X = -gdBodyWidth
+        dpP0.Y = BMidHip.Y
         LegLength = LINELENGTH(dpP0, Pt2)
 
         AddArcBP(BMidHip, BMidCrotch, BCrotchPt)
@@ -1442,22 +1443,22 @@ Module modJumpsuitPantStyles
 
         If udtStyle.PantsHemline = 5 Then
             Select Case udtStyle.PantLegStyle
-                Case Is = 1 ' Roll and Cuff
+                Case Is = 2 ' Roll and Cuff
                     dpP0.X = BSideHip.X
-                    dpP0.Y = FSideHip.Y - (1 + udtSetting.HipShape)
+                    dpP0.Y = BSideWaist.Y - (udtSetting.HipDepth + 1)
 
-                    dpP1.X = FCrotchPt.X
-                    dpP1.Y = FCrotchPt.Y
+                    dpP1.X = BCrotchPt.X
+                    dpP1.Y = BCrotchPt.Y
 
                     RolledCuff(dpP0, Ss, dpP1, Inseam)
 
-                Case Is = 2, 4
+                Case Is = 1, 4 ' Straight Leg
 
-                    dpP0.X = BSideHip.X - BGrain + BHem / 2 - udtSetting.KneeCir
-                    dpP0.Y = FSideWaist.Y - udtSetting.KneeDepth
+                    dpP0.X = BSideHip.X - BGrain - BHem / 2 - udtSetting.KneeCir
+                    dpP0.Y = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
 
-                    dpP1.X = BSideHip.X - BGrain - BHem / 2 + udtSetting.KneeCir
-                    dpP1.Y = FSideWaist.Y - udtSetting.KneeDepth
+                    dpP1.X = BSideHip.X - BGrain + BHem / 2 + udtSetting.KneeCir
+                    dpP1.Y = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
 
                     StraightLegRolledCuff(dpP0, Ss, Inseam)
             End Select
@@ -1863,7 +1864,7 @@ Module modJumpsuitPantStyles
                         dpP0.Y = FSideHip.Y - (1 + udtSetting.HipShape)
 
                         dpP1.X = FCrotchExt - 0.75
-                        dpP1.Y = FSideWaist.Y - Crotch - FCrotchExt
+                        dpP1.Y = FCrotchPt.Y - FCrotchExt
 
                         RolledCuff(dpP0, Ss, dpP1, Inseam)
 
@@ -1927,6 +1928,8 @@ Module modJumpsuitPantStyles
             gActiveCAD.SetLayer(-1, 108) '     Layer F
             gActiveCAD.SetColor(-1, colLFront)
 
+            GetExtensions(FExtension, BExtension)
+
             Select Case udtStyle.UClosure
                 Case Is = 1, 2, 7
                     DrawCF(CfWaistPt, FMidHip)
@@ -1971,7 +1974,7 @@ Module modJumpsuitPantStyles
                 dpP0.X = DartPt1.X
                 dpP0.Y = FSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
                 DrawKneeline(InseamAtKnee, dpP0)
-                gdFKneeWidth = LINELENGTH(dpP0, dpP1)
+                gdFKneeWidth = LINELENGTH(InseamAtKnee, dpP0)
             End If
 
             gActiveCAD.SetLayer(-1, 109) '     Layer SF
@@ -2153,9 +2156,12 @@ Module modJumpsuitPantStyles
             gActiveCAD.SetLayer(-1, 108) '      Layer FM
             gActiveCAD.SetColor(-1, colLFront)
 
-            ' GetCulottePantDimensions is not given FMidHip, so the CF line and crotch curve below
-            ' use the FMidHip left by the last routine in this module that set it.
+            ' GetCulottePantDimensions is not given FMidHip, so it is placed here as in
+            ' JumpsuitCulottesFront.
             GetCulottePantDimensions(CfWaistPt, CbWaistPt, FSideWaist, BSideWaist, FSideHip, BSideHip, FCrotchPt, BCrotchPt, FWaist, BWaist, FGrain, BGrain, FHem, BHem, FCrotchExt, BCrotchExt, FDart, BDart, SDart)
+
+            FMidHip.X = udtSetting.FCrotchWidth
+            FMidHip.Y = CfWaistPt.Y - (gdCrotchDepth + udtSetting.CrotchEase) / 2 + udtSetting.FCrotchHeight
 
             CalcOneFrontPantDartPoint(RDart1, LDart1, DartPt1)
 
@@ -2344,7 +2350,7 @@ Module modJumpsuitPantStyles
         dpP1.X = -(gdBodyWidth + (BCrotchExt / 3)) + udtSetting.BCrotchWidth
         dpP1.Y = BCrotchPt.Y + (BCrotchExt / 3) + udtSetting.BCrotchHeight
         AddArcBP(BCrotchPt, dpP1, BMidHip)
-        gdBCrotchLength = LENGTHOFARC(dpP0, dpP1, BMidHip)
+        gdBCrotchLength = LENGTHOFARC(BCrotchPt, dpP1, BMidHip) + LINELENGTH(BMidHip, CbWaistPt)
 
         dpP0.X = -(gdBodyWidth - 2)
         dpP0.Y = 2
