@@ -137,6 +137,7 @@ Module modJumpsuitStyles
             AddLineBP(dpP0, FSideHip)
             CircleMarking(FSideHip)
 
+            Depth = udtMeas.Cf / 3 * 2
             With dpP0
                 .X = -4
                 .Y = Depth
