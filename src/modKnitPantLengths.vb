@@ -273,7 +273,7 @@ Module modKnitPantLengths
                     End Select
                     dpP0.X = Inseam.X + udtSetting.SeamAll
                     dpP0.Y = Inseam.Y
-                    dpP1.X = FCrotchExt + 0.75 - udtSetting.SeamAll
+                    dpP1.X = FCrotchExt - 0.75 + udtSetting.SeamAll
                     dpP1.Y = FCrotchPt.Y - FCrotchExt
                     Locate(dpP0, dpP1, udtSetting.HemWidth, P0)
                     dpP1.X = dpP0.X - udtSetting.HemWidth
@@ -438,7 +438,7 @@ Module modKnitPantLengths
                     AddArcBP(FCrotchPt, dpP1, FKneeCirP2)
                     AddLineBP(FKneeCirP2, Inseam)
                     If udtStyle.PantsHemline = 3 Then
-                        Locate(Inseam, dpP0, udtSetting.GodetHeight, dpP1)
+                        Locate(Inseam, FKneeCirP2, udtSetting.GodetHeight, dpP1)
                         FilledCircleMarking(dpP1)
                     End If
 
@@ -656,8 +656,8 @@ Module modKnitPantLengths
         End Select
         Dim BKneeCirP2 As Point2d
         BKneeCirP2.X = BSideHip.X - BGrain - (BHem / 2) - udtSetting.KneeCir
-        BKneeCirP2.Y = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
-        BKneeCirP1.Y = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
+        BKneeCirP2.Y = BKneeDepthY
+        BKneeCirP1.Y = BKneeDepthY
 
         If udtSetting.PantsFinLength > (udtSetting.KneeDepth - gdCrotchDepth) Then
 

@@ -341,7 +341,7 @@ Module modPantLengths
                     'Front Side Seam
                     dpP0.X = Inseam.X + udtSetting.SeamAll
                     dpP0.Y = Inseam.Y
-                    dpP1.X = FCrotchExt + 0.75 - udtSetting.SeamAll
+                    dpP1.X = FCrotchExt - 0.75 + udtSetting.SeamAll
                     dpP1.Y = CrotchPt.Y - FCrotchExt
                     Locate(dpP0, dpP1, udtSetting.HemWidth, P0)
 
@@ -2570,7 +2570,7 @@ Module modPantLengths
 
             dpP0.X = Inseam.X + udtSetting.SeamAll
             dpP0.Y = Ss.Y
-            dpP1.X = FCrotchExt + 0.75 - udtSetting.SeamAll
+            dpP1.X = FCrotchExt - 0.75 + udtSetting.SeamAll
             dpP1.Y = CrotchPt.Y - FCrotchExt
             Locate(dpP0, dpP1, udtSetting.HemWidth, P0)
 
