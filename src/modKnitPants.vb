@@ -1330,6 +1330,8 @@ Module modKnitPants
 						dpP0.Y = -(CfWaistPt.Y + 3)
 					Case 2
 						dpP0.Y = -(CfWaistPt.Y + 7)
+					Case Else
+						dpP0.Y = -CfWaistPt.Y
 				End Select
 
 				dpP0.X = 0
@@ -2249,6 +2251,9 @@ Module modKnitPants
 					Case 2
 						dpP0.X = 0
 						dpP0.Y = -(CfWaistPt.Y + 7)
+					Case Else
+						dpP0.X = 0
+						dpP0.Y = -CfWaistPt.Y
 				End Select
 				SeparatePieces(FrontLayer, dpP0)
 				gdSloperYOffset = CfWaistPt.Y
@@ -2358,6 +2363,9 @@ Module modKnitPants
 				Case 2
 					dpP0.X = gdBackXOffset
 					dpP0.Y = -(CfWaistPt.Y + 7)
+				Case Else
+					dpP0.X = gdBackXOffset
+					dpP0.Y = -CfWaistPt.Y
 			End Select
 		Else
 			dpP0.X = FSideHip.X - 3
@@ -2455,14 +2463,15 @@ Module modKnitPants
 		dpP0.Y = Ss.Y
 		SeparatePieces(sBackLayer, dpP0)
 
-		' For jumpsuits a second offset is applied on top of the first. ULength values other than
-		' 1, 2 and 3 keep dpP0.Y at Ss.Y from the first move.
+		' For jumpsuits a second offset is applied on top of the first.
 		If giGarmentType = GarmentType.Jumpsuit Then
 			Select Case udtStyle.ULength
 				Case 1, 3
 					dpP0.Y = -(CfWaistPt.Y + 3)
 				Case 2
 					dpP0.Y = -(CfWaistPt.Y + 7)
+				Case Else
+					dpP0.Y = -CfWaistPt.Y
 			End Select
 			dpP0.X = 2
 			SeparatePieces(sBackLayer, dpP0)
@@ -2681,7 +2690,6 @@ Module modKnitPants
 					dpP0.Y = -(CfWaistPt.Y + 7)
 				Case Else
 					dpP0.Y = -(CfWaistPt.Y)
-					ChangeJumpsuitLayers(FrontLayer, BodiceLayer)
 			End Select
 			dpP0.X = gdBackXOffset
 		Else
@@ -2690,6 +2698,10 @@ Module modKnitPants
 		End If
 
 		SeparatePieces(BackLayer, dpP0)
+		If giGarmentType = GarmentType.Jumpsuit AndAlso udtStyle.ULength <> 1 AndAlso udtStyle.ULength <> 2 AndAlso udtStyle.ULength <> 3 Then
+			'Changing Pant Back Layer to Jumpsuit Back Layer
+			ChangeJumpsuitLayers(BackLayer, LbackLayer)
+		End If
 		gdSloperXOffset = gdBackXOffset
 	End Sub
 

@@ -279,6 +279,9 @@ Partial Module modSlackStyles
                         Case 2
                             dpP0.X = 0
                             dpP0.Y = -(CfWaistPt.Y + 7)
+                        Case Else
+                            dpP0.X = 0
+                            dpP0.Y = -CfWaistPt.Y
                     End Select
                     SeparatePieces(108, dpP0)
                     gdSloperYOffset = CfWaistPt.Y
@@ -295,6 +298,9 @@ Partial Module modSlackStyles
                         Case 2
                             dpP0.X = -3
                             dpP0.Y = -(CfWaistPt.Y + 7)
+                        Case Else
+                            dpP0.X = -3
+                            dpP0.Y = -CfWaistPt.Y
                     End Select
                 Case Else
                     dpP0.X = -3
@@ -458,6 +464,9 @@ Partial Module modSlackStyles
                     Case 2
                         dpP0.X = FSideHip.X - 3
                         dpP0.Y = -(CfWaistPt.Y + 7)
+                    Case Else
+                        dpP0.X = FSideHip.X - 3
+                        dpP0.Y = -CfWaistPt.Y
                 End Select
                 SeparatePieces(112, dpP0)
 
@@ -468,6 +477,9 @@ Partial Module modSlackStyles
                     Case 2
                         dpP0.X = FSideHip.X
                         dpP0.Y = -(CfWaistPt.Y + 7)
+                    Case Else
+                        dpP0.X = FSideHip.X
+                        dpP0.Y = -CfWaistPt.Y
                 End Select
                 SeparatePieces(113, dpP0)
             Case Else

@@ -236,6 +236,9 @@ Partial Module modSlackStyles
                 Case 2
                     dpP0.X = 0
                     dpP0.Y = -(CfWaistPt.Y + 7)
+                Case Else
+                    dpP0.X = 0
+                    dpP0.Y = -CfWaistPt.Y
                 End Select
                 SeparatePieces(108, dpP0)
                 ' Records the front waist height for later pieces to line up with.
@@ -251,6 +254,9 @@ Partial Module modSlackStyles
                 Case 2
                     dpP0.X = -3
                     dpP0.Y = -(CfWaistPt.Y + 7)
+                Case Else
+                    dpP0.X = -3
+                    dpP0.Y = -CfWaistPt.Y
                 End Select
             Case Else
                 dpP0.X = -3
@@ -456,6 +462,9 @@ Partial Module modSlackStyles
             Case 2
                 dpP0.X = FSideHip.X - 3
                 dpP0.Y = -(CfWaistPt.Y + 7)
+            Case Else
+                dpP0.X = FSideHip.X - 3
+                dpP0.Y = -CfWaistPt.Y
             End Select
             SeparatePieces(112, dpP0)
 
@@ -466,6 +475,9 @@ Partial Module modSlackStyles
             Case 2
                 dpP0.X = FSideHip.X
                 dpP0.Y = -(CfWaistPt.Y + 7)
+            Case Else
+                dpP0.X = FSideHip.X
+                dpP0.Y = -CfWaistPt.Y
             End Select
             SeparatePieces(113, dpP0)
         Case Else

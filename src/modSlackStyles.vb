@@ -121,9 +121,9 @@ Partial Module modSlackStyles
             Select Case giGarmentType
                 Case 5
                     Select Case udtStyle.ULength
-                        ' Any other ULength leaves dpP0 at the style text position set above.
                         Case 1 : dpP0.X = 0 : dpP0.Y = -(CfWaistPt.Y + 3)
                         Case 2 : dpP0.X = 0 : dpP0.Y = -(CfWaistPt.Y + 7)
+                        Case Else : dpP0.X = 0 : dpP0.Y = -CfWaistPt.Y
                     End Select
                     SeparatePieces(108, dpP0) : gdSloperYOffset = CfWaistPt.Y
             End Select
@@ -210,11 +210,11 @@ Partial Module modSlackStyles
                 Select Case udtStyle.ULength
                     Case 1 : dpP0.X = gdSloperXOffset : dpP0.Y = -(CfWaistPt.Y + 3)
                     Case 2 : dpP0.X = gdSloperXOffset : dpP0.Y = -(CfWaistPt.Y + 7)
+                    Case Else : dpP0.X = gdSloperXOffset : dpP0.Y = -CfWaistPt.Y
                 End Select
             Case Else
                 ' The back is moved beside the front by a pleat-width offset or by the front side
-                ' hip X; for garment type 5 with ULength other than 1 or 2, dpP0 keeps the text
-                ' position.
+                ' hip X.
                 If udtStyle.LDarts = 2 Then
                     dpP0.X = -(udtSetting.PleatWidth + 6) : dpP0.Y = 0
                 Else
