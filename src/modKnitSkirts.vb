@@ -546,15 +546,15 @@ Module modKnitSkirts
 				Call DrawMarkings(dpP0, RFSideHem)
 				
 				If udtSetting.SeamAll > 0 Then
-					dpP0.X = RFSideHem.X + udtSetting.PleatWidth - udtSetting.SeamAll
+					dpP0.X = RFSideHem.X + udtSetting.PleatWidth + udtSetting.SeamAll
 					dpP0.Y = RFSideHem.Y
-					dpP1.X = RFSideHem.X + udtSetting.PleatWidth - udtSetting.SeamAll
+					dpP1.X = RFSideHem.X + udtSetting.PleatWidth + udtSetting.SeamAll
 					dpP1.Y = RFSideHem.Y - udtSetting.HemWidth
 					Call DrawMarkings(dpP0, dpP1)
 					
 					dpP0.X = RFSideHem.X
 					dpP0.Y = RFSideHem.Y - udtSetting.HemWidth
-					dpP1.X = RFSideHem.X + udtSetting.PleatWidth - udtSetting.SeamAll
+					dpP1.X = RFSideHem.X + udtSetting.PleatWidth + udtSetting.SeamAll
 					dpP1.Y = RFSideHem.Y - udtSetting.HemWidth
 					Call DrawMarkings(dpP0, dpP1)
 				End If
@@ -715,15 +715,15 @@ Module modKnitSkirts
 			dpP0.Y = RBSideHem.Y
 			Call DrawMarkings(dpP0, RBSideHem)
 			If udtSetting.SeamAll > 0 Then
-				dpP0.X = RBSideHem.X - udtSetting.PleatWidth + udtSetting.SeamAll
+				dpP0.X = RBSideHem.X - udtSetting.PleatWidth - udtSetting.SeamAll
 				dpP0.Y = RBSideHem.Y
-				dpP1.X = RBSideHem.X - udtSetting.PleatWidth + udtSetting.SeamAll
+				dpP1.X = RBSideHem.X - udtSetting.PleatWidth - udtSetting.SeamAll
 				dpP1.Y = RBSideHem.Y - udtSetting.HemWidth
 				Call DrawMarkings(dpP0, dpP1)
 				
 				dpP0.X = RBSideHem.X
 				dpP0.Y = RBSideHem.Y - udtSetting.HemWidth
-				dpP1.X = RBSideHem.X - udtSetting.PleatWidth + udtSetting.SeamAll
+				dpP1.X = RBSideHem.X - udtSetting.PleatWidth - udtSetting.SeamAll
 				dpP1.Y = RBSideHem.Y - udtSetting.HemWidth
 				Call DrawMarkings(dpP0, dpP1)
 			End If
@@ -1760,7 +1760,7 @@ Module modKnitSkirts
             ' The crossover arc runs from the right side waist to the new left hem point, through
             ' a point 0.25 below RFSideWaist.
             Call AddArcBP(RFSideWaist, dpP0, FSideHem)
-            gdRuffleLength = LENGTHOFARC(RFSideWaist, dpP0, P0)
+            gdRuffleLength = LENGTHOFARC(RFSideWaist, dpP0, FSideHem)
 
 
             '*** DRAW FRONT RIGHT SIDE
