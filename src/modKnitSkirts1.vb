@@ -430,7 +430,7 @@ Module modKnitSkirts1
                 If udtSetting.SeamAll > 0 Then
                     If udtStyle.HemlineTreatment > enumHemlineTreatment.None And udtStyle.HemlineTreatment <> enumHemlineTreatment.Flounced Then
                         dpP0.X = FExtension + udtSetting.SeamAll
-                        dpP0.Y = CfHem.X
+                        dpP0.Y = CfHem.Y
                         dpP1.X = FExtension + udtSetting.SeamAll
                         dpP1.Y = -udtSetting.SeamAll
                         Call DrawHemline(dpP0, dpP1)
@@ -443,7 +443,7 @@ Module modKnitSkirts1
                         If udtStyle.HemShape <> enumHemShape.HemPoint And udtStyle.HemShape <> enumHemShape.V _
                                     And udtStyleText.SkirtWrapShape = "Straight" Then
                             dpP0.X = FExtension + udtSetting.SeamAll
-                            dpP0.Y = CfHem.X
+                            dpP0.Y = CfHem.Y
                             dpP1.X = FExtension + udtSetting.SeamAll
                             dpP1.Y = CfHem.Y - udtSetting.HemWidth
                             Call DrawHemline(dpP0, dpP1)
@@ -513,7 +513,7 @@ Module modKnitSkirts1
                 If udtSetting.SeamAll > 0 Then
                     If udtStyle.HemlineTreatment > enumHemlineTreatment.None And udtStyle.HemlineTreatment <> enumHemlineTreatment.Flounced Then
                         dpP0.X = FExtension + udtSetting.SeamAll
-                        dpP0.Y = CfHem.X
+                        dpP0.Y = CfHem.Y
                         dpP1.X = FExtension + udtSetting.SeamAll
                         dpP1.Y = -udtSetting.SeamAll
                         Call DrawHemline(dpP0, dpP1)
@@ -525,7 +525,7 @@ Module modKnitSkirts1
                     Else
                         If udtStyle.HemShape <> enumHemShape.HemPoint And udtStyle.HemShape <> enumHemShape.V Then
                             dpP0.X = FExtension + udtSetting.SeamAll
-                            dpP0.Y = CfHem.X
+                            dpP0.Y = CfHem.Y
                             dpP1.X = FExtension + udtSetting.SeamAll
                             dpP1.Y = CfHem.Y - udtSetting.HemWidth
                             Call DrawHemline(dpP0, dpP1)
@@ -874,7 +874,7 @@ Module modKnitSkirts1
 
                                     If udtStyle.NumGores = 1 Or udtStyle.NumGores = 2 Then
                                         dpP1.X = CbWaistPt.X
-                                        dpP1.Y = CfHem.Y
+                                        dpP1.Y = CbHem.Y
                                         Call AddLineBP(CbWaistPt, dpP1)
                                     End If
                                 Else
@@ -1378,7 +1378,7 @@ Module modKnitSkirts1
             'Dart
             Call AddLineBP(RDart1, DartPt1)
             dpP0.X = DartPt1.X
-            dpP0.Y = CfWaistPt.Y - udtSetting.LFDartLength
+            dpP0.Y = DartPt1.Y
             Call FilledRectangleMarking(dpP0)
             If udtStyle.FKickPleat Then
                 Call DrawFrontKickPleat(0)
@@ -1508,9 +1508,6 @@ Module modKnitSkirts1
             Dim st As String = Reflection.MethodBase.GetCurrentMethod().Name()
             GeneralError(st, ex)
         End Try
-
-        ' This runs outside the Try, so the back is drawn even if the front raised an error.
-        Call StraightTenGoredSkirtBack()
 
     End Sub
     Friend Sub KnitStraightTenGoredSkirtBack()

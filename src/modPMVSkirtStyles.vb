@@ -228,7 +228,7 @@ Module modPMVSkirtStyles
                     If udtStyle.HemlineTreatment > 0 And udtStyleText.HemlineTreatment <> "Godets" Then 'HemStyle Exclude Godets
                         'Hemline
                         dpP0.X = (FExtension + udtSetting.SeamAll)
-                        dpP0.Y = CfHem.X
+                        dpP0.Y = CfHem.Y
                         dpP1.X = (FExtension + udtSetting.SeamAll)
                         dpP1.Y = -udtSetting.SeamAll
                         Call DrawHemline(dpP0, dpP1) 'Left Hemline
@@ -241,7 +241,7 @@ Module modPMVSkirtStyles
                     Else ' generic HEM Style or Godet
                         'Left Bottom
                         dpP0.X = (FExtension + udtSetting.SeamAll)
-                        dpP0.Y = CfHem.X
+                        dpP0.Y = CfHem.Y
                         dpP1.X = (FExtension + udtSetting.SeamAll)
                         dpP1.Y = (CfHem.Y - HemAllowance)
                         Call DrawHemline(dpP0, dpP1) 'Left Hemline
@@ -310,7 +310,7 @@ Module modPMVSkirtStyles
                     If udtStyle.HemlineTreatment > 0 And udtStyleText.HemlineTreatment <> "Godets" Then 'HemStyle Exclude Godets
                         'Hemline
                         dpP0.X = (FExtension + udtSetting.SeamAll)
-                        dpP0.Y = CfHem.X
+                        dpP0.Y = CfHem.Y
                         dpP1.X = (FExtension + udtSetting.SeamAll)
                         dpP1.Y = -udtSetting.SeamAll
                         Call DrawHemline(dpP0, dpP1) 'Left Hemline
@@ -323,7 +323,7 @@ Module modPMVSkirtStyles
                     Else ' generic HEM Style or Godet
                         'Left Bottom
                         dpP0.X = (FExtension + udtSetting.SeamAll)
-                        dpP0.Y = CfHem.X
+                        dpP0.Y = CfHem.Y
                         dpP1.X = (FExtension + udtSetting.SeamAll)
                         dpP1.Y = (CfHem.Y - HemAllowance)
                         Call DrawHemline(dpP0, dpP1) 'Left Hemline

@@ -577,7 +577,7 @@ Partial Module modSkirtStyles
                             If (udtStyle.HemlineTreatment > 0) And (udtStyleText.HemlineTreatment <> "Godets") Then
                                 'facing this is a hem
                                 dpP0.X = FExtension + udtSetting.SeamAll
-                                dpP0.Y = CfHem.X
+                                dpP0.Y = CfHem.Y
                                 dpP1.X = FExtension + udtSetting.SeamAll
                                 dpP1.Y = -udtSetting.SeamAll
                                 Call DrawHemlineSeam(dpP0, dpP1)
@@ -595,7 +595,7 @@ Partial Module modSkirtStyles
                                         '7.6.06 - don't want seamallowance for separate shorts
                                         If udtStyle.TrainStyle <> 1 Then
                                             dpP0.X = FExtension + udtSetting.SeamAll
-                                            dpP0.Y = CfHem.X
+                                            dpP0.Y = CfHem.Y
                                             dpP1.X = FExtension + udtSetting.SeamAll
                                             dpP1.Y = CfHem.Y - HemAllowance
                                             Call DrawHemlineSeam(dpP0, dpP1)
@@ -694,7 +694,7 @@ Partial Module modSkirtStyles
                                     ' TrainStyle 1 never gets these lines.
                                     If udtStyle.TrainStyle <> 1 Then 'don't draw lines for separate shorts
                                         dpP0.X = FExtension + udtSetting.SeamAll
-                                        dpP0.Y = CfHem.X
+                                        dpP0.Y = CfHem.Y
                                         dpP1.X = FExtension + udtSetting.SeamAll
                                         dpP1.Y = -udtSetting.SeamAll
                                         Call DrawHemlineSeam(dpP0, dpP1)
@@ -710,7 +710,7 @@ Partial Module modSkirtStyles
                                     If udtStyle.HemShape <> 3 And udtStyle.HemShape <> 5 And udtStyle.HemShape <> 9 Then
                                         If udtStyle.TrainStyle <> 1 Then
                                             dpP0.X = FExtension + udtSetting.SeamAll
-                                            dpP0.Y = CfHem.X
+                                            dpP0.Y = CfHem.Y
                                             dpP1.X = FExtension + udtSetting.SeamAll
                                             dpP1.Y = CfHem.Y - HemAllowance
                                             Call DrawHemlineSeam(dpP0, dpP1)

@@ -277,7 +277,7 @@ Partial Module modSkirtStyles
                                 If udtStyle.HemlineSweep = 2 Then
                                     If udtStyle.NumGores = 1 Or udtStyle.NumGores = 2 Then
                                         dpP1.X = CbWaistPt.X
-                                        dpP1.Y = CfHem.Y
+                                        dpP1.Y = CbHem.Y
                                         AddLineBP(CbWaistPt, dpP1)
                                     End If
                                 Else
