@@ -289,7 +289,7 @@ Module modKnitSkirtsFlared
             LegLength = LINELENGTH(BSideHip, dpP1)
             LinePt(BSideHip, dpP1, LegLength, dAngle, BSideHem)
             LegLength = LINELENGTH(BSideWaist, BSideHip)
-            Locate(RFarc, BSideHem, udtSetting.FinLength - LegLength, BSideHem)
+            Locate(BSideHip, BSideHem, udtSetting.FinLength - LegLength, BSideHem)
             AddLineBP(BSideHip, BSideHem)
             FilledRectangleMarking(BSideHip)
 
@@ -300,7 +300,7 @@ Module modKnitSkirtsFlared
             Locate(BSideHip, BSideHem, udtSetting.FlareDepth - udtSetting.HipDepth, RFarc)
             AddLineBP(BSideHip, RFarc)
             dpP1.X = RFarc.X
-            dpP1.Y = SideBackHem.Y
+            dpP1.Y = BSideHem.Y
             dAngle = INCHtoRAD(RFarc, dpP1, udtSetting.HemFlare)
             LegLength = LINELENGTH(RFarc, dpP1)
             LinePt(RFarc, dpP1, LegLength, dAngle, BSideHem)
@@ -515,7 +515,7 @@ Module modKnitSkirtsFlared
         LegLength = LINELENGTH(BMidHip, BSideWaist)
         LinePt(BSideWaist, BMidHip, LegLength, DartAngle, BMidHip)
 
-        LegLength = LINELENGTH(DartPt1, BSideHem)
+        LegLength = LINELENGTH(BSideWaist, BSideHem)
         LinePt(BSideWaist, BSideHem, LegLength, DartAngle, BSideHem)
 
         AddLineBP(CbWaistPt, BSideWaist)
@@ -645,7 +645,7 @@ Module modKnitSkirtsFlared
         LegLength = LINELENGTH(BMidHip, BSideWaist)
         LinePt(BSideWaist, BMidHip, LegLength, DartAngle, BMidHip)
 
-        LegLength = LINELENGTH(DartPt1, BSideHem)
+        LegLength = LINELENGTH(BSideWaist, BSideHem)
         LinePt(BSideWaist, BSideHem, LegLength, DartAngle, BSideHem)
         AddLineBP(CbWaistPt, BSideWaist)
         AddLineBP(BSideWaist, BSideHip)
@@ -1181,7 +1181,7 @@ Module modKnitSkirtsFlared
 
             End If
 
-        ElseIf udtSetting.FlareDepth <= udtSetting.LFDartLength Then
+        ElseIf udtSetting.FlareDepth <= udtSetting.LBDartLength Then
             AddLineBP(LDart1, DartPt1)
             FilledCircleMarking(DartPt1)
             BCenterHem.X = DartPt1.X
@@ -1876,7 +1876,7 @@ Module modKnitSkirtsFlared
             LinePt(LDartMid, SideBackHem, LegLength, -dAngle, SideBackHem)
             AddLineBP(LDartMid, SideBackHem)
 
-        ElseIf udtSetting.FlareDepth <= udtSetting.LFDartLength Then
+        ElseIf udtSetting.FlareDepth <= udtSetting.LBDartLength Then
             AddLineBP(RDart1, DartPt1)
             FilledRectangleMarking(DartPt1)
 
@@ -1959,7 +1959,7 @@ Module modKnitSkirtsFlared
             LinePt(DartPt1, BCenterHem, LegLength, dAngle, BCenterHem)
             AddLineBP(DartPt1, BCenterHem)
 
-        ElseIf udtSetting.FlareDepth <= udtSetting.LFDartLength Then
+        ElseIf udtSetting.FlareDepth <= udtSetting.LBDartLength Then
             AddLineBP(LDart1, DartPt1)
             FilledCircleMarking(DartPt1)
             BCenterHem.X = DartPt1.X

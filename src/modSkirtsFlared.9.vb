@@ -147,7 +147,7 @@ Partial Module modSkirtsFlared
             LegLength = LINELENGTH(BPanelHem, DartPt2) : Call LinePt(DartPt2, BPanelHem, LegLength, dAngle, BPanelHem) : Call AddLineBP(DartPt2, BPanelHem)
             'extend front legline 
             LegLength = LINELENGTH(Dart2, SideBackHem) : Call LinePt(Dart2, SideBackHem, LegLength, -dAngle, SideBackHem) : Call AddLineBP(Dart2, SideBackHem)
-        ElseIf udtSetting.FlareDepth <= udtSetting.LFDartLength Then
+        ElseIf udtSetting.FlareDepth <= udtSetting.LBDartLength Then
             'add darts
             Call AddLineBP(RDart1, DartPt1) : Call FilledRectangleMarking(DartPt1)
             Call AddLineBP(LDart2, DartPt2) : Call FilledRectangleMarking(DartPt2)
@@ -191,7 +191,7 @@ Partial Module modSkirtsFlared
             Call AddLineBP(LDart1, DartPt1) : Call FilledCircleMarking(DartPt1)
             BCenterHem.X = DartPt1.X : BCenterHem.Y = BCenterHem.Y
             LegLength = LINELENGTH(DartPt1, BCenterHem) : Call LinePt(DartPt1, BCenterHem, LegLength, dAngle, BCenterHem) : Call AddLineBP(DartPt1, BCenterHem)
-        ElseIf udtSetting.FlareDepth <= udtSetting.LFDartLength Then
+        ElseIf udtSetting.FlareDepth <= udtSetting.LBDartLength Then
             Call AddLineBP(LDart1, DartPt1) : Call FilledCircleMarking(DartPt1)
             BCenterHem.X = DartPt1.X : BCenterHem.Y = BCenterHem.Y
             LegLength = LINELENGTH(DartPt1, BCenterHem) : Call LinePt(DartPt1, BCenterHem, LegLength, dAngle, BCenterHem) : Call AddLineBP(DartPt1, BCenterHem)
