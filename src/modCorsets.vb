@@ -808,6 +808,7 @@ Module modCorsets
         Try
             gActiveCAD.SetLayer(-1, 100)
             gActiveCAD.SetColor(-1, colUFront)
+            BustAdj = 0
             If udtGlobal.BodyType = 0 Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1839,6 +1840,7 @@ Module modCorsets
             gActiveCAD.SetLayer(-1, 100)
             gActiveCAD.SetColor(-1, colUFront)
             GetFrontDartPoint(FUDartPoint, FLDartPoint)
+            BustAdj = 0
             If udtGlobal.BodyType = 0 Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -2355,6 +2357,7 @@ Module modCorsets
 
             Dim P1, P2, P3, P4, P6, P7, P8, P1a, P2a, CbWaistPt As Point2d
 
+            BustAdj = 0
             If udtGlobal.BodyType = 0 Then
                 BustCupAdjustment(BustAdj)
             End If

@@ -544,6 +544,7 @@ Module modDartCalculations
         Dim WaistDartAngle As Double
         Dim AngleRad As Double
 
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then
             BustCupAdjustment(BustAdj)
         End If
@@ -1186,6 +1187,7 @@ Module modDartCalculations
         Dim WaistCir As Double
         Dim AngleRad As Double
         Dim Point As modStructures.Point2d
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then
             BustCupAdjustment(BustAdj)
         End If
@@ -1337,6 +1339,7 @@ Module modDartCalculations
         Dim WaistCir As Double
         Dim AngleRad As Double
         Dim Point As modStructures.Point2d
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then
             BustCupAdjustment(BustAdj)
         End If
@@ -1472,6 +1475,7 @@ Module modDartCalculations
         Dim WaistCir As Double
         Dim AngleRad As Double
         Dim Point As modStructures.Point2d
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then
             BustCupAdjustment(BustAdj)
         End If
@@ -1583,6 +1587,7 @@ Module modDartCalculations
         Dim SideSeamAngle As Double
         Dim WaistDartAngle As Double
         Dim AngleRad As Double
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then
             BustCupAdjustment(BustAdj)
         End If
@@ -1683,6 +1688,7 @@ Module modDartCalculations
     Friend Function CalcSheathSideDartAngle() As Double
         Dim WaistDartAngle As Double
         Dim WaistCir As Double
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then
             BustCupAdjustment(BustAdj)
         End If

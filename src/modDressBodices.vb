@@ -65,6 +65,7 @@ Module modDressBodices
         Try
             GetDressWaistLength(FrontFinLength, BackFinLength)
             GetFrontDartPoint(FUDartPoint, FLDartPoint)
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -258,6 +259,7 @@ Module modDressBodices
             gActiveCAD.SetLayer(-1, 100)
             gActiveCAD.SetColor(-1, colUFront)
             GetDressWaistLength(FrontFinLength, BackFinLength)
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then : BustCupAdjustment(BustAdj) : End If
             GetChest(FChest, BChest)
             GetHip(FHip, BHip)
@@ -348,6 +350,7 @@ Module modDressBodices
 
             GetFrontDartPoint(FUDartPoint, FLDartPoint)
 
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -421,6 +424,7 @@ Module modDressBodices
 
 
             GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then : BustCupAdjustment(BustAdj) : End If
             GetFrontDartPoint(FUDartPoint, FLDartPoint)
             GetChest(FChest, BChest)
@@ -576,6 +580,7 @@ Module modDressBodices
             gActiveCAD.SetColor(-1, colUFront)
             giFBodySide = 0
             GetDressWaistLength(FrontFinLength, BackFinLength)
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -796,6 +801,7 @@ Module modDressBodices
             gActiveCAD.SetColor(-1, colUFront)
             giFBodySide = 0
             GetDressWaistLength(FrontFinLength, BackFinLength)
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -921,6 +927,7 @@ Module modDressBodices
             gActiveCAD.SetColor(-1, colUFront)
             giFBodySide = 0
             GetDressWaistLength(FrontFinLength, BackFinLength)
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1035,6 +1042,7 @@ Module modDressBodices
             gActiveCAD.SetColor(-1, colUFront)
             giFBodySide = 0
             udtStyle.FDarts = FrontUpperDarts.OpenDartIdaho
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1192,6 +1200,7 @@ Module modDressBodices
             gActiveCAD.SetLayer(-1, 100)
             gActiveCAD.SetColor(-1, colUFront)
             giFBodySide = 0
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1320,6 +1329,7 @@ Module modDressBodices
             GetDressWaistLength(FrontFinLength, BackFinLength)
             ' dpP0 only receives the lower dart point here and is reused as a scratch point below.
             GetFrontDartPoint(FUDartPoint, dpP0)
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1500,6 +1510,7 @@ Module modDressBodices
             GetFrontDartPoint(FUDartPoint, dpP0)
             GetExtensions(FExtension, BExtension)
 
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1636,6 +1647,7 @@ Module modDressBodices
 
             GetDressWaistLength(FrontFinLength, BackFinLength)
 
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If

@@ -67,7 +67,8 @@ Module modDressDolman
 			
 			GetDressWaistLength(FrontFinLength, BackFinLength)
 			
-			' Only BodyType 0 recalculates BustAdj; otherwise it keeps its previous module value.
+			' Only BodyType 0 gets a cup adjustment. Other body types keep BustAdj at 0.
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then
 				BustCupAdjustment(BustAdj)
 			End If
@@ -301,6 +302,7 @@ Module modDressDolman
 			
 			GetDressWaistLength(FrontFinLength, BackFinLength)
 			
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then
 				BustCupAdjustment(BustAdj)
 			End If
@@ -635,6 +637,7 @@ Module modDressDolman
 			GetDressWaistLength(FrontFinLength, BackFinLength)
 			GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then
 				BustCupAdjustment(BustAdj)
 			End If
@@ -954,6 +957,7 @@ Module modDressDolman
 			
 			GetDressWaistLength(FrontFinLength, BackFinLength)
 			
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then
 				BustCupAdjustment(BustAdj)
 			End If

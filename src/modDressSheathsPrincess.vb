@@ -85,8 +85,8 @@ Module modDressSheathsPrincess
 			gActiveCAD.SetColor(-1, colUFront)
 
 			GetDressWaistLength(FrontFinLength, BackFinLength)
-			' BustAdj is only written when BodyType is 0. For other body types the module field
-			' keeps whatever value it already holds.
+			' Only BodyType 0 gets a cup adjustment. Other body types keep BustAdj at 0.
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then BustCupAdjustment(BustAdj)
 			GetFrontDartPoint(FUDartPoint, FLDartPoint)
 
@@ -432,6 +432,7 @@ Module modDressSheathsPrincess
 			gActiveCAD.SetColor(-1, colUFront)
 
 			GetDressWaistLength(FrontFinLength, BackFinLength)
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then BustCupAdjustment(BustAdj)
 			GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			GetChest(FChest, BChest)
@@ -728,6 +729,7 @@ Module modDressSheathsPrincess
 			gActiveCAD.SetColor(-1, colUFront)
 
 			GetDressWaistLength(FrontFinLength, BackFinLength)
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then BustCupAdjustment(BustAdj)
 			GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			GetChest(FChest, BChest)
@@ -971,6 +973,7 @@ Module modDressSheathsPrincess
 			GetDressWaistLength(FrontFinLength, BackFinLength)
 			FrontFinLength -= udtSetting.Blousing
 			BackFinLength -= udtSetting.Blousing
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then BustCupAdjustment(BustAdj)
 			GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			GetChest(FChest, BChest)
@@ -1421,6 +1424,7 @@ Module modDressSheathsPrincess
 			GetDressWaistLength(FrontFinLength, BackFinLength)
 			FrontFinLength -= udtSetting.Blousing
 			BackFinLength -= udtSetting.Blousing
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then BustCupAdjustment(BustAdj)
 			GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			GetChest(FChest, BChest)
@@ -1811,6 +1815,7 @@ Module modDressSheathsPrincess
 
 		Try
 
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then BustCupAdjustment(BustAdj)
 			GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			GetChest(FChest, BChest)

@@ -78,6 +78,7 @@ Module modJacketDolmanLinings
 			' skirt pieces depend on FrontFinLength.
 			Call GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
 			
+			BustAdj = 0
 			If udtGlobal.BodyType = F2.Hourglass Then Call BustCupAdjustment(BustAdj)
 			Call GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			
@@ -527,6 +528,7 @@ Module modJacketDolmanLinings
 			
 			Call GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
 			
+			BustAdj = 0
 			If udtGlobal.BodyType = F2.Hourglass Then Call BustCupAdjustment(BustAdj)
 			Call GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			

@@ -114,8 +114,8 @@ Module modJacketLinings
 			giFBodySide = 0
 			giComponentFlag = 2
 			Call GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
-			' BustCupAdjustment is only called for BodyType 0. For other body types, BustAdj keeps
-			' its module value.
+			' Only BodyType 0 gets a cup adjustment. Other body types keep BustAdj at 0.
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then Call BustCupAdjustment(BustAdj) '//bust adjustment for cups B-F
 			Call GetChest(FChest, BChest)
 			Call GetWaist(FWaist, BWaist)
@@ -277,6 +277,7 @@ Module modJacketLinings
 		giComponentFlag = 2
 		'//calculate skirt and cape skirt fin lengths
 		Call GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
+		BustAdj = 0
 		If udtGlobal.BodyType = 0 Then Call BustCupAdjustment(BustAdj) '//bust adjustment for cups B-F
 		'//get bust dart part location
 		Call GetFrontDartPoint(FUDartPoint, FLDartPoint)
@@ -769,6 +770,7 @@ Module modJacketLinings
 			gActiveCAD.SetColor(-1, colFacingFront)
 			'//calculate skirt and cape skirt fin lengths
 			Call GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then Call BustCupAdjustment(BustAdj) '//bust adjustment for cups B-F
 			Call GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			Call GetChest(FChest, BChest)
@@ -2116,6 +2118,7 @@ Module modJacketLinings
 			gActiveCAD.SetColor(-1, colFacingFront)
 
 			Call GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then Call BustCupAdjustment(BustAdj) '//bust adjustment for cups B-F
 			Call GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			Call GetChest(FChest, BChest)

@@ -78,6 +78,7 @@ Module modJacketPeplumLinings
       gActiveCAD.SetColor(-1, colFacingFront)
 
       '----if its RTW size then no need to add any bust cup adjustment
+      BustAdj = 0
       If udtGlobal.BodyType = 0 Then
         Call BustCupAdjustment(BustAdj)
       End If
@@ -693,6 +694,7 @@ Module modJacketPeplumLinings
 
       Call GetDressWaistLength(FrontFinLength, BackFinLength)
       '----if its RTW size then no need to add any bust cup adjustment
+      BustAdj = 0
       If udtGlobal.BodyType = 0 Then
         Call BustCupAdjustment(BustAdj)
       End If
@@ -1006,6 +1008,7 @@ Module modJacketPeplumLinings
       gActiveCAD.SetColor(-1, colFacingFront)
 
       Call GetDressWaistLength(FrontFinLength, BackFinLength)
+      BustAdj = 0
       If udtGlobal.BodyType = 0 Then  '----if its RTW size then no need to add any bust cup adjustment
         Call BustCupAdjustment(BustAdj)
       End If

@@ -43,6 +43,7 @@ Module modKnitTops
             gActiveCAD.SetLayer(-1, 100)
             gActiveCAD.SetColor(-1, colUFront)
             GetKnitDressWaistLength(FrontFinLength, BackFinLength)
+            BustAdj = 0
             If udtGlobal.BodyType = 0 Then
                 BustCupAdjustment(BustAdj)    'To modDartCalculations  
             End If

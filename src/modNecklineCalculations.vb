@@ -9,8 +9,8 @@ Module modNecklineCalculations
 
     Friend Sub GetCfNeckPoint(ByRef CfNeckPt As Point2d)
 
-        ' BustAdj is a module field. For other body types it keeps whatever value it already had,
-        ' which starts at 0.
+        ' Only BodyType 0 gets a cup adjustment. Other body types keep BustAdj at 0.
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then BustCupAdjustment(BustAdj)
         GetFrontDartPoint(FUDartPoint, FLDartPoint)
         Select Case udtStyle.FNeckline

@@ -12,9 +12,9 @@ Module modNecklineClosuresFront
     Private dpMidDart, P1, P0, FUDartPoint, CenterTop, CenterBottom, DartPt, CfWaistPt As Point2d
     Private LegLength As Double
     ''' <summary>
-    ''' These are module-level, so they keep their values between calls. BustAdj is set only where
-    ''' BustCupAdjustment is called. When udtGlobal.BodyType is not 0, the value left by the
-    ''' previous call is used in the dart point.
+    ''' These are module-level, so they keep their values between calls. BustAdj comes from
+    ''' BustCupAdjustment. Where that call is for BodyType 0 only, other body types keep BustAdj
+    ''' at 0.
     ''' </summary>
     Private dAngle, BustAdj As Double
 
@@ -237,6 +237,7 @@ Module modNecklineClosuresFront
                         Case eFDarts.Diamond, eFDarts.Side_Dart_Crotch, eFDarts.Diamond_Wedge_Mid_Hip
                             '*** Angle also applies to the ULY_FRONT Dart bisector line.
 
+                            BustAdj = 0
                             If udtGlobal.BodyType = 0 Then Call BustCupAdjustment(BustAdj)
 
                             '*** Define DartEnd point.
@@ -743,6 +744,7 @@ Module modNecklineClosuresFront
                     '*** Angle also applies to the ULY_FRONT Dart bisector line.
                     '*** Type of front darts called up.  Ref. 'StyleData.mdb' file.
 
+                    BustAdj = 0
                     If udtGlobal.BodyType = 0 Then Call BustCupAdjustment(BustAdj)
 
                     '*** Define DartEnd point.

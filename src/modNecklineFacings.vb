@@ -44,8 +44,8 @@ Friend Module modNecklineFacings
         ' DrawFacingBackShoulderLine fills.
         Dim BNeckPt As modStructures.Point2d
 
-        ' BustAdj is module-level. For other body types it keeps whatever an earlier call left,
-        ' whereas ShirtNecklineFacings and NoDartNecklineFacings set it to 0.
+        ' Only BodyType 0 gets a cup adjustment. Other body types keep BustAdj at 0.
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then
             BustCupAdjustment(BustAdj)
         End If

@@ -53,6 +53,7 @@ Module modNecklineFacingsSheaths
             ' neck and shoulder points are fixed.
             giFBodySide = 0
             GetFrontDartPoint(FUDartPoint, FLDartPoint)
+            BustAdj = 0
             If udtGlobal.BodyType = BodyTypes.Misses Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -168,6 +169,7 @@ Module modNecklineFacingsSheaths
 
             giFBodySide = 0
             GetFrontDartPoint(FUDartPoint, FLDartPoint)
+            BustAdj = 0
             If udtGlobal.BodyType = BodyTypes.Misses Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -449,6 +451,7 @@ Module modNecklineFacingsSheaths
     Friend Sub HalterSheathFacingFront()
         Try
             GetFrontDartPoint(FUDartPoint, FLDartPoint)
+            BustAdj = 0
             If udtGlobal.BodyType = BodyTypes.Misses Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -859,6 +862,7 @@ Module modNecklineFacingsSheaths
         Try
             giFBodySide = 0
             GetFrontDartPoint(FUDartPoint, FLDartPoint)
+            BustAdj = 0
             If udtGlobal.BodyType = BodyTypes.Misses Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1078,6 +1082,7 @@ Module modNecklineFacingsSheaths
         Try
             GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
             GetFrontDartPoint(FUDartPoint, FLDartPoint)
+            BustAdj = 0
             If udtGlobal.BodyType = BodyTypes.Misses Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1758,6 +1763,7 @@ Module modNecklineFacingsSheaths
         Try
             GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
             GetFrontDartPoint(FUDartPoint, FLDartPoint)
+            BustAdj = 0
             If udtGlobal.BodyType = BodyTypes.Misses Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -2364,6 +2370,7 @@ Module modNecklineFacingsSheaths
             gActiveCAD.SetLayer(ItemType.Text, 129)
             gActiveCAD.SetColor(ItemType.Text, colFacingFront)
 
+            BustAdj = 0
             If udtGlobal.BodyType = BodyTypes.Misses Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -2436,6 +2443,7 @@ Module modNecklineFacingsSheaths
     Friend Sub StrappedSheathFacingFront()
         Try
             GetFrontDartPoint(FUDartPoint, FLDartPoint)
+            BustAdj = 0
             If udtGlobal.BodyType = BodyTypes.Misses Then
                 BustCupAdjustment(BustAdj)
             End If

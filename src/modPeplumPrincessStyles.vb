@@ -95,9 +95,9 @@ Module modPeplumPrincessStyles
 
             GetDressWaistLength(FrontFinLength, BackFinLength)
 
-            ' BustAdj is recomputed only for body type 0. For other types it keeps whatever the
-            ' previous call left in this module field (0 if never set), and it still feeds the arm
-            ' depth and DrawNecklineFront.
+            ' Only BodyType 0 gets a cup adjustment. Other body types keep BustAdj at 0. It feeds the
+            ' arm depth and DrawNecklineFront.
+            BustAdj = 0
             If udtGlobal.BodyType = 0 Then              'If Misses figure type
                 BustCupAdjustment(BustAdj)              'Adjust for bust cup size
             End If
@@ -636,6 +636,7 @@ Module modPeplumPrincessStyles
             GetDressWaistLength(FrontFinLength, BackFinLength)
 
 
+            BustAdj = 0
             If udtGlobal.BodyType = 0 Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1160,6 +1161,7 @@ Module modPeplumPrincessStyles
             gActiveCAD.SetColor(-1, colUFront)
             'Front upperbodice 1
             GetDressWaistLength(FrontFinLength, BackFinLength)
+            BustAdj = 0
             If udtGlobal.BodyType = 0 Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1629,6 +1631,7 @@ Module modPeplumPrincessStyles
 
             GetDressWaistLength(FrontFinLength, BackFinLength)
 
+            BustAdj = 0
             If udtGlobal.BodyType = 0 Then
                 BustCupAdjustment(BustAdj)
             End If

@@ -74,6 +74,7 @@ Module modPeplumStyles
             gActiveCAD.SetColor(-1, colUFront)
             GetDressWaistLength(FrontFinLength, BackFinLength)
 
+            BustAdj = 0
             If udtGlobal.BodyType = 0 Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -303,6 +304,7 @@ Module modPeplumStyles
 
             GetDressWaistLength(FrontFinLength, BackFinLength)
 
+            BustAdj = 0
             If (udtGlobal.BodyType = 0) Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -483,6 +485,7 @@ Module modPeplumStyles
 
             GetDressWaistLength(FrontFinLength, BackFinLength)
 
+            BustAdj = 0
             If (udtGlobal.BodyType = 0) Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -798,6 +801,7 @@ Module modPeplumStyles
             gActiveCAD.SetLayer(-1, 100)
             gActiveCAD.SetColor(-1, colUFront)
 
+            BustAdj = 0
             If (udtGlobal.BodyType = 0) Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1090,6 +1094,7 @@ Module modPeplumStyles
 
             GetDressWaistLength(FrontFinLength, BackFinLength)
 
+            BustAdj = 0
             If (udtGlobal.BodyType = 0) Then
                 BustCupAdjustment(BustAdj)
             End If

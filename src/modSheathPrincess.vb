@@ -40,8 +40,8 @@ Module modSheathPrincess
             gActiveCAD.SetColor(-1, colUFront)
 
             GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
-            ' BustAdj is only recomputed for BodyType 0. Other body types use whatever value the
-            ' module variable already holds.
+            ' Only BodyType 0 gets a cup adjustment. Other body types keep BustAdj at 0.
+            BustAdj = 0
             If udtGlobal.BodyType = 0 Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -366,6 +366,7 @@ Module modSheathPrincess
             gActiveCAD.SetColor(-1, colUFront)
 
             GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
+            BustAdj = 0
             If udtGlobal.BodyType = 0 Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -659,6 +660,7 @@ Module modSheathPrincess
             gActiveCAD.SetColor(-1, colUFront)
 
             GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
+            BustAdj = 0
             If udtGlobal.BodyType = 0 Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -902,6 +904,7 @@ Module modSheathPrincess
             gActiveCAD.SetColor(-1, colUFront)
 
             GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
+            BustAdj = 0
             If udtGlobal.BodyType = 0 Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1443,6 +1446,7 @@ Module modSheathPrincess
             gActiveCAD.SetColor(-1, colUFront)
 
             GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
+            BustAdj = 0
             If udtGlobal.BodyType = 0 Then
                 BustCupAdjustment(BustAdj)
             End If

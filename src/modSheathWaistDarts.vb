@@ -1852,6 +1852,7 @@ Module modSheathWaistDarts
         GetWaist(FWaist, BWaist)
         GetHip(FHip, BHip)
 
+        BustAdj = 0
         If udtGlobal.BodyType = eBodyType.Adult_Female Then
             BustCupAdjustment(BustAdj)
         End If

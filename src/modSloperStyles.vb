@@ -120,6 +120,7 @@ Module modSloperStyles
     ''' armhole-fitting loop calls it repeatedly.
     ''' </summary>
     Friend Sub BodiceSloperFrontArmhole()
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then BustCupAdjustment(BustAdj) ' added 3/15,12, 10/28/15
         Ff = udtMeas.Cf + 2.75 + udtShell.FNeckPoint   ' front neck to shoulder length
         FSw = udtMeas.FWidth / 2.0#
@@ -2638,6 +2639,7 @@ Module modSloperStyles
         Try
             gActiveCAD.SetLayer(-1, 195)
             gActiveCAD.SetColor(-1, colSloper)
+            BustAdj = 0
             If udtGlobal.BodyType = 0 Then BustCupAdjustment(BustAdj)   ' added 3/15,12, 10/x/15
             Ff = udtMeas.Cb + 1.0# + udtShell.FNeckPoint   ' front neck to shoulder length
             'changed 01/11/08

@@ -46,9 +46,9 @@ Module modStraplessSheaths
         GetExtensions(FExtension, BExtension)
         modCalcSkirtLengths.GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
         modDartCalculations.GetFrontDartPoint(FUDartPoint, FLDartPoint)
-        ' BustAdj is only recomputed for BodyType 0. For any other body type it keeps the value
-        ' from an earlier call, or zero if nothing set it. Every "BustAdj * 2" below uses it:
-        ' BustAdj 0.25 raises the dart and contour points by 0.5.
+        ' Only BodyType 0 gets a cup adjustment. Other body types keep BustAdj at 0. Every
+        ' "BustAdj * 2" below uses it: BustAdj 0.25 raises the dart and contour points by 0.5.
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then modDartCalculations.BustCupAdjustment(BustAdj)
         GetChest(FChest, BChest)
         GetWaist(FWaist, BWaist)
@@ -448,6 +448,7 @@ Module modStraplessSheaths
             Case 7 : HemAllowance = udtSetting.HemWidth
             Case Else : HemAllowance = udtSetting.SeamAll
         End Select
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then modDartCalculations.BustCupAdjustment(BustAdj)
         ContourDist = modNecklineFacingsSheaths.GetContourDist()
         Depth = udtMeas.Cf / 3 * 2
@@ -641,6 +642,7 @@ Module modStraplessSheaths
     ''' </summary>
     Friend Sub StraplessDressBraTopFront()
         modCalcSkirtLengths.GetDressWaistLength(FrontFinLength, BackFinLength)
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then modDartCalculations.BustCupAdjustment(BustAdj)
         modDartCalculations.GetFrontDartPoint(FUDartPoint, FLDartPoint)
         GetChest(FChest, BChest)
@@ -830,6 +832,7 @@ Module modStraplessSheaths
         Dim CI, pt1 As Point2d
         Dim EndAngle As Long = 0
         modCalcSkirtLengths.GetDressWaistLength(FrontFinLength, BackFinLength)
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then modDartCalculations.BustCupAdjustment(BustAdj)
         GetChest(FChest, BChest)
         GetWaist(FWaist, BWaist)

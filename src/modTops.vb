@@ -40,9 +40,9 @@ Module modTops
             gActiveCAD.SetColor(-1, colUFront)
             giFBodySide = modGlobals.eSides.sFront
             GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
+            BustAdj = 0
             If udtGlobal.BodyType = EnumBodyTypes.btNotSet Then
-                ' BustAdj is recomputed only for btNotSet. For other body types the module field
-                ' is used as it stands.
+                ' Only btNotSet gets a cup adjustment. Other body types keep BustAdj at 0.
                 BustCupAdjustment(BustAdj)
             End If
             GetChest(FChest, BChest)
@@ -286,6 +286,7 @@ Module modTops
             gActiveCAD.SetColor(-1, colUFront)
 
             GetKnitDressWaistLength(FrontFinLength, BackFinLength)
+            BustAdj = 0
             If udtGlobal.BodyType = EnumBodyTypes.btNotSet Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -894,6 +895,7 @@ Module modTops
             gActiveCAD.SetColor(-1, colUFront)
 
             GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
+            BustAdj = 0
             If udtGlobal.BodyType = EnumBodyTypes.btNotSet Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -988,6 +990,7 @@ Module modTops
             gActiveCAD.SetColor(-1, colUFront)
 
             GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
+            BustAdj = 0
             If udtGlobal.BodyType = EnumBodyTypes.btNotSet Then
                 BustCupAdjustment(BustAdj)
             End If
