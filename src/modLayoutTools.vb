@@ -91,6 +91,7 @@ Module modLayoutTools
                 Select Case lCurrObj
                     Case CADObjectKind.CADSymbolKind
                         CopySelectedBP(dpSourcePoint, dpDestPoint, 1)
+                        Exit Do
                 End Select
                 bValid = gActiveCAD.NextSelected(lItem)
             Loop
