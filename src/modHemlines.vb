@@ -646,7 +646,7 @@ Module modHemlines
                         dpP2.Y = FinLength - udtSetting.CfExtension - HemAllowance
                         Call DrawHemlineCurve(dpP0, dpP1, dpP2)
                         dpP0.X = LDartPoint.X + udtSetting.SeamAll
-                        dpP0.Y = FinLength
+                        dpP0.Y = FinLength - udtSetting.CfExtension
                         dpP1.X = LDartPoint.X + udtSetting.SeamAll
                         dpP1.Y = FinLength - udtSetting.CfExtension - HemAllowance
                         Call DrawHemline(dpP0, dpP1)

@@ -208,7 +208,7 @@ Module modLiningHemlines
                         modMarkings.DrawHemlineCurve(dpP0, dpP1, dpP2)
 
                         dpP0.X = LDartPoint.X + modStructures.udtSetting.SeamAll
-                        dpP0.Y = FinLength
+                        dpP0.Y = FinLength - modStructures.udtSetting.CfExtension
                         dpP1.X = LDartPoint.X + modStructures.udtSetting.SeamAll
                         dpP1.Y = FinLength - modStructures.udtSetting.CfExtension - HemAllowance
                         modMarkings.DrawHemline(dpP0, dpP1)
@@ -243,6 +243,7 @@ Module modLiningHemlines
         gActiveCAD.SetColor(-1, colUFront)
 
         modDrawTorso.GetShirtFinLength(FinLength, HemAllowance)
+        modDartCalculations.GetHip(FHip, BHip)
 
         FSideWaist.X = FArmDepth.X + 0.5
         FSideWaist.Y = 0.0#
@@ -258,8 +259,7 @@ Module modLiningHemlines
         LDartPoint.X = -modStructures.udtSetting.FacingWidth
         LDartPoint.Y = FinLength - modStructures.udtSetting.CfExtension
 
-        ' FHip is assigned only in LiningGoredStraightHemlineFront. Here it holds whatever that
-        ' sub last stored, or 0.0 if it has not run yet.
+        ' FHip is read from the hip measurements at the start of this sub.
         FSideHem.X = -FHip
         FSideHem.Y = FinLength
 
