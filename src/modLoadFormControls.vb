@@ -109,6 +109,7 @@ Module modLoadFormControls
             UpdateStyle()
 
         Catch ex As Exception
+            gbLoadStyle = False
             ' GetCurrentMethod gives the name of this Sub, so the error report names the garment
             ' loader that failed.
             Dim sProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
@@ -214,6 +215,7 @@ Module modLoadFormControls
             UpdateStyle()
 
         Catch ex As Exception
+            gbLoadStyle = False
             Dim sProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
             GeneralError(sProcName, ex)
         End Try
@@ -282,6 +284,7 @@ Module modLoadFormControls
             UpdateStyle()
 
         Catch ex As Exception
+            gbLoadStyle = False
             Dim sProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
             GeneralError(sProcName, ex)
         End Try
@@ -335,6 +338,7 @@ Module modLoadFormControls
             UpdateStyle()
 
         Catch ex As Exception
+            gbLoadStyle = False
             Dim sProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
             GeneralError(sProcName, ex)
         End Try
@@ -379,6 +383,7 @@ Module modLoadFormControls
             UpdateStyle()
 
         Catch ex As Exception
+            gbLoadStyle = False
             Dim sProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
             GeneralError(sProcName, ex)
         End Try
@@ -501,6 +506,7 @@ Module modLoadFormControls
             UpdateStyle()
 
         Catch ex As Exception
+            gbLoadStyle = False
             Dim sProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
             GeneralError(sProcName, ex)
         End Try
@@ -553,6 +559,7 @@ Module modLoadFormControls
             UpdateStyle()
 
         Catch ex As Exception
+            gbLoadStyle = False
             Dim sProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
             GeneralError(sProcName, ex)
         End Try
