@@ -316,14 +316,14 @@ Partial Module modMDrawings
             End Select
 
             ' Leotard already called GetNecklineDrawing and GetSleeveDrawing in its own branch, so
-            ' for Leotard both run a second time here.
-            If udtStyle.StyleName <> "M1101-M" Then GetNecklineDrawing()
+            ' Leotard skips both here.
+            If udtStyle.StyleName <> "M1101-M" AndAlso udtStyle.StyleName <> "Leotard" Then GetNecklineDrawing()
             ' Bodysuit gets both the general neckline and the jumpsuit neckline drawing.
             If udtStyle.StyleName = "Bodysuit" Then GetJumpsuitNecklineDrawing()
             ' Leotard is the only style that gets no pants symbols. GetJumpsuitPantsDrawing also
             ' places the pants hem and pants pockets and starts the pants back drawing.
             If udtStyle.StyleName <> "Leotard" Then GetJumpsuitPantsDrawing()
-            If udtStyle.SleeveStyle > 0 Then GetSleeveDrawing()
+            If udtStyle.SleeveStyle > 0 AndAlso udtStyle.StyleName <> "Leotard" Then GetSleeveDrawing()
 
             Select Case udtStyleText.UPocket
                 Case Is <> "No Pocket"
