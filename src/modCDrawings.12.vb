@@ -4207,7 +4207,7 @@ Partial Module modCDrawings
                             Select Case udtStyle.NotchType
                                 Case NotchLapel
                                     'start of the 2nd pattern.
-                                    sShape = "SngLapel"
+                                    sShape = "HidLapel"
                                     PlaceDrawingSymbolBP(sShape, pInsert)
                                 Case LapelClover
                                     'start of the 2nd pattern.

@@ -1002,7 +1002,7 @@ Partial Module modMDrawings
                                                 PlaceDrawingSymbolBP(Symbol, minPoint)
                                             End If
                                         Case 2
-                                            Symbol = "DblingTip"
+                                            Symbol = "DblWingTip"
                                             PlaceDrawingSymbolBP(Symbol, minPoint)
                                     End Select
                             End Select
@@ -1518,7 +1518,7 @@ Partial Module modMDrawings
                         Case 26
                             Select Case udtStyle.NotchType
                                 Case 1
-                                    Symbol = "SngLapel"
+                                    Symbol = "HidLapel"
                                     PlaceDrawingSymbolBP(Symbol, minPoint)
                                 Case 2
                                     Symbol = "HidLapelClover"

@@ -4092,11 +4092,11 @@ Partial Module modWDrawings
                                     PlaceDrawingSymbolBP(sSymbolName, oPoint)
                             End Select
 
-                        ' NotchType 1 draws the Sng lapel. Types 2 and 3 use Hid names.
+                        ' All three notch types use Hid names.
                         Case 26 'Stepped
                             Select Case udtStyle.NotchType
                                 Case 1
-                                    sSymbolName = "SngLapel"
+                                    sSymbolName = "HidLapel"
                                     PlaceDrawingSymbolBP(sSymbolName, oPoint)
                                 Case 2
                                     sSymbolName = "HidLapelClover"
