@@ -2071,9 +2071,9 @@ Module modMDrawingsBack
                     End Select
                     '-----Hemline from PANT MENUES----- Pants Hemline Options
                     Select Case udtStyle.PantsHemline
-                        ' Panel legs skip the plain leg symbol only when PantsHemline is 5. Flared
+                        ' Panel legs skip the plain leg symbol only when PantsHemline is 3. Flared
                         ' and boot cut legs have no symbol in this block.
-                        Case 5 'Rolled Up
+                        Case 3 'Rolled Up
 
                         Case Else
                             Select Case udtStyle.PantLenOption
