@@ -298,6 +298,8 @@ Module modMarkings
                         Call AddLineBP(DartPoint, dpP1)
                     Case 1
                         Call AddLineBP(DartPoint, dpP1)
+                    Case Else
+                        Exit Sub
                 End Select
 
             Case 1  'shoulder dart
@@ -306,7 +308,11 @@ Module modMarkings
                         Call AddLineBP(DartPoint, dpP1)
                     Case 1
                         Call AddLineBP(DartPoint, dpP1)
+                    Case Else
+                        Exit Sub
                 End Select
+            Case Else
+                Exit Sub
         End Select
 
         Dim lEHANDLE As Long
@@ -1226,6 +1232,10 @@ Module modMarkings
                 bReturnVal = gActiveCAD.EntityLength(lThisEHANDLE, gdCLineLength)
                 dArcLength = 0
                 dLineLength = 0
+            Else
+                dLineLength = 0
+                dArcLength = 0
+                gdCLineLength = 0
             End If
 
             dTotalLength = dTotalLength + dLineLength + dArcLength + gdCLineLength
