@@ -249,6 +249,22 @@ Public Class DraftingTests
     End Sub
 
     <Fact>
+    Public Sub ACrotchOffsetTypedOnThePantsScreenIsStored()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("P1100-W")
+        Try
+            Forms.frmPants.seFPantUpDown.Text = "0.5"
+            Assert.Equal(0.5, udtSetting.FCrotchHeight)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtSetting.FCrotchHeight = 0
+            ClickBarItem(Forms.frmPants.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ZoomWindowShowsTheRectangleDraggedOnThePatterns()
         EnterProgram()
         OpenFromCatalog("T1100-W")
