@@ -264,6 +264,32 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>The short vertical notch at the top of the sleeve cap.</summary>
+    Private Shared Function CapNotch() As Entity
+        Return Entities(Forms.frmTops.CADSleeve).Where(Function(e) e.Layer = 119 AndAlso e.Kind = 1 AndAlso e.X1 = e.X2 AndAlso Math.Abs(e.Length - 0.25) < 0.0001).
+            OrderByDescending(Function(e) Math.Max(e.Y1, e.Y2)).First()
+    End Function
+
+    <Fact>
+    Public Sub TheSleeveCapNotchStaysInPlaceInCentimetres()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim iUnitsBefore = udtGlobal.iUnits, dUnitsBefore = udtGlobal.dUnits
+        Try
+            Dim dInches = CapNotch().X1
+            udtGlobal.iUnits = 1 : udtGlobal.dUnits = 2.54
+            UpdateStyle()
+            ' Only the rounding of the ease in inches may move it, by a thousandth or so.
+            Assert.InRange(CapNotch().X1, dInches - 0.005, dInches + 0.005)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtGlobal.iUnits = iUnitsBefore : udtGlobal.dUnits = dUnitsBefore
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ZoomWindowShowsTheRectangleDraggedOnThePatterns()
         EnterProgram()
