@@ -65,6 +65,21 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub TheTextHeightShowsInCentimetres()
+        EnterProgram()
+        Dim udtGlobalBefore = udtGlobal, udtTextBefore = udtText
+        udtGlobal.iUnits = 1 : udtGlobal.dUnits = 2.54 : udtText.TextHeight = 0.5
+        Try
+            Dim frm = OpenSettingsScreen(Function(f) f.btnSettings)
+            Assert.Equal(1.27, CDbl(frm.cboHeight.Text), 6)
+            Assert.Equal("", TakeLoggedErrors())
+            frm.Dispose()
+        Finally
+            udtGlobal = udtGlobalBefore : udtText = udtTextBefore
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LicensedPatternsListIsEmptyAndTheirDownloadIsRefused()
         ' A licensed program with a connection may ask the licence server for its patterns.
         gbInternetConnection = True : gbRetailMode = True
