@@ -212,6 +212,31 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TheDrapedHoodsNeckEdgeTakesTheFrontNeckLength()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Try
+            ' The draped hood, drawn on the collar canvas as DrawCollar draws it.
+            udtStyle.CollarStyle = 17
+            gActiveCAD = CADCollar
+            CADCollar.ClearDrawing()
+            DrapedHood()
+            ' The neck edge runs on from the widened back neck for the front neck length, and the
+            ' centre front stands straight above its end.
+            Dim lstHood = Entities(CADCollar).Where(Function(e) e.Layer = 116).ToList()
+            Dim entNeck = lstHood.First(Function(e) e.Kind = 8 AndAlso e.X1 = gdBNeckLength + 3 AndAlso e.Y1 = 0)
+            Assert.Equal(gdFNeckLength, entNeck.Length, 3)
+            Assert.Contains(lstHood, Function(e) e.Kind = 1 AndAlso e.X1 = entNeck.X3 AndAlso e.Y1 = entNeck.Y3 AndAlso e.X2 = e.X1)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            gActiveCAD = CAD1
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
     ''' <summary>The lengths of the pants' horizontal lines at a height, on a layer.</summary>
     Private Shared Function LinesAt(lLayer As Long, dY As Double) As Double
         Return Entities(Forms.frmPants.CAD1).Where(Function(e) e.Layer = lLayer AndAlso e.Kind = 1 AndAlso Math.Abs(e.Y1 - dY) < 0.0001 AndAlso Math.Abs(e.Y2 - dY) < 0.0001).
