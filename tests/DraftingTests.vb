@@ -273,6 +273,27 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The woven bodice front with a side bust dart: its side waist lies on the front, beyond the
+    ''' waist dart from the centre front and above the dart's legs, below the underarm.
+    ''' </summary>
+    <Fact>
+    Public Sub TheSideBustDartBodiceFrontHasItsSideWaistOnTheFront()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Try
+            Dim dpWaistLeft, dpWaistRight, dpSideTop, dpSideBottom, dpSideWaist, dpArmDepth, dpSideDartCenter, dpSideDartPt, dpWaistDartCenter, dpWaistDartPt As modStructures.Point2d
+            CalcBodiceSideBustDart(dpWaistLeft, dpWaistRight, dpSideTop, dpSideBottom, dpSideWaist, dpArmDepth, dpSideDartCenter, dpSideDartPt, dpWaistDartCenter, dpWaistDartPt)
+            Assert.True(dpSideWaist.X < dpWaistLeft.X AndAlso dpSideWaist.Y > dpWaistLeft.Y, "side waist at " & dpSideWaist.X & ", " & dpSideWaist.Y)
+            Assert.InRange(dpSideWaist.X, dpArmDepth.X - 3, dpArmDepth.X + 3)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ACrotchOffsetTypedOnThePantsScreenIsStored()
         EnterProgram()
