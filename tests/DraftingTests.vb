@@ -101,6 +101,36 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A dress with an empire skirt (D1106-W, drafted on the tops screen) cut on the fold at the
+    ''' centre front, with a hem ruffle: the hem's seam allowance runs down from the centre front's
+    ''' hem, one seam allowance long, not up into the skirt.
+    ''' </summary>
+    <Fact>
+    Public Sub TheEmpireSkirtFrontOnTheFoldTakesItsHemAllowanceBelowTheHem()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtTextShown = udtStyleText, udtSettingShown = udtSetting, iGarmentShown = giGarmentType
+        Try
+            giGarmentType = AppConst.gkiGarTypeWDress
+            udtStyle.StyleName = "D1106-W"
+            udtStyle.HemlineTreatment = 1
+            udtStyleText.HemlineTreatment = "Ruffle"
+            udtSetting.SeamAll = 0.5
+            UpdateStyleWomen()
+            Dim lstFold = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 108 AndAlso e.Kind = 1 AndAlso e.X1 = 0 AndAlso e.X2 = 0).ToList()
+            Dim entCentre = lstFold.OrderByDescending(Function(e) e.Length).First()
+            Dim dHem = Math.Min(entCentre.Y1, entCentre.Y2)
+            Assert.Contains(lstFold, Function(e) Math.Abs(Math.Max(e.Y1, e.Y2) - dHem) < 0.0001 AndAlso Math.Abs(Math.Min(e.Y1, e.Y2) - (dHem - 0.5)) < 0.0001)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtStyleText = udtTextShown : udtSetting = udtSettingShown : giGarmentType = iGarmentShown
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ThePantsOpenOnThePantsScreenAndDrawFrontBackAndWaistband()
         EnterProgram()
