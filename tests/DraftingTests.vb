@@ -131,6 +131,35 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The armscye princess top (T1104-W) with shaped armscye princess darts: the back's two ease
+    ''' marks sit on its shoulder line, half an inch in from the neck and from the shoulder.
+    ''' </summary>
+    <Fact>
+    Public Sub TheArmscyePrincessBackMarksItsShoulderEaseOnTheShoulderLine()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            udtStyle.StyleName = "T1104-W"
+            udtStyle.FDartShape = 2
+            udtStyle.FDarts = 4
+            udtSetting.SeamAll = 0
+            UpdateStyleWomen()
+            Dim lstBack = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 104).ToList()
+            Dim fnApart = Function(e As Entity, dX As Double, dY As Double) Math.Sqrt((e.X1 - dX) ^ 2 + (e.Y1 - dY) ^ 2)
+            Assert.Contains(lstBack, Function(l) l.Kind = 1 AndAlso lstBack.Where(Function(c) c.Kind = 2 AndAlso
+                Math.Abs(Math.Min(fnApart(c, l.X1, l.Y1), fnApart(c, l.X2, l.Y2)) - 0.5) < 0.0001 AndAlso
+                Math.Abs(fnApart(c, l.X1, l.Y1) + fnApart(c, l.X2, l.Y2) - l.Length) < 0.0001).Count() = 2)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ThePantsOpenOnThePantsScreenAndDrawFrontBackAndWaistband()
         EnterProgram()
