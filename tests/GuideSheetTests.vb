@@ -79,6 +79,32 @@ Public Class GuideSheetTests
         LeaveStyle(Forms.frmGuideSheet, Forms.frmGuideSheet.btnBack, Forms.frmPants, Forms.frmPants.tbHome)
     End Sub
 
+    ''' <summary>
+    ''' Pull-on pants: an elastic waist with no closure still lists its elastic under Notions, as
+    ''' it does beside a zipper.
+    ''' </summary>
+    <Fact>
+    Public Sub PantsGuideSheetListsTheElasticOfAnElasticWaistWithNoClosure()
+        OpenStyle("P1100-W", 6)
+        Dim iLClosure = udtStyle.LClosure
+        Dim iLWaist = udtStyle.LWaist
+        udtStyle.LClosure = 0
+        udtStyle.LWaist = 3
+        Try
+            ClickBarItem(Forms.frmPants, Forms.frmPants.tbGuideSheet)
+        Finally
+            udtStyle.LClosure = iLClosure
+            udtStyle.LWaist = iLWaist
+        End Try
+
+        Assert.Equal("", TakeLoggedErrors())
+        Dim sShown = Forms.frmGuideSheet.rtfEdit.Text
+        Assert.Contains("Notions", sShown)
+        Assert.Contains("ins wide elastic", sShown)
+        Assert.DoesNotContain("Zipper Length", sShown)
+        LeaveStyle(Forms.frmGuideSheet, Forms.frmGuideSheet.btnBack, Forms.frmPants, Forms.frmPants.tbHome)
+    End Sub
+
     <Fact>
     Public Sub PrintRefusesASampleChart()
         OpenStyle("T1100-W", 2)
