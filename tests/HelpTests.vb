@@ -39,4 +39,18 @@ Public Class HelpTests
         GuideSheetTests.LeaveStyle(frmShown, frmShown.btnDone, Forms.frmTops, Forms.frmTops.tbHome)
     End Sub
 
+    ''' <summary>The Yardage Calculator's Open Layout page shows its note as written, with no stray bracket.</summary>
+    <Fact>
+    Public Sub OpenLayoutTopicShowsItsNote()
+        GuideSheetTests.OpenStyle("T1100-W", 2)
+        GuideSheetTests.ClickBarItem(Forms.frmTops, Forms.frmTops.tbHelp)
+        Dim frmShown = Forms.frmHelp
+        frmShown.tvContents.SelectedNode = frmShown.tvContents.Nodes.Cast(Of TreeNode)().SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()).First(Function(n) n.Text = "Open Layout")
+
+        Assert.Contains("You can open and edit or reprint existing layouts.", frmShown.rtfHelp.Text)
+        Assert.DoesNotContain("layouts.>", frmShown.rtfHelp.Text)
+        Assert.Equal("", TakeLoggedErrors())
+        GuideSheetTests.LeaveStyle(frmShown, frmShown.btnDone, Forms.frmTops, Forms.frmTops.tbHome)
+    End Sub
+
 End Class
