@@ -444,6 +444,33 @@ Public Class DraftingTests
     End Sub
 
     ''' <summary>
+    ''' The culotte cut of the tie-top jumpsuit with a front closure (UClosure 1) draws the button
+    ''' extension on the culotte front: a box out from the centre front, from the waist (at Y 0
+    ''' once the piece is placed) down to the mid hip.
+    ''' </summary>
+    <Fact>
+    Public Sub TheJumpsuitCulotteFrontHasItsClosureExtension()
+        Dim frm = StyleScreensTests.OpenScreen("frmJumpsuits")
+        Try
+            udtStyle.UClosure = 1
+            Dim tvOptions = Forms.frmJumpsuits.tvStyleOptions
+            tvOptions.SelectedNode = tvOptions.Nodes.Cast(Of TreeNode)().First(Function(n) CStr(n.Tag) = "CrotchCut").
+                Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Culotte Cut")
+            Assert.Equal(4, udtStyle.CrotchCut)
+            Dim lstPieces = Entities(Forms.frmJumpsuits.CAD1)
+            Dim entTop = lstPieces.Single(Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso Math.Abs(e.Y1) < 0.0001 AndAlso
+                Math.Abs(e.Y2) < 0.0001 AndAlso Math.Min(e.X1, e.X2) = 0)
+            Assert.True(entTop.Length > 0)
+            Assert.Contains(lstPieces, Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso e.X1 = entTop.Length AndAlso e.X2 = entTop.Length AndAlso
+                Math.Abs(Math.Max(e.Y1, e.Y2)) < 0.0001 AndAlso e.Length > 1)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle.UClosure = 0
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Show Overlay turns the sloper overlay on and redraws: the jumpsuit's pattern gets the sloper
     ''' (layers 195 to 199) over it; a second click takes it off. Activewear's item flips it too.
     ''' </summary>
