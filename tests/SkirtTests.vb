@@ -42,4 +42,37 @@ Public Class SkirtTests
         End Try
     End Sub
 
+    ''' <summary>The entities on the back layers (112 to 114).</summary>
+    Private Shared Function BackEntities(cad As CADEngine.NET.CADControl) As Integer
+        Dim lHandle As Long
+        Dim bMore = cad.First(lHandle)
+        While bMore
+            If cad.GetLayer(lHandle) >= 112 AndAlso cad.GetLayer(lHandle) <= 114 Then BackEntities += 1
+            bMore = cad.Next(lHandle)
+        End While
+    End Function
+
+    ''' <summary>
+    ''' The knit ten-gored skirt, drafted as its style does (front, then back), has one back: its
+    ''' back layers hold what the back alone draws.
+    ''' </summary>
+    <Fact>
+    Public Sub TheKnitTenGoredSkirtDraftsOneBack()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Try
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            KnitStraightTenGoredSkirtBack()
+            Dim iBackAlone = BackEntities(gActiveCAD)
+            Assert.True(iBackAlone > 0)
+            gActiveCAD.ClearDrawing()
+            KnitStraightTenGoredSkirtFront()
+            KnitStraightTenGoredSkirtBack()
+            Assert.Equal(iBackAlone, BackEntities(gActiveCAD))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
 End Class
