@@ -7,13 +7,13 @@ Imports DevExpress.XtraNavBar
 ''' <summary>The built-in styles opened from the catalog and drafted on their style screens.</summary>
 Public Class DraftingTests
 
-    Private Structure Entity
+    Friend Structure Entity
         Public Kind, Layer As Long
         Public X1, Y1, X2, Y2, X3, Y3, Length As Double
     End Structure
 
     ''' <summary>The entities the drafting code added to a CAD control.</summary>
-    Private Shared Function Entities(cad As CADControl) As List(Of Entity)
+    Friend Shared Function Entities(cad As CADControl) As List(Of Entity)
         Dim lstFound As New List(Of Entity)
         Dim lHandle As Long
         If Not cad.First(lHandle) Then Return lstFound

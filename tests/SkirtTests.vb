@@ -42,16 +42,6 @@ Public Class SkirtTests
         End Try
     End Sub
 
-    ''' <summary>The entities on the back layers (112 to 114).</summary>
-    Private Shared Function BackEntities(cad As CADEngine.NET.CADControl) As Integer
-        Dim lHandle As Long
-        Dim bMore = cad.First(lHandle)
-        While bMore
-            If cad.GetLayer(lHandle) >= 112 AndAlso cad.GetLayer(lHandle) <= 114 Then BackEntities += 1
-            bMore = cad.Next(lHandle)
-        End While
-    End Function
-
     ''' <summary>
     ''' The knit ten-gored skirt, drafted as its style does (front, then back), has one back: its
     ''' back layers hold what the back alone draws.
@@ -63,12 +53,30 @@ Public Class SkirtTests
             gActiveCAD = Forms.frmSkirts.CAD1
             gActiveCAD.ClearDrawing()
             KnitStraightTenGoredSkirtBack()
-            Dim iBackAlone = BackEntities(gActiveCAD)
+            Dim iBackAlone = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Layer >= 112 AndAlso e.Layer <= 114).Count()
             Assert.True(iBackAlone > 0)
             gActiveCAD.ClearDrawing()
             KnitStraightTenGoredSkirtFront()
             KnitStraightTenGoredSkirtBack()
-            Assert.Equal(iBackAlone, BackEntities(gActiveCAD))
+            Assert.Equal(iBackAlone, DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Layer >= 112 AndAlso e.Layer <= 114).Count())
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The knit crossover front records, as the length its ruffles are cut to, the length of the
+    ''' crossover arc it draws from the right side waist to the side hem.
+    ''' </summary>
+    <Fact>
+    Public Sub TheKnitCrossoverFrontRecordsItsCrossoverArcAsTheRuffleLength()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Try
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            KnitCrossoverSkirtFront()
+            Assert.Contains(DraftingTests.Entities(gActiveCAD), Function(e) e.Kind = 8 AndAlso Math.Abs(e.Length - gdRuffleLength) < 0.001)
             Assert.Equal("", TakeLoggedErrors())
         Finally
             StyleScreensTests.CloseScreen(frm)
