@@ -444,6 +444,27 @@ Public Class DraftingTests
     End Sub
 
     ''' <summary>
+    ''' The infant tee drafted after a women's top: the children's chart takes no cup adjustment, so
+    ''' the centre front rises to the neck depth below Cf, whatever the women's draft left behind.
+    ''' </summary>
+    <Fact>
+    Public Sub TheInfantTeeDraftedAfterAWomensTopTakesNoCupAdjustment()
+        EnterProgram()
+        OpenFromCatalog("T1100-W")
+        ClickBarItem(Forms.frmTops.tbHome)
+        CloseScreens()
+        Dim frm = StyleScreensTests.OpenScreen("frmInfants")
+        Try
+            Dim entCentre = Entities(Forms.frmInfants.CAD1).Where(Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso e.X1 = 0 AndAlso e.X2 = 0).
+                OrderByDescending(Function(e) e.Length).First()
+            Assert.Equal(udtMeas.Cf - udtSetting.FNeckDepth, Math.Max(entCentre.Y1, entCentre.Y2), 6)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The culotte cut of the tie-top jumpsuit with a front closure (UClosure 1) draws the button
     ''' extension on the culotte front: a box out from the centre front, from the waist (at Y 0
     ''' once the piece is placed) down to the mid hip.
