@@ -334,8 +334,6 @@ Module modClassicGoredStyles
             ' Armdrop.
             ArmscyeTop.Y = ShoulderPt.Y - ((ShoulderPt.Y - FArmDepth.Y) / 2) + udtSetting.FChestLevel - udtSetting.Armdrop
 
-            GetFrontLowerArmholePoint(ArmscyeTop, FArmDepth, LArmMid)
-
             '==================================
             DrawUpperFrontArmhole(NeckPt, ShoulderPt, UArmMid, ArmscyeTop)
             '======================
@@ -402,8 +400,7 @@ Module modClassicGoredStyles
     End Sub
 
     ''' <summary>
-    ''' Armhole gored back. NeckPt is not assigned here, so it keeps whatever value an earlier
-    ''' routine left.
+    ''' Armhole gored back. NeckPt is taken from the stored back neck point.
     ''' </summary>
     Friend Sub ArmscyeGoredBack()
 #Region "BACK SIDE OF THE TORSO NOW"
@@ -442,6 +439,8 @@ Module modClassicGoredStyles
         WaistLeftDart.Y = 0
         'Neckpoint
 
+        NeckPt.X = gdpBNeckPt.X
+        NeckPt.Y = gdpBNeckPt.Y
         ShoulderPt.X = gdpBShldPt.X
         ShoulderPt.Y = gdpBShldPt.Y
 

@@ -544,6 +544,7 @@ Module modDartCalculations
         Dim WaistDartAngle As Double
         Dim AngleRad As Double
 
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then
             BustCupAdjustment(BustAdj)
         End If
@@ -1186,6 +1187,7 @@ Module modDartCalculations
         Dim WaistCir As Double
         Dim AngleRad As Double
         Dim Point As modStructures.Point2d
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then
             BustCupAdjustment(BustAdj)
         End If
@@ -1201,7 +1203,7 @@ Module modDartCalculations
         DartPoint.X = -udtSetting.DartPtHorz
         DartPoint.Y = udtMeas.Cf + 2.75 - udtSetting.DartPtVert + BustAdj
         Dim SideWaist As Double = Depth + 1 - (udtMeas.Cb / 2)
-        FSideWaist.X = -(FHip - 0.75)
+        FSideWaist.X = FHip - 0.75
         FSideWaist.Y = SideWaist
         Point.X = -Chest
         ' Point is the DartOverride reference: chest width from centre front, midway between Cf
@@ -1337,6 +1339,7 @@ Module modDartCalculations
         Dim WaistCir As Double
         Dim AngleRad As Double
         Dim Point As modStructures.Point2d
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then
             BustCupAdjustment(BustAdj)
         End If
@@ -1472,6 +1475,7 @@ Module modDartCalculations
         Dim WaistCir As Double
         Dim AngleRad As Double
         Dim Point As modStructures.Point2d
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then
             BustCupAdjustment(BustAdj)
         End If
@@ -1583,6 +1587,7 @@ Module modDartCalculations
         Dim SideSeamAngle As Double
         Dim WaistDartAngle As Double
         Dim AngleRad As Double
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then
             BustCupAdjustment(BustAdj)
         End If
@@ -1683,6 +1688,7 @@ Module modDartCalculations
     Friend Function CalcSheathSideDartAngle() As Double
         Dim WaistDartAngle As Double
         Dim WaistCir As Double
+        BustAdj = 0
         If udtGlobal.BodyType = 0 Then
             BustCupAdjustment(BustAdj)
         End If
@@ -1697,7 +1703,7 @@ Module modDartCalculations
         DartPoint.Y = udtMeas.Cf + 2.75 - udtSetting.DartPtVert + BustAdj
         Cwd = CWDart(udtMeas.WaistCir + udtSetting.WaistEase)
         If Cwd >= DartPoint.X Then Cwd = DartPoint.X - 0.125
-        FSideWaist.X = -(FHip - 0.75)
+        FSideWaist.X = FHip - 0.75
         FSideWaist.Y = 0
         FArmDepth.X = -FChest
         FArmDepth.Y = Depth

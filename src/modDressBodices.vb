@@ -65,6 +65,7 @@ Module modDressBodices
         Try
             GetDressWaistLength(FrontFinLength, BackFinLength)
             GetFrontDartPoint(FUDartPoint, FLDartPoint)
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -258,10 +259,12 @@ Module modDressBodices
             gActiveCAD.SetLayer(-1, 100)
             gActiveCAD.SetColor(-1, colUFront)
             GetDressWaistLength(FrontFinLength, BackFinLength)
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then : BustCupAdjustment(BustAdj) : End If
             GetChest(FChest, BChest)
             GetHip(FHip, BHip)
             GetWaist(FWaist, BWaist)
+            HemAllowance = udtSetting.SeamAll
             Depth = udtMeas.Cf / 3 * 2
             Dim r As Double = Depth + 1 - (udtMeas.Cb / 2)
             ' Net effect: Depth becomes Cb / 2 - 0.625, whatever Cf is. With Cb 17, Depth is
@@ -347,6 +350,7 @@ Module modDressBodices
 
             GetFrontDartPoint(FUDartPoint, FLDartPoint)
 
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -420,6 +424,7 @@ Module modDressBodices
 
 
             GetSkirtFinLength(FrontFinLength, BackFinLength, SideFrontFinLength, SideBackFinLength, HemAllowance)
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then : BustCupAdjustment(BustAdj) : End If
             GetFrontDartPoint(FUDartPoint, FLDartPoint)
             GetChest(FChest, BChest)
@@ -546,8 +551,8 @@ Module modDressBodices
 
         ' The hem arc starts at center back. A second point 0.25 along at the same level keeps the
         ' curve nearly flat where it leaves center back.
-        dpP0.X = -gdBodyWidth : dpP0.Y = FrontFinLength - udtSetting.CbExtension
-        dpP1.X = -gdBodyWidth + 0.25 : dpP1.Y = FrontFinLength - udtSetting.CbExtension
+        dpP0.X = -gdBodyWidth : dpP0.Y = BackFinLength - udtSetting.CbExtension
+        dpP1.X = -gdBodyWidth + 0.25 : dpP1.Y = BackFinLength - udtSetting.CbExtension
 
         AddArcBP(dpP0, dpP1, BSideWaist)
 
@@ -575,6 +580,7 @@ Module modDressBodices
             gActiveCAD.SetColor(-1, colUFront)
             giFBodySide = 0
             GetDressWaistLength(FrontFinLength, BackFinLength)
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -795,6 +801,7 @@ Module modDressBodices
             gActiveCAD.SetColor(-1, colUFront)
             giFBodySide = 0
             GetDressWaistLength(FrontFinLength, BackFinLength)
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -920,6 +927,7 @@ Module modDressBodices
             gActiveCAD.SetColor(-1, colUFront)
             giFBodySide = 0
             GetDressWaistLength(FrontFinLength, BackFinLength)
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -958,10 +966,9 @@ Module modDressBodices
 
             If giGarmentType = GType.skirt Then
                 Locate(FSideWaist, FArmDepth, 1, P0)
-                ' gdFSideseamLength still holds the value set before this piece and is reassigned
-                ' just below. The markers sit 1, and half that length plus 1.25, up the seam from
-                ' the side waist.
-                Locate(FSideWaist, FArmDepth, gdFSideseamLength / 2 + 1.25, P1)
+                ' The markers sit 1, and half this piece's side seam length plus 1.25, up the seam
+                ' from the side waist.
+                Locate(FSideWaist, FArmDepth, LINELENGTH(FArmDepth, FSideWaist) / 2 + 1.25, P1)
                 CircleMarking(P0)
                 CircleMarking(P1)
             End If
@@ -1035,6 +1042,7 @@ Module modDressBodices
             gActiveCAD.SetColor(-1, colUFront)
             giFBodySide = 0
             udtStyle.FDarts = FrontUpperDarts.OpenDartIdaho
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1192,6 +1200,7 @@ Module modDressBodices
             gActiveCAD.SetLayer(-1, 100)
             gActiveCAD.SetColor(-1, colUFront)
             giFBodySide = 0
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1320,6 +1329,7 @@ Module modDressBodices
             GetDressWaistLength(FrontFinLength, BackFinLength)
             ' dpP0 only receives the lower dart point here and is reused as a scratch point below.
             GetFrontDartPoint(FUDartPoint, dpP0)
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1500,6 +1510,7 @@ Module modDressBodices
             GetFrontDartPoint(FUDartPoint, dpP0)
             GetExtensions(FExtension, BExtension)
 
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If
@@ -1516,6 +1527,7 @@ Module modDressBodices
             SideDartAngle = CalcAngle(FUDartPoint, SideTop, SideBottom)
             FArmDepth.y += (BustAdj * 2)
 
+            HemAllowance = udtSetting.SeamAll
             GetEmpireFinLength(FrontFinLength, BackFinLength)
             ' The yoke neckline ends 2 above the bust point and gets no side dart angle.
             DrawNecklineFront(0, FUDartPoint.Y - 2, BustAdj, udtSetting.SeamAll, 131, colYFront)
@@ -1615,9 +1627,6 @@ Module modDressBodices
             DrawText(dpP0, 131)
 
             If udtSetting.SeamAll > 0 Then
-                AddSeams(100, colUFront, True)
-            End If
-            If udtSetting.SeamAll > 0 Then
                 AddSeams(131, colYFront, True)
             End If
             dpP0.X = 5
@@ -1638,6 +1647,7 @@ Module modDressBodices
 
             GetDressWaistLength(FrontFinLength, BackFinLength)
 
+            BustAdj = 0
             If udtGlobal.BodyType = GarmentType.Individual Then
                 BustCupAdjustment(BustAdj)
             End If

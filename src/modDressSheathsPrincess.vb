@@ -85,8 +85,8 @@ Module modDressSheathsPrincess
 			gActiveCAD.SetColor(-1, colUFront)
 
 			GetDressWaistLength(FrontFinLength, BackFinLength)
-			' BustAdj is only written when BodyType is 0. For other body types the module field
-			' keeps whatever value it already holds.
+			' Only BodyType 0 gets a cup adjustment. Other body types keep BustAdj at 0.
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then BustCupAdjustment(BustAdj)
 			GetFrontDartPoint(FUDartPoint, FLDartPoint)
 
@@ -326,11 +326,11 @@ Module modDressSheathsPrincess
 		' short-circuits, so every part is evaluated.
 		If udtStyle.FDartShape = 2 And udtStyle.FDarts = 4 Or giGarmentType = 4 Then
 
-			Locate(BNeckPt, ShoulderPt, 0.5, P1)
+			Locate(NeckPt, ShoulderPt, 0.5, P1)
 			FilledEaseCircleMarking(P1)
 
 			'marking on armscye side
-			Locate(ShoulderPt, BNeckPt, 0.5, P1)
+			Locate(ShoulderPt, NeckPt, 0.5, P1)
 			FilledEaseCircleMarking(P1)
 
 		End If
@@ -432,6 +432,7 @@ Module modDressSheathsPrincess
 			gActiveCAD.SetColor(-1, colUFront)
 
 			GetDressWaistLength(FrontFinLength, BackFinLength)
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then BustCupAdjustment(BustAdj)
 			GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			GetChest(FChest, BChest)
@@ -633,7 +634,7 @@ Module modDressSheathsPrincess
 		AddLineBP(gdpBNeckPt, gdpLeftBackDt)
 
 		If udtStyle.FDartShape = 2 And udtStyle.FDarts = 4 Or giGarmentType = 4 Then
-			Locate(BNeckPt, gdpLeftBackDt, 0.5, P1)
+			Locate(NeckPt, gdpLeftBackDt, 0.5, P1)
 			FilledEaseCircleMarking(P1)
 
 		End If
@@ -728,6 +729,7 @@ Module modDressSheathsPrincess
 			gActiveCAD.SetColor(-1, colUFront)
 
 			GetDressWaistLength(FrontFinLength, BackFinLength)
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then BustCupAdjustment(BustAdj)
 			GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			GetChest(FChest, BChest)
@@ -971,6 +973,7 @@ Module modDressSheathsPrincess
 			GetDressWaistLength(FrontFinLength, BackFinLength)
 			FrontFinLength -= udtSetting.Blousing
 			BackFinLength -= udtSetting.Blousing
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then BustCupAdjustment(BustAdj)
 			GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			GetChest(FChest, BChest)
@@ -1178,7 +1181,7 @@ Module modDressSheathsPrincess
 			P1.Y = BackFinLength
 
 			dpP1.X = BUDartPoint.X
-			dpP1.Y = -udtSetting.LFDartLength
+			dpP1.Y = -udtSetting.LBDartLength
 			FindInt(WaistLeftDart, dpP1, P0, P1, Int1) 'function call
 
 			AddLineBP(WaistLeftDart, Int1)
@@ -1365,7 +1368,7 @@ Module modDressSheathsPrincess
 			P1.Y = FrontFinLength
 
 			dpP1.X = MidBStyleline.X
-			dpP1.Y = -udtSetting.LFDartLength
+			dpP1.Y = -udtSetting.LBDartLength
 			FindInt(WaistRightDart, dpP1, P0, P1, Int1)
 			AddLineBP(WaistRightDart, Int1)
 			MidBStyleline.X = Int1.X
@@ -1421,6 +1424,7 @@ Module modDressSheathsPrincess
 			GetDressWaistLength(FrontFinLength, BackFinLength)
 			FrontFinLength -= udtSetting.Blousing
 			BackFinLength -= udtSetting.Blousing
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then BustCupAdjustment(BustAdj)
 			GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			GetChest(FChest, BChest)
@@ -1811,6 +1815,7 @@ Module modDressSheathsPrincess
 
 		Try
 
+			BustAdj = 0
 			If udtGlobal.BodyType = 0 Then BustCupAdjustment(BustAdj)
 			GetFrontDartPoint(FUDartPoint, FLDartPoint)
 			GetChest(FChest, BChest)

@@ -721,11 +721,11 @@ Module modEnableCControls
                             ' style 4, matching the LWaist rule above.
                             If Not .LWaist = 4 Then udtShowOptions.BWaistDarts = True
                             udtShowOptions.FWaistDarts = True
-                            bEnable = False
+                            bEnable = True
                             cmbFLDartLength.Enabled = bEnable
-                            cmbBLDartLength.Enabled = bEnable
+                            cmbBLDartLength.Enabled = bEnable And Not .LWaist = 4
                             cmbFDartPosition.Enabled = bEnable
-                            cmbBDartPosition.Enabled = bEnable
+                            cmbBDartPosition.Enabled = bEnable And Not .LWaist = 4
                         End If
                         SetSkirtStyleTree()
                     End If
@@ -1107,20 +1107,24 @@ Module modEnableCControls
                     End Select
             End Select
 
-            ' For pants the pocket bag, opening and depth combos follow the upper pocket choice.
-            Select Case .UPocket
+            ' For pants the pocket bag, opening and depth combos follow the lower pocket choice,
+            ' together with the lower pocket size fields.
+            Select Case .LPocket
                 Case "No Pocket"
+                    cmbLPocketHeight.Enabled = False
+                    cmbLPocketWidth.Enabled = False
                     cmbPktBag.Enabled = False
                     cmbPktOpen.Enabled = False
                     cmbPktDepth.Enabled = False
                 Case Else
+                    cmbLPocketHeight.Enabled = True
+                    cmbLPocketWidth.Enabled = True
                     cmbPktBag.Enabled = True
                     cmbPktOpen.Enabled = True
                     cmbPktDepth.Enabled = True
             End Select
 
-            ' cmbHipShape is not changed in the Case Else, so for other leg cuts it keeps whatever
-            ' state it had before. Only Straight disables both hip depth and hip shape.
+            ' Only Straight disables both hip depth and hip shape.
             Select Case .LegCut
                 Case "Flared"
                     cmbFlare.Enabled = True
@@ -1139,7 +1143,7 @@ Module modEnableCControls
                     cmbHemCir.Enabled = False
                 Case Else
                     cmbHipDepth.Enabled = True
-                    cmbHipDepth.Enabled = True
+                    cmbHipShape.Enabled = True
                     cmbFlare.Enabled = False
                     cmbHemCir.Enabled = True
             End Select

@@ -7,13 +7,13 @@ Imports DevExpress.XtraNavBar
 ''' <summary>The built-in styles opened from the catalog and drafted on their style screens.</summary>
 Public Class DraftingTests
 
-    Private Structure Entity
+    Friend Structure Entity
         Public Kind, Layer As Long
         Public X1, Y1, X2, Y2, X3, Y3, Length As Double
     End Structure
 
     ''' <summary>The entities the drafting code added to a CAD control.</summary>
-    Private Shared Function Entities(cad As CADControl) As List(Of Entity)
+    Friend Shared Function Entities(cad As CADControl) As List(Of Entity)
         Dim lstFound As New List(Of Entity)
         Dim lHandle As Long
         If Not cad.First(lHandle) Then Return lstFound
@@ -96,6 +96,65 @@ Public Class DraftingTests
             Assert.Equal("", TakeLoggedErrors())
             Assert.Equal(iDialogs, DialogTexts.Count)
         Finally
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A dress with an empire skirt (D1106-W, drafted on the tops screen) cut on the fold at the
+    ''' centre front, with a hem ruffle: the hem's seam allowance runs down from the centre front's
+    ''' hem, one seam allowance long, not up into the skirt.
+    ''' </summary>
+    <Fact>
+    Public Sub TheEmpireSkirtFrontOnTheFoldTakesItsHemAllowanceBelowTheHem()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtTextShown = udtStyleText, udtSettingShown = udtSetting, iGarmentShown = giGarmentType
+        Try
+            giGarmentType = AppConst.gkiGarTypeWDress
+            udtStyle.StyleName = "D1106-W"
+            udtStyle.HemlineTreatment = 1
+            udtStyleText.HemlineTreatment = "Ruffle"
+            udtSetting.SeamAll = 0.5
+            UpdateStyleWomen()
+            Dim lstFold = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 108 AndAlso e.Kind = 1 AndAlso e.X1 = 0 AndAlso e.X2 = 0).ToList()
+            Dim entCentre = lstFold.OrderByDescending(Function(e) e.Length).First()
+            Dim dHem = Math.Min(entCentre.Y1, entCentre.Y2)
+            Assert.Contains(lstFold, Function(e) Math.Abs(Math.Max(e.Y1, e.Y2) - dHem) < 0.0001 AndAlso Math.Abs(Math.Min(e.Y1, e.Y2) - (dHem - 0.5)) < 0.0001)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtStyleText = udtTextShown : udtSetting = udtSettingShown : giGarmentType = iGarmentShown
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The armscye princess top (T1104-W) with shaped armscye princess darts: the back's two ease
+    ''' marks sit on its shoulder line, half an inch in from the neck and from the shoulder.
+    ''' </summary>
+    <Fact>
+    Public Sub TheArmscyePrincessBackMarksItsShoulderEaseOnTheShoulderLine()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            udtStyle.StyleName = "T1104-W"
+            udtStyle.FDartShape = 2
+            udtStyle.FDarts = 4
+            udtSetting.SeamAll = 0
+            UpdateStyleWomen()
+            Dim lstBack = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 104).ToList()
+            Dim fnApart = Function(e As Entity, dX As Double, dY As Double) Math.Sqrt((e.X1 - dX) ^ 2 + (e.Y1 - dY) ^ 2)
+            Assert.Contains(lstBack, Function(l) l.Kind = 1 AndAlso lstBack.Where(Function(c) c.Kind = 2 AndAlso
+                Math.Abs(Math.Min(fnApart(c, l.X1, l.Y1), fnApart(c, l.X2, l.Y2)) - 0.5) < 0.0001 AndAlso
+                Math.Abs(fnApart(c, l.X1, l.Y1) + fnApart(c, l.X2, l.Y2) - l.Length) < 0.0001).Count() = 2)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
             ClickBarItem(Forms.frmTops.tbHome)
             CloseScreens()
         End Try
@@ -212,6 +271,31 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TheDrapedHoodsNeckEdgeTakesTheFrontNeckLength()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Try
+            ' The draped hood, drawn on the collar canvas as DrawCollar draws it.
+            udtStyle.CollarStyle = 17
+            gActiveCAD = CADCollar
+            CADCollar.ClearDrawing()
+            DrapedHood()
+            ' The neck edge runs on from the widened back neck for the front neck length, and the
+            ' centre front stands straight above its end.
+            Dim lstHood = Entities(CADCollar).Where(Function(e) e.Layer = 116).ToList()
+            Dim entNeck = lstHood.First(Function(e) e.Kind = 8 AndAlso e.X1 = gdBNeckLength + 3 AndAlso e.Y1 = 0)
+            Assert.Equal(gdFNeckLength, entNeck.Length, 3)
+            Assert.Contains(lstHood, Function(e) e.Kind = 1 AndAlso e.X1 = entNeck.X3 AndAlso e.Y1 = entNeck.Y3 AndAlso e.X2 = e.X1)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            gActiveCAD = CAD1
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
     ''' <summary>The lengths of the pants' horizontal lines at a height, on a layer.</summary>
     Private Shared Function LinesAt(lLayer As Long, dY As Double) As Double
         Return Entities(Forms.frmPants.CAD1).Where(Function(e) e.Layer = lLayer AndAlso e.Kind = 1 AndAlso Math.Abs(e.Y1 - dY) < 0.0001 AndAlso Math.Abs(e.Y2 - dY) < 0.0001).
@@ -244,6 +328,69 @@ Public Class DraftingTests
             Assert.Equal("", TakeLoggedErrors())
         Finally
             ClickBarItem(Forms.frmPants.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The woven bodice front with a side bust dart: its side waist lies on the front, beyond the
+    ''' waist dart from the centre front and above the dart's legs, below the underarm.
+    ''' </summary>
+    <Fact>
+    Public Sub TheSideBustDartBodiceFrontHasItsSideWaistOnTheFront()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Try
+            Dim dpWaistLeft, dpWaistRight, dpSideTop, dpSideBottom, dpSideWaist, dpArmDepth, dpSideDartCenter, dpSideDartPt, dpWaistDartCenter, dpWaistDartPt As modStructures.Point2d
+            CalcBodiceSideBustDart(dpWaistLeft, dpWaistRight, dpSideTop, dpSideBottom, dpSideWaist, dpArmDepth, dpSideDartCenter, dpSideDartPt, dpWaistDartCenter, dpWaistDartPt)
+            Assert.True(dpSideWaist.X < dpWaistLeft.X AndAlso dpSideWaist.Y > dpWaistLeft.Y, "side waist at " & dpSideWaist.X & ", " & dpSideWaist.Y)
+            Assert.InRange(dpSideWaist.X, dpArmDepth.X - 3, dpArmDepth.X + 3)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ACrotchOffsetTypedOnThePantsScreenIsStored()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("P1100-W")
+        Try
+            Forms.frmPants.seFPantUpDown.Text = "0.5"
+            Assert.Equal(0.5, udtSetting.FCrotchHeight)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtSetting.FCrotchHeight = 0
+            ClickBarItem(Forms.frmPants.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>The short vertical notch at the top of the sleeve cap.</summary>
+    Private Shared Function CapNotch() As Entity
+        Return Entities(Forms.frmTops.CADSleeve).Where(Function(e) e.Layer = 119 AndAlso e.Kind = 1 AndAlso e.X1 = e.X2 AndAlso Math.Abs(e.Length - 0.25) < 0.0001).
+            OrderByDescending(Function(e) Math.Max(e.Y1, e.Y2)).First()
+    End Function
+
+    <Fact>
+    Public Sub TheSleeveCapNotchStaysInPlaceInCentimetres()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim iUnitsBefore = udtGlobal.iUnits, dUnitsBefore = udtGlobal.dUnits
+        Try
+            Dim dInches = CapNotch().X1
+            udtGlobal.iUnits = 1 : udtGlobal.dUnits = 2.54
+            UpdateStyle()
+            ' Only the rounding of the ease in inches may move it, by a thousandth or so.
+            Assert.InRange(CapNotch().X1, dInches - 0.005, dInches + 0.005)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtGlobal.iUnits = iUnitsBefore : udtGlobal.dUnits = dUnitsBefore
+            ClickBarItem(Forms.frmTops.tbHome)
             CloseScreens()
         End Try
     End Sub
@@ -294,6 +441,54 @@ Public Class DraftingTests
                 CloseScreens()
             Next
         Next
+    End Sub
+
+    ''' <summary>
+    ''' The infant tee drafted after a women's top: the children's chart takes no cup adjustment, so
+    ''' the centre front rises to the neck depth below Cf, whatever the women's draft left behind.
+    ''' </summary>
+    <Fact>
+    Public Sub TheInfantTeeDraftedAfterAWomensTopTakesNoCupAdjustment()
+        EnterProgram()
+        OpenFromCatalog("T1100-W")
+        ClickBarItem(Forms.frmTops.tbHome)
+        CloseScreens()
+        Dim frm = StyleScreensTests.OpenScreen("frmInfants")
+        Try
+            Dim entCentre = Entities(Forms.frmInfants.CAD1).Where(Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso e.X1 = 0 AndAlso e.X2 = 0).
+                OrderByDescending(Function(e) e.Length).First()
+            Assert.Equal(udtMeas.Cf - udtSetting.FNeckDepth, Math.Max(entCentre.Y1, entCentre.Y2), 6)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The culotte cut of the tie-top jumpsuit with a front closure (UClosure 1) draws the button
+    ''' extension on the culotte front: a box out from the centre front, from the waist (at Y 0
+    ''' once the piece is placed) down to the mid hip.
+    ''' </summary>
+    <Fact>
+    Public Sub TheJumpsuitCulotteFrontHasItsClosureExtension()
+        Dim frm = StyleScreensTests.OpenScreen("frmJumpsuits")
+        Try
+            udtStyle.UClosure = 1
+            Dim tvOptions = Forms.frmJumpsuits.tvStyleOptions
+            tvOptions.SelectedNode = tvOptions.Nodes.Cast(Of TreeNode)().First(Function(n) CStr(n.Tag) = "CrotchCut").
+                Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Culotte Cut")
+            Assert.Equal(4, udtStyle.CrotchCut)
+            Dim lstPieces = Entities(Forms.frmJumpsuits.CAD1)
+            Dim entTop = lstPieces.Single(Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso Math.Abs(e.Y1) < 0.0001 AndAlso
+                Math.Abs(e.Y2) < 0.0001 AndAlso Math.Min(e.X1, e.X2) = 0)
+            Assert.True(entTop.Length > 0)
+            Assert.Contains(lstPieces, Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso e.X1 = entTop.Length AndAlso e.X2 = entTop.Length AndAlso
+                Math.Abs(Math.Max(e.Y1, e.Y2)) < 0.0001 AndAlso e.Length > 1)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle.UClosure = 0
+            StyleScreensTests.CloseScreen(frm)
+        End Try
     End Sub
 
     ''' <summary>

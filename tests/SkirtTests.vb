@@ -42,4 +42,45 @@ Public Class SkirtTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The knit ten-gored skirt, drafted as its style does (front, then back), has one back: its
+    ''' back layers hold what the back alone draws.
+    ''' </summary>
+    <Fact>
+    Public Sub TheKnitTenGoredSkirtDraftsOneBack()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Try
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            KnitStraightTenGoredSkirtBack()
+            Dim iBackAlone = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Layer >= 112 AndAlso e.Layer <= 114).Count()
+            Assert.True(iBackAlone > 0)
+            gActiveCAD.ClearDrawing()
+            KnitStraightTenGoredSkirtFront()
+            KnitStraightTenGoredSkirtBack()
+            Assert.Equal(iBackAlone, DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Layer >= 112 AndAlso e.Layer <= 114).Count())
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The knit crossover front records, as the length its ruffles are cut to, the length of the
+    ''' crossover arc it draws from the right side waist to the side hem.
+    ''' </summary>
+    <Fact>
+    Public Sub TheKnitCrossoverFrontRecordsItsCrossoverArcAsTheRuffleLength()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Try
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            KnitCrossoverSkirtFront()
+            Assert.Contains(DraftingTests.Entities(gActiveCAD), Function(e) e.Kind = 8 AndAlso Math.Abs(e.Length - gdRuffleLength) < 0.001)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
 End Class
