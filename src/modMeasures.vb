@@ -141,46 +141,46 @@ Module modMeasures
                 ' text throws to the caller.
                 Select Case giMeasIndex
                     Case 5      ' 'waist'; expected range 20 - 80
-                        ' CInt rounds both the entry and the limits to whole numbers before
-                        ' comparing, so an entry just past a limit can pass. For example, with
-                        ' dUnits 1, a waist of 80.4 rounds to 80 and raises no warning.
-                        If CInt(txtMeasure(5).Text) < CInt(20 * udtGlobal.dUnits) Or CInt(txtMeasure(5).Text) > CInt(80 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        ' Values are compared as Double without rounding, so an entry just past
+                        ' a limit raises a warning. For example, with dUnits 1, a waist of 80.4
+                        ' is out of range.
+                        If CDbl(txtMeasure(5).Text) < (20 * udtGlobal.dUnits) Or CDbl(txtMeasure(5).Text) > (80 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                     Case 6      ' 'hip'; expected range 28 - 80
-                        If CInt(txtMeasure(6).Text) < CInt(28 * udtGlobal.dUnits) Or CInt(txtMeasure(6).Text) > CInt(80 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        If CDbl(txtMeasure(6).Text) < (28 * udtGlobal.dUnits) Or CDbl(txtMeasure(6).Text) > (80 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                     Case 7      ' 'crotch length'; expected range 15 - 35
-                        If CInt(txtMeasure(7).Text) < CInt(15 * udtGlobal.dUnits) Or CInt(txtMeasure(7).Text) > CInt(35 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        If CDbl(txtMeasure(7).Text) < (15 * udtGlobal.dUnits) Or CDbl(txtMeasure(7).Text) > (35 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                     Case 8      ' 'height'; expected range 30 - 75 
-                        If CInt(txtMeasure(8).Text) < CInt(30 * udtGlobal.dUnits) Or CInt(txtMeasure(8).Text) > CInt(75 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        If CDbl(txtMeasure(8).Text) < (30 * udtGlobal.dUnits) Or CDbl(txtMeasure(8).Text) > (75 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                 End Select
             Case 8
                 Select Case giMeasIndex
                     Case 5      ' 'waist'; expected range 20 - 80
-                        If CInt(txtMeasure(5).Text) < CInt(20 * udtGlobal.dUnits) Or CInt(txtMeasure(5).Text) > CInt(80 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        If CDbl(txtMeasure(5).Text) < (20 * udtGlobal.dUnits) Or CDbl(txtMeasure(5).Text) > (80 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                     Case 6      ' 'hip'; expected range 28 - 80
-                        If CInt(txtMeasure(6).Text) < CInt(28 * udtGlobal.dUnits) Or CInt(txtMeasure(6).Text) > CInt(80 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        If CDbl(txtMeasure(6).Text) < (28 * udtGlobal.dUnits) Or CDbl(txtMeasure(6).Text) > (80 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                     Case 8      ' 'height'; expected range 30 - 75 
-                        If CInt(txtMeasure(8).Text) < CInt(30 * udtGlobal.dUnits) Or CInt(txtMeasure(8).Text) > CInt(75 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        If CDbl(txtMeasure(8).Text) < (30 * udtGlobal.dUnits) Or CDbl(txtMeasure(8).Text) > (75 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                 End Select
             Case Else
                 Select Case giMeasIndex
                     Case 0      ' 'chest'; expected range 28 - 80
-                        If CInt(txtMeasure(0).Text) < CInt(28 * udtGlobal.dUnits) Or CInt(txtMeasure(0).Text) > CInt(80 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        If CDbl(txtMeasure(0).Text) < (28 * udtGlobal.dUnits) Or CDbl(txtMeasure(0).Text) > (80 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                     Case 1      ' 'cb'; expected range 10 - 20
-                        If CInt(txtMeasure(1).Text) < CInt(10 * udtGlobal.dUnits) Or CInt(txtMeasure(1).Text) > CInt(20 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        If CDbl(txtMeasure(1).Text) < (10 * udtGlobal.dUnits) Or CDbl(txtMeasure(1).Text) > (20 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                     Case 2      ' 'back width'; expected range 10 - 20
-                        If CInt(txtMeasure(2).Text) < CInt(10 * udtGlobal.dUnits) Or CInt(txtMeasure(2).Text) > CInt(20 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        If CDbl(txtMeasure(2).Text) < (10 * udtGlobal.dUnits) Or CDbl(txtMeasure(2).Text) > (20 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                     Case 3      ' 'neck'; expected range 10 - 20
-                        If CInt(txtMeasure(3).Text) < CInt(10 * udtGlobal.dUnits) Or CInt(txtMeasure(3).Text) > CInt(20 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        If CDbl(txtMeasure(3).Text) < (10 * udtGlobal.dUnits) Or CDbl(txtMeasure(3).Text) > (20 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                     Case 5      ' 'waist'; expected range 20 - 80
-                        If CInt(txtMeasure(5).Text) < CInt(20 * udtGlobal.dUnits) Or CInt(txtMeasure(5).Text) > CInt(80 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        If CDbl(txtMeasure(5).Text) < (20 * udtGlobal.dUnits) Or CDbl(txtMeasure(5).Text) > (80 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                     Case 6      ' 'hip'; expected range 28 - 80
-                        If CInt(txtMeasure(6).Text) < CInt(28 * udtGlobal.dUnits) Or CInt(txtMeasure(6).Text) > CInt(80 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        If CDbl(txtMeasure(6).Text) < (28 * udtGlobal.dUnits) Or CDbl(txtMeasure(6).Text) > (80 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                     Case 7      ' 'crotch length'; expected range 15 - 35
-                        If CInt(txtMeasure(7).Text) < CInt(15 * udtGlobal.dUnits) Or CInt(txtMeasure(7).Text) > CInt(35 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        If CDbl(txtMeasure(7).Text) < (15 * udtGlobal.dUnits) Or CDbl(txtMeasure(7).Text) > (35 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                     Case 8      ' 'height'; expected range 30 - 75 
-                        If CInt(txtMeasure(8).Text) < CInt(30 * udtGlobal.dUnits) Or CInt(txtMeasure(8).Text) > CInt(75 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        If CDbl(txtMeasure(8).Text) < (30 * udtGlobal.dUnits) Or CDbl(txtMeasure(8).Text) > (75 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                     Case 4      ' 'bicep'; expected range 8 - 25
-                        If CInt(txtMeasure(4).Text) < CInt(8 * udtGlobal.dUnits) Or CInt(txtMeasure(4).Text) > CInt(25 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
+                        If CDbl(txtMeasure(4).Text) < (8 * udtGlobal.dUnits) Or CDbl(txtMeasure(4).Text) > (25 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                 End Select
         End Select
 
@@ -202,7 +202,7 @@ Module modMeasures
             Case 6
                 Select Case giMeasIndex
                     Case 5      ' 'waist'; expected range 20 - 80
-                        ' Unlike the women's check, values are compared as Double without
+                        ' As in the women's check, values are compared as Double without
                         ' rounding, so 80.4 with dUnits 1 is out of range.
                         If CDbl(txtMeasure(5).Text) < (20 * udtGlobal.dUnits) Or CDbl(txtMeasure(5).Text) > (80 * udtGlobal.dUnits) Then CustomBox(smsg, 1)
                     Case 6      ' 'hip'; expected range 28 - 80
