@@ -303,6 +303,8 @@ Module modMeasuresDB
 		Catch ex As Exception
 			Dim sErrorModule As String = System.Reflection.MethodBase.GetCurrentMethod().Name
 			GeneralError(sErrorModule, ex)
+		Finally
+			objConn.Close()
 		End Try
 
 		DeleteDefaultsRecord()
