@@ -233,7 +233,7 @@ Module modMenDolman
             Call DrawBackWaistDarts()
         End If
         If udtStyle.SleeveDetachable Then
-            Call ConvertibleDolmanSleeveBack(NeckPt, ShoulderPt, TopWristPt, BottomWristPt, ShoulderLeft, MidSidePt, BArmDepth)
+            Call ConvertibleDolmanSleeveBack(NeckPt, ShoulderPt, TopWristPt, BottomWristPt, ShoulderPt, MidSidePt, BArmDepth)
             If udtStyle.SleeveCuff > 0 Then
                 Call DolmanSleevePlacket(TopWristPt, BottomWristPt, 127, colSleeveShortBack)
             End If
@@ -848,7 +848,7 @@ Module modMenDolman
 
         PY.X = -gdBodyWidth
         Select Case udtStyle.YokeStyle
-            Case 1
+            Case 1, 5
                 PY.Y = UnderarmPt.Y + 1.5
             Case 2, 3
                 PY.Y = UnderarmPt.Y + 1.5 - udtSetting.BYokeDepth
@@ -1215,7 +1215,7 @@ Module modMenDolman
 
             dpP0.X = ShoulderLeft.X - 3
             dpP0.Y = PY1.Y - 2
-            gsPieceName = "Front"
+            gsPieceName = "Side Front"
             Call DrawText(dpP0, 102)
 
             dpP0.X = gdpFShldPt.X + 2

@@ -151,7 +151,7 @@ Module modSheathDolmanStyles
             SheathBackWaistDarts()
         End If
         If udtStyle.SleeveDetachable = True Then
-            ConvertibleDolmanSleeveBack(NeckPt, ShoulderPt, TopWristPt, BottomWristPt, ShoulderLeft, MidSidePt, BArmDepth)
+            ConvertibleDolmanSleeveBack(NeckPt, ShoulderPt, TopWristPt, BottomWristPt, ShoulderPt, MidSidePt, BArmDepth)
             ' With a detachable sleeve the placket goes on the short back sleeve layer 127,
             ' otherwise on the back layer 104.
             If udtStyle.SleeveCuff > 0 Then DolmanSleevePlacket(TopWristPt, BottomWristPt, 127, colSleeveShortBack)
