@@ -401,7 +401,7 @@ Module modArmholeCalculations
             LArmMid.X = ArmscyeTop.X
             LArmMid.Y = ArmscyeTop.Y - 0.25
 
-            LinePt(ArmscyeTop, LArmMid, -0.25, -gdtummyAdjAngle, LArmMid)
+            LinePt(ArmscyeTop, LArmMid, 0.25, -gdtummyAdjAngle, LArmMid)
         Else
             ' For chests over 45 the guide point sits 0.25 toward the body from the depth point,
             ' at its level. Otherwise it sits 0.25 straight below ArmscyeTop.

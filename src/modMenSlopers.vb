@@ -1076,7 +1076,7 @@ Module modMenSlopers
             LegLength = LINELENGTH(ArmscyeTop, FArmDepth)
             LinePt(ArmscyeTop, FArmDepth, LegLength, -dShellBellyAdjAngle, FArmDepth)
             LArmMid.X = ArmscyeTop.X : LArmMid.Y = ArmscyeTop.Y - 0.25
-            LinePt(ArmscyeTop, LArmMid, -0.25, -dShellBellyAdjAngle, LArmMid)
+            LinePt(ArmscyeTop, LArmMid, 0.25, -dShellBellyAdjAngle, LArmMid)
         Else
             ' Above a 45 chest circumference, the lower curve is guided from 0.25 inside the
             ' underarm point. Otherwise it is guided from 0.25 below the armscye top.
