@@ -734,7 +734,7 @@ Module modNecklineClosuresBack
         'EXTEND THE BACKS BACK TO ALLOW OVERLAP
         'CHECK IF EXT ALLOWED FOR OVERLAP IS ENOUGH
         'IF NOT ENOUGH THEN ADD ENOUGH EXT
-        If (BExtension < P1.X + 1) Then BExtension = P1.X - 1
+        If (BExtension < -P1.X - gdBodyWidth + 1) Then BExtension = -P1.X - gdBodyWidth + 1
         
         ' BExtension here is the value after the check against P1.X above. ULength 1 and 3 end the
         ' bottom line at CbHem.X - BExtension. Other lengths end it at -(gdBodyWidth +
