@@ -617,7 +617,7 @@ Module modNecklineClosuresFront
 
             Case "Flapper One"
                 '*** Save the dart end point and the lowerlegpts array value as the front waistline point.
-                gdCFLength = LINELENGTH(CfNeckPt, CfWaistPt)
+                gdCFLength = LINELENGTH(CfNeckPt, CfHem)
 
                 '*** Draw the lower bodice.
                 '*** Draw lower back waist dart pieces.
@@ -664,7 +664,7 @@ Module modNecklineClosuresFront
                 '*** Rotate the neck point to gdpCfNeckPt and the CF dart end to gdpCenterTop.
                 LegLength = LINELENGTH(FUDartPoint, CfNeckPt)
                 Call LinePt(FUDartPoint, CfNeckPt, LegLength, SideDartAngle, CfNeckPt)
-                LegLength = LINELENGTH(FUDartPoint, gdpCenterTop)
+                LegLength = LINELENGTH(FUDartPoint, gdpCenterBottom)
                 Call LinePt(FUDartPoint, gdpCenterBottom, LegLength, SideDartAngle, gdpCenterTop)
                 Call AddLineBP(CfNeckPt, gdpCenterTop)
 
@@ -865,7 +865,7 @@ Module modNecklineClosuresFront
                             Call DrawCF(dpP0, dpP1)
 
                             With dpP0 : .X = CfNeckPt.X + udtSetting.SeamAll : .Y = CfNeckPt.Y : End With
-                            Call DrawCF(CfNeckPt, dpP1)
+                            Call DrawCF(CfNeckPt, dpP0)
 
                             With dpP0 : .X = CfHem.X + udtSetting.SeamAll : .Y = CfHem.Y : End With
                             Call DrawCF(CfHem, dpP0)
@@ -920,7 +920,7 @@ Module modNecklineClosuresFront
             'buttonplace = dStartButton - The location of the first (top) button or marking.
 
             '*** Save button width and start location (only value that is not unique to each style)
-            Call DrawCF(CfNeckPt, CfNeckPt)
+            gdStartButton = CfNeckPt.Y
             gdFinCFLength = LINELENGTH(CfNeckPt, CfHem)
 
             '*** Calculate the fold line.
@@ -1557,6 +1557,7 @@ Module modNecklineClosuresFront
 
         '*** Begin Selecting what types of closures are available along the Center Front.   
         Dim dpFNeckPt As Point2d
+        dpFNeckPt.X = gdpFNeckPt.X : dpFNeckPt.Y = gdpFNeckPt.Y
         Select Case udtStyle.UClosure
             ' Unlike DrawCenterFront, code 4 is not listed, and these codes never go through the
             ' style-based closures.
