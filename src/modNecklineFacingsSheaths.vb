@@ -997,7 +997,7 @@ Module modNecklineFacingsSheaths
         CalcBackArmDepth(gdFSideseamLength, BSideWaist, ArmscyeTop, BArmDepth)
         BArmDepth.X = -(gdBodyWidth - BChest)
         BSideWaist.X = -(gdBodyWidth - (BHip - 3 / 4))
-        BSideWaist.Y = BackFinLength
+        BSideWaist.Y = 0
 
         Select Case udtStyle.BClosure
             Case Closure.Zipper22CB
@@ -2204,9 +2204,9 @@ Module modNecklineFacingsSheaths
                     DrawHemlineSeam(dpP0, dpP1)
 
                     dpP0.X = -gdBodyWidth
-                    dpP0.Y = FrontFinLength - HemAllowance
+                    dpP0.Y = BackFinLength - HemAllowance
                     dpP1.X = -(gdBodyWidth + BExtension) - udtSetting.SeamAll
-                    dpP1.Y = FrontFinLength - HemAllowance
+                    dpP1.Y = BackFinLength - HemAllowance
                     DrawHemlineSeam(dpP0, dpP1)
                 End If
             Case Else
@@ -2223,9 +2223,9 @@ Module modNecklineFacingsSheaths
                         dpP1.Y = BackFinLength - HemAllowance
                         DrawHemlineSeam(dpP0, dpP1)
                         dpP0.X = -gdBodyWidth
-                        dpP0.Y = FrontFinLength - HemAllowance
+                        dpP0.Y = BackFinLength - HemAllowance
                         dpP1.X = -gdBodyWidth - udtSetting.SeamAll
-                        dpP1.Y = FrontFinLength - HemAllowance
+                        dpP1.Y = BackFinLength - HemAllowance
                         DrawHemlineSeam(dpP0, dpP1)
                     End If
                 End If
