@@ -231,7 +231,7 @@ Module modNecklineShapesBack
                             Call AddArcBP(CBNeckPt, dpP1, gdpLeftBackDt)
                     End Select
 
-                    LegLength = LENGTHOFARC(dpP0, dpP1, gdpLeftBackDt)
+                    LegLength = LENGTHOFARC(CBNeckPt, dpP1, gdpLeftBackDt)
 
                     Call Locate(gdpRightBackDt, BNeckPt, 0.25, P0)
                     P0.Y = P0.Y - 0.1
@@ -859,8 +859,9 @@ Module modNecklineShapesBack
         CbNeckPt.X = -gdBodyWidth
         CbNeckPt.Y = udtMeas.Cb - udtSetting.BNeckDepth
 
-        If udtStyleText.TrainStyle = "Cut On" Then HemAllowance = udtSetting.SeamAll
-        If udtStyle.HemShape = 1 Then
+        If udtStyleText.TrainStyle = "Cut On" Then
+            HemAllowance = udtSetting.SeamAll
+        ElseIf udtStyle.HemShape = 1 Then
             HemAllowance = udtSetting.HemWidth
         Else
             HemAllowance = udtSetting.SeamAll
