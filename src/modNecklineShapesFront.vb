@@ -530,6 +530,7 @@ Module modNecklineShapesFront
                 End If
 
                 AddLineBP(FNeckPt, LineEnd)
+                JoinPt = LineEnd
 
             Case 7
                 LegLength = LINELENGTH(FUDartPoint, FNeckPt)
@@ -615,8 +616,6 @@ Module modNecklineShapesFront
                         LinePt(FUDartPoint, CfNeckPt, LegLength, SideDartAngle, CfNeckPt)
                         LegLength = LINELENGTH(FUDartPoint, FNeckPt)
                         LinePt(FUDartPoint, FNeckPt, LegLength, SideDartAngle, FNeckPt)
-                        LegLength = LINELENGTH(FUDartPoint, CfNeckPt)
-                        LinePt(FUDartPoint, CfNeckPt, LegLength, SideDartAngle, CfNeckPt)
 
                 End Select
                 AddLineBP(CfNeckPt, FNeckPt)
@@ -747,6 +746,7 @@ Module modNecklineShapesFront
             Case Else
                 AddLineBP(FNeckPt, TrainsJoinPt)
         End Select
+        Dim NeckLinePt As Point2d = FNeckPt
         ChestCvPt.X = 0
         ChestCvPt.Y = 20
         Select Case udtStyle.FDarts
@@ -796,10 +796,10 @@ Module modNecklineShapesFront
 
             End If
         End If
-        ' If the seam block ran, FNeckPt was overwritten there with its offset position, and that
-        ' offset point is what gdpFNeckPt gets.
-        gdpFNeckPt.X = FNeckPt.X
-        gdpFNeckPt.Y = FNeckPt.Y
+        ' If the seam block ran, FNeckPt was overwritten there with its offset position, so
+        ' gdpFNeckPt takes the neckline point saved before that block.
+        gdpFNeckPt.X = NeckLinePt.X
+        gdpFNeckPt.Y = NeckLinePt.Y
     End Sub
 
     Friend Sub DrawSquareNeckline(FUDartPoint As Point2d, FNeckPt As Point2d, SideDartAngle As Double)
@@ -1599,8 +1599,8 @@ Module modNecklineShapesFront
                 dpP1.X = -0.25
                 dpP1.Y = udtMeas.Cf + BustAdj * 2.0# - 0.5
                 LocatePtArc(gdpFNeckPt, dpP1, dpP0, 1.25, gdpRaglanFMidNeck)
+                gdFNeckLength = LENGTHOFARC(dpP0, dpP1, gdpRaglanFMidNeck)
                 DrawTriangleNeckline(FrontFinLength, BustAdj, gdpRaglanFMidNeck)
-                gdFNeckLength = LENGTHOFARC(dpP0, dpP1, gdpFNeckPt)
 
             Case 10 'Keyhole
                 dpP0.X = 0
@@ -1608,8 +1608,8 @@ Module modNecklineShapesFront
                 dpP1.X = -0.25
                 dpP1.Y = udtMeas.Cf + BustAdj * 2.0# - 0.5
                 LocatePtArc(gdpFNeckPt, dpP1, dpP0, 1.25, gdpRaglanFMidNeck)
+                gdFNeckLength = LENGTHOFARC(dpP0, dpP1, gdpRaglanFMidNeck)
                 DrawKeyholeNeckline(FrontFinLength, BustAdj, gdpRaglanFMidNeck)
-                gdFNeckLength = LENGTHOFARC(dpP0, dpP1, gdpFNeckPt)
 
             Case 18 'Diamond
                 dpP0.X = 0
@@ -1617,12 +1617,11 @@ Module modNecklineShapesFront
                 dpP1.X = -0.25
                 dpP1.Y = udtMeas.Cf + BustAdj * 2.0# - 0.5
                 LocatePtArc(gdpFNeckPt, dpP1, dpP0, 1.25, gdpRaglanFMidNeck)
+                gdFNeckLength = LENGTHOFARC(dpP0, dpP1, gdpRaglanFMidNeck)
                 DrawDiamondNeckline(FrontFinLength, BustAdj, gdpRaglanFMidNeck)
-                gdFNeckLength = LENGTHOFARC(dpP0, dpP1, gdpFNeckPt)
 
             Case 2 'Scoop
                 DrawScoopNeckline(FUDartPoint, gdpRaglanFMidNeck, 0)
-                gdFNeckLength = LegLength + LINELENGTH(dpP2, gdpRaglanFMidNeck)
 
             Case 5 'SweetHeart Neckline
 
@@ -1879,21 +1878,23 @@ Module modNecklineShapesFront
                 dpP0.Y = udtMeas.Cf + 0.5 + BustAdj * 2.0# + udtSetting.FNeckHeight
                 dpP1.X = 2.25 - udtSetting.FNeckWidth
                 dpP1.Y = udtMeas.Cf + 0.5 + BustAdj * 2.0# + udtSetting.FNeckHeight
-                AddArcBP(dpP0, dpP1, gdpFNeckPt)
+                AddArcBP(dpP0, dpP1, FNeckPt)
                 dpP0.X = 2 - udtSetting.FNeckWidth
                 dpP0.Y = udtMeas.Cf + 0.5 + BustAdj * 2.0# + udtSetting.FNeckHeight
-                dpP1.X = -0.25
+                dpP1.X = 0.25
                 dpP1.Y = CfNeckPt.Y
                 AddArcBP(dpP0, dpP1, CfNeckPt)
             Case 22
                 'Locate FArmcyeInt and give armhole 1/4" of fullness to ease over back
                 CalcFrontUpperArmscyeInt(CfNeckPt.Y)
-                AddLineBP(CfNeckPt, gdpFArmscyeInt)
+                dpP2.X = -gdpFArmscyeInt.X
+                dpP2.Y = gdpFArmscyeInt.Y
+                AddLineBP(CfNeckPt, dpP2)
             Case 15
                 Locate(FShldPt, FNeckPt, udtMeas.ShLth / 2 + 1.5, NeckInt2)
                 dAngle = INCHtoRAD(gdpBShldPt, NeckInt2, 1)
-                LegLength = LINELENGTH(dpP1, NeckInt2)
-                LinePt(dpP1, NeckInt2, LegLength, dAngle, NeckInt2)
+                LegLength = LINELENGTH(FShldPt, NeckInt2)
+                LinePt(FShldPt, NeckInt2, LegLength, dAngle, NeckInt2)
                 Locate(FNeckPt, NeckInt2, 0.25, dpP1)
                 dpP1.Y = dpP1.Y - 0.1
                 AddArcBP(FNeckPt, dpP1, NeckInt2)
@@ -1918,32 +1919,32 @@ Module modNecklineShapesFront
             Case 26 'Stepped neckline
                 Dim HorzLength As Double = gdpFNeckPt.Y - CfNeckPt.Y
                 Dim VertLength As Double = Math.Abs(gdpFNeckPt.X)
-                dpP1.X = gdpFNeckPt.X + udtSetting.FNeckWidth
+                dpP1.X = FNeckPt.X - udtSetting.FNeckWidth
                 dpP1.Y = gdpFNeckPt.Y - HorzLength * 0.3
                 AddLineBP(FNeckPt, dpP1)
-                dpP0.X = gdpFNeckPt.X + udtSetting.FNeckWidth
+                dpP0.X = FNeckPt.X - udtSetting.FNeckWidth
                 dpP0.Y = gdpFNeckPt.Y - HorzLength * 0.3
-                dpP1.X = gdpFNeckPt.X + VertLength * 0.3
+                dpP1.X = FNeckPt.X - VertLength * 0.3
                 dpP1.Y = gdpFNeckPt.Y - HorzLength * 0.3
                 AddLineBP(dpP0, dpP1)
-                dpP0.X = gdpFNeckPt.X + VertLength * 0.3
+                dpP0.X = FNeckPt.X - VertLength * 0.3
                 dpP0.Y = gdpFNeckPt.Y - HorzLength * 0.3
-                dpP1.X = gdpFNeckPt.X + VertLength * 0.3
+                dpP1.X = FNeckPt.X - VertLength * 0.3
                 dpP1.Y = gdpFNeckPt.Y - HorzLength * 0.67
                 AddLineBP(dpP0, dpP1)
-                dpP0.X = gdpFNeckPt.X + VertLength * 0.3
+                dpP0.X = FNeckPt.X - VertLength * 0.3
                 dpP0.Y = gdpFNeckPt.Y - HorzLength * 0.67
-                dpP1.X = gdpFNeckPt.X + VertLength * 0.67
+                dpP1.X = FNeckPt.X - VertLength * 0.67
                 dpP1.Y = gdpFNeckPt.Y - HorzLength * 0.67
                 AddLineBP(dpP0, dpP1)
-                dpP0.X = gdpFNeckPt.X + VertLength * 0.67
+                dpP0.X = FNeckPt.X - VertLength * 0.67
                 dpP0.Y = gdpFNeckPt.Y - HorzLength * 0.67
-                dpP1.X = gdpFNeckPt.X + VertLength * 0.67
+                dpP1.X = FNeckPt.X - VertLength * 0.67
                 dpP1.Y = CfNeckPt.Y + udtSetting.FNeckHeight
                 AddLineBP(dpP0, dpP1)
                 dpP0.X = 0
                 dpP0.Y = CfNeckPt.Y
-                dpP1.X = gdpFNeckPt.X + VertLength * 0.67
+                dpP1.X = FNeckPt.X - VertLength * 0.67
                 dpP1.Y = CfNeckPt.Y + udtSetting.FNeckHeight
                 AddLineBP(dpP0, dpP1)
 
