@@ -259,8 +259,8 @@ Module modNecklines
     '--------------------------------------------------------------------- 
     Friend Sub AsymmetricBodiceNecklines(ByVal SideDartAngle As Double, ByVal BustAdj As Double, _
                                          ByVal FrontFinLength As Double, ByVal BackFinLength As Double)
-        ' No GetExtensions call here, so BExtension holds the value from the last method in this
-        ' module that called it.
+        'Get Front and Back Extensions
+        GetExtensions(FExtension, BExtension)
         CalcNeckline()
         CalcNeckShoulderPoints(BustAdj)
         DrawFrontNeckline(BustAdj, SideDartAngle, FrontFinLength, 100, colUFront)
