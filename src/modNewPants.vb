@@ -112,7 +112,7 @@ Module modNewPants
                 DrawKneeline(dpP0, dpP1)
             End If
 
-            FilledRectangleMarking(dpP0)
+            If (udtSetting.PantsFinLength > udtSetting.KneeDepth - gdCrotchDepth) Then FilledRectangleMarking(dpP0)
 
             ' The center front grainline sits 1 to the right of the dart line and ends 2 above the
             ' Ss level.
