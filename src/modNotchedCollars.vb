@@ -579,7 +579,7 @@ Module modNotchedCollars
         LegLength = LINELENGTH(gdpRollLineTop, dpP1)
         Call Locate(gdpRollLineTop, dpP1, LegLength + udtSetting.LapelWidth, LapelPt)
         'set lapel angle end point
-        dAngle = DEG2RAD(udtSetting.LapelAngle)
+        dRadius = DEG2RAD(udtSetting.LapelAngle)
         'front shoulder line extension to the lapel angle line
         LegLength = LINELENGTH(FNeckPt, gdpFShldPt)
         Call LinePt(FNeckPt, gdpFShldPt, LegLength, 0 - gdRAngle, P4)
@@ -587,7 +587,7 @@ Module modNotchedCollars
         Call FindInt(LapelPt, gdpRollLineTop, FNeckPt, P4, NotchPt)
         'trim top lapel angle line
         LegLength = LINELENGTH(NotchPt, LapelPt)
-        Call LinePt(NotchPt, LapelPt, LegLength, dAngle, LapelPt)
+        Call LinePt(NotchPt, LapelPt, LegLength, dRadius, LapelPt)
         'notch width
         Call Locate(gdpRollLineTop, LapelPt, udtSetting.NotchWidth, NotchPt)
         AddLineBP(gdpRollLineTop, NotchPt)
@@ -625,6 +625,7 @@ Module modNotchedCollars
                 Call Locate(TopNotch, P2, LegLength / 2, P4)
                 Call Locate(P2, TopNotch, (LegLength / 2) + 0.25, P9)
                 AddLineBP(P2, P4)
+                Call Locate(TopNotch, NotchPt, udtSetting.NotchPoint / 2, P1)
                 AddArcBP(P4, P9, P1)
 
             Case Else
@@ -764,7 +765,7 @@ Module modNotchedCollars
         LegLength = LINELENGTH(gdpRollLineTop, dpP1)
         Call Locate(gdpRollLineTop, dpP1, LegLength + udtSetting.LapelWidth, LapelPt)
         'set lapel angle end point
-        dAngle = DEG2RAD(udtSetting.LapelAngle)
+        dRadius = DEG2RAD(udtSetting.LapelAngle)
         'front shoulder line extension to the lapel angle line
         LegLength = LINELENGTH(FNeckPt, gdpFShldPt)
         Call LinePt(FNeckPt, gdpFShldPt, LegLength, 0 - gdRAngle, P4)
@@ -772,7 +773,7 @@ Module modNotchedCollars
         Call FindInt(LapelPt, gdpRollLineTop, FNeckPt, P4, NotchPt)
         'trim top lapel angle line
         LegLength = LINELENGTH(NotchPt, LapelPt)
-        Call LinePt(NotchPt, LapelPt, LegLength, dAngle, LapelPt)
+        Call LinePt(NotchPt, LapelPt, LegLength, dRadius, LapelPt)
         'notch width
         Call Locate(gdpRollLineTop, LapelPt, udtSetting.NotchWidth, NotchPt)
         AddLineBP(gdpRollLineTop, NotchPt)
@@ -815,6 +816,7 @@ Module modNotchedCollars
                 Call Locate(TopNotch, P2, LegLength / 2, P4)
                 Call Locate(P2, TopNotch, (LegLength / 2) + 0.25, P9)
                 AddLineBP(P2, P4)
+                Call Locate(TopNotch, NotchPt, udtSetting.NotchPoint / 2, P1)
                 AddArcBP(P4, P9, P1)
 
             Case Else
@@ -1468,8 +1470,8 @@ Module modNotchedCollars
         dpRollBot.X = FExtension
         dpRollBot.Y = udtMeas.Cf - udtSetting.FNeckDepth + (dBustAdj * 2)
 
-        FNeckPt.X = FNeckPt.X
-        FNeckPt.Y = FNeckPt.Y
+        FNeckPt.X = gdpFNeckPt.X
+        FNeckPt.Y = gdpFNeckPt.Y
 
 
         dAngle = DEG2RAD(udtSetting.LapelAngle)
