@@ -341,7 +341,7 @@ Partial Module modPMVDrawings
 
         ' This list must stay in step with the pants Case labels above. Briefs and Booty Shorts
         ' are left out, so they get no hemline details.
-        If udtStyleText.LStyle = "Classic" Or udtStyleText.LStyle = "Princess Pants" Or udtStyleText.LStyle = "Side Panel Pants" Or udtStyleText.LStyle = "Bike Pants" Or udtStyleText.LStyle = "Chevron Pants" Then
+        If udtStyleText.LStyle = "Classic" Or udtStyleText.LStyle = "No Sideseam Pants" Or udtStyleText.LStyle = "Princess Pants" Or udtStyleText.LStyle = "Side Panel Pants" Or udtStyleText.LStyle = "Bike Pants" Or udtStyleText.LStyle = "Chevron Pants" Then
             Call GetPantsHemlineDrawing()
         End If
 
