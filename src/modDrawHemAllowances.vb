@@ -1099,7 +1099,7 @@ Module modDrawHemAllowances
             DrawDartLeg(LDart1, dpP0)
 
             dpP0.X = P0.X
-            dpP0.Y = CbWaistPt.Y - udtSetting.LFDartLength
+            dpP0.Y = CbWaistPt.Y - udtSetting.LBDartLength
             dpP1.X = P0.X
             dpP1.Y = CbWaistPt.Y + WaistOffset
             DrawDartLeg(dpP0, dpP1)
@@ -1116,7 +1116,7 @@ Module modDrawHemAllowances
                 DrawDartLeg(LDart2, dpP0)
 
                 dpP0.X = P0.X
-                dpP0.Y = CbWaistPt.Y - udtSetting.LFDartLength
+                dpP0.Y = CbWaistPt.Y - udtSetting.LBDartLength
                 dpP1.X = P0.X
                 dpP1.Y = CbWaistPt.Y + WaistOffset
                 DrawDartLeg(dpP0, dpP1)
@@ -1134,7 +1134,7 @@ Module modDrawHemAllowances
             DrawDartLeg(LDart2, dpP0)
 
             dpP0.X = P0.X
-            dpP0.Y = CbWaistPt.Y - udtSetting.LFDartLength
+            dpP0.Y = CbWaistPt.Y - udtSetting.LBDartLength
             dpP1.X = P0.X
             dpP1.Y = CbWaistPt.Y + WaistOffset
             DrawDartLeg(dpP0, dpP1)
@@ -1147,7 +1147,7 @@ Module modDrawHemAllowances
             DrawDartLeg(LDart3, dpP0)
 
             dpP0.X = P0.X
-            dpP0.Y = CbWaistPt.Y - udtSetting.LFDartLength
+            dpP0.Y = CbWaistPt.Y - udtSetting.LBDartLength
             dpP1.X = P0.X
             dpP1.Y = CbWaistPt.Y + WaistOffset
             DrawDartLeg(dpP0, dpP1)

@@ -2812,7 +2812,7 @@ Module modPantLengths
             dpP0.Y = CbWaistPt.Y + ElasticWidth
             DrawDartLeg(LDart2, dpP0)
             dpP0.X = P0.X
-            dpP0.Y = CbWaistPt.Y - udtSetting.LFDartLength
+            dpP0.Y = CbWaistPt.Y - udtSetting.LBDartLength
             dpP1.X = P0.X
             dpP1.Y = CbWaistPt.Y + ElasticWidth
             DrawDartLeg(dpP0, dpP1)
@@ -2837,7 +2837,7 @@ Module modPantLengths
             DrawDartLeg(LDart3, dpP0)
 
             dpP0.X = P0.X
-            dpP0.Y = CbWaistPt.Y - udtSetting.LFDartLength
+            dpP0.Y = CbWaistPt.Y - udtSetting.LBDartLength
             dpP1.X = P0.X
             dpP1.Y = CbWaistPt.Y + ElasticWidth
             DrawDartLeg(dpP0, dpP1)
