@@ -936,7 +936,7 @@ Friend Module modPanties
             dpP2.Y = -(Crotch - 2.25)
             AddArcBP(dpP0, dpP1, dpP2)
 
-            ' This front leg arc length is held in LegLength and added into gdBLegLength further
+            ' This front leg arc length is held in LegLength and added into gdFLegLength further
             ' down.
             LegLength = LENGTHOFARC(dpP0, dpP1, dpP2)
 
@@ -1030,7 +1030,7 @@ Friend Module modPanties
             AddArcBP(dpP0, dpP1, dpP2)
             ' The total is the panel's back curve plus the front leg arc plus the panel's front
             ' side curve.
-            gdBLegLength = LENGTHOFARC(dpP0, dpP1, dpP2) + LegLength + TempLegLength
+            gdFLegLength = LENGTHOFARC(dpP0, dpP1, dpP2) + LegLength + TempLegLength
 
 
             'pieces name
