@@ -773,8 +773,8 @@ Module modPatternsChildren
                                 End Select
                             Case 4
                                 Select Case udtStyle.NumGores
-                                    Case 1 : FlaredGoredElasticSkirtFront() : FlaredGoredElasticSkirtBack()
-                                    Case 2 : FlaredTenGoredElasticSkirtFront() : FlaredTenGoredElasticSkirtBack()
+                                    Case 1 : FlaredGoredSkirtFront() : FlaredGoredElasticSkirtBack()
+                                    Case 2 : FlaredTenGoredSkirtFront() : FlaredTenGoredElasticSkirtBack()
                                 End Select
                             Case 3
                                 Select Case udtStyle.NumGores
