@@ -810,7 +810,7 @@ Module modPatternsChildren
             Case "S1109-C" : StraightDartedSkirtFront() : StraightDartedSkirtBack()
             Case "S1110-C"
                 Select Case udtStyle.HemlineSweep
-                    Case 1 : StraightGatheredSkirtFront() : StraightGatheredSkirtBack()
+                    Case 1, 3 : StraightGatheredSkirtFront() : StraightGatheredSkirtBack()
                     Case 2 : FlaredGatheredSkirt()
                 End Select
                 Select Case udtStyleText.LClosure

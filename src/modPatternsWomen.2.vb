@@ -173,9 +173,9 @@ Partial Module modPatternsWomen
                             Case "Circle" : CircleSkirt()
                             Case "Gathered"
                                 Select Case udtStyle.HemlineSweep
-                                    ' Unlike waist fit 2, only sweep 1 drafts the straight
-                                    ' gathered skirt here. Sweep 3 drafts no skirt.
-                                    Case 1
+                                    ' Sweeps 1 and 3 draft the straight gathered skirt here.
+                                    ' Any other sweep but 2 drafts no skirt.
+                                    Case 1, 3
                                         StraightGatheredSkirtFront()
                                         StraightGatheredSkirtBack()
                                     Case 2
