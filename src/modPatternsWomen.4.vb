@@ -147,10 +147,10 @@ Partial Module modPatternsWomen
                             Case 4
                                 Select Case udtStyle.NumGores
                                     Case 1
-                                        Call FlaredGoredElasticSkirtFront()
+                                        Call FlaredGoredSkirtFront()
                                         Call FlaredGoredElasticSkirtBack()
                                     Case 2
-                                        Call FlaredTenGoredElasticSkirtFront()
+                                        Call FlaredTenGoredSkirtFront()
                                         Call FlaredTenGoredElasticSkirtBack()
                                 End Select
                             Case 3
