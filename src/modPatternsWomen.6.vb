@@ -77,14 +77,13 @@ Partial Module modPatternsWomen
                             Then Call TieTopFacingFront()
 
                         Case "D1103-W"
-                            ' Under this garment type, closures 4 and 6 match neither case, so
-                            ' nothing is drawn. Types 5 and 7 send them to the plain strapless
-                            ' facing.
+                            ' Under this garment type, closures 4 and 6 go to the plain strapless
+                            ' facing, as under types 5 and 7.
                             Select Case udtStyle.UClosure
                                 Case 1, 2, 3, 7, 8
 
                                 Call StraplessSheathFacingFrontClosure()
-                                Case 0, 5
+                                Case 0, 4, 5, 6
 
                                     Call StraplessSheathFacingFront()
                             End Select
