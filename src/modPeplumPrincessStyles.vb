@@ -542,8 +542,6 @@ Module modPeplumPrincessStyles
         BSideWaist.Y = BackFinLength
         AddLineBP(BArmDepth, BSideWaist)
 
-        AddLineBP(WaistRightDart, BSideWaist)
-
         'add a side back waist dart
         AddLineBP(WaistRightDart, BSideWaist)
         'store the bottom back waistline for the pdf file
@@ -1005,7 +1003,7 @@ Module modPeplumPrincessStyles
         If udtStyle.FDartShape = 2 And udtStyle.FDarts = 4 Or
             giGarmentType = 4 Then       'Shoulder Tie
             'add a dart mark for the dart in the neckline shoulder
-            Locate(BNeckPt, gdpLeftBackDt, 0.5, P1)
+            Locate(NeckPt, gdpLeftBackDt, 0.5, P1)
             FilledEaseCircleMarking(P1)
         End If
 
@@ -1043,7 +1041,7 @@ Module modPeplumPrincessStyles
         End If
 
         AddArcBP(ShoulderPt, UarmMid, ArmscyeTop)
-        gdBArmTop = LENGTHOFARC(gdpBShldPt, UarmMid, ArmscyeTop)
+        gdBArmTop = LENGTHOFARC(ShoulderPt, UarmMid, ArmscyeTop)
 
         'keep the underarm edge the same length
         Select Case udtStyle.BeltedBack
@@ -1209,6 +1207,7 @@ Module modPeplumPrincessStyles
                 FSideWaist.X = FArmDepth.X
             End If
 
+            HemAllowance = udtSetting.SeamAll
 
             'NOW START THE INTERIOR
             DrawNecklineFront(SideDartAngle, FrontFinLength, BustAdj, HemAllowance, 100, colUFront)
@@ -1470,6 +1469,8 @@ Module modPeplumPrincessStyles
         'shoulder dart
         ShoulderPt.X = gdpBShldPt.X
         ShoulderPt.Y = gdpBShldPt.Y
+        BNeckPt.X = gdpBNeckPt.X
+        BNeckPt.Y = gdpBNeckPt.Y
         ' The side back seam starts from the same dart point toward gdpRightBackDt.
         AddLineBP(BUDartPoint, gdpRightBackDt)
         DrawBackShoulderLine(BNeckPt, ShoulderPt)
@@ -2124,6 +2125,7 @@ Module modPeplumPrincessStyles
         If udtStyle.WaistFit = 3 Then
             ' Waist fit 3 puts the side waist below the arm depth and draws no separate side seam.
             BSideWaist.X = BArmDepth.X
+            BSideWaist.Y = BackFinLength
         Else
             BSideWaist.X = -(gdBodyWidth - (BHip - 0.75))
             BSideWaist.Y = BackFinLength
