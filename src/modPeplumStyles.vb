@@ -90,6 +90,7 @@ Module modPeplumStyles
             Depth = (udtMeas.Cf / 3) * 2
 
             CalcSheathSideBustDart(SideTop, SideBottom, FSideWaist, FArmDepth, SideDartCenter, SideDartPt)
+            SideDartAngle = CalcAngle(FUDartPoint, SideTop, SideBottom)
 
             FArmDepth.Y = FArmDepth.Y + BustAdj * 2
             ' In VB 3 / 4 is floating division and gives 0.75, so the side waist starts 0.75
@@ -1312,6 +1313,9 @@ Module modPeplumStyles
 
         Locate(BArmDepth, BSideWaist, gdFSideseamLength, BSideHem)
 
+        BNeckPt.X = gdpBNeckPt.X
+        BNeckPt.Y = gdpBNeckPt.Y
+
         ShoulderPt.X = gdpBShldPt.X
         ShoulderPt.Y = gdpBShldPt.Y
 
@@ -1357,7 +1361,7 @@ Module modPeplumStyles
 
         gdEmpireBWaistLength = LINELENGTH(dpP0, BSideWaist)
 
-        If udtStyle.BeltedFront Then
+        If udtStyle.BeltedBack Then
             dpP0.X = -gdBodyWidth
             dpP0.Y = BackFinLength
             dpP1.X = -(gdBodyWidth - (BHip - 3 / 4))
@@ -1445,12 +1449,12 @@ Module modPeplumStyles
         AddLineBP(CfWaistPt, FSideWaist)
 
         ' A peplum ending at least 1 above hip depth is handled here. A waist wider than the hem
-        ' goes straight to FSideHip; otherwise the seam curves through a point 0.25 above the hem.
+        ' goes straight to FSideHem; otherwise the seam curves through a point 0.25 above the hem.
         If udtSetting.FinLength <= (udtSetting.HipDepth - 1) Then
             If FSideWaist.X < FSideHem.X Then
-                AddLineBP(FSideWaist, FSideHip)
+                AddLineBP(FSideWaist, FSideHem)
             ElseIf Math.Abs(FSideHem.X - FSideWaist.X) < 0.1 Then
-                AddLineBP(FSideWaist, FSideHip)
+                AddLineBP(FSideWaist, FSideHem)
             Else : AddArcBP(FSideWaist, FSideHip1, FSideHem)
             End If
         ElseIf udtSetting.FinLength = udtSetting.HipDepth Then
@@ -1504,10 +1508,9 @@ Module modPeplumStyles
         gActiveCAD.SetLayer(-1, 132)
         gActiveCAD.SetColor(-1, colYBack)
 
-        ' BackFinLength is an Integer, so the negated FinLength is rounded to a whole number, with
-        ' halves going to even: 7.5 gives -8 and 6.5 gives -6. Every back Y below uses the rounded
-        ' value.
-        Dim BackFinLength As Integer = -udtSetting.FinLength
+        ' BackFinLength is the negated FinLength, kept exact as on the front. Every back Y below
+        ' uses this value.
+        Dim BackFinLength As Double = -udtSetting.FinLength
         HemAllowance = udtSetting.SeamAll
 
         If (udtStyleText.PeplumStyle = "Split") Then BackFinLength += 2
@@ -1535,7 +1538,7 @@ Module modPeplumStyles
             ' This test is mirrored: on the back a larger X is closer to the centre back, so a
             ' waist narrower than the hip takes the straight line.
             If BSideWaist.X > BSideHip1.X Then
-                AddLineBP(BSideWaist, BSideHip)
+                AddLineBP(BSideWaist, BSideHem)
             Else : AddArcBP(BSideWaist, BSideHip1, BSideHem)
             End If
         ElseIf (udtSetting.FinLength = (udtSetting.HipDepth)) Then
@@ -1853,7 +1856,7 @@ Module modPeplumStyles
         dpP0.X = (MyFinLength - LargeArcRad - udtSetting.FinLength - udtSetting.RaiseWaist)
         dpP0.Y = MyFinLength
         dpP1.X = MyFinLength
-        dpP1.Y = (MyFinLength - LargeArcRad - udtSetting.FinLength + udtSetting.RaiseWaist)
+        dpP1.Y = (MyFinLength - LargeArcRad - udtSetting.FinLength - udtSetting.RaiseWaist)
         dpP2.X = (MyFinLength + LargeArcRad + udtSetting.FinLength + udtSetting.RaiseWaist)
         dpP2.Y = MyFinLength
         AddArcBP(dpP0, dpP1, dpP2)
@@ -2246,10 +2249,10 @@ Module modPeplumStyles
 
         Dim Spacing As Point2d
 
-        ' Pleat centres start at Width / NumPleats and step by Width / (NumPleats + 1). With Width
-        ' 19 and 3 pleats they fall at 6.33, 11.08 and 15.83. When NumPleats is 0, Width / 0 is
-        ' Double division and gives Infinity without an error, and the loop body then never runs.
-        Spacing.X = (Width / NumPleats)
+        ' Pleat centres start at Width / (NumPleats + 1) and step by the same amount. With Width
+        ' 19 and 3 pleats they fall at 4.75, 9.5 and 14.25. When NumPleats is 0 the loop body
+        ' never runs.
+        Spacing.X = (Width / (NumPleats + 1))
         Spacing.Y = FinLength
 
         Dim SpaceTotal As Double
@@ -2608,7 +2611,7 @@ Module modPeplumStyles
             P3.Y = 0
 
             Spacing.X = BeltHeight / (TotalPleats + 1)
-            Spacing.Y = 0
+            Spacing.Y = BeltHeight / (TotalPleats + 1)
 
             For iCtr = 1 To TotalPleats
                 dpP0.X = FExtension
@@ -2638,7 +2641,7 @@ Module modPeplumStyles
                 SpaceTotal += (BeltHeight) / (TotalPleats + 1)
             Next iCtr
         ElseIf (udtStyleText.MidriffStyle = "Pleated") Then
-            P5.X = (-dpWaistLine) - dpWidth * 2 / 3
+            P5.X = -(dpWidth * 3 / 2)
             P5.Y = BeltHeight
 
             For iCtr = 1 To TotalPleats
@@ -2825,7 +2828,7 @@ Module modPeplumStyles
             P3.Y = 0
 
             Spacing.X = BeltHeight / (TotalPleats + 1)
-            Spacing.Y = 0
+            Spacing.Y = BeltHeight / (TotalPleats + 1)
 
             For iCtr = 1 To TotalPleats
                 dpP0.X = (-(gdBodyWidth + BExtension))
