@@ -63,6 +63,7 @@ Friend Module modPhotos
                 iY = img.Height
                 resizeImage(sFileName, destFolder, destFileName, iX, iY)
             End If
+            img.Dispose()
 
         Catch ex As Exception
             Dim st As String = MethodBase.GetCurrentMethod.Name
@@ -104,6 +105,7 @@ Friend Module modPhotos
                 iY = img.Height
                 resizeImage(sFileName, destFolder, destFileName, iX, iY)
             End If
+            img.Dispose()
 
         Catch ex As Exception
             Dim st As String = MethodBase.GetCurrentMethod.Name
@@ -135,25 +137,30 @@ Friend Module modPhotos
                 If fName.EndsWith(".jpg") Or fName.EndsWith(".jpeg") Or fName.EndsWith(".JPG") _
                       Or fName.EndsWith(".JPEG") Then
                     ' When FileInUse reports the target as busy, the resized copy is not saved.
-                    If Not FileInUse(fName) Then photo.ResizePhoto(iSourceImage, New Size(x, _
-                                                    y)).Save(fName, ImageFormat.Jpeg)
+                    If Not FileInUse(fName) Then SaveResized(photo, x, y, ImageFormat.Jpeg)
                 ElseIf fName.EndsWith(".gif") Then
-                    If Not FileInUse(fName) Then photo.ResizePhoto(iSourceImage, New Size(x, _
-                                                    y)).Save(fName, ImageFormat.Gif)
+                    If Not FileInUse(fName) Then SaveResized(photo, x, y, ImageFormat.Gif)
                 ElseIf fName.EndsWith(".bmp") Then
-                    If Not FileInUse(fName) Then photo.ResizePhoto(iSourceImage, New Size(x, _
-                                                    y)).Save(fName, ImageFormat.Bmp)
+                    If Not FileInUse(fName) Then SaveResized(photo, x, y, ImageFormat.Bmp)
                 ElseIf fName.EndsWith(".png") Then
-                    If Not FileInUse(fName) Then photo.ResizePhoto(iSourceImage, New Size(x, _
-                                                    y)).Save(fName, ImageFormat.Png)
+                    If Not FileInUse(fName) Then SaveResized(photo, x, y, ImageFormat.Png)
                 End If
             End If          'End for the destFolder
 
         Catch ex As Exception
             Dim st As String = MethodBase.GetCurrentMethod.Name
             GeneralError(st, ex)
+        Finally
+            If iSourceImage IsNot Nothing Then iSourceImage.Dispose()
         End Try
 
+    End Sub
+
+    Private Sub SaveResized(ByVal photo As Photo, ByVal x As Integer, ByVal y As Integer, _
+                                ByVal format As ImageFormat)
+        Using resized As Image = photo.ResizePhoto(iSourceImage, New Size(x, y))
+            resized.Save(fName, format)
+        End Using
     End Sub
 
 #End Region
@@ -173,8 +180,8 @@ Friend Module modPhotos
         '
         '   Note:               This block of code is accessed from the frmMeasure cmdSave_Click event.
         '==========================================================================================
-        Dim cnn As SqlCeConnection
-        Dim cmd As SqlCeCommand
+        Dim cnn As SqlCeConnection = Nothing
+        Dim cmd As SqlCeCommand = Nothing
         Dim dtaArray As Byte()
 
         Try
@@ -197,6 +204,9 @@ Friend Module modPhotos
             End If
         Catch ex As SqlCeException
             GeneralError(MethodBase.GetCurrentMethod.Name, ex)
+        Finally
+            If cmd IsNot Nothing Then cmd.Dispose()
+            If cnn IsNot Nothing Then cnn.Dispose()
         End Try
 
     End Sub
@@ -212,8 +222,8 @@ Friend Module modPhotos
 
         '   Note:               This block of code is accessed from the frmMeasure cmdDelete_Click event.
         '==========================================================================================
-        Dim cnn As SqlCeConnection
-        Dim cmd As SqlCeCommand
+        Dim cnn As SqlCeConnection = Nothing
+        Dim cmd As SqlCeCommand = Nothing
 
         Try
             ' Command to update current pattern data record.
@@ -228,6 +238,9 @@ Friend Module modPhotos
             cnn.Close()
         Catch ex As SqlCeException
             GeneralError(MethodBase.GetCurrentMethod.Name, ex)
+        Finally
+            If cmd IsNot Nothing Then cmd.Dispose()
+            If cnn IsNot Nothing Then cnn.Dispose()
         End Try
 
     End Sub
@@ -238,8 +251,8 @@ Friend Module modPhotos
 
         '   Parameters:         sField = SqlCE field name
         '==========================================================================================
-        Dim cnn As SqlCeConnection
-        Dim cmd As SqlCeCommand
+        Dim cnn As SqlCeConnection = Nothing
+        Dim cmd As SqlCeCommand = Nothing
 
         Try
             cnn = New SqlCeConnection(gsChartsData)
@@ -249,15 +262,22 @@ Friend Module modPhotos
 
             cnn.Open()
             ' ExecuteScalar returns the first column of the first matching row.
-            Dim PatImage() As Byte = cmd.ExecuteScalar
+            Dim PatImage() As Byte = TryCast(cmd.ExecuteScalar, Byte())
             cnn.Close()
-            Using ms As New MemoryStream(PatImage)
-                picMeasPhoto(iImage).Image = Image.FromStream(ms)
-                picMeasPhoto(iImage).SizeMode = PictureBoxSizeMode.Zoom
-            End Using
+            If PatImage IsNot Nothing Then
+                Using ms As New MemoryStream(PatImage)
+                    Using srcImage As Image = Image.FromStream(ms)
+                        picMeasPhoto(iImage).Image = New Bitmap(srcImage)
+                    End Using
+                    picMeasPhoto(iImage).SizeMode = PictureBoxSizeMode.Zoom
+                End Using
+            End If
 
         Catch ex As SqlCeException
             GeneralError(MethodBase.GetCurrentMethod.Name, ex)
+        Finally
+            If cmd IsNot Nothing Then cmd.Dispose()
+            If cnn IsNot Nothing Then cnn.Dispose()
         End Try
 
     End Sub

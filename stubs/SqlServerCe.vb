@@ -16,6 +16,7 @@ Namespace System.Data.SqlServerCe
     ''' A connection to the database file named by "Data Source=" in the connection string.
     ''' </summary>
     Public Class SqlCeConnection
+        Inherits ComponentModel.Component
 
         Friend ReadOnly oSqlite As SqliteConnection
 
@@ -33,6 +34,11 @@ Namespace System.Data.SqlServerCe
 
         Public Sub Close()
             oSqlite.Close()
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal bDisposing As Boolean)
+            If bDisposing Then oSqlite.Dispose()
+            MyBase.Dispose(bDisposing)
         End Sub
 
         ''' <summary>
@@ -70,6 +76,7 @@ Namespace System.Data.SqlServerCe
     End Class
 
     Public Class SqlCeCommand
+        Inherits ComponentModel.Component
 
         ''' <summary>
         ''' A number (digits, decimals, exponent) followed straight by a letter: the number ends
@@ -151,6 +158,7 @@ Namespace System.Data.SqlServerCe
     End Class
 
     Public Class SqlCeDataAdapter
+        Inherits ComponentModel.Component
 
         Public Property SelectCommand As SqlCeCommand
 
