@@ -342,9 +342,10 @@ Module modPockets
         dpP0.Y = FSideHip.Y - 2.0
         ' The middle point of the bottom arc lies BagDepth below the hip. The arc starts at the
         ' end of the 0.375 slant drawn above.
-        dpP1.X = RPocketBottom.X + FSideHip.X / 2.0
+        dpP1.X = (RPocketBottom.X + FSideHip.X) / 2.0
         dpP1.Y = FSideHip.Y - udtSetting.BagDepth
         AddArcBP(dpP0, dpP1, RPocketBottom)
+        MidPocketHem = dpP1
         P0.X = RPocketWaist.X - 2.0
         P0.Y = RPocketWaist.Y - 1.0
         P1.X = RPocketWaist.X - 2.0
