@@ -106,6 +106,7 @@ Module modPrintMeasures
             If udtGlobal.BodyType = eBODY_TYPE.WOMEN Then
                 sLabel = "Bra Cup Size:"
                 sData = udtMeas.BraCupSize
+                InsertTextWithLabel(sLabel, sData, sBodyText)
             End If
 
             ' Whether the notes section appears depends on the rtfNotes editor having text, while
@@ -197,6 +198,7 @@ Module modPrintMeasures
 
             If udtGlobal.BodyType = eBODY_TYPE.WOMEN Then
                 sLabel = "Bra Cup Size:"
+                InsertTextWithLabel(sLabel, sData, sBodyText)
             End If
 
             InsertHelpFooterHTML(sBodyText)
