@@ -3137,7 +3137,7 @@ Module modPurses
         Call SetMirrorLineXData(glEHandle0)
         dpP1.X = 0
         dpP1.Y = udtAccess.Depth - 1 / 8
-        Call DrawFoldlineText(104, dpP0, 0)
+        Call DrawFoldlineText(104, dpP1, -90)
         dpP0.X = 0
         dpP0.Y = udtAccess.Depth
         dpP1.X = 1 / 4
