@@ -174,7 +174,7 @@ Module modSettings
                                                 ", formMainWidth = " & udtGlobal.formMainSize.Width & ", formMainHeight = " & udtGlobal.formMainSize.Height &
                                                 ", formHelpX = " & udtGlobal.formHelpPt.X & ", formHelpY = " & udtGlobal.formHelpPt.Y &
                                                ", formHelpWidth = " & udtGlobal.formHelpSize.Width & ", formHelpHeight = " & udtGlobal.formHelpSize.Height &
-                                                "WHERE ID = 1"
+                                                " WHERE ID = 1"
             ' Text fields go in as parameters. Numbers and booleans are inlined, and booleans are
             ' quoted as True/False text. TextHeight is formatted with the invariant culture so
             ' 0.25 is never written as 0,25 under a comma-decimal locale.
@@ -258,10 +258,12 @@ Module modSettings
             dInfo = IO.Directory.CreateDirectory(sTempPath)
             If IO.Directory.Exists(sDataPath) Then CopyFilesAndFolders(New IO.DirectoryInfo(sDataPath), dInfo)
 
-            ' This is only reached on success. An exception skips this reset.
+            ' This is only reached on success. The handler below resets it after an exception.
             frmMain.Cursor = Cursors.Default
 
         Catch ex As Exception
+
+            frmMain.Cursor = Cursors.Default
 
             GeneralErrorNoDialog(System.Reflection.MethodBase.GetCurrentMethod.Name, ex)
 
