@@ -235,9 +235,8 @@ Module modNotchedCollars
                 Else
                     HemAllowance = udtSetting.HemWidth
                 End If
-            ' Garment type 5 sets no HemAllowance here, so the hem seam lines use the module field
-            ' as it was last set.
             Case 5
+                HemAllowance = udtSetting.HemWidth
                 Select Case udtStyle.ULength
                     Case 1, 2
                         dLength = 0 - udtSetting.Blousing
@@ -1144,6 +1143,7 @@ Module modNotchedCollars
                 dLength = 0 - udtSetting.FinLength
                 HemAllowance = udtSetting.HemWidth
             Case 5
+                HemAllowance = udtSetting.HemWidth
                 Select Case udtStyle.ULength
                     Case 1, 2
                         dLength = 0 - udtSetting.Blousing
@@ -1438,12 +1438,13 @@ Module modNotchedCollars
             If udtGlobal.BodyType = 0 Then Call BustCupAdjustment(dBustAdj)
         End If
 
-        ' dLength stays 0 when no case matches, and type 5 leaves HemAllowance at its last value.
+        ' dLength stays 0 when no case matches.
         Select Case giGarmentType
             Case 2, 4, 7
                 dLength = 0 - udtSetting.FinLength
                 HemAllowance = udtSetting.HemWidth  'facing piece uses hem allow = hemwidth
             Case 5
+                HemAllowance = udtSetting.HemWidth
                 Select Case udtStyle.ULength
                     Case 1, 2
                         dLength = 0 - udtSetting.Blousing

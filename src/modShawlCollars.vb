@@ -297,9 +297,9 @@ Module modShawlCollars
                 ' uses +RaiseWaist, the only positive case.
                 FacingFinLength = -udtSetting.FinLength
                 HemAllowance = udtSetting.HemWidth
-            ' Garment type 5 never sets HemAllowance, so the allowance lines below use the value
-            ' left by an earlier call.
+            ' Garment type 5 takes the full hem width, as types 2, 4, 7 and 3 do.
             Case 5
+                HemAllowance = udtSetting.HemWidth
                 Select Case udtStyle.ULength
                     Case 1, 2
                         FacingFinLength = -udtSetting.Blousing
@@ -806,6 +806,7 @@ Module modShawlCollars
                 FacingFinLength = -udtSetting.FinLength
                 HemAllowance = udtSetting.HemWidth
             Case 5
+                HemAllowance = udtSetting.HemWidth
                 Select Case udtStyle.ULength
                     Case 1, 2
                         FacingFinLength = -udtSetting.Blousing
@@ -1132,16 +1133,17 @@ Module modShawlCollars
                 dRollAmount = 3
         End Select
 
-        ' The marking point carries the 2*BustAdj lift but is not copied into CfNeckPt.
+        ' The marking point carries the 2*BustAdj lift and is copied into CfNeckPt.
         dpP1.x = FExtension
         dpP1.y = udtMeas.Cf - udtSetting.FNeckDepth + (BustAdj * 2)
         DrawMarkings(gdpFNeckPt, dpP1)
+        CfNeckPt.x = FExtension
+        CfNeckPt.y = udtMeas.Cf - udtSetting.FNeckDepth + (BustAdj * 2)
 
         'Draw the darts that measure length only
         LegLength = LINELENGTH(CfNeckPt, gdpFNeckPt)
 
-        ' CfNeckPt is not assigned in this routine, so this length uses whatever an earlier call
-        ' left in it. The markings above use the lifted dpP1 instead.
+        ' CfNeckPt is the same lifted point used for the markings above.
         Locate(CfNeckPt, gdpFNeckPt, LegLength + gdBNeckLength, P6)
 
         LegLength = gdBNeckLength
@@ -1324,8 +1326,8 @@ Module modShawlCollars
     End Sub
 
     ''' <summary>
-    ''' Facing version of NotchedShawlCollar. BustAdj is never set here, so the module field's
-    ''' current value is used throughout.
+    ''' Facing version of NotchedShawlCollar. BustAdj is set here the same way as in the other
+    ''' facings.
     ''' </summary>
     Friend Sub NotchedShawlFacing()
 
@@ -1334,6 +1336,15 @@ Module modShawlCollars
         gActiveCAD.SetColor(-1, colFacingFront)
 
         GetExtensions(FExtension, BExtension)
+
+        'Get bust cup adjustment
+        If udtStyle.FDarts = 0 Then
+            BustAdj = 0
+        Else
+            If udtGlobal.BodyType = 0 Then
+                BustCupAdjustment(BustAdj)
+            End If
+        End If
 
         'Change degrees to a value
         Select Case udtStyle.CollarRollType
@@ -1357,6 +1368,7 @@ Module modShawlCollars
                 FacingFinLength = -udtSetting.FinLength
                 HemAllowance = udtSetting.HemWidth
             Case 5
+                HemAllowance = udtSetting.HemWidth
                 Select Case udtStyle.ULength
                     Case 1, 2
                         FacingFinLength = -udtSetting.Blousing
@@ -1388,12 +1400,13 @@ Module modShawlCollars
         dpP1.x = FExtension
         dpP1.y = udtMeas.Cf - udtSetting.FNeckDepth + (BustAdj * 2)
         DrawMarkings(gdpFNeckPt, dpP1)
+        CfNeckPt.x = FExtension
+        CfNeckPt.y = udtMeas.Cf - udtSetting.FNeckDepth + (BustAdj * 2)
 
         'Draw the darts that measure length only
         LegLength = LINELENGTH(CfNeckPt, gdpFNeckPt)
 
-        ' CfNeckPt is not assigned in this routine either, so this reference uses an earlier
-        ' routine's value.
+        ' CfNeckPt is the same lifted point used for the markings above.
         Locate(CfNeckPt, gdpFNeckPt, LegLength + gdBNeckLength, P6)
 
         LegLength = gdBNeckLength
@@ -1721,12 +1734,13 @@ Module modShawlCollars
         dpP1.x = FExtension
         dpP1.y = udtMeas.Cf - udtSetting.FNeckDepth + (BustAdj * 2)
         DrawMarkings(gdpFNeckPt, dpP1)
+        CfNeckPt.x = FExtension
+        CfNeckPt.y = udtMeas.Cf - udtSetting.FNeckDepth + (BustAdj * 2)
 
         'Draw the darts that measure length only
         LegLength = LINELENGTH(CfNeckPt, gdpFNeckPt)
 
-        ' CfNeckPt is not assigned in this routine, so this reference uses an earlier routine's
-        ' value.
+        ' CfNeckPt is the same lifted point used for the markings above.
         Locate(CfNeckPt, gdpFNeckPt, LegLength + gdBNeckLength, P6)
 
         LegLength = gdBNeckLength
@@ -1844,6 +1858,7 @@ Module modShawlCollars
                 FacingFinLength = -udtSetting.FinLength
                 HemAllowance = udtSetting.HemWidth
             Case 5
+                HemAllowance = udtSetting.HemWidth
                 Select Case udtStyle.ULength
                     Case 1, 2
                         FacingFinLength = -udtSetting.Blousing
@@ -1885,11 +1900,13 @@ Module modShawlCollars
         dpP1.x = FExtension
         dpP1.y = udtMeas.Cf - udtSetting.FNeckDepth + (BustAdj * 2)
         DrawMarkings(gdpFNeckPt, dpP1)
+        CfNeckPt.x = FExtension
+        CfNeckPt.y = udtMeas.Cf - udtSetting.FNeckDepth + (BustAdj * 2)
 
         'Draw the darts that measure length only
         LegLength = LINELENGTH(CfNeckPt, gdpFNeckPt)
 
-        ' CfNeckPt is read here but not assigned in this routine.
+        ' CfNeckPt is the same lifted point used for the markings above.
         Locate(CfNeckPt, gdpFNeckPt, LegLength + gdBNeckLength, P6)
 
         LegLength = gdBNeckLength
@@ -2182,8 +2199,8 @@ Module modShawlCollars
         ' the plain gdBNeckLength.
         LegLength = gdBNeckLength + 0.125
 
-        ' dRollAmount is never set in BandNeckline, so this rotation uses the value the last
-        ' collar routine left, for example -0.5 after a Shelley call.
+        ' A band has no roll, whatever an earlier collar routine left in dRollAmount.
+        dRollAmount = 0
         dAngle = INCHtoRAD(gdpFNeckPt, P6, dRollAmount)
 
         LinePt(gdpFNeckPt, P6, LegLength, dAngle, CbNeckPt)
@@ -2351,6 +2368,7 @@ Module modShawlCollars
 
         LegLength = gdBNeckLength + 0.125
 
+        dRollAmount = 0
         dAngle = INCHtoRAD(gdpFNeckPt, P6, dRollAmount)
 
         LinePt(gdpFNeckPt, P6, LegLength, dAngle, CbNeckPt)
@@ -2421,8 +2439,10 @@ Module modShawlCollars
 
                 dpP1.x = FExtension
                 dpP1.y = FacingFinLength + 3
-                ' CfNeckPt is not assigned in this routine, so the V hem front line starts from
-                ' the value an earlier routine left.
+                ' The V hem front line starts from the lifted centre-front neck at the front
+                ' extension.
+                CfNeckPt.x = FExtension
+                CfNeckPt.y = udtMeas.Cf - udtSetting.FNeckDepth + (BustAdj * 2)
                 AddLineBP(CfNeckPt, dpP1)
 
                 dpP0.x = FExtension
@@ -2529,7 +2549,7 @@ Module modShawlCollars
 
     ''' <summary>
     ''' Back roll is fixed at -0.5 rather than taken from CollarRollType. That value stays in the
-    ''' module field, so a later BandNeckline call uses it too.
+    ''' module field, so a later routine that reads it without setting it uses it too.
     ''' </summary>
     Friend Sub ShelleyNeckline(ByVal BustAdj As Double, ByVal iLayerNum As Integer, ByVal LayerColor As System.Drawing.Color)
 
@@ -2669,12 +2689,12 @@ Module modShawlCollars
 
         'Length of back may differ from front
         Select Case giGarmentType
-            ' Closures 1, 3 and 15 run the facing to the hem: half the hip depth for garment type
-            ' 5, the finished length otherwise. All other closures use a short facing of
+            ' Closures 1, 2, 3 and 15 run the facing to the hem: half the hip depth for garment
+            ' type 5, the finished length otherwise. All other closures use a short facing of
             ' FacingWidth.
             Case 5 'Waistcoast
                 Select Case udtStyle.UClosure
-                    Case 1, 3, 15
+                    Case 1, 2, 3, 15
                         FacingFinLength = -(udtSetting.HipDepth / 2)
                     Case Else
                         FacingFinLength = udtSetting.FacingWidth
@@ -2682,7 +2702,7 @@ Module modShawlCollars
 
             Case Else
                 Select Case udtStyle.UClosure
-                    Case 1, 3, 15
+                    Case 1, 2, 3, 15
                         FacingFinLength = -udtSetting.FinLength
                     Case Else
                         FacingFinLength = udtSetting.FacingWidth
@@ -3662,9 +3682,8 @@ Module modShawlCollars
                         dpP1.y = FacingFinLength
                         AddLineBP(dpP0, dpP1)
 
-                    ' Only closure 3 gets the zipper edge here; 15 draws no front edge, unlike the
-                    ' other facings.
-                    Case 3
+                    ' Closures 3 and 15 get the zipper edge here, as in the other facings.
+                    Case 3, 15 'Zipper closure
                         dpP1.x = 0
                         dpP1.y = FacingFinLength
                         AddLineBP(CfNeckPt, dpP1)
