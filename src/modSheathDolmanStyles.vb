@@ -533,7 +533,7 @@ Module modSheathDolmanStyles
 
         Locate(NeckPt, ShoulderPt, udtDefault.SleeveShortLen + 6 + gdFShLth, ShortTopPt)
         Locate(ShortTopPt, NeckPt, udtSetting.SleeveHemCir / 2, ShortBottomPt)
-        LinePt(ShortTopPt, ShortBottomPt, udtSetting.SleeveHemCir / 2, -gdRAngle, ShortBottomPt)
+        LinePt(ShortTopPt, ShortBottomPt, udtSetting.SleeveHemCir / 2, gdRAngle, ShortBottomPt)
         Select Case udtStyle.KimonoStyle
             Case 1
                 FindInt(ShortTopPt, ShortBottomPt, BottomWristPt, MidSidePt, ShortBottomPt)
@@ -972,8 +972,8 @@ Module modSheathDolmanStyles
         Locate(TopWristPt, ShoulderPt, udtSetting.SleeveHemCir / 2, BottomWristPt)
         LinePt(TopWristPt, BottomWristPt, udtSetting.SleeveHemCir / 2, gdRAngle, BottomWristPt)
 
-        LegLength = LINELENGTH(FArmDepth, FSideWaist)
-        Locate(FArmDepth, BottomWristPt, LegLength / 2, ptBustYokePt)  'INTERSECTS SIDE AT BUST LEVEL
+        LegLength = LINELENGTH(BArmDepth, BSideWaist)
+        Locate(BArmDepth, BottomWristPt, LegLength / 2, ptBustYokePt)  'INTERSECTS SIDE AT BUST LEVEL
         ptYokePt.X = -gdBodyWidth
         Select Case udtStyle.YokeStyle
             Case 1, 4
