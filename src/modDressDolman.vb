@@ -103,6 +103,7 @@ Module modDressDolman
 			WaistLeftDart.y = WaistLeftDart.y - udtSetting.Blousing
 			WaistRightDart.y = WaistRightDart.y - udtSetting.Blousing
 			
+			SideDartAngle = 0
 			DrawNecklineFront(SideDartAngle, FrontFinLength, BustAdj, HemAllowance, 100, colUFront)
 			NeckPt.x = gdpFNeckPt.x
 			NeckPt.y = gdpFNeckPt.y
@@ -663,6 +664,7 @@ Module modDressDolman
 			WaistLeftDart.y = WaistLeftDart.y - udtSetting.Blousing
 			WaistRightDart.y = WaistRightDart.y - udtSetting.Blousing
 			
+			SideDartAngle = 0
 			DrawNecklineFront(SideDartAngle, FrontFinLength, BustAdj, HemAllowance, 100, colUFront)
 			
 			NeckPt.x = gdpFNeckPt.x

@@ -128,6 +128,7 @@ Module modJacketStyles
             FArmdepth.Y = Depth - udtSetting.Armdrop + 1 / 2
 
             'now draw the front neckline
+            SideDartAngle = 0
             DrawNecklineFront(SideDartAngle, FrontFinLength, BustAdj, HemAllowance, 100, colUFront)
 
             'make all the points

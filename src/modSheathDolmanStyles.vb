@@ -48,6 +48,7 @@ Module modSheathDolmanStyles
             Depth = udtMeas.Cf / 3 * 2      '  Depth at armhole Notch
             FArmDepth.X = -FChest
             FArmDepth.Y = Depth - 2 - udtSetting.Armdrop
+            SideDartAngle = 0
             DrawNecklineFront(SideDartAngle, FrontFinLength, BustAdj, HemAllowance, 100, colUFront)
             NeckPt.X = gdpFNeckPt.X
             NeckPt.Y = gdpFNeckPt.Y

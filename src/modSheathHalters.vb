@@ -40,6 +40,7 @@ Module modSheathHalters
             Call GetWaist(FWaist, BWaist)
             Call GetHip(FHip, BHip)
             Call CalcSheathSideBustDart(SideTop, SideBottom, FSideWaist, FArmDepth, SideDartCenter, SideDartPt)
+            SideDartAngle = CalcAngle(FUDartPoint, SideTop, SideBottom)
             ' Arm depth goes up by twice the bust adjustment and down by the arm drop; e.g.
             ' BustAdj 0.25 and Armdrop 0.5 cancel out.
             FArmDepth.Y = FArmDepth.Y + BustAdj * 2 - udtSetting.Armdrop
@@ -637,9 +638,8 @@ Module modSheathHalters
             Call GetHip(FHip, BHip)
             Depth = udtMeas.Cf / 3 * 2
             ' (FHip - 3/4 - FWaist) is shared among the torso darts; e.g. 10, 7 and 2 darts give
-            ' 1.125 each. With NumFTorsoDarts 0, Double division gives Infinity or NaN, not an
-            ' error.
-            FWDart = (FHip - 3 / 4 - FWaist) / udtStyle.NumFTorsoDarts
+            ' 1.125 each. With NumFTorsoDarts 0 the width is 0.
+            If udtStyle.NumFTorsoDarts > 0 Then FWDart = (FHip - 3 / 4 - FWaist) / udtStyle.NumFTorsoDarts Else FWDart = 0
             Call CalcSheathSideBustDart(SideTop, SideBottom, FSideWaist, FArmDepth, SideDartCenter, SideDartPt)
             SideDartAngle = CalcAngle(FUDartPoint, SideTop, SideBottom)
             FArmDepth.Y = FArmDepth.Y + BustAdj * 2
@@ -813,6 +813,9 @@ Module modSheathHalters
         ' BUDartPoint is lifted to the top edge only after the waist dart X positions have been
         ' taken from it.
         BUDartPoint.Y = BArmDepth.Y
+        Call GetExtensions(FExtension, BExtension)
+        CbNeckPt.X = -gdBodyWidth
+        CbNeckPt.Y = BArmDepth.Y
 
         Call DrawAlternateCenterBack(CbNeckPt, BackFinLength, HemAllowance, BExtension, 104, colUBack)
         dpP1.X = -gdBodyWidth

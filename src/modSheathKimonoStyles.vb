@@ -55,6 +55,7 @@ Module modSheathKimonoStyles
             FArmDepth.X = -FChest
 
             FArmDepth.Y = Depth - 2 - udtSetting.Armdrop
+            SideDartAngle = 0
             DrawNecklineFront(SideDartAngle, FrontFinLength, BustAdj, HemAllowance, 100, colUFront)
 
             NeckPt.X = gdpFNeckPt.X
