@@ -579,6 +579,8 @@ Module modSheathKimonoStyles
         GetLayer(iLayerNum, colLayerColor, 8)
         AddLineBP(ShoulderRight, TopWristPt)
 
+        Locate(NeckPt, TopWristPt, gdFShLth, ShoulderPt)
+
         FilledRectangleMarking(ShoulderPt)
 
         Locate(TopWristPt, ShoulderPt, udtSetting.SleeveHemCir / 2, BottomWristPt)
@@ -1065,7 +1067,7 @@ Module modSheathKimonoStyles
         dpP1.X = -(gdBodyWidth - 0.5) + udtSetting.BNeckWidth
         dpP1.Y = Cb + udtSetting.BNeckHeight
         AddLineBP(BNeck1, dpP1)
-        LegLength = LINELENGTH(dpP0, dpP1)
+        LegLength = LINELENGTH(BNeck1, dpP1)
 
         dpP0.X = -(gdBodyWidth - 0.5) + udtSetting.BNeckWidth
         dpP0.Y = Cb + udtSetting.BNeckHeight
@@ -1247,7 +1249,7 @@ Module modSheathKimonoStyles
         FHip = (udtMeas.HipCir + udtSetting.HipEase) / 4 + 3
         FChest = (udtMeas.ChestCir + udtSetting.ChestEase) / 4 + 3
 
-        CfShoulder = gdpFNeckPt.Y * 0.67
+        CfShoulder = CfAtNeck * 0.67
         Depth = udtMeas.Cf / 3 * 2 + 1 - udtMeas.Cb / 2
 
         ' Front and back share this width, which is the neck-to-side distance on both shoulders.
