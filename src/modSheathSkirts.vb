@@ -1534,9 +1534,9 @@ Module modSheathSkirts
             CalcBackSideHemInt(BSideWaist, BSideHip, BSideHem)
             If udtStyle.WaistFit = 1 Or udtStyle.WaistFit = 2 Then
                 If (BSideWaist.X > BSideHem.X) Then
-                    AddLineBP(BSideWaist, BSideHip)
+                    AddLineBP(BSideWaist, BSideHem)
                 ElseIf (Math.Abs(BSideHem.X - BSideWaist.X) < 0.1) Then
-                    AddLineBP(BSideWaist, BSideHip)
+                    AddLineBP(BSideWaist, BSideHem)
                 Else
                     dpP1.X = BSideHem.X
                     dpP1.Y = BSideHem.Y + 0.25
@@ -1565,9 +1565,9 @@ Module modSheathSkirts
                     CalcBackSideHemInt(BSideWaist, BSideHip, BSideHem)
                     If udtStyle.WaistFit = 1 Or udtStyle.WaistFit = 2 Then
                         If (BSideWaist.X > BSideHem.X) Then
-                            AddLineBP(BSideWaist, BSideHip)
+                            AddLineBP(BSideWaist, BSideHem)
                         ElseIf (Math.Abs(BSideHem.X - BSideWaist.X) < 0.1) Then
-                            AddLineBP(BSideWaist, BSideHip)
+                            AddLineBP(BSideWaist, BSideHem)
                         Else
                             dpP1.X = BSideHem.X
                             dpP1.Y = BSideHem.Y + 0.25
@@ -1948,14 +1948,13 @@ Module modSheathSkirts
                     LinePt(P1, dpP1, LegLength, dAngle, BSideHem)
                     If udtSetting.CbExtension = 0 Then BSideHem.Y = CbHem.Y
                     AddLineBP(P1, BSideHem)
-                    AddLineBP(WaistRightDart, BLDartPoint)
 
                     If udtSetting.FlareDepth >= udtSetting.LBDartLength Then
                         P2.X = BLDartPoint.X
                         P2.Y = BLDartPoint.Y
                         LegLength = LINELENGTH(P2, SideBackHem)
                         LinePt(P2, SideBackHem, LegLength, -dAngle, SideBackHem)
-                        AddLineBP(WaistRightDart, BLDartPoint)
+                        If Not giGarmentType = 3 Then AddLineBP(WaistRightDart, BLDartPoint)
                         SideBackHem.Y = CbHem.Y
                         AddLineBP(P2, SideBackHem)
                         FilledCircleMarking(BLDartPoint)
@@ -1964,7 +1963,7 @@ Module modSheathSkirts
                         P2.Y = BLDartPoint.Y
                         LegLength = LINELENGTH(P2, SideBackHem)
                         LinePt(P2, SideBackHem, LegLength, -dAngle, SideBackHem)
-                        AddLineBP(WaistRightDart, BLDartPoint)
+                        If Not giGarmentType = 3 Then AddLineBP(WaistRightDart, BLDartPoint)
                         SideBackHem.Y = CbHem.Y
                         AddLineBP(P2, SideBackHem)
                         FilledCircleMarking(BLDartPoint)
@@ -2034,10 +2033,10 @@ Module modSheathSkirts
                 dpP0.X = SideBackHem.X + 0.25
                 dpP0.Y = SideBackHem.Y
                 AddArcBP(BSideHem, dpP0, SideBackHem)
-                gdBHemline = LENGTHOFARC(SideBackHem, dpP0, BSideHem) + gdHemLength + gdBHemlineExt
+                gdBHemline = LENGTHOFARC(SideBackHem, dpP0, BSideHem) + gdBHemlineExt
             Else
                 DrawHemline(BSideHem, SideBackHem)
-                gdBHemline = LINELENGTH(SideBackHem, BSideHem) + gdHemLength + gdBHemlineExt
+                gdBHemline = LINELENGTH(SideBackHem, BSideHem) + gdBHemlineExt
             End If
 
             GetLayer(iLayerNum, colLayerColor, 2)
@@ -2051,7 +2050,7 @@ Module modSheathSkirts
                 BCenterHem.Y = CbHem.Y
                 AddLineBP(BLDartPoint, BCenterHem)
             Else
-                If udtSetting.FlareDepth <= udtSetting.LFDartLength Then
+                If udtSetting.FlareDepth <= udtSetting.LBDartLength Then
                     AddLineBP(WaistLeftDart, BLDartPoint)
                     FilledCircleMarking(BLDartPoint)
                     BCenterHem.X = BLDartPoint.X
@@ -2083,7 +2082,8 @@ Module modSheathSkirts
                     CbHem.X = -gdBodyWidth
                     CbHem.Y = BackFinLength
                     modMarkings.DrawHemline(CbHem, BCenterHem)
-                    gdHemLength = LENGTHOFARC(CbHem, dpP1, BCenterHem)
+                    gdHemLength = LINELENGTH(CbHem, BCenterHem)
+                    gdBHemline = gdBHemline + gdHemLength
                     'Draw Hemline for side back skirt
                     If udtSetting.SeamAll > 0 Then DrawFlaredGoredBackHemline(CbHem, WaistLeftDart, WaistRightDart, P1, BCenterHem, SideBackHem, BSideHem)
             End Select
@@ -2339,7 +2339,7 @@ Module modSheathSkirts
                 FCenterHem.Y = FrontFinLength
                 DrawHemline(gdpRightDartInt1, FCenterHem)
                 DrawHemline(gdpLeftDartInt1, FSideHem)
-                gdFHemline = LINELENGTH(gdpLeftDartInt1, FSideHem) - DartPoint.X + gdFHemlineExt
+                gdFHemline = LINELENGTH(gdpLeftDartInt1, FSideHem) + DartPoint.X + gdFHemlineExt
             Case 2
                 FCenterHem.X = 0
                 FCenterHem.Y = FrontFinLength
@@ -2452,9 +2452,9 @@ Module modSheathSkirts
         End Select
 
         DrawHemlineCurve(FSideHem, P0, FCenterHem)
-        ' As in the straight version, subtracting the negative DartPoint.X adds the center-to-dart
-        ' span to the curve length.
-        gdFHemline = LENGTHOFARC(FCenterHem, P0, FSideHem) - DartPoint.X + gdFHemlineExt
+        ' As in the straight version, the center-to-dart span, the size of DartPoint.X, is added
+        ' to the curve length.
+        gdFHemline = LENGTHOFARC(FCenterHem, P0, FSideHem) + Math.Abs(DartPoint.X) + gdFHemlineExt
 
         If udtSetting.SeamAll > 0 Then
             dpP0.X = DartPoint.X - udtSetting.SeamAll
@@ -2679,9 +2679,9 @@ Module modSheathSkirts
                 End If
             End If
             If (BSideWaist.X > BSideHem.X) Then
-                AddLineBP(BSideWaist, BSideHip)
+                AddLineBP(BSideWaist, BSideHem)
             ElseIf (Math.Abs(BSideHem.X - BSideWaist.X) < 0.1) Then
-                AddLineBP(BSideWaist, BSideHip)
+                AddLineBP(BSideWaist, BSideHem)
             Else
                 dpP1.X = BSideHem.X
                 dpP1.Y = BSideHem.Y + 0.25
@@ -2705,11 +2705,11 @@ Module modSheathSkirts
                         AddArcBP(BSideWaist, dpP1, BSideHem)
                     End If
                 Else
-                    ' When WaistFit is not 1 or 2, the back side hem Y is taken from
-                    ' FrontFinLength, the module field as last set.
+                    ' When WaistFit is not 1 or 2, the back side hem Y is set to the finished
+                    ' length.
                     If Not giGarmentType = 3 Then
                         If Not udtStyle.ULength = 4 Then
-                            BSideHem.Y = FrontFinLength
+                            BSideHem.Y = -udtSetting.FinLength
                         End If
                     End If
 
@@ -2725,9 +2725,9 @@ Module modSheathSkirts
                     End If
                     If udtStyle.WaistFit = 1 Or udtStyle.WaistFit = 2 Then
                         If (BSideWaist.X > BSideHem.X) Then
-                            AddLineBP(BSideWaist, BSideHip)
+                            AddLineBP(BSideWaist, BSideHem)
                         ElseIf (Math.Abs(BSideHem.X - BSideWaist.X) < 0.1) Then
-                            AddLineBP(BSideWaist, BSideHip)
+                            AddLineBP(BSideWaist, BSideHem)
                         Else
                             dpP1.X = BSideHem.X
                             dpP1.Y = BSideHem.Y + 0.25
@@ -2736,7 +2736,7 @@ Module modSheathSkirts
                     Else
                         If Not giGarmentType = 3 Then
                             If Not udtStyle.ULength = 4 Then
-                                BSideHem.Y = FrontFinLength
+                                BSideHem.Y = -udtSetting.FinLength
                             End If
                         End If
                         If BSideWaist.Y <> BSideHem.Y Then AddLineBP(BSideWaist, BSideHem)
@@ -3270,17 +3270,17 @@ Module modSheathSkirts
                 P2.Y = SideBLDartPoint.Y
                 P1.X = SideBLDartPoint.X
                 P1.Y = SideBLDartPoint.Y
-                AddLineBP(SideWaistRightDart, SideBLDartPoint)
+                AddLineBP(SideWaistLeftDart, SideBLDartPoint)
                 LegLength = LINELENGTH(P2, BsHem2)
-                LinePt(P2, BsHem2, LegLength, -dAngle, BsHem2)
+                LinePt(P2, BsHem2, LegLength, dAngle, BsHem2)
                 BsHem2.Y = CbHem.Y
                 AddLineBP(P2, BsHem2)
                 P2.X = BLDartPoint.X
                 P2.Y = BLDartPoint.Y
-                AddLineBP(BLDartPoint, WaistLeftDart)
+                AddLineBP(BLDartPoint, WaistRightDart)
                 AddLineBP(BLDartPoint, P2)
                 LegLength = LINELENGTH(P2, SideBackHem)
-                LinePt(P2, SideBackHem, LegLength, dAngle, SideBackHem)
+                LinePt(P2, SideBackHem, LegLength, -dAngle, SideBackHem)
                 SideBackHem.Y = BsHem2.Y
                 AddLineBP(P2, SideBackHem)
                 FilledRectangleMarking(BLDartPoint)
@@ -3301,7 +3301,7 @@ Module modSheathSkirts
             BCenterHem.Y = CbHem.Y
             AddLineBP(BLDartPoint, BCenterHem)
         Else
-            If udtSetting.FlareDepth <= udtSetting.LFDartLength Then
+            If udtSetting.FlareDepth <= udtSetting.LBDartLength Then
                 AddLineBP(WaistLeftDart, BLDartPoint)
                 FilledCircleMarking(BLDartPoint)
                 BCenterHem.X = BLDartPoint.X
