@@ -253,6 +253,8 @@ Module modSheathStyles
             DrawBustPt(BustAdj)
 
             DrawFrontShoulderLine(NeckPt, ShoulderPt, ShoulderRight, ShoulderLeft)
+            ArmscyeBottom.X = ArmscyeTop.X
+            ArmscyeBottom.Y = ArmscyeTop.Y
             DrawFrontArmhole(NeckPt, ShoulderPt, FChest, FArmDepth, UarmMid, ArmscyeTop, ArmscyeBottom)
             Select Case udtStyle.WaistFit
                 Case eWaistFit.Taper, eWaistFit.Tapered
@@ -750,9 +752,9 @@ Module modSheathStyles
         AddLineBP(BArmDepth, BSideHem)
 
         dpP0.X = -gdBodyWidth
-        dpP0.Y = FrontFinLength - udtSetting.CbExtension
+        dpP0.Y = BackFinLength - udtSetting.CbExtension
         dpP1.X = -gdBodyWidth + 0.25
-        dpP1.Y = FrontFinLength - udtSetting.CbExtension
+        dpP1.Y = BackFinLength - udtSetting.CbExtension
         DrawHemlineCurve(dpP0, dpP1, BSideHem)
         gdBHemline = LENGTHOFARC(dpP0, dpP1, BSideHem) + gdBHemlineExt
 
@@ -771,9 +773,9 @@ Module modSheathStyles
             Locate(BSideHem, BArmDepth, -HemAllowance, P0)
             DrawHemlineSeam(BSideHem, P0)
             dpP0.X = -gdBodyWidth
-            dpP0.Y = FrontFinLength - HemAllowance - udtSetting.CbExtension
+            dpP0.Y = BackFinLength - HemAllowance - udtSetting.CbExtension
             dpP1.X = -gdBodyWidth + 0.25
-            dpP1.Y = FrontFinLength - HemAllowance - udtSetting.CbExtension
+            dpP1.Y = BackFinLength - HemAllowance - udtSetting.CbExtension
             DrawHemlineSeamCurve(dpP0, dpP1, P0)
             AddSeams(104, colUBack, True)
         End If
@@ -1149,7 +1151,7 @@ Module modSheathStyles
         AddLineBP(P0, Offset)
         dpP0.X = -gdBodyWidth
         dpP0.Y = Offset.Y
-        DrawMarkings(NeckPt, dpP0)
+        DrawMarkings(Offset, dpP0)
         dpP0.X = -(gdBodyWidth + 0.25)
         dpP0.Y = Offset.Y + udtSetting.FacingWidth * 2
         dpP1.X = -gdBodyWidth
@@ -1603,6 +1605,8 @@ Module modSheathStyles
         dpP0.Y = 0.0#
         SeparatePieces(106, dpP0)
 
+        dpP0.X = -FHip
+        dpP0.Y = 0.0#
         Select Case udtStyle.HemlineSweep
             Case eHemlineSweep.Straight, eHemlineSweep.Curved
                 dpP0.X = -FHip
@@ -1611,8 +1615,6 @@ Module modSheathStyles
                 dpP0.X = -(udtSetting.HemFlare * 5)
                 dpP0.Y = 0.0#
         End Select
-        dpP0.X = -FHip
-        dpP0.Y = 0.0#
         SeparatePieces(105, dpP0)
         gdBackXOffset = dpP0.X
     End Sub
