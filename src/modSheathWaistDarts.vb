@@ -1166,6 +1166,10 @@ Module modSheathWaistDarts
                         WaistRightDart.X = WaistRightDart.X - dTopDist
                         FUDartPoint.X = FLDartPoint.X - dTopDist
                         FLDartPoint.X = FUDartPoint.X
+                        gdpLeftDartInt2.X = gdpLeftDartInt1.X - dTopDist
+                        gdpRightDartInt2.X = gdpRightDartInt1.X - dTopDist
+                        gdpLeftDartInt2.Y = gdpLeftDartInt1.Y
+                        gdpRightDartInt2.Y = gdpRightDartInt1.Y
                     Case 1
                         WaistLeftDart.X = WaistLeftDart.X + dTopDist
                         WaistRightDart.X = WaistRightDart.X + dTopDist
@@ -1173,6 +1177,8 @@ Module modSheathWaistDarts
                         FLDartPoint.X = FLDartPoint.X + dTopDist
                         gdpLeftDartInt2.X = gdpLeftDartInt1.X + dTopDist
                         gdpRightDartInt2.X = gdpRightDartInt1.X + dTopDist
+                        gdpLeftDartInt2.Y = gdpLeftDartInt1.Y
+                        gdpRightDartInt2.Y = gdpRightDartInt1.Y
                 End Select
                 pt1.X = FUDartPoint.X + FPleatFWDart / 2
                 pt1.Y = FUDartPoint.Y
@@ -1235,13 +1241,15 @@ Module modSheathWaistDarts
                         WaistRightDart.X = WaistRightDart.X - dTopDist
                         FUDartPoint.X = FLDartPoint.X - dTopDist
                         FLDartPoint.X = FUDartPoint.X
+                        gdpLeftDartInt2.X = gdpLeftDartInt2.X - dTopDist
+                        gdpRightDartInt2.X = gdpRightDartInt2.X - dTopDist
                     Case 1
                         WaistLeftDart.X = WaistLeftDart.X + dTopDist
                         WaistRightDart.X = WaistRightDart.X + dTopDist
                         FUDartPoint.X = FLDartPoint.X + dTopDist
                         FLDartPoint.X = FLDartPoint.X + dTopDist
-                        gdpLeftDartInt2.X = gdpLeftDartInt1.X + dTopDist
-                        gdpRightDartInt2.X = gdpRightDartInt1.X + dTopDist
+                        gdpLeftDartInt2.X = gdpLeftDartInt2.X + dTopDist
+                        gdpRightDartInt2.X = gdpRightDartInt2.X + dTopDist
                 End Select
 
                 pt1.X = FUDartPoint.X + FPleatFWDart / 2
@@ -1304,13 +1312,15 @@ Module modSheathWaistDarts
                         WaistRightDart.X = WaistRightDart.X - dTopDist
                         FUDartPoint.X = FLDartPoint.X - dTopDist
                         FLDartPoint.X = FUDartPoint.X
+                        gdpLeftDartInt2.X = gdpLeftDartInt2.X - dTopDist
+                        gdpRightDartInt2.X = gdpRightDartInt2.X - dTopDist
                     Case 1
                         WaistLeftDart.X = WaistLeftDart.X + dTopDist
                         WaistRightDart.X = WaistRightDart.X + dTopDist
                         FUDartPoint.X = FLDartPoint.X + dTopDist
                         FLDartPoint.X = FLDartPoint.X + dTopDist
-                        gdpLeftDartInt2.X = gdpLeftDartInt1.X + dTopDist
-                        gdpRightDartInt2.X = gdpRightDartInt1.X + dTopDist
+                        gdpLeftDartInt2.X = gdpLeftDartInt2.X + dTopDist
+                        gdpRightDartInt2.X = gdpRightDartInt2.X + dTopDist
                 End Select
 
                 pt1.X = FUDartPoint.X + FPleatFWDart / 2
@@ -1363,6 +1373,8 @@ Module modSheathWaistDarts
 
         End Select
 
+        gActiveCAD.SetLayer(-1, 100)
+        gActiveCAD.SetColor(-1, colUFront)
     End Sub
 
 
@@ -1546,6 +1558,10 @@ Module modSheathWaistDarts
                         WaistRightDart.X = WaistLeftDart.X + BWDart
                         BUDartPoint.X = WaistLeftDart.X + (BWDart / 2)
                         BLDartPoint.X = WaistLeftDart.X + (BWDart / 2)
+                        gdpLeftDartInt2.X = gdpLeftDartInt1.X + dTopDist + BWDart
+                        gdpRightDartInt2.X = gdpRightDartInt1.X + dTopDist + BWDart
+                        gdpLeftDartInt2.Y = gdpLeftDartInt1.Y
+                        gdpRightDartInt2.Y = gdpRightDartInt1.Y
                     Case 1
                         WaistLeftDart.X = WaistRightDart.X - BWDart - dTopDist
                         WaistRightDart.X = WaistLeftDart.X + BWDart
@@ -1553,6 +1569,8 @@ Module modSheathWaistDarts
                         BLDartPoint.X = BUDartPoint.X
                         gdpLeftDartInt2.X = gdpRightDartInt1.X - dTopDist - BWDart
                         gdpRightDartInt2.X = gdpLeftDartInt1.X - dTopDist - BWDart
+                        gdpLeftDartInt2.Y = gdpRightDartInt1.Y
+                        gdpRightDartInt2.Y = gdpLeftDartInt1.Y
                 End Select
 
                 pt1.X = BUDartPoint.X - BPleatBWDart / 2
@@ -1618,13 +1636,15 @@ Module modSheathWaistDarts
                         WaistRightDart.X = WaistLeftDart.X + BWDart
                         BUDartPoint.X = WaistLeftDart.X + (BWDart / 2)
                         BLDartPoint.X = WaistLeftDart.X + (BWDart / 2)
+                        gdpLeftDartInt2.X = gdpLeftDartInt2.X + dTopDist + BWDart
+                        gdpRightDartInt2.X = gdpRightDartInt2.X + dTopDist + BWDart
                     Case 1
                         WaistLeftDart.X = WaistRightDart.X - BWDart - dTopDist
                         WaistRightDart.X = WaistLeftDart.X + BWDart
                         BUDartPoint.X = WaistLeftDart.X + (BWDart / 2)
                         BLDartPoint.X = BUDartPoint.X
-                        gdpLeftDartInt2.X = gdpRightDartInt1.X - dTopDist - BWDart
-                        gdpRightDartInt2.X = gdpLeftDartInt1.X - dTopDist - BWDart
+                        gdpLeftDartInt2.X = gdpLeftDartInt2.X - dTopDist
+                        gdpRightDartInt2.X = gdpRightDartInt2.X - dTopDist
                 End Select
 
                 pt1.X = BUDartPoint.X - BPleatBWDart / 2
@@ -1689,13 +1709,15 @@ Module modSheathWaistDarts
                         WaistRightDart.X = WaistLeftDart.X + BWDart
                         BUDartPoint.X = WaistLeftDart.X + (BWDart / 2)
                         BLDartPoint.X = WaistLeftDart.X + (BWDart / 2)
+                        gdpLeftDartInt2.X = gdpLeftDartInt2.X + dTopDist + BWDart
+                        gdpRightDartInt2.X = gdpRightDartInt2.X + dTopDist + BWDart
                     Case 1
                         WaistLeftDart.X = WaistRightDart.X - BWDart - dTopDist
                         WaistRightDart.X = WaistLeftDart.X + BWDart
                         BUDartPoint.X = WaistLeftDart.X + (BWDart / 2)
                         BLDartPoint.X = BUDartPoint.X
-                        gdpLeftDartInt2.X = gdpRightDartInt1.X - dTopDist - BWDart
-                        gdpRightDartInt2.X = gdpLeftDartInt1.X - dTopDist - BWDart
+                        gdpLeftDartInt2.X = gdpLeftDartInt2.X - dTopDist
+                        gdpRightDartInt2.X = gdpRightDartInt2.X - dTopDist
                 End Select
 
                 pt1.X = BUDartPoint.X - BPleatBWDart / 2
@@ -1750,6 +1772,8 @@ Module modSheathWaistDarts
 
         End Select
 
+        gActiveCAD.SetLayer(-1, 104)
+        gActiveCAD.SetColor(-1, colUBack)
     End Sub
 
     ''' <summary>
@@ -1872,7 +1896,11 @@ Module modSheathWaistDarts
         End Select
 
         ' The excess is split by NumFTorsoDarts, with no WaistFit halving.
-        FWDart = (FHip - 0.75 - FWaist) / udtStyle.NumFTorsoDarts
+        If udtStyle.NumFTorsoDarts = 0 Then
+            FWDart = 0
+        Else
+            FWDart = (FHip - 0.75 - FWaist) / udtStyle.NumFTorsoDarts
+        End If
         If FWDart < 0.125 Then Exit Sub
 
         WaistLeftDart.X = FUDartPoint.X - (FWDart / 2)
