@@ -320,7 +320,7 @@ Friend Sub SheathD1109Back()
 	AddLineBP(NeckPt, ShoulderPt)
 
 	' Draw the armhole of the back
-	DrawBackArmhole(BNeckPt, ShoulderPt, BArmDepth, UarmMid, ArmscyeTop)
+	DrawBackArmhole(NeckPt, ShoulderPt, BArmDepth, UarmMid, ArmscyeTop)
 
 	' Draw the side seam
 	AddLineBP(BArmDepth, BSideWaist)
