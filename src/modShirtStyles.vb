@@ -252,7 +252,7 @@ Module modShirtStyles
 
         End If
 
-        gdBackChest = FChest
+        gdBackChest = BChest
         gdBackWaist = BHip
         gdBackHip = BHip
 
@@ -631,7 +631,7 @@ Module modShirtStyles
         Call modMarkings.FilledRectangleMarking(BSideWaist)
 
         If udtStyle.BKickPleat = True Then
-            Call modMarkings.DrawBackKickPleat(FrontFinLength)
+            Call modMarkings.DrawBackKickPleat(BackFinLength)
         End If
 
         'Label
@@ -1178,6 +1178,8 @@ Module modShirtStyles
             Call modFunctionCalls.AddLineBP(FYokeArm, ArmscyeTop)
             Call modFunctionCalls.AddArcBP(ArmscyeTop, LArmMid, FArmDepth)
 
+            UarmMid.X = ShoulderPt.X + 0.125
+            UarmMid.Y = ShoulderPt.Y - 0.75
             gdFArmTop = modCalc.LENGTHOFARC(ShoulderPt, UarmMid, ArmscyeTop)
             gdFArmBot = modCalc.LENGTHOFARC(ArmscyeTop, LArmMid, FArmDepth)
             gdFArmLength = gdFArmTop + gdFArmBot
@@ -2445,6 +2447,8 @@ Module modShirtStyles
 
             FSideHem.X = FArmDepth.X
             FSideHem.Y = FrontFinLength 'The sides go to the Waist Line
+            FSideWaist.X = FArmDepth.X
+            FSideWaist.Y = 0
             gdFSideseamLength = modCalc.LINELENGTH(FArmDepth, FSideWaist)
 
 
@@ -3319,6 +3323,7 @@ Module modShirtStyles
 
         'UShaped Closure has no Extension
         Dim FExtension As Double
+        Call modNecklineCalculations.GetExtensions(FExtension, BExtension)
 
 
         Select Case udtStyle.FNeckline
