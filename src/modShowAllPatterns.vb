@@ -221,7 +221,7 @@ Module modShowAllPatterns
 				Select Case udtGlobal.BodyType
 					Case 1
 						'MISSES
-						Call GetCJumpsuitDrawing()
+						Call GetMJumpsuitDrawing()
 					Case 2
 						'CHILDREN
 						Call GetCJumpsuitDrawing()
