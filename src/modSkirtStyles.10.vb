@@ -104,9 +104,9 @@ Partial Module modSkirtStyles
                         Case "Yoked", "Peplum", "S1109-W"
                             'These styles are measured a the hip line.
                             dCircumference = (udtMeas.HipCir + udtSetting.HipEase) / 6.28318530717958 * 2  'Hip circumference.
-                            ' These styles are measured at the hip line, so the drop-off is only
-                            ' the hip depth.
-                            dDropOff = udtSetting.HipDepth
+                            ' These styles are measured at the hip line, so the drop-off runs from
+                            ' the hip line to the hem.
+                            dDropOff = udtSetting.FinLength - udtSetting.HipDepth
                         Case "Handkerchief"
                             dCircumference = (udtSetting.LowWaist + udtSetting.WaistEase) / 6.28318530717958 * 2  'Low waist circumference.
                             dDropOff = udtSetting.FinLength
@@ -551,7 +551,7 @@ Partial Module modSkirtStyles
         End Select
 
         ' Closures 0, 4 and 5 put the centre on the fold and tag it as the mirror line. The cut
-        ' labels below add "On Fold" only for 4 and 5.
+        ' labels below add "On Fold" for the same closures.
         Select Case udtStyle.LClosure
             'Draw the center front line on the fold for these closures.
             Case 0, 4, 5
@@ -602,7 +602,7 @@ Partial Module modSkirtStyles
 
             Case 1
                 Select Case udtStyle.LClosure
-                    Case 4, 5
+                    Case 0, 4, 5
                         gsPieceName = "Cut 3 On Fold"
                     Case Else
                         gsPieceName = "Cut 3"
@@ -610,7 +610,7 @@ Partial Module modSkirtStyles
 
             Case 2
                 Select Case udtStyle.LClosure
-                    Case 4, 5
+                    Case 0, 4, 5
                         gsPieceName = "Cut 4 On Fold"
                     Case Else
                         gsPieceName = "Cut 4"
@@ -618,7 +618,7 @@ Partial Module modSkirtStyles
 
             Case 3
                 Select Case udtStyle.LClosure
-                    Case 4, 5
+                    Case 0, 4, 5
                         gsPieceName = "Cut 5 On Fold"
                     Case Else
                         gsPieceName = "Cut 5"
