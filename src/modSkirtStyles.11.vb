@@ -206,9 +206,11 @@ Partial Module modSkirtStyles
             ' Seams are added only for a positive SeamAll. 108 is the piece number used for the
             ' front's seams and label.
             If udtSetting.SeamAll > 0.0# Then
-                dpP0.X = CfWaistPt.X
-                dpP0.Y = CfWaistPt.Y + udtSetting.SeamAll
-                Call DrawCF(CfWaistPt, dpP0)
+                If udtStyle.NumTiers < 1 Or udtStyle.NumTiers > 3 Then
+                    dpP0.X = CfWaistPt.X
+                    dpP0.Y = CfWaistPt.Y + udtSetting.SeamAll
+                    Call DrawCF(CfWaistPt, dpP0)
+                End If
 
                 Call AddSeams(108, colLFront, True)
             End If
@@ -701,7 +703,7 @@ Partial Module modSkirtStyles
 
         dpP0.X = DartPt1.X + 0.5
         dpP0.Y = CbWaistPt.Y - 4
-        gsPieceName = "Skirt Side Back"
+        gsPieceName = "Skirt Center Back"
         Call DrawText(dpP0, 113)
 
         Call GetLayer(iLayerNum, colLayerColor, 6)

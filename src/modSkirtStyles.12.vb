@@ -197,7 +197,7 @@ Partial Module modSkirtStyles
         DrawGrainline(dpP0, dpP1)
         dpP0.X = DartPt1.X + 0.5
         dpP0.Y = CbWaistPt.Y - 4
-        gsPieceName = "Skirt Side Back"
+        gsPieceName = "Skirt Center Back"
         DrawText(dpP0, 113)
 
         GetLayer(iLayerNum, colLayerColor, 6)
