@@ -381,9 +381,9 @@ Partial Module modSkirtStyles
         AddLineBP(dpP0, dpP1)
 
         dpP0.X = LDart1.X
-        dpP0.Y = CfWaistPt.Y
+        dpP0.Y = CbWaistPt.Y
         dpP1.X = LDart1.X
-        dpP1.Y = CfWaistPt.Y + Casing
+        dpP1.Y = CbWaistPt.Y + Casing
         AddLineBP(dpP0, dpP1)
 
         DrawMarkings(CbWaistPt, LDart1)
@@ -428,9 +428,9 @@ Partial Module modSkirtStyles
         dpP1.Y = CbWaistPt.Y + Casing
         AddLineBP(dpP0, dpP1)
 
-        dpP1.X = LDart1.X
+        dpP1.X = RDart1.X
         dpP1.Y = 0
-        AddLineBP(LDart1, dpP1)
+        AddLineBP(RDart1, dpP1)
 
         DrawMarkings(RDart1, BSideWaist)
         ' This takes the distance from X = -gdBodyWidth to the dart leg plus the side segment. For
