@@ -69,10 +69,10 @@ Partial Module modSkirtStyles
             dpP1.Y = FSideHip.Y + 0.25
             Call modFunctionCalls.AddArcBP(FSideWaist, dpP1, FSideHip)
             Call modMarkings.FilledRectangleMarking(FSideHip)
-            ' A flared sweep moves the side hem 1 outward. The right front uses -1 for the
+            ' A flared sweep moves the side hem 1 outward. The right front uses +1 for the
             ' mirrored side.
             If udtStyle.HemlineSweep = CODE_FLAIRED Then
-                FSideHem.X = FSideHip.X + 1
+                FSideHem.X = FSideHip.X - 1
             Else
                 FSideHem.X = FSideHip.X
             End If
@@ -125,7 +125,7 @@ Partial Module modSkirtStyles
             Call modFunctionCalls.AddArcBP(udtFtSideWaist, dpP1, udtFtSideHip)
             Call modMarkings.FilledRectangleMarking(udtFtSideHip)
             If udtStyle.HemlineSweep = CODE_FLAIRED Then
-                udtFtSideHem.X = udtFtSideHip.X - 1
+                udtFtSideHem.X = udtFtSideHip.X + 1
             Else
                 udtFtSideHem.X = udtFtSideHip.X
             End If
