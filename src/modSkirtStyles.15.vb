@@ -173,6 +173,7 @@ Partial Module modSkirtStyles
         CbWaistPt.X = -GWaistYDim : CbWaistPt.Y = CfWaistPt.Y
         CfHem.X = 0 : CfHem.Y = 0
         CbHem.X = -(GWaistYDim + udtSetting.TrainLength) : CbHem.Y = -udtSetting.TrainLength
+        FSideHem.X = CbWaistPt.X : FSideHem.Y = CfHem.Y
         AddLineBP(CfWaistPt, CbWaistPt)
         DrawMarkings(CfWaistPt, CfHem)
         If udtSetting.SeamAll > 0 Then
@@ -292,7 +293,7 @@ Partial Module modSkirtStyles
                 DrawElasticBackSkirtDarts(BSideWaist)
             Case 3 '0.125  elastic
                 DrawSkirtBackCasing(CbWaistPt, BSideWaist, iLayerNum, colLayerColor)
-            Case 4
+            Case 4, 7 '1 cm ease
                 ' Back widths are measured in from gdBodyWidth. For example, 20 - (7 + 1) puts the
                 ' side waist at X -12.
                 BSideWaist.X = -(gdBodyWidth - (BWaist + BDart))
