@@ -372,13 +372,13 @@ Module modKnitSkirts1
                         Call AddArcBP(dpP0, dpP1, FSideHem)
 
                     ' Ten scallops, each d tall and bulging 0.5 beyond the extension. For
-                    ' CfWaistPt.Y 25, d is 2.5. The scallops always end at Y 0, not at CfHem.Y;
-                    ' the closing line below runs at CfHem.Y.
+                    ' CfWaistPt.Y 25 and CfHem.Y 0, d is 2.5. The scallops end at CfHem.Y, where
+                    ' the closing line below runs.
                     Case "Scalloped"
                         dpP0.X = FExtension
                         dpP0.Y = CfWaistPt.Y
                         Dim d As Double
-                        d = CfWaistPt.Y / 10
+                        d = (CfWaistPt.Y - CfHem.Y) / 10
                         For i As Integer = 1 To 10
                             dpP1.X = FExtension + 0.5
                             dpP1.Y = dpP0.Y - d / 2

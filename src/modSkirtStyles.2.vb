@@ -518,9 +518,9 @@ Partial Module modSkirtStyles
                             Case Is = "Scalloped"
                                 dpP0.X = FExtension
                                 dpP0.Y = CfWaistPt.Y
-                                ' Here the step is a tenth of the waist Y, so the ten scallops
-                                ' finish at Y 0, whatever CfHem.Y is.
-                                dpY = CfWaistPt.Y / 10
+                                ' Here the step is a tenth of the waist-to-hem height, so the ten
+                                ' scallops finish at CfHem.Y.
+                                dpY = (CfWaistPt.Y - CfHem.Y) / 10
                                 For iTemp = 1 To 10
                                     dpP1.X = FExtension + 0.5
                                     dpP1.Y = dpP0.Y - dpY / 2
