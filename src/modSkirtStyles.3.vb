@@ -55,7 +55,7 @@ Partial Module modSkirtStyles
                         Case 1
                             ' A flat hem (shape 1) with any hemline treatment except Godets uses
                             ' only the seam allowance. Otherwise it takes the full hem width.
-                            If udtStyle.HemlineTreatment > 0 And udtStyleText.HemShape <> "Godets" Then
+                            If udtStyle.HemlineTreatment > 0 And udtStyleText.HemlineTreatment <> "Godets" Then
                                 HemAllowance = (udtSetting.SeamAll)
                             Else
                                 HemAllowance = (udtSetting.HemWidth)

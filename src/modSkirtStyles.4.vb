@@ -55,7 +55,7 @@ Partial Module modSkirtStyles
 
                         Select Case udtStyle.HemShape
                             Case Is = 1
-                                If (udtStyle.HemlineTreatment > 0) And udtStyleText.HemShape <> "Godets" Then
+                                If (udtStyle.HemlineTreatment > 0) And udtStyleText.HemlineTreatment <> "Godets" Then
                                     HemAllowance = udtSetting.SeamAll
                                 Else
                                     HemAllowance = udtSetting.HemWidth
