@@ -671,7 +671,7 @@ Module modDressDropSkirts
                         dpP0.X = -(gdBodyWidth + dPleatWidth) 'draw box pleat
                         dpP0.Y = CbWaistPt.Y
                         dpP1.X = -(gdBodyWidth + dPleatWidth)
-                        dpP1.Y = CbHem.Y
+                        dpP1.Y = CbHem.Y - udtSetting.CbExtension
                         AddLineBP(dpP0, dpP1)
                         dpP1.X = -(gdBodyWidth + dPleatWidth)
                         dpP1.Y = CbWaistPt.Y
@@ -815,7 +815,7 @@ Module modDressDropSkirts
                         dpP0.X = CbWaistPt.X - dPleatWidth
                         dpP0.Y = CbWaistPt.Y
                         dpP1.X = dpP0.X
-                        dpP1.Y = CbHem.Y
+                        dpP1.Y = CbHem.Y - udtSetting.CbExtension
                         AddLineBP(dpP0, dpP1)
                         dpP1.X = CbWaistPt.X - dPleatWidth
                         dpP1.Y = CbWaistPt.Y
@@ -1038,7 +1038,7 @@ Module modDressDropSkirts
                     dpP0.X = -(gdBodyWidth + dPleatWidth) 'draw box pleat
                     dpP0.Y = CbWaistPt.Y
                     dpP1.X = -(gdBodyWidth + dPleatWidth)
-                    dpP1.Y = CbHem.Y
+                    dpP1.Y = CbHem.Y - udtSetting.CbExtension
                     AddLineBP(dpP0, dpP1)
                     dpP1.X = -(gdBodyWidth + dPleatWidth) 'draw box pleat along CB from WaistPt
                     dpP1.Y = CbWaistPt.Y

@@ -514,7 +514,7 @@ Module modEmpireSkirts
                         dpP0.X = -(gdBodyWidth + dPleatWidth)
                         dpP0.Y = CbWaistPt.Y
                         dpP1.X = -(gdBodyWidth + dPleatWidth)
-                        dpP1.Y = CbHem.Y
+                        dpP1.Y = CbHem.Y - udtSetting.CbExtension
                         AddLineBP(dpP0, dpP1)
                         dpP1.X = -(gdBodyWidth + dPleatWidth)
                         dpP1.Y = CbWaistPt.Y

@@ -152,7 +152,7 @@ Partial Module modSkirtStyles
                         dpP0.X = -(gdBodyWidth + udtSetting.PleatWidth)
                         dpP0.Y = CbWaistPt.Y + WPDrop
                         dpP1.X = -(gdBodyWidth + udtSetting.PleatWidth)
-                        dpP1.Y = CbHem.Y
+                        dpP1.Y = CbHem.Y - udtSetting.CbExtension
                         Call AddLineBP(dpP0, dpP1)
 
 
@@ -221,13 +221,13 @@ Partial Module modSkirtStyles
                                     dpP0.Y = CbHem.Y
                                     dpP1.X = -(gdBodyWidth + udtSetting.PleatWidth + udtSetting.SeamAll)
                                     dpP1.Y = CbHem.Y - (udtSetting.CbExtension + HemAllowance)
-                                    Call DrawHemline(dpP0, dpP1)
+                                    Call DrawHemlineSeam(dpP0, dpP1)
 
                                     dpP0.X = CbHem.X
                                     dpP0.Y = CbHem.Y - (udtSetting.CbExtension + HemAllowance)
                                     dpP1.X = -(gdBodyWidth + udtSetting.PleatWidth + udtSetting.SeamAll)
                                     dpP1.Y = CbHem.Y - (udtSetting.CbExtension + HemAllowance)
-                                    Call DrawHemline(dpP0, dpP1)
+                                    Call DrawHemlineSeam(dpP0, dpP1)
                                 End If
                             End If
 
