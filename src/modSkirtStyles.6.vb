@@ -226,7 +226,7 @@ Partial Module modSkirtStyles
 			'
 			'Add in the text
 			dpP0.X = CbWaistPt.X + 4
-			dpP0.Y = CfWaistPt.Y - 4
+			dpP0.Y = CbWaistPt.Y - 4
 			gsPieceName = "Skirt Back"
 			DrawText(dpP0, 112)
 			'
