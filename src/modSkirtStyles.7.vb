@@ -247,6 +247,7 @@ Partial Module modSkirtStyles
 						End Select
 						dLength = udtSetting.FinLength - (udtSetting.HipDepth - udtSetting.RaiseWaist)
 					Case 1
+						FHip = (udtMeas.HipCir + udtSetting.HipEase) / 2
 						dLength = udtSetting.FinLength
 					Case Else
 						Select Case udtStyle.StyleName
@@ -495,9 +496,9 @@ Partial Module modSkirtStyles
 				Case 3
 					' A-line hemline active
 					' Define side seam
-					dpP1.X = FSideHip.X + 1
-					dpP1.Y = 0
-					AddLineBP(FSideWaist, dpP1)
+					FSideHem.X = FSideHip.X + 1
+					FSideHem.Y = 0
+					AddLineBP(FSideWaist, FSideHem)
 					' Define front hem shape
 					Select Case udtStyleText.TrainStyle
 						Case "Cut On"
