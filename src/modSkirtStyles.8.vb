@@ -298,7 +298,7 @@ Partial Module modSkirtStyles
         ' The back side waist moves out to the hip X, as on the elastic front.
         BSideWaist.X = BSideHip.X
         AddLineBP(CbWaistPt, BSideWaist)
-        gdFWaistLength = LINELENGTH(CbWaistPt, BSideWaist)
+        gdBWaistLength = LINELENGTH(CbWaistPt, BSideWaist)
 
         'draw back panel
         dpP0.X = BSideHip.X
