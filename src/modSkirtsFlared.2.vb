@@ -323,9 +323,9 @@ Partial Module modSkirtsFlared
 
       'Locate pleat center to back side waist
       dpP0.X = RDart1.X + dOffset : dpP0.Y = RDart1.Y
-      Locate(dpP0, BSideWaist, BWaist - FCwd, BSideWaist)
+      Locate(dpP0, BSideWaist, BWaist - BCwd, BSideWaist)
       AddLineBP(dpP0, BSideWaist)
-      gdBWaistLength = FCwd + LINELENGTH(dpP0, BSideWaist)
+      gdBWaistLength = BCwd + LINELENGTH(dpP0, BSideWaist)
       'Right Back Waist to Hemline - BSideWaist to BSideHem
       Locate(BSideWaist, BSideHem, udtSetting.FinLength - udtSetting.SsDrop, BSideHem)
       AddLineBP(BSideWaist, BSideHem)
