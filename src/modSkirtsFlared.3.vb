@@ -363,7 +363,7 @@ Partial Module modSkirtsFlared
         'draw doffing facing
         If udtStyle.LWaist = 11 Then
             dpP1.X = BSideHip.X
-            dpP1.Y = FSideHip.Y + 1 / 4
+            dpP1.Y = BSideHip.Y + 1 / 4
             Call LocatePtArc(BSideWaist, dpP1, BSideHip, udtSetting.WaistbandWidth, LeftBot)
             Call DrawSkirtBackFacedWaist(RDart1, LDart1, RDart2, LDart2, RDart3, LDart3, CbWaistPt, BSideWaist, LeftBot)
         End If
