@@ -472,6 +472,7 @@ Partial Module modSkirtsFlared
 				AddLineBP(p2LeftDartPoint, SideBackHem)
 				FilledCircleMarking(DartPt1)
 			Else
+				p2LeftDartPoint.x = DartPt1.x
 				p2LeftDartPoint.y = DartPt1.y
 				LegLength = LINELENGTH(p2LeftDartPoint, SideBackHem)
 				LinePt(p2LeftDartPoint, SideBackHem, LegLength, -dAngle, SideBackHem)
@@ -539,7 +540,7 @@ Partial Module modSkirtsFlared
 				AddLineBP(CbWaistPt, CbHem)
 			Else
 			End If
-		ElseIf udtSetting.FlareDepth <= udtSetting.LFDartLength Then
+		ElseIf udtSetting.FlareDepth <= udtSetting.LBDartLength Then
 			AddLineBP(LDart1, DartPt1)
 			FilledCircleMarking(DartPt1)
 			BCenterHem.x = DartPt1.x
