@@ -263,7 +263,7 @@ Partial Module modSkirtsFlared
             LinePt(Pt2, SideBackHem, LegLength, -dAngle, SideBackHem)
             AddLineBP(Pt2, SideBackHem)
 
-        ElseIf udtSetting.FlareDepth <= udtSetting.LFDartLength Then    'If flare depth is less than dart length then no angle needed
+        ElseIf udtSetting.FlareDepth <= udtSetting.LBDartLength Then    'If flare depth is less than dart length then no angle needed
             '-------------------------------Draw Dart Marking for BACK Layers ---------------------
             AddLineBP(RDart1, DartPt1)
             FilledRectangleMarking(DartPt1)
@@ -351,7 +351,7 @@ Partial Module modSkirtsFlared
             LinePt(DartPt1, BCenterHem, LegLength, dAngle, BCenterHem)
             AddLineBP(DartPt1, BCenterHem)
 
-        ElseIf udtSetting.FlareDepth <= udtSetting.LFDartLength Then 'If flare depth < dart length, do NOT angle dart
+        ElseIf udtSetting.FlareDepth <= udtSetting.LBDartLength Then 'If flare depth < dart length, do NOT angle dart
             '----------draw dart marking for side panel patterns----------
             AddLineBP(LDart1, DartPt1)
             FilledCircleMarking(DartPt1)
