@@ -198,7 +198,7 @@ Partial Module modSkirtsFlared
             ' Hemline
             dpP1.X = SideFrontHem.X - 3.0# : dpP1.Y = SideFrontHem.Y - 0.25#
             Call DrawHemline(FSideHem, SideFrontHem)
-            gdFHemline = LENGTHOFARC(SideFrontHem, dpP1, FSideHem) + gdHemLength + gdFHemlineExt
+            gdFHemline = LENGTHOFARC(SideFrontHem, dpP1, FSideHem) + gdFHemlineExt
 
             ' Waistline
             GetLayer(iLayerNum, colLayerColor, 1)
@@ -275,7 +275,7 @@ Partial Module modSkirtsFlared
                     AddLineBP(dpP4, FCenterHem)
             End Select
 
-            gdFHemline = LINELENGTH(dpP4, FCenterHem) + gdFHemlineExt
+            gdFHemline = gdFHemline + LINELENGTH(dpP4, FCenterHem)
 
 
             ' Add seams
@@ -433,7 +433,7 @@ Partial Module modSkirtsFlared
                 AddLineBP(dpP2, SideBackHem)
                 Call FilledCircleMarking(DartPt1)
             Else
-                dpP2.Y = DartPt1.Y
+                dpP2.X = DartPt1.X : dpP2.Y = DartPt1.Y
                 LegLength = LINELENGTH(dpP2, SideBackHem)
                 LinePt(dpP2, SideBackHem, LegLength, -dAngle, SideBackHem)
                 AddLineBP(RDart1, DartPt1)
@@ -514,7 +514,7 @@ Partial Module modSkirtsFlared
                 AddLineBP(CbWaistPt, CbHem)
             End If
 
-        ElseIf udtSetting.FlareDepth <= udtSetting.LFDartLength Then
+        ElseIf udtSetting.FlareDepth <= udtSetting.LBDartLength Then
 
             AddLineBP(LDart1, DartPt1)
             Call FilledCircleMarking(DartPt1)
@@ -550,7 +550,6 @@ Partial Module modSkirtsFlared
 
 
         DrawHemline(CbHem, BCenterHem)
-        ' The front hemline total also adds gdHemLength, so this value feeds that sum too.
         gdHemLength = LINELENGTH(CbHem, BCenterHem)
 
         'Hem allowance
