@@ -776,10 +776,11 @@ Module modKnitSkirtsFlared
                 AddLineBP(BotArc, FSideHem)
                 If udtSetting.FlareDepth >= udtSetting.LFDartLength Then
                     LDartMid.X = DartPt1.X
-                    LDartMid.Y = DartPt1.Y
+                    LDartMid.Y = BotArc.Y
                     LegLength = LINELENGTH(LDartMid, SideFrontHem)
                     LinePt(LDartMid, SideFrontHem, LegLength, dAngle, SideFrontHem)
                     AddLineBP(LDart1, DartPt1)
+                    AddLineBP(DartPt1, LDartMid)
                     AddLineBP(LDartMid, SideFrontHem)
                     FilledRectangleMarking(DartPt1)
                 Else
@@ -1361,10 +1362,11 @@ Module modKnitSkirtsFlared
                 AddLineBP(BotArc, FSideHem)
                 If udtSetting.FlareDepth >= udtSetting.LFDartLength Then
                     LDartMid.X = DartPt2.X
-                    LDartMid.Y = DartPt2.Y
+                    LDartMid.Y = BotArc.Y
                     LegLength = LINELENGTH(LDartMid, SidePanelHem)
                     LinePt(LDartMid, SidePanelHem, LegLength, dAngle, SidePanelHem)
                     AddLineBP(LDart2, DartPt2)
+                    AddLineBP(DartPt2, LDartMid)
                     AddLineBP(LDartMid, SidePanelHem)
                     FilledRectangleMarking(DartPt2)
                 Else

@@ -1718,11 +1718,12 @@ Module modSheathSkirts
 
                     If udtSetting.FlareDepth >= udtSetting.LFDartLength Then
                         P2.X = FLDartPoint.X
-                        P2.Y = FLDartPoint.Y
+                        P2.Y = P1.Y
                         LegLength = LINELENGTH(P2, SideFrontHem)
                         LinePt(P2, SideFrontHem, LegLength, dAngle, SideFrontHem)
                         If Not giGarmentType = 3 Then AddLineBP(WaistLeftDart, FLDartPoint)
                         SideFrontHem.Y = CfHem.Y
+                        AddLineBP(FLDartPoint, P2)
                         AddLineBP(P2, SideFrontHem)
                         FilledRectangleMarking(FLDartPoint)
                     Else
@@ -2849,11 +2850,12 @@ Module modSheathSkirts
                 AddLineBP(P1, FSideHem)
                 If udtSetting.FlareDepth >= udtSetting.LFDartLength Then
                     P2.X = SideFLDartPoint.X
-                    P2.Y = SideFLDartPoint.Y
+                    P2.Y = P1.Y
                     LegLength = LINELENGTH(P2, SideFsHem)
                     LinePt(P2, SideFsHem, LegLength, dAngle, SideFsHem)
                     SideFsHem.Y = FSideHem.Y
                     If Not giGarmentType = 3 Then AddLineBP(SideWaistLeftDart, SideFLDartPoint)
+                    AddLineBP(SideFLDartPoint, P2)
                     AddLineBP(P2, SideFsHem)
                     FilledRectangleMarking(SideFLDartPoint)
                 Else

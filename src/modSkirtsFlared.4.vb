@@ -173,10 +173,11 @@ Partial Module modSkirtsFlared
 				
 				If udtSetting.FlareDepth >= udtSetting.LFDartLength Then
 					p2RightDartPoint.x = DartPt1.x
-					p2RightDartPoint.y = DartPt1.y
+					p2RightDartPoint.y = p2LeftDartPoint.y
 					LegLength = LINELENGTH(p2RightDartPoint, SideFrontHem)
 					LinePt(p2RightDartPoint, SideFrontHem, LegLength, dAngle, SideFrontHem)
 					AddLineBP(LDart1, DartPt1)
+					AddLineBP(DartPt1, p2RightDartPoint)
 					AddLineBP(p2RightDartPoint, SideFrontHem)
 					FilledRectangleMarking(DartPt1)
 				Else

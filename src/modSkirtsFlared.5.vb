@@ -134,12 +134,13 @@ Partial Module modSkirtsFlared
 
 				If udtSetting.FlareDepth >= udtSetting.LFDartLength Then
 					AA.X = DartPt2.X
-					AA.Y = DartPt2.Y
+					AA.Y = BB.Y
 
 					LegLength = modCalc.LINELENGTH(AA, EE)
 					Call modCalc.LinePt(AA, EE, LegLength, dAngle, EE)
 
 					Call AddLineBP(LDart2, DartPt2)
+					Call AddLineBP(DartPt2, AA)
 					Call AddLineBP(AA, EE)
 
 					Call FilledRectangleMarking(DartPt2)

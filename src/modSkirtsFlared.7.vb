@@ -87,10 +87,11 @@ Partial Module modSkirtsFlared
                 AddLineBP(dpP3, FSideHem)
 
                 If udtSetting.FlareDepth >= udtSetting.LFDartLength Then
-                    dpP2.X = DartPt1.X : dpP2.Y = DartPt1.Y
+                    dpP2.X = DartPt1.X : dpP2.Y = dpP3.Y
                     LegLength = LINELENGTH(dpP2, SideFrontHem)
                     LinePt(dpP2, SideFrontHem, LegLength, dAngle, SideFrontHem)
                     AddLineBP(LDart1, DartPt1)
+                    AddLineBP(DartPt1, dpP2)
                     AddLineBP(dpP2, SideFrontHem)
                     Call FilledRectangleMarking(DartPt1)
                 Else

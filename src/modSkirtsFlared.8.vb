@@ -116,13 +116,14 @@ Partial Module modSkirtsFlared
                 If udtSetting.FlareDepth >= udtSetting.LFDartLength Then
                     ' *** Большой клиньевой силуэт, dart is already determined **
                     FCenterLegHem.X = DartPt2.X
-                    FCenterLegHem.Y = DartPt2.Y
+                    FCenterLegHem.Y = SideFrontLegHem.Y
 
                     ' Вычисляем расклешение низа от переднего центра талии.
                     LegLength = LINELENGTH(FCenterLegHem, FSideWaistEnd)
                     Call LinePt(FCenterLegHem, FSideWaistEnd, LegLength, dAngle, FSideWaistEnd)
 
                     Call AddLineBP(LDart2, DartPt2)
+                    Call AddLineBP(DartPt2, FCenterLegHem)
                     Call AddLineBP(FCenterLegHem, FSideWaistEnd)
                     FilledRectangleMarking(DartPt2)
                 Else
