@@ -566,7 +566,7 @@ Mark:
             AddLineBP(BSideHip, BSidePivot)
 
             dpP1.X = BSidePivot.X
-            dpP1.Y = SideBackHem.Y
+            dpP1.Y = BSideHem.Y
 
             dAngle = INCHtoRAD(BSidePivot, dpP1, udtSetting.HemFlare)
 
