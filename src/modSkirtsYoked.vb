@@ -850,7 +850,8 @@ Module modSkirtsYoked
         FSideWaist.Y = CfWaistPt.Y
 
         If (udtStyle.LWaist = modEnumerations.LWaistStyle.ONE_POINT_NOTCH Or _
-            udtStyle.LWaist = modEnumerations.LWaistStyle.ARC_GATHERED) Then
+            udtStyle.LWaist = modEnumerations.LWaistStyle.ARC_GATHERED Or _
+            udtStyle.LWaist = modEnumerations.LWaistStyle.FULL_ELASTIC) Then
                 ' The allowance outline reaches YokeDepth above the waist. Example: WaistbandWidth
                 ' 1.25 and SeamAll 0.625 give 2.5 + 0.625 + 0.125 = 3.25.
                 YokeDepth = (udtSetting.WaistbandWidth * 2.0) + udtSetting.SeamAll + 0.125
@@ -868,9 +869,9 @@ Module modSkirtsYoked
                     ButtonWidth = ((udtSetting.ButtonWidth / 2.0) + InterfaceAdj) * 2.0 + 2.0 + udtSetting.SeamAll
                 End If
             Case LClosureStyle.BUTTONS_OPEN_LEFT
-                ' BCwd here is the value from GetSkirtDimensions, since SkirtYokeFrontSeams does
-                ' not run in this routine. Example: BCwd 3 gives 8.
-                ButtonWidth = (BCwd * 2.0) + 2.0
+                ' FCwd here is the value from GetSkirtDimensions, since SkirtYokeFrontSeams does
+                ' not run in this routine. Example: FCwd 3 gives 8.
+                ButtonWidth = (FCwd * 2.0) + 2.0
             Case LClosureStyle.ZIPPER_OPEN_RIGHT, LClosureStyle.RAW_ZERO_SEAM, LClosureStyle.RAW_SEAM
                 ButtonWidth = udtSetting.SeamAll
 
