@@ -181,9 +181,6 @@ Partial Module modSlackStyles
                                 Locate(FSideWaist, FSideHip, udtSetting.HipDepth / 2, DartPt1)
                                 LinePt(DartPt1, FSideWaist, udtSetting.HipDepth / 2, -gdRAngle, DartPoint)
                                 Locate(DartPt1, DartPoint, LenDart, DartPoint)
-                                DrawDartLeg(dpP0, DartPoint)
-                                DrawDartLeg(dpP1, DartPoint)
-                                DrawDartCenter(DartPt1, DartPoint)
                             ElseIf .StyleName = "Boyfriend" Then
                                 Locate(FSideWaist, FSideHip, udtSetting.HipDepth / 2 + 1, dpP0)
                                 Locate(FSideWaist, FSideHip, udtSetting.HipDepth / 2 - 1, dpP1)
@@ -275,9 +272,6 @@ Partial Module modSlackStyles
                             Locate(BSideWaist, BSideHip, udtSetting.HipDepth / 2, DartPt1)
                             LinePt(DartPt1, BSideWaist, udtSetting.HipDepth / 2, gdRAngle, DartPoint)
                             Locate(DartPt1, DartPoint, LenDart, DartPoint)
-                            DrawDartLeg(dpP0, DartPoint)
-                            DrawDartLeg(dpP1, DartPoint)
-                            DrawDartCenter(DartPt1, DartPoint)
                         ElseIf .StyleName = "Boyfriend" Then
                             Locate(BSideWaist, BSideHip, udtSetting.HipDepth / 2 + 1, dpP0)
                             Locate(BSideWaist, BSideHip, udtSetting.HipDepth / 2 - 1, dpP1)
