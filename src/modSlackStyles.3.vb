@@ -186,9 +186,9 @@ Partial Module modSlackStyles
             AddLineBP(DartPt1, dpP1)
 
             'add grain and title lines
+            dpP0.X = DartPt1.X
+            dpP0.Y = FSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
             If udtSetting.PantsFinLength > (udtSetting.KneeDepth - gdCrotchDepth) Then
-                dpP0.X = DartPt1.X
-                dpP0.Y = FSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
                 dpP1.X = FSideHip.X + (FGrain + (FHem / 2)) + udtSetting.KneeCir
                 dpP1.Y = FSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
                 DrawKneeline(dpP0, dpP1)
@@ -417,9 +417,9 @@ Partial Module modSlackStyles
         dpP1.X = DartPt1.X
         dpP1.Y = Ss.Y
         AddLineBP(DartPt1, dpP1)
+        dpP0.X = DartPt1.X
+        dpP0.Y = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
         If udtSetting.PantsFinLength > (udtSetting.KneeDepth - gdCrotchDepth) Then
-            dpP0.X = DartPt1.X
-            dpP0.Y = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
             dpP1.X = BSideHip.X - (BGrain - (BHem / 2)) + udtSetting.KneeCir
             dpP1.Y = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
             DrawKneeline(dpP0, dpP1)
