@@ -379,6 +379,7 @@ Partial Module modSlackStyles
 
         gActiveCAD.SetLayer(-1, 113)
         gActiveCAD.SetColor(-1, colLSBack)
+        Dim dBKneeY As Double = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
         If udtStyle.WildCut Then
             LegLength = LINELENGTH(BSideHip, RDart1)
             LinePt(BSideHip, RDart1, LegLength, -dAngle, RDart1)
@@ -418,10 +419,10 @@ Partial Module modSlackStyles
         dpP1.Y = Ss.Y
         AddLineBP(DartPt1, dpP1)
         dpP0.X = DartPt1.X
-        dpP0.Y = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
+        dpP0.Y = dBKneeY
         If udtSetting.PantsFinLength > (udtSetting.KneeDepth - gdCrotchDepth) Then
             dpP1.X = BSideHip.X - (BGrain - (BHem / 2)) + udtSetting.KneeCir
-            dpP1.Y = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
+            dpP1.Y = dBKneeY
             DrawKneeline(dpP0, dpP1)
         End If
         CircleMarking(dpP0)

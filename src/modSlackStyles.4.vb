@@ -325,9 +325,10 @@ Partial Module modSlackStyles
         dpP1.Y = BSideHip.Y
 
         'Draw the back knee line
+        Dim dBKneeY As Double = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
         If udtSetting.PantsFinLength > udtSetting.KneeDepth - gdCrotchDepth Then
             dpP1.X = DartPt1.X
-            dpP1.Y = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
+            dpP1.Y = dBKneeY
             DrawBackKneeline(InseamAtKnee, dpP1)
             gdBKneeWidth = LINELENGTH(InseamAtKnee, dpP1)
         End If
@@ -409,7 +410,7 @@ Partial Module modSlackStyles
         'Draw the back knee line
         If udtSetting.PantsFinLength > udtSetting.KneeDepth - gdCrotchDepth Then
             dpP0.X = DartPt1.X
-            dpP0.Y = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
+            dpP0.Y = dBKneeY
             DrawBackKneeline(dpP0, SsAtKnee)
             gdBKneeWidth += LINELENGTH(dpP0, SsAtKnee)
         End If
