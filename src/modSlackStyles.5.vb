@@ -384,7 +384,7 @@ Partial Module modSlackStyles
                 'Goreline
                 DrawPantsGoredBackCasing(CbWaistPt, BSideWaist, LDart1)
             Case 1, 9, 13
-                AddLineBP(CbWaistPt, RDart1)
+                AddLineBP(CbWaistPt, LDart1)
                 gdBWaistLength = LINELENGTH(CbWaistPt, BSideWaist)
         End Select
 
