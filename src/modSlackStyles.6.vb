@@ -317,7 +317,7 @@ Partial Module modSlackStyles
 			P1.X = P0.X - 1 / 4
 			P1.Y = P0.Y + 0.1
 			Call AddArcBP(FMidHip, P1, P0)
-			gdFCrotchLength = LENGTHOFARC(FMidHip, P1, P0) + LegLength
+			gdFCrotchLength = LENGTHOFARC(FMidHip, P1, P0) + LINELENGTH(CfWaistPt, FMidHip)
 
 			dpP1.X = FSideHip.X + FGrain + (FHem / 2) + udtSetting.KneeCir
 			dpP1.Y = WaistLn + 0.25
@@ -387,10 +387,10 @@ Partial Module modSlackStyles
 		Call GetBackKneeLine(BSideWaist, BSideHip, BCrotchPt, BGrain, BHem, Ss, Inseam, SsAtKnee, InseamAtKnee)
 
 		gdBWaistLength = BWaist
-		INPivotPt.X = BSideHip.X - BGrain - (BHem / 2) + udtSetting.KneeCir
+		INPivotPt.X = BSideHip.X - BGrain - (BHem / 2) - udtSetting.KneeCir
 		INPivotPt.Y = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
 
-		SsPivotPt.X = BSideHip.X - BGrain + (BHem / 2) - udtSetting.KneeCir
+		SsPivotPt.X = BSideHip.X - BGrain + (BHem / 2) + udtSetting.KneeCir
 		SsPivotPt.Y = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop
 
 		'	find center
@@ -462,7 +462,7 @@ Partial Module modSlackStyles
 		Call LinePt(INPivotPt, BCrotchPt, LegLength, dAngle, BCrotchPt)
 
 		Call AddLineBP(BCrotchPt, MidCrotch)
-		gdBCrotchLength = LegLength + LINELENGTH(BCrotchPt, MidCrotch)
+		gdBCrotchLength = LINELENGTH(P0, BMidHip) + LENGTHOFARC(MidCrotch, P1, BMidHip) + LINELENGTH(BCrotchPt, MidCrotch)
 
 		dpP1.X = BSideHip.X - BGrain - (BHem / 2) - udtSetting.KneeCir
 		dpP1.Y = BSideWaist.Y - udtSetting.KneeDepth + udtSetting.SsDrop + 1 / 4
