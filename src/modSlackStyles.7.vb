@@ -51,10 +51,12 @@ Partial Module modSlackStyles
       gdFCrotchLength = LINELENGTH(CfWaistPt, FMidHip) + LegLength
       Call DrawPantsFrontSSInseam(FSideHip, FSideWaist, FCrotchExt, FCrotchPt, FGrain, FHem, Ss, Inseam)
 
-      Select Case udtStyle.PantLegStyle
-        Case 1, 2, 5
-          Call DrawPantsFrontHemline(Ss, FSideHip, FSideWaist, Inseam, FCrotchExt, FCrotchPt)
-      End Select
+      If udtStyle.PantsHemline <> cRolled Then
+        Select Case udtStyle.PantLegStyle
+          Case 1, 2, 5
+            Call DrawPantsFrontHemline(Ss, FSideHip, FSideWaist, Inseam, FCrotchExt, FCrotchPt)
+        End Select
+      End If
 
       ' The knee line is drawn only when the finished length reaches past the knee depth measured
       ' below the crotch.
