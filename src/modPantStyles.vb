@@ -701,9 +701,10 @@ Module modPantStyles
                     gdBWaistLength = LINELENGTH(CbWaistPt, BSideWaist)
                 End If
             Case Else
-                ' Only counts 1 to 3 draw a waist; any other count leaves the back without a
-                ' waistline.
                 Select Case udtStyle.NumBWaistDarts
+                    Case 0
+                        AddLineBP(CbWaistPt, BSideWaist)
+                        gdBWaistLength = LINELENGTH(CbWaistPt, BSideWaist)
                     Case 1
                         If Not udtStyle.WildCut Then
                             DrawOneBackPantDart()

@@ -353,6 +353,9 @@ Partial Module modSlackStyles
 
             Case Else
                 Select Case udtStyle.NumBWaistDarts
+                    Case 0
+                        AddLineBP(CbWaistPt, BSideWaist)
+                        gdBWaistLength = LINELENGTH(CbWaistPt, BSideWaist)
                     Case 1
                         If Not udtStyle.WildCut Then
                             DrawOneBackPantDart()
@@ -441,11 +444,11 @@ Partial Module modSlackStyles
         ' Horizontal gap between the front and back side hips. With front at -10 and back at -11
         ' this gives 1, which shifts the back points onto the front's side line before the angle
         ' is measured.
-        fWaistDiff = Math.Abs(Math.Abs((FSideHip.X)) - Math.Abs((BSideHip.X)))
-        dpP0.X = BSideHip.X - fWaistDiff
+        fWaistDiff = Math.Abs(BSideHip.X) - Math.Abs(FSideHip.X)
+        dpP0.X = BSideHip.X + fWaistDiff
         dpP0.Y = BSideHip.Y
 
-        dpP1.X = Ss.X - fWaistDiff
+        dpP1.X = Ss.X + fWaistDiff
         dpP1.Y = Ss.Y
 
         ' Angle at the front side seam hem between the shifted back hip and back hem. Half of it
