@@ -75,7 +75,6 @@ Partial Module modSlackStyles
             End Select
             dpP0.X = FMidHip.X : dpP0.Y = FSideHip.Y : gsPieceName = "Hip Line" : DrawSloperMarkings(dpP0, FSideHip, dpP0.X - 2)
             dpP0.X = FSideHip.X : dpP0.Y = FCrotchPt.Y : gsPieceName = "Crotch Line"
-            If udtMeas.SeatedFigure Then DrawPantsCrotchTuck(FMidHip, FSideHip)
             If udtStyle.LClosure = 21 Then FrontSideButtonClosure(CfWaistPt, FSideWaist, FSideHip)
             ' Short side seam stub below the hip, 1 + HipShape long; e.g. HipShape 0.5 ends it 1.5
             ' below the side hip.
