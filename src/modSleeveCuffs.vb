@@ -1152,7 +1152,7 @@ Module modSleeveCuffs
         AddArcBP(P6, P0, P7)
         dpP0.X = 2
         dpP0.Y = CuffWidth - 1
-        gsPieceName = "Stand Out Cuff"
+        gsPieceName = "Petal Cuff"
         DrawText(dpP0, 124)
         If udtSetting.SeamAll > 0 Then AddSeams(124, colCuff, False)
         dpP0.X = CuffLength * 2.5
@@ -1675,6 +1675,7 @@ Module modSleeveCuffs
         dpP0.Y = CuffWidth / 2
         dpP1.X = CuffLength
         dpP1.Y = dpP0.Y
+        DrawMarkings(dpP0, dpP1)
         dpP0.X = 2
         dpP0.Y = CuffWidth - 1
         gsPieceName = "Cuff"
