@@ -146,10 +146,14 @@ Partial Module modSleeves
                     ' The back wrist is set half the hem width behind the bicep centre, not behind
                     ' X 0.
                     BWristPt.X = CenterBicep - Wrist
+                    FWristPt.X = CenterBicep + Wrist
+                    FWristPt.Y = BUArmPt.Y - udtSetting.SleeveLength
                     BWristPt.Y = BUArmPt.Y - udtSetting.SleeveLength
                 Case 2
                     'FRONT
                     BWristPt.X = BUArmPt.X
+                    FWristPt.X = FUarmPt.X
+                    FWristPt.Y = BUArmPt.Y - udtSetting.SleeveLength
                     BWristPt.Y = BUArmPt.Y - udtSetting.SleeveLength
                 Case 3
                     'FRONT
@@ -177,6 +181,8 @@ Partial Module modSleeves
                         Wrist = Bicep / 2
                     End If
                     BWristPt.X = -Wrist
+                    FWristPt.X = Wrist
+                    FWristPt.Y = BUArmPt.Y - udtSetting.SleeveLength
                     BWristPt.Y = BUArmPt.Y - udtSetting.SleeveLength
             End Select
 
