@@ -110,6 +110,7 @@ Partial Module modSleeves
 								Call AddLineBP(FUarmPt, FElbowPt)
 								Call AddLineBP(BUArmPt, BElbowPt)
 								Call Locate(BWristPt, FWristPt, 2, c)
+								d = c
 								b.X = BElbowPt.X + 2.0#
 								b.Y = BElbowPt.Y
 								dpP1.X = b.X
@@ -126,8 +127,9 @@ Partial Module modSleeves
 								LegLength = LINELENGTH(b, FWristPt)
 								LinePt(b, FWristPt, LegLength, a, FWristPt)
 								Call AddLineBP(FElbowPt, FWristPt)
-								LegLength = LINELENGTH(b, FWristPt)
+								LegLength = LINELENGTH(b, c)
 								LinePt(b, c, LegLength, -a, c)
+								LinePt(b, d, LegLength, a, d)
 								Call Locate(d, b, 2, P1)
 								Call Locate(c, b, 2, P2)
 								Call AddLineBP(P1, P2)
@@ -169,8 +171,8 @@ Partial Module modSleeves
 										LocateMid(BWristPt, FWristPt, P0)
 										Call Locate(P0, BWristPt, 1, P1)
 										Call Locate(P0, FWristPt, 1, P2)
-										AddLineBP(BWristPt, P0)
-										AddLineBP(FWristPt, P1)
+										AddLineBP(BWristPt, P1)
+										AddLineBP(FWristPt, P2)
 										dpP0.X = P1.X
 										' The arc crown sits at the full godet height and its two
 										' ends 0.75 lower. The side lines join the wrist to the
@@ -330,8 +332,8 @@ Partial Module modSleeves
 										LocateMid(BWristPt, FWristPt, P0)
 										Call Locate(P0, BWristPt, 1, P1)
 										Call Locate(P0, FWristPt, 1, P2)
-										AddLineBP(BWristPt, P0)
-										AddLineBP(FWristPt, P1)
+										AddLineBP(BWristPt, P1)
+										AddLineBP(FWristPt, P2)
 										dpP0.X = P1.X
 										dpP0.Y = P0.Y + (udtSetting.GodetHeight - 0.75)
 										dpP1.X = P0.X
