@@ -132,9 +132,10 @@ Partial Module modSleeves
                             AddLineBP(BWristPt, P1)
                             AddLineBP(FWristPt, P1)
                         Case 8      'accommodate elbow
-                            ' This is taken before the wrist points are swung below, so the pleat
-                            ' position comes from the unswung wrist line.
+                            ' Both pleat points start at one point of the unswung wrist line, on
+                            ' the line down from the pivot, and are swung apart below with the wrist.
                             Locate(BWristPt, FWristPt, 2, dpPleatBack)
+                            dpPleatFront = dpPleatBack
                             ' The pivot is 2 right of the back elbow. dpP1 sits on the same
                             ' vertical at height SlvLength and gives the reference line for
                             ' INCHtoRAD.
@@ -154,8 +155,10 @@ Partial Module modSleeves
                             Locate(FElbowPt, FWristPt, 4, dpFacingFront)
                             AddLineBP(dpFacingFront, FWristPt)
                             AddLineBP(dpFacingFront, dpFacingBack)
-                            LegLength = LINELENGTH(dpZero, FWristPt)
+                            LegLength = LINELENGTH(dpZero, dpPleatBack)
                             LinePt(dpZero, dpPleatBack, LegLength, -dx, dpPleatBack)
+                            LegLength = LINELENGTH(dpZero, dpPleatFront)
+                            LinePt(dpZero, dpPleatFront, LegLength, dx, dpPleatFront)
                             Locate(dpPleatFront, dpZero, 2, P1)
                             Locate(dpPleatBack, dpZero, 2, P2)
                             AddLineBP(P1, P2)
