@@ -20,6 +20,11 @@ Partial Module modSleeves
             BBicep = System.Math.Sqrt((BCapline ^ 2) - (Cap ^ 2))
             FBicep = System.Math.Sqrt((FCapline ^ 2) - (Cap ^ 2))
             Bicep = BBicep + FBicep
+            If Bicep > udtMeas.Bicep Then
+                Elbow = udtMeas.Bicep - 1 / 8
+            Else
+                Elbow = Bicep - 1 / 4
+            End If
 
             FElbow = udtSetting.SleeveElbowCir / 2
             BElbow = udtSetting.SleeveElbowCir / 2
@@ -360,6 +365,8 @@ Partial Module modSleeves
             Call AddLineBP(BWristPt, Cap3)
             BCap2 = LINELENGTH(BWristPt, Cap3)
 
+            dpP1.X = BUArmPt.X + 0.25 : dpP1.Y = UArmLength
+            BCap1 = LENGTHOFARC(BUArmPt, dpP1, Cap1)
             Call Locate(Cap1, Cap3, gdBArmBot - BCap1, P0)
 
 
@@ -379,6 +386,8 @@ Partial Module modSleeves
             FCap2 = LINELENGTH(Cap4, Cap5)
             gdFCapLength = FCap1 + FCap2
 
+            dpP1.X = FBicep - 0.25 : dpP1.Y = UArmLength
+            FCap3 = LENGTHOFARC(Cap4, dpP1, FUarmPt)
             Call Locate(Cap4, Cap5, gdFArmBot - FCap3, dpP1)
 
 

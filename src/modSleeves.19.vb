@@ -25,6 +25,11 @@ Partial Module modSleeves
             BBicep = System.Math.Sqrt((BCapline ^ 2) - (Cap ^ 2))
             FBicep = System.Math.Sqrt((FCapline ^ 2) - (Cap ^ 2))
             Bicep = BBicep + FBicep
+            If Bicep > udtMeas.Bicep Then
+                Elbow = udtMeas.Bicep - 1 / 8
+            Else
+                Elbow = Bicep - 1 / 4
+            End If
             FElbow = udtSetting.SleeveElbowCir / 2
             BElbow = udtSetting.SleeveElbowCir / 2
             ' The wrist sits at y = 0, the underarm line at y = SleeveLength and the cap top at y
@@ -294,6 +299,11 @@ Partial Module modSleeves
             BBicep = System.Math.Sqrt((BCapline ^ 2) - (Cap ^ 2))
             FBicep = System.Math.Sqrt((FCapline ^ 2) - (Cap ^ 2))
             Bicep = BBicep + FBicep
+            If Bicep > udtMeas.Bicep Then
+                Elbow = udtMeas.Bicep - 1 / 8
+            Else
+                Elbow = Bicep - 1 / 4
+            End If
             FElbow = udtSetting.SleeveElbowCir / 2
             BElbow = udtSetting.SleeveElbowCir / 2
             SlvLength = Cap + udtSetting.SleeveLength + udtSetting.ShoulderHeight
