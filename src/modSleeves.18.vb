@@ -168,7 +168,7 @@ Partial Module modSleeves
 
             'add line to back of sleeve
             AddLineBP(Cap1, P0)
-            BCap2 = LINELENGTH(Cap1, Cap3)
+            BCap2 = LINELENGTH(Cap1, P0)
 
 
             'add ease circle marking
@@ -235,7 +235,7 @@ Partial Module modSleeves
 
             'add line to front of sleeve
             AddLineBP(Cap4, P1)
-            FCap2 = LINELENGTH(Cap4, Cap5)
+            FCap2 = LINELENGTH(Cap4, P1)
 
             dpP1.X = FUarmPt.X - 0.25
             dpP1.Y = FUarmPt.Y
