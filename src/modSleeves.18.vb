@@ -312,6 +312,7 @@ Partial Module modSleeves
 
             'record cap difference
             gdCapDiff = 0
+            CapDiff = 0
 
             'setup sleeve yoffset for the sloper to read
             gdSleeveSloperYOffset = SlvLength

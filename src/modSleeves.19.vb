@@ -474,19 +474,6 @@ Partial Module modSleeves
             LocatePtArc(dpP0, dpP1, dCrvWristPt, 3, P0)
             RectangleMarking(P0)
 
-            dpP0.X = -CapDiff
-            dpP0.Y = dCrvWristPt.Y + 2
-            dpP1.X = -CapDiff
-            dpP1.Y = SlvLength - 2
-            DrawGrainline(dpP0, dpP1)
-
-            dpP0.X = -CapDiff
-            dpP0.Y = SlvLength
-            dpP1.X = -CapDiff
-            dpP1.Y = SlvLength - 0.25
-            DrawNotch(dpP0, dpP1)
-
-
             ' The front piece goes on layer 101.
             gActiveCAD.SetLayer(-1, 101)
             gActiveCAD.SetColor(-1, colUCFront)
@@ -527,6 +514,22 @@ Partial Module modSleeves
 
             gdSleeveSloperYOffset = SlvLength
             gdBicepWidth = LINELENGTH(BUArmPt, FUarmPt)
+
+            gActiveCAD.SetLayer(-1, 120)
+            gActiveCAD.SetColor(-1, colUSleeve)
+            dpP0.X = -CapDiff
+            dpP0.Y = dCrvWristPt.Y + 2
+            dpP1.X = -CapDiff
+            dpP1.Y = SlvLength - 2
+            DrawGrainline(dpP0, dpP1)
+
+            dpP0.X = -CapDiff
+            dpP0.Y = SlvLength
+            dpP1.X = -CapDiff
+            dpP1.Y = SlvLength - 0.25
+            DrawNotch(dpP0, dpP1)
+            gActiveCAD.SetLayer(-1, 101)
+            gActiveCAD.SetColor(-1, colUCFront)
 
             dpP0.X = dCrvBackPt.X + 3
             dpP0.Y = dCrvWristPt.Y - 2

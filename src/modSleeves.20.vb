@@ -153,13 +153,6 @@ Partial Module modSleeves
         gActiveCAD.SetLayer(-1, 120)
         gActiveCAD.SetColor(-1, colUSleeve)
 
-        ' Add a notch
-        dpP0.X = -CapDiff
-        dpP0.Y = SlvLength
-        dpP1.X = -CapDiff
-        dpP1.Y = SlvLength - 0.25
-        Call DrawNotch(dpP0, dpP1)
-
         dpP0.X = 0
         dpP0.Y = SlvLength
         dpP1.X = -0.25
@@ -264,6 +257,14 @@ Partial Module modSleeves
                 CapDiff = Math.Round((((gdFCapLength - gdFArmLength) - (gdBCapLength - gdBArmLength)) / 2), 3)
                 gdCapDiff = Math.Round(gdCapDiff + gdBCapDiff, 2)
         End Select
+
+        ' Add a notch to the mid sleeve, now that CapDiff is computed
+        gActiveCAD.SetLayer(-1, 120)
+        dpP0.X = -CapDiff
+        dpP0.Y = SlvLength
+        dpP1.X = -CapDiff
+        dpP1.Y = SlvLength - 0.25
+        Call DrawNotch(dpP0, dpP1)
 
         gdSleeveSloperYOffset = SlvLength
         gdBicepWidth = LINELENGTH(BUArmPt, FUarmPt)
