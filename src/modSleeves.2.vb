@@ -324,7 +324,7 @@ Partial Module modSleeves
         dpP0.X = BackPt.X + 2
         dpP0.Y = BackPt.Y - 4
         gsPieceName = udtStyleText.SleeveStyle
-        Call DrawText(dpP0, 120)
+        Call DrawText(dpP0, 119)
         If udtSetting.SeamAll > 0 Then AddSeams(119, colSleeve, True)
 
     End Sub
