@@ -431,8 +431,8 @@ Partial Module modSleeves
 		BUArmPt.Y = UArmLength
 		BElbowPt.X = - BElbow
 		BElbowPt.Y = ShldElbow
-        ' Wrist is not assigned in this routine, so it holds whatever an earlier RuchedSleeve
-        ' left, or 0 if none has run.
+        ' Wrist is half the configured hem circumference.
+        Wrist = udtSetting.SleeveHemCir / 2
         BWristPt.X = -Wrist
         BWristPt.Y = BUArmPt.Y - udtSetting.SleeveLength
 		FUarmPt.X = FBicep
