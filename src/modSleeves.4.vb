@@ -539,7 +539,7 @@ Partial Module modSleeves
             BCap1 = LENGTHOFARC(BUArmPt, dpP1, Cap1)
             LegLength = LINELENGTH(Pivot1, Cap2)
             LinePt(Pivot1, Cap2, LegLength, DartAngle, Cap2)
-            LegLength = LINELENGTH(Pivot1, Cap1)
+            LegLength = LINELENGTH(Pivot1, Cap3)
             LinePt(Pivot1, Cap3, LegLength, DartAngle, Cap3)
             AddLineBP(Cap1, Cap3)
             BCap2 = LINELENGTH(Cap1, Cap3)
@@ -561,12 +561,12 @@ Partial Module modSleeves
             LegLength = LINELENGTH(Pivot2, Cap5)
             LinePt(Pivot2, Cap5, LegLength, -DartAngle, Cap5)
             AddArcBP(Cap0, dpP1, Cap5)
-            FCap1 = LENGTHOFARC(dpP0, dpP1, Cap5)
+            FCap1 = LENGTHOFARC(Cap0, dpP1, Cap5)
             LegLength = LINELENGTH(Pivot2, Cap4)
             LinePt(Pivot2, Cap4, LegLength, -DartAngle, Cap4)
             AddLineBP(Cap4, Cap5)
             FCap2 = LINELENGTH(Cap4, Cap5)
-            LegLength = LINELENGTH(Pivot1, FUarmPt)
+            LegLength = LINELENGTH(Pivot2, FUarmPt)
             LinePt(Pivot2, FUarmPt, LegLength, -DartAngle, FUarmPt)
             dpP1.X = FUarmPt.X - 0.25
             dpP1.Y = FUarmPt.Y

@@ -497,11 +497,11 @@ Partial Module modSleeves
             dAngle = CalcAngle(Cap2, dpP1, dpP2)
             UNewBack1.X = gdpRaglanBMidNeck.X + dX
             UNewBack1.Y = gdpRaglanBMidNeck.Y + dY
-            LegLength = LINELENGTH(DartPoint, UNewBack1)
+            LegLength = LINELENGTH(Cap2, UNewBack1)
             LinePt(Cap2, UNewBack1, LegLength, dAngle, UNewBack1)
             UBMid.X = gdpBMidChest.X + dX
             UBMid.Y = gdpBMidChest.Y + dY
-            LegLength = LINELENGTH(DartPoint, UBMid)
+            LegLength = LINELENGTH(Cap2, UBMid)
             LinePt(Cap2, UBMid, LegLength, dAngle, UBMid)
             ' The neck end shifts by the full CenterBicep and the mid-chest point by half of it.
             UNewBack1.X = UNewBack1.X + CenterBicep
@@ -521,11 +521,11 @@ Partial Module modSleeves
             dAngle = CalcAngle(Cap6, dpP1, dpP2)
             UNewFront1.X = gdpRaglanFMidNeck.X + dX
             UNewFront1.Y = gdpRaglanFMidNeck.Y + dY
-            LegLength = LINELENGTH(DartPoint, UNewFront1)
+            LegLength = LINELENGTH(Cap6, UNewFront1)
             LinePt(Cap6, UNewFront1, LegLength, dAngle, UNewFront1)
             UFMid.X = gdpFMidChest.X + dX
             UFMid.Y = gdpFMidChest.Y + dY
-            LegLength = LINELENGTH(DartPoint, UFMid)
+            LegLength = LINELENGTH(Cap6, UFMid)
             LinePt(Cap6, UFMid, LegLength, dAngle, UFMid)
             UNewFront1.X = UNewFront1.X + CenterBicep
             UFMid.X = UFMid.X + CenterBicep / 2
