@@ -152,7 +152,7 @@ Partial Module modSleeves
             LegLength = LINELENGTH(Arm2BElbowPt, Cap2)
             LinePt(Arm2BElbowPt, Cap2, LegLength, DartAngle, Cap2)
 
-            LegLength = LINELENGTH(Arm2BElbowPt, Cap1)
+            LegLength = LINELENGTH(Arm2BElbowPt, Cap3)
             LinePt(Arm2BElbowPt, Cap3, LegLength, DartAngle, Cap3)
             AddLineBP(Cap1, Cap3)
             BCap2 = LINELENGTH(Cap1, Cap3)
@@ -178,14 +178,14 @@ Partial Module modSleeves
             LegLength = LINELENGTH(Arm2FElbowPt, Cap5)
             LinePt(Arm2FElbowPt, Cap5, LegLength, -DartAngle, Cap5)
             AddArcBP(Cap0, dpP1, Cap5)
-            FCap1 = LENGTHOFARC(dpP0, dpP1, Cap5)
+            FCap1 = LENGTHOFARC(Cap0, dpP1, Cap5)
 
             LegLength = LINELENGTH(Arm2FElbowPt, Cap4)
             LinePt(Arm2FElbowPt, Cap4, LegLength, -DartAngle, Cap4)
             AddLineBP(Cap4, Cap5)
             FCap2 = LINELENGTH(Cap4, Cap5)
 
-            LegLength = LINELENGTH(Arm2BElbowPt, FUarmPt)
+            LegLength = LINELENGTH(Arm2FElbowPt, FUarmPt)
             LinePt(Arm2FElbowPt, FUarmPt, LegLength, -DartAngle, FUarmPt)
 
             dpP1.X = FUarmPt.X - 0.25
@@ -472,7 +472,7 @@ Partial Module modSleeves
             LegLength = LINELENGTH(BackPoint1, Cap2)
             LinePt(BackPoint1, Cap2, LegLength, DartAngle, Cap2)
 
-            LegLength = LINELENGTH(BackPoint1, Cap1)
+            LegLength = LINELENGTH(BackPoint1, Cap3)
             LinePt(BackPoint1, Cap3, LegLength, DartAngle, Cap3)
 
             AddArcBP(Cap1, Cap2, Cap3)
