@@ -371,7 +371,7 @@ Partial Module modSleeves
 			BCap1 = LENGTHOFARC(BUArmPt, dpP1, Cap1)
 			LegLength = LINELENGTH(PivotPt, Cap2)
 			Call LinePt(PivotPt, Cap2, LegLength, DartAngle, Cap2)
-			LegLength = LINELENGTH(PivotPt, Cap1)
+			LegLength = LINELENGTH(PivotPt, Cap3)
 			Call LinePt(PivotPt, Cap3, LegLength, DartAngle, Cap3)
 			Call AddLineBP(Cap1, Cap3)
 			BCap2 = LINELENGTH(Cap1, Cap3)
