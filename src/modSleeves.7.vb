@@ -192,7 +192,7 @@ Partial Module modSleeves
             ' The front piece's crossing point follows the same 3.5 rule, measured along the back
             ' cap.
             If BCap3 < 3.5 Then
-                LocatePtArc(Cap3, Cap2, Cap1, 3.5 - BCap3, BCapePt)
+                Locate(Cap3, Cap1, 3.5 - BCap3, BCapePt)
             Else
                 dpP0.X = 0
                 dpP0.Y = SlvLength
