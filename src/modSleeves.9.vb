@@ -380,11 +380,11 @@ Partial Module modSleeves
 
             SlvLength = Cap + udtSetting.SleeveLength
             UArmLength = udtSetting.SleeveLength
-            CenterBicep = -(BBicep - (Bicep / 2))
 
             BBicep = udtMeas.Bicep / 2
             FBicep = udtMeas.Bicep / 2
             Bicep = FBicep + BBicep
+            CenterBicep = -(BBicep - (Bicep / 2))
 
             SlvLength = Cap + udtSetting.SleeveLength
             UArmLength = udtSetting.SleeveLength
