@@ -49,8 +49,8 @@ Module modSloperStyles
         ' Each pass drops the front armhole a further 0.125 and re-runs both armhole passes.
         ' CalcSloperDropArmhole also adds 0.01 to gdSloperCapIncrement on every call, so each pass
         ' lowers the cap as well. The loop stops once the predicted sleeve width reaches the bicep
-        ' plus 0.75. ArmDropSetting is not changed inside the loop.
-        Do While SloperDropArmHole = True And udtShell.ArmDropSetting <= 4
+        ' plus 0.75, or once ArmDrop passes 4.
+        Do While SloperDropArmHole = True And udtShell.ArmDrop <= 4
             udtShell.ArmDrop = udtShell.ArmDrop + 0.125
             SloperArmDrop = udtShell.ArmDrop
             BodiceSloperFrontArmhole()
@@ -70,23 +70,15 @@ Module modSloperStyles
             Dim Capsize As Double
             x = (gdSloperBArmLength + 0.15)
             y = (gdSloperFArmLength + 0.15)
-            ' The increment is taken off twice, so the cap ratio falls 0.02 for each earlier call.
-            ' With gdSloperCapIncrement at 0.05 the cap height is 0.6 of the longer arm.
-            ' SleeveSloper takes it off once.
+            ' The step added to gdSloperCapIncrement at the end of this call is taken off as well,
+            ' so Capsize is the CapFit that SleeveSloper uses when this is the last call.
             Capsize = (0.7 - gdSloperCapIncrement)
-            Capsize = Capsize - gdSloperCapIncrement
-            ' Cap height is the longer armhole length times Capsize, or the mean when both are
-            ' equal. Example: back 8.85 and front 7.85 give x = 9 and y = 8, and at 0.7 the cap
-            ' height is 6.3.
+            Capsize = Capsize - 0.01
+            ' Cap height is the mean armhole length times Capsize, as in SleeveSloper. Example:
+            ' back 8.85 and front 7.85 give x = 9 and y = 8, and at 0.7 the cap height is 5.95.
             Armhole = (x + y) / 2 * Capsize
-            If x > y Then
-                Armhole = x * Capsize
-            End If
-            If y > x Then
-                Armhole = y * Capsize
-            End If
-            ' These are the horizontal run of each cap side, by Pythagoras. For 9, 8 and 6.3 they
-            ' are 6.43 and 4.93, so FullArm is 11.36. If the cap height exceeds the shorter side,
+            ' These are the horizontal run of each cap side, by Pythagoras. For 9, 8 and 5.95 they
+            ' are 6.75 and 5.35, so FullArm is 12.10. If the cap height exceeds the shorter side,
             ' Math.Sqrt returns NaN and no exception is raised. CapDiff is then NaN, the
             ' comparison below is False, and the loop stops.
             Armsize = Math.Sqrt((x ^ 2) - (Armhole ^ 2))
@@ -98,8 +90,8 @@ Module modSloperStyles
                 CapDiff = FullArm - 2.0#
             End If
             ' The width is pulled back by a fifth of its excess over the hem, or over FullArm - 2
-            ' when the hem is wider. Example: FullArm 11.36 and hem 10 give 11.36 - 1.36 / 5 =
-            ' 11.09. With a bicep of 11 that is under 11.75, so the armhole is dropped again.
+            ' when the hem is wider. Example: FullArm 12.10 and hem 10 give 12.10 - 2.10 / 5 =
+            ' 11.68. With a bicep of 11 that is under 11.75, so the armhole is dropped again.
             CapDiff = FullArm - (FullArm - CapDiff) / 5
             gdSloperCapIncrement = gdSloperCapIncrement + 0.01
             If CapDiff < udtMeas.Bicep + 0.75 Then
@@ -820,7 +812,7 @@ Module modSloperStyles
             Select Case giGarmentType
                 Case 3
                     Select Case udtStyle.ULength
-                        Case 1, 2
+                        Case 1, 2, 3
                             dpP0.X = 0
                             dpP0.Y = -udtSetting.FinLength
                             SeparatePieces(197, dpP0)
@@ -1810,10 +1802,12 @@ Module modSloperStyles
         Else
             ' FWaistLen + BWaistLen covers one front and one back quarter, so twice the change is
             ' the change in full waist. Example: the front grows 0.2 and the back 0.1, so LowWaist
-            ' rises 0.6 and the dart uptake is redone. udtShell.LowWaist is changed in place, so
-            ' each later call starts from the value the previous call left.
-            udtShell.LowWaist = udtShell.LowWaist + ((FWaistLen + BWaistLen) - (FWaistLenBefore + BWaistLenBefore)) * 2.0#
+            ' rises 0.6 and the dart uptake is redone. udtShell.LowWaist holds the larger value
+            ' only while the uptake is redone, so each call starts from the same base.
+            Dim WaistGrowth As Double = ((FWaistLen + BWaistLen) - (FWaistLenBefore + BWaistLenBefore)) * 2.0#
+            udtShell.LowWaist = udtShell.LowWaist + WaistGrowth
             CalcSloperSkirtDartUptake(FDart, BDart, SDart)
+            udtShell.LowWaist = udtShell.LowWaist - WaistGrowth
         End If
     End Sub
 
