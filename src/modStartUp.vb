@@ -10,7 +10,14 @@ Module modStartUp
         gbHideForm = False
         '**E5.0.0.0 QMS Rel 3.0 Body Type = Both
         UpdateSettings()
-        DrawWomen()
+        Select Case udtGlobal.BodyType
+            Case Is = 1
+                DrawMen()
+            Case Is = 2
+                DrawChild()
+            Case Else
+                DrawWomen()
+        End Select
 
         'Unload the other form on this one
         UnloadPrevFormLoaded()
@@ -536,7 +543,7 @@ Module modStartUp
             Case "frmSave"
                 frmSave.Hide()
             Case "frmSettings"
-                frmDefaults.Hide()
+                frmSettings.Hide()
             Case "frmWelcome"
                 frmWelcome.Hide()
             Case "frmYardage"
@@ -663,7 +670,7 @@ Module modStartUp
             Case "frmSave"
                 frmSave.Dispose()
             Case "frmSettings"
-                frmDefaults.Dispose()
+                frmSettings.Dispose()
             Case "frmWelcome"
                 frmWelcome.Dispose()
             Case "frmYardage"
