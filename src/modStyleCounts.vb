@@ -14,13 +14,15 @@ Module modStyleCounts
         Dim BodyTypeSrc As String
         Dim CurrentConnection As SqlCeConnection = New SqlCeConnection(gsStylesData)
         Dim StyleDataTable As DataTable = New DataTable
+        Dim StyleAdapter As SqlCeDataAdapter = Nothing
 
         Try
 
             BodyTypeSrc = "SELECT * FROM StyleComboCounts" &
                 " WHERE StyleName = @StyleName"
-            With New SqlCeDataAdapter(
+            StyleAdapter = New SqlCeDataAdapter(
                                      BodyTypeSrc, CurrentConnection)
+            With StyleAdapter
                 ' A Nothing style name is sent as an empty string so the parameter always carries
                 ' a value. The query matches the name in the table rather than building it into
                 ' the SQL text.
@@ -138,9 +140,14 @@ Module modStyleCounts
             ' wholly unchanged udtCount.
             GeneralError(MethodBase.GetCurrentMethod().Name, ex)
         Finally
-            ' Runs on success, on the no-row exit and after an error, so the table is always
-            ' released.
+            ' Runs on success, on the no-row exit and after an error, so the table, adapter and
+            ' connection are always released.
             StyleDataTable.Dispose()
+            If StyleAdapter IsNot Nothing Then
+                StyleAdapter.SelectCommand.Dispose()
+                StyleAdapter.Dispose()
+            End If
+            CurrentConnection.Dispose()
         End Try
 
     End Sub
