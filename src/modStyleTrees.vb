@@ -2281,6 +2281,8 @@ Module modStyleTrees
                         RootNode = tvStyleOptions.Nodes.Add("Skirt Style")
                     Case Is = "Bodysuit"
                         RootNode = tvStyleOptions.Nodes.Add("Pant Style")
+                    Case Else
+                        RootNode = tvStyleOptions.Nodes.Add("Style")
                 End Select
 
                 RootNode.Tag = "LStyle"
