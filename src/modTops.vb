@@ -146,8 +146,6 @@ Module modTops
                     Select Case udtStyle.WaistFit
                         Case 3
                             FSideWaist.X = FArmDepth.X
-                        Case Else
-                            AddLineBP(FArmDepth, FSideWaist)
                     End Select
 
                     gdFSideseamLength = LINELENGTH(FArmDepth, FSideWaist)
@@ -868,7 +866,7 @@ Module modTops
         '--Back Armscye Curve
         dpP0.X = FYokeArm.X - 0.05
         dpP0.Y = FYokeArm.Y - 0.25
-        AddArcBP(FYokeArm, gdpBShldPt, YokePT2)
+        AddArcBP(FYokeArm, dpP0, YokePT2)
         gdBArmTop = LENGTHOFARC(FYokeArm, dpP0, YokePT2)
 
         '--Line from Back Neck to Back Arm
@@ -924,7 +922,7 @@ Module modTops
             FSideWaist.Y = 0
             gdFSideseamLength = LINELENGTH(FArmDepth, FSideWaist)
 
-            DrawNecklineFront(SideDartAngle, FrontFinLength, BustAdj, HemAllowance, 100, colUFront)
+            DrawNecklineFront(0, FrontFinLength, BustAdj, HemAllowance, 100, colUFront)
 
             NeckPt.X = gdpFNeckPt.X
             NeckPt.Y = gdpFNeckPt.Y
@@ -1030,6 +1028,9 @@ Module modTops
             ArmscyeTop.Y = ShoulderPt.Y - (ShoulderPt.Y - FArmDepth.Y) / 2 + udtSetting.FChestLevel
             LArmMid.X = ArmscyeTop.X
             LArmMid.Y = ArmscyeTop.Y - 0.25
+
+            ArmscyeBottom.X = ArmscyeTop.X
+            ArmscyeBottom.Y = ArmscyeTop.Y
 
             DrawBustPt(BustAdj)
             DrawFrontShoulderLine(NeckPt, ShoulderPt, ShoulderRight, ShoulderLeft)
