@@ -83,4 +83,31 @@ Public Class SkirtTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The flared gored skirt (S1104-W) with an elastic back (LWaist 4) drafts the plain gored front,
+    ''' as the straight gored skirt with an elastic back does: its front layers hold what that front
+    ''' alone draws.
+    ''' </summary>
+    <Fact>
+    Public Sub TheFlaredGoredSkirtWithAnElasticBackDraftsThePlainFront()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim udtStyleShown = udtStyle
+        Try
+            gActiveCAD = Forms.frmSkirts.CAD1
+            udtStyle.HemlineSweep = 2 : udtStyle.LWaist = 4 : udtStyle.NumGores = 1
+            Dim fnFront = Function() String.Join(";", DraftingTests.Entities(Forms.frmSkirts.CAD1).Where(Function(e) e.Layer >= 108 AndAlso e.Layer <= 111).
+                GroupBy(Function(e) e.Layer).OrderBy(Function(g) g.Key).Select(Function(g) g.Key & ":" & g.Count() & "/" & Math.Round(g.Sum(Function(e) e.Length), 3)))
+            gActiveCAD.ClearDrawing()
+            FlaredGoredSkirtFront()
+            Dim sPlainFront = fnFront()
+            udtStyle.StyleName = "S1104-W"
+            DrawSkirt()
+            Assert.Equal(sPlainFront, fnFront())
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
 End Class
