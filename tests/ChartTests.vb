@@ -219,4 +219,21 @@ Public Class ChartTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TheSheetsOfAWomansChartShowTheBraCupSize()
+        Dim frm = OpenChartScreen()
+        Try
+            Dim sLabel = "<div class=""textLabel"">Bra Cup Size:</div>"
+            PrintBlankMeasurementChartHTML()
+            Assert.Contains(sLabel, File.ReadAllText(gsMeasChartHTML))
+            PrintMeasurementsHTML()
+            Dim sSheet = File.ReadAllText(gsMeasChartHTML)
+            Assert.Contains(sLabel, sSheet)
+            Assert.StartsWith(sLabel & "</td>" & vbNewLine & "<td>" & vbNewLine & "<div class=""textData"">B</div>", sSheet.Substring(sSheet.IndexOf(sLabel)))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            CloseChartScreen()
+        End Try
+    End Sub
+
 End Class
