@@ -232,7 +232,7 @@ Friend Module modNecklineFacings
             Call DrawCenterBackFacing(BackFinLength - udtSetting.CbExtension, HemAllowance, BExtension)
 
             ' the shoulder line SHOULD be done as the final step since both the front and back facing shoulder points are offset
-            Call DrawFacingBackShoulderLine()
+            If udtStyle.BNeckline <> 16 And udtStyle.BNeckline <> 13 Then Call DrawFacingBackShoulderLine()
 
             Call DrawBackUpperOutsideEdge(BNeckPt)
             If udtStyle.BClosure = 3 Or udtStyle.BClosure = 4 Then
@@ -306,7 +306,6 @@ Friend Module modNecklineFacings
             ' the shoulder line SHOULD be done as the final step since both the front and back facing shoulder points are offset
             Call DrawFacingFrontShoulderLine(FNeckPt, BNeckPt)
 
-            Call DrawUpperOutsideEdge(FNeckPt, BNeckPt)
             Call DrawLowerOutsideEdge(FNeckPt, BNeckPt, FinLength - udtSetting.CfExtension, BackFinLength - udtSetting.CbExtension)
 
             If udtSetting.SeamAll > 0 Then Call AddSeams(129, colFacingFront, True)
