@@ -519,4 +519,27 @@ Public Class DraftingTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' The fitted top with a tummy adjustment: the adjustment only tilts the lower front armhole about
+    ''' its top, so that curve keeps about its plain length rather than looping up past its top.
+    ''' </summary>
+    <Fact>
+    Public Sub ATummyAdjustmentOnlyTiltsTheLowerFrontArmhole()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtSettingShown = udtSetting
+        Try
+            Dim dPlain = gdFArmBot
+            udtSetting.TummyAdj = 0.5
+            UpdateStyleWomen()
+            Assert.InRange(gdFArmBot, dPlain - 0.5, dPlain + 0.5)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtSetting = udtSettingShown
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
 End Class
