@@ -542,4 +542,28 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The shirt neckline facing, drawn as the men's shirt (T1101-M) draws it: each edge of the
+    ''' front and back facing pieces is drawn once, none twice over.
+    ''' </summary>
+    <Fact>
+    Public Sub TheShirtNecklineFacingDrawsEachEdgeOnce()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Try
+            gActiveCAD = CADCollar
+            CADCollar.ClearDrawing()
+            ShirtNecklineFacings()
+            Dim lstEdges = Entities(CADCollar).Where(Function(e) (e.Layer = 129 OrElse e.Layer = 139) AndAlso (e.Kind = 1 OrElse e.Kind = 8)).ToList()
+            Assert.NotEmpty(lstEdges)
+            Assert.Equal(lstEdges.Count, lstEdges.Select(Function(e) String.Join(" ", New Double() {e.Kind, e.Layer, e.X1, e.Y1, e.X2, e.Y2, e.X3, e.Y3})).Distinct().Count())
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            gActiveCAD = CAD1
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
 End Class
