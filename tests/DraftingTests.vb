@@ -566,4 +566,36 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The notched upper collar with a rounded notch (NotchShape 2): every curve of its outline ends
+    ''' where a straight edge ends, so the rounded notch closes on the notch line.
+    ''' </summary>
+    <Fact>
+    Public Sub TheRoundedNotchOfTheNotchedCollarClosesOnTheNotchLine()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            udtStyle.NotchShape = 2
+            udtStyle.BClosure = 0
+            udtSetting.SeamAll = 0
+            gActiveCAD = CADCollar
+            CADCollar.ClearDrawing()
+            NotchedUpperCollar(0)
+            Dim lstCollar = Entities(CADCollar).Where(Function(e) e.Layer = 116).ToList()
+            Dim lstLines = lstCollar.Where(Function(e) e.Kind = 1).ToList()
+            Dim fnOnLine = Function(dX As Double, dY As Double) lstLines.Any(Function(l) Math.Abs(l.X1 - dX) + Math.Abs(l.Y1 - dY) < 0.0001 OrElse Math.Abs(l.X2 - dX) + Math.Abs(l.Y2 - dY) < 0.0001)
+            Dim lstArcs = lstCollar.Where(Function(e) e.Kind = 8).ToList()
+            Assert.NotEmpty(lstArcs)
+            Assert.All(lstArcs, Sub(a) Assert.True(fnOnLine(a.X1, a.Y1) AndAlso fnOnLine(a.X3, a.Y3), a.X1 & ", " & a.Y1 & " to " & a.X3 & ", " & a.Y3))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            gActiveCAD = CAD1
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
 End Class
