@@ -598,4 +598,33 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The fitted top's front with no side bust dart (FDarts 0): its side seam from the underarm
+    ''' down to the waist is drawn once, and in a straight fit (WaistFit 3) too, straight down.
+    ''' </summary>
+    <Fact>
+    Public Sub TheFittedTopFrontWithoutABustDartDrawsItsSideSeamOnce()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            udtStyle.FDarts = 0
+            udtSetting.SeamAll = 0
+            For Each iFit In {1, 3}
+                udtStyle.WaistFit = iFit
+                UpdateStyleWomen()
+                Dim lstSide = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso e.X1 < -5 AndAlso e.X2 < -5 AndAlso
+                    Math.Min(Math.Abs(e.Y1), Math.Abs(e.Y2)) < 0.0001 AndAlso Math.Max(e.Y1, e.Y2) > 5).ToList()
+                Assert.Equal(1, lstSide.Count)
+                If iFit = 3 Then Assert.Equal(lstSide(0).X1, lstSide(0).X2, 6)
+            Next
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
 End Class
