@@ -627,4 +627,38 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The knife-pleated peplum with four pleats, which leaves one pleat between its ends: every
+    ''' pleat line lies on the piece, between its centre edge and its far edge.
+    ''' </summary>
+    <Fact>
+    Public Sub TheKnifePleatedPeplumKeepsItsPleatsOnThePiece()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting, dFWaistShown = gdFWaistLength, dBWaistShown = gdBWaistLength
+        Try
+            gdFWaistLength = 7 : gdBWaistLength = 7
+            udtStyle.NumPleats = 4
+            udtStyle.UClosure = 3
+            udtSetting.PleatWidth = 1
+            udtSetting.FinLength = 8
+            udtSetting.RaiseWaist = 0
+            udtSetting.SeamAll = 0
+            gActiveCAD = CAD1
+            CAD1.ClearDrawing()
+            PeplumKnifePleatedSkirt()
+            Dim lstPiece = Entities(CAD1).Where(Function(e) e.Layer = 108 AndAlso e.Kind = 1).ToList()
+            Dim entEdge = lstPiece.Where(Function(e) e.Y1 = e.Y2).OrderByDescending(Function(e) e.Length).First()
+            Dim dLeft = Math.Min(entEdge.X1, entEdge.X2), dRight = Math.Max(entEdge.X1, entEdge.X2)
+            Assert.Equal(15, dRight - dLeft, 6)
+            Assert.All(lstPiece, Sub(e) Assert.InRange(Math.Max(e.X1, e.X2), dLeft - 0.0001, dRight + 0.0001))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown : gdFWaistLength = dFWaistShown : gdBWaistLength = dBWaistShown
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
 End Class
