@@ -269,9 +269,9 @@ Module modSheathPrincess
         ' Ease marks go 0.5 in from each shoulder end when FDartShape is 2 with FDarts 4, or when
         ' the garment type is 4.
         If (udtStyle.FDartShape = 2 And udtStyle.FDarts = 4) Or giGarmentType = 4 Then
-            Locate(BNeckPt, ShoulderPt, 0.5, P1)
+            Locate(NeckPt, ShoulderPt, 0.5, P1)
             FilledEaseCircleMarking(P1)
-            Locate(ShoulderPt, BNeckPt, 0.5, P1)
+            Locate(ShoulderPt, NeckPt, 0.5, P1)
             FilledEaseCircleMarking(P1)
         End If
 
@@ -919,6 +919,7 @@ Module modSheathPrincess
             FSideHip.Y = FrontFinLength
 
             CalcSheathSideBustDart(SideTop, SideBottom, FSideWaist, FArmDepth, SideDartCenter, SideDartPt)
+            SideDartAngle = CalcAngle(FUDartPoint, SideTop, SideBottom)
             FArmDepth.Y = FArmDepth.Y + (BustAdj * 2)
             SideTopLength = LINELENGTH(FArmDepth, SideTop)
             SideBottomLength = LINELENGTH(SideBottom, FSideWaist)
@@ -1150,7 +1151,7 @@ Module modSheathPrincess
             P1.X = -BHip
             P1.Y = BackFinLength
             dpP1.X = BUDartPoint.X
-            dpP1.Y = -udtSetting.LFDartLength
+            dpP1.Y = -udtSetting.LBDartLength
             FindInt(WaistLeftDart, dpP1, P0, P1, Int1)
             AddLineBP(WaistLeftDart, Int1)
             MidBStyleline.X = Int1.X
@@ -1355,7 +1356,7 @@ Module modSheathPrincess
             P1.X = -BHip
             P1.Y = FrontFinLength
             dpP1.X = MidBStyleline.X
-            dpP1.Y = -udtSetting.LFDartLength
+            dpP1.Y = -udtSetting.LBDartLength
             FindInt(WaistRightDart, dpP1, P0, P1, Int1)
             AddLineBP(WaistRightDart, Int1)
             MidBStyleline.X = Int1.X
