@@ -661,4 +661,32 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The armscye princess jacket (J1101-W), drafted on the tops screen: the back's two ease marks
+    ''' sit on its shoulder line, half an inch in from the neck and from the shoulder.
+    ''' </summary>
+    <Fact>
+    Public Sub TheArmscyePrincessJacketBackMarksItsShoulderEaseOnTheShoulderLine()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting, iGarmentShown = giGarmentType
+        Try
+            giGarmentType = AppConst.gkiGarTypeWJacket
+            udtStyle.StyleName = "J1101-W"
+            udtSetting.SeamAll = 0
+            UpdateStyleWomen()
+            Dim lstBack = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 104).ToList()
+            Dim fnApart = Function(e As Entity, dX As Double, dY As Double) Math.Sqrt((e.X1 - dX) ^ 2 + (e.Y1 - dY) ^ 2)
+            Assert.Contains(lstBack, Function(l) l.Kind = 1 AndAlso lstBack.Where(Function(c) c.Kind = 2 AndAlso
+                Math.Abs(Math.Min(fnApart(c, l.X1, l.Y1), fnApart(c, l.X2, l.Y2)) - 0.5) < 0.0001 AndAlso
+                Math.Abs(fnApart(c, l.X1, l.Y1) + fnApart(c, l.X2, l.Y2) - l.Length) < 0.0001).Count() = 2)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown : giGarmentType = iGarmentShown
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
 End Class
