@@ -689,4 +689,42 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The yoked dolman top (T1106-W) with a straight underarm (KimonoStyle 2): the back's underarm
+    ''' runs straight from the wrist on the yoke, through the bust yoke point, to the underarm
+    ''' point on the lower back.
+    ''' </summary>
+    <Fact>
+    Public Sub TheYokedDolmanBackUnderarmRunsStraightThroughTheBustYokePoint()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            udtStyle.StyleName = "T1106-W"
+            udtStyle.KimonoStyle = 2
+            udtSetting.SeamAll = 0
+            UpdateStyleWomen()
+            ' The yoke is laid out 4 above the back; it is set back in place here.
+            Dim lstLines = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Kind = 1 AndAlso Math.Abs(e.X1 - e.X2) > 1).
+                Select(Function(e) If(e.Layer = 132, New Entity With {.Kind = e.Kind, .Layer = e.Layer, .X1 = e.X1, .Y1 = e.Y1 - 4, .X2 = e.X2, .Y2 = e.Y2 - 4, .Length = e.Length}, e)).ToList()
+            Dim fnStraight = Function(a As Entity, b As Entity)
+                                 For Each ptA In {({a.X1, a.Y1, a.X2, a.Y2}), ({a.X2, a.Y2, a.X1, a.Y1})}
+                                     For Each ptB In {({b.X1, b.Y1, b.X2, b.Y2}), ({b.X2, b.Y2, b.X1, b.Y1})}
+                                         If Math.Abs(ptA(0) - ptB(0)) < 0.0001 AndAlso Math.Abs(ptA(1) - ptB(1)) < 0.0001 AndAlso
+                                             (ptA(2) - ptA(0)) * (ptB(2) - ptB(0)) + (ptA(3) - ptA(1)) * (ptB(3) - ptB(1)) < 0 AndAlso
+                                             Math.Abs((ptA(2) - ptA(0)) * (ptB(3) - ptB(1)) - (ptA(3) - ptA(1)) * (ptB(2) - ptB(0))) < 0.0001 * a.Length * b.Length Then Return True
+                                     Next
+                                 Next
+                                 Return False
+                             End Function
+            Assert.Contains(lstLines, Function(a) a.Layer = 132 AndAlso lstLines.Any(Function(b) b.Layer = 104 AndAlso fnStraight(a, b)))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
 End Class
