@@ -113,6 +113,10 @@ Module modStraplessSheaths
         BRContour.Y = FUDartPoint.Y - udtMeas.BustRadius
         BLContour.X = FUDartPoint.X - ContourDist / 2
         BLContour.Y = FUDartPoint.Y - udtMeas.BustRadius
+        ' The top notch lies 2 along the arc from the dart leg toward CI, and the neckline edge
+        ' runs from CI to it.
+        dpP0.X = RDartPt.X : dpP0.Y = RDartPt.Y + 0.25
+        LocatePtArc(RDartPt, dpP0, CI, 2, TopNt)
 
         'Draw front CB neckline
         gActiveCAD.SetLayer(-1, 100)
@@ -189,10 +193,6 @@ Module modStraplessSheaths
         End Select
 
 
-        dpP0.X = RDartPt.X : dpP0.Y = RDartPt.Y + 0.25
-        ' The top notch lies 2 along the arc from the dart leg toward CI, and the neckline edge
-        ' runs from CI to it.
-        LocatePtArc(RDartPt, dpP0, CI, 2, TopNt)
         FilledRectangleMarking(TopNt)
         AddLineBP(CI, TopNt)
 
@@ -442,14 +442,14 @@ Module modStraplessSheaths
         GetWaist(FWaist, BWaist)
         modDartCalculations.GetHip(FHip, BHip)
         modNecklineCalculations.CalcNeckline()
+        BustAdj = 0
+        If udtGlobal.BodyType = 0 Then modDartCalculations.BustCupAdjustment(BustAdj)
         CalcNeckShoulderPoints(BustAdj)
         'Get Hemallowance
         Select Case giGarmentType
             Case 7 : HemAllowance = udtSetting.HemWidth
             Case Else : HemAllowance = udtSetting.SeamAll
         End Select
-        BustAdj = 0
-        If udtGlobal.BodyType = 0 Then modDartCalculations.BustCupAdjustment(BustAdj)
         ContourDist = modNecklineFacingsSheaths.GetContourDist()
         Depth = udtMeas.Cf / 3 * 2
         RDartPt.X = FUDartPoint.X - 0.25
@@ -885,6 +885,8 @@ Module modStraplessSheaths
         BRContour.Y = FUDartPoint.Y - udtMeas.BustRadius
         BLContour.X = FUDartPoint.X - ContourDist / 2
         BLContour.Y = FUDartPoint.Y - udtMeas.BustRadius
+        dpP0.X = RDartPt.X : dpP0.Y = RDartPt.Y + 0.25
+        LocatePtArc(RDartPt, dpP0, CI, 2, TopNt)
 
         Select Case udtStyle.Styleline
             Case 2, 3 : CfNeckPt.X = 0 : CfNeckPt.Y = CI.Y - udtSetting.FNeckDepth
@@ -945,8 +947,6 @@ Module modStraplessSheaths
                 AddLineBP(dpP0, CI)
         End Select
 
-        dpP0.X = RDartPt.X : dpP0.Y = RDartPt.Y + 0.25
-        LocatePtArc(RDartPt, dpP0, CI, 2, TopNt)
         FilledRectangleMarking(TopNt)
         AddLineBP(CI, TopNt)
 
