@@ -727,4 +727,22 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The waist brief records as its back leg length the back leg arc it draws on the back
+    ''' (layer 112).
+    ''' </summary>
+    <Fact>
+    Public Sub TheWaistBriefRecordsItsBackLegArcAsTheBackLegLength()
+        Dim frm = StyleScreensTests.OpenScreen("frmSwimwear")
+        Try
+            gActiveCAD = Forms.frmSwimwear.CAD1
+            gActiveCAD.ClearDrawing()
+            WaistHeightPanties()
+            Assert.Contains(Entities(gActiveCAD), Function(e) e.Layer = 112 AndAlso e.Kind = 8 AndAlso Math.Abs(e.Length - gdBLegLength) < 0.001)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
 End Class
