@@ -110,4 +110,27 @@ Public Class SkirtTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The skirt sloper with a dropped front waist drafts the same each time it is drawn.
+    ''' </summary>
+    <Fact>
+    Public Sub TheSkirtSloperWithADroppedWaistDraftsTheSameEachTime()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim dCfDrop = udtShell.CfDrop, dLowWaist = udtShell.LowWaist
+        Try
+            udtShell.CfDrop = 1
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            SkirtSloperFront()
+            Dim sFirst = StyleScreensTests.Drawing(gActiveCAD)
+            gActiveCAD.ClearDrawing()
+            SkirtSloperFront()
+            Assert.Equal(sFirst, StyleScreensTests.Drawing(gActiveCAD))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtShell.CfDrop = dCfDrop : udtShell.LowWaist = dLowWaist
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
 End Class
