@@ -846,7 +846,7 @@ Module modPMVSkirtStyles
         '*** Place Informational Text and
         '*** Separate the Pattern Pieces
         dpP0.X = (CbWaistPt.X + 4.0#)
-        dpP0.Y = (CfWaistPt.Y - 2.0#)
+        dpP0.Y = (CbWaistPt.Y - 2.0#)
         gsPieceName = "Back"
         Call DrawText(dpP0, 112)
 
@@ -869,7 +869,7 @@ Module modPMVSkirtStyles
 
         Dim WaistHipDiff As Double
         Dim FinWaist As Double
-        Dim FinLength As Integer
+        Dim FinLength As Double
 
         Select Case udtStyle.ULength
             Case 1 'normal
@@ -1621,6 +1621,8 @@ Module modPMVSkirtStyles
             GetKnitSkirtDimensions(CfWaistPt, CbWaistPt, FSideWaist, BSideWaist, FSideHip, BSideHip, FWaist, BWaist)
 
             'Calc hemline control points
+            CfHem.X = 0.0#
+            CfHem.Y = 0.0#
             Call PMVSkirtFrontSeams(CfWaistPt, CfHem)
 
             Dim CfHemlength As Double
@@ -1719,6 +1721,8 @@ Module modPMVSkirtStyles
         GetKnitSkirtDimensions(CfWaistPt, CbWaistPt, FSideWaist, BSideWaist, FSideHip, BSideHip, FWaist, BWaist)
 
         'Calc hemline control points
+        CbHem.X = CbWaistPt.X
+        CbHem.Y = 0.0#
         Call PMVSkirtBackSeams(CbWaistPt, CbHem)
 
         BSideHem.X = BSideHip.X
