@@ -133,4 +133,28 @@ Public Class SkirtTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The PMV circle skirt with a raised waist, a finished length of 22 raised by 0.5, runs its
+    ''' side edges the whole 22.5 from the waist arc to the hem arc.
+    ''' </summary>
+    <Fact>
+    Public Sub ThePMVCircleSkirtKeepsAFractionalRaisedLength()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            udtStyle.ULength = 3
+            udtSetting.FinLength = 22
+            udtSetting.RaiseWaist = 0.5
+            PMVCircleSkirt()
+            Assert.Contains(DraftingTests.Entities(gActiveCAD), Function(e) e.Layer = 108 AndAlso e.Kind = 1 AndAlso
+                Math.Abs(e.Y1 - e.Y2) < 0.0001 AndAlso Math.Abs(e.Length - 22.5) < 0.0001)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
 End Class
