@@ -157,4 +157,27 @@ Public Class SkirtTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The elastic inset pleat skirt, drafted front then back, keeps the front waist length and
+    ''' records the back's own waist line as the back waist length.
+    ''' </summary>
+    <Fact>
+    Public Sub TheElasticInsetPleatBackRecordsTheBackWaistLength()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Try
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            ElasticInsetPleatsSkirtSideFront()
+            Dim dFront = gdFWaistLength
+            gdBWaistLength = 0
+            ElasticInsetPleatsSkirtSideBack()
+            Assert.Equal(dFront, gdFWaistLength, 6)
+            Assert.True(gdBWaistLength > 0)
+            Assert.Contains(DraftingTests.Entities(gActiveCAD), Function(e) e.Layer = 112 AndAlso e.Kind = 1 AndAlso Math.Abs(e.Length - gdBWaistLength) < 0.0001)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
 End Class
