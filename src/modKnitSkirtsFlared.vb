@@ -1732,13 +1732,13 @@ Module modKnitSkirtsFlared
             LegLength = LINELENGTH(RFarc, dpP1)
             LinePt(RFarc, dpP1, LegLength, dAngle, BSideHem)
             AddLineBP(RFarc, BSideHem)
-            AddLineBP(RDart2, DartPt2)
             If udtSetting.FlareDepth >= udtSetting.LBDartLength Then
                 LDartMid.X = DartPt2.X
-                LDartMid.Y = DartPt2.Y
+                LDartMid.Y = RFarc.Y
                 LegLength = LINELENGTH(LDartMid, SidePanelHem)
                 LinePt(LDartMid, SidePanelHem, LegLength, -dAngle, SidePanelHem)
                 AddLineBP(RDart2, DartPt2)
+                AddLineBP(DartPt2, LDartMid)
                 AddLineBP(LDartMid, SidePanelHem)
 
 

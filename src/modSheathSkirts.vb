@@ -1952,11 +1952,12 @@ Module modSheathSkirts
 
                     If udtSetting.FlareDepth >= udtSetting.LBDartLength Then
                         P2.X = BLDartPoint.X
-                        P2.Y = BLDartPoint.Y
+                        P2.Y = P1.Y
                         LegLength = LINELENGTH(P2, SideBackHem)
                         LinePt(P2, SideBackHem, LegLength, -dAngle, SideBackHem)
                         If Not giGarmentType = 3 Then AddLineBP(WaistRightDart, BLDartPoint)
                         SideBackHem.Y = CbHem.Y
+                        AddLineBP(BLDartPoint, P2)
                         AddLineBP(P2, SideBackHem)
                         FilledCircleMarking(BLDartPoint)
                     Else
@@ -3129,11 +3130,12 @@ Module modSheathSkirts
 
                 If udtSetting.FlareDepth >= udtSetting.LBDartLength Then
                     P2.X = SideBLDartPoint.X
-                    P2.Y = SideBLDartPoint.Y
+                    P2.Y = P1.Y
                     LegLength = LINELENGTH(P2, SideBsHem)
                     LinePt(P2, SideBsHem, LegLength, -dAngle, SideBsHem)
                     If Not giGarmentType = 3 Then AddLineBP(SideWaistRightDart, SideBLDartPoint)
                     SideBsHem.Y = CbHem.Y
+                    AddLineBP(SideBLDartPoint, P2)
                     AddLineBP(P2, SideBsHem)
                     FilledCircleMarking(SideBLDartPoint)
                 Else

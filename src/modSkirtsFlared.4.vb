@@ -432,9 +432,10 @@ Partial Module modSkirtsFlared
 			
 			If udtSetting.FlareDepth >= udtSetting.LBDartLength Then
 				p2LeftDartPoint.x = DartPt1.x
-				p2LeftDartPoint.y = DartPt1.y
+				p2LeftDartPoint.y = p2RightDartPoint.y
 				LegLength = LINELENGTH(p2LeftDartPoint, SideBackHem)
 				LinePt(p2LeftDartPoint, SideBackHem, LegLength, -dAngle, SideBackHem)
+				AddLineBP(DartPt1, p2LeftDartPoint)
 				AddLineBP(p2LeftDartPoint, SideBackHem)
 				FilledCircleMarking(DartPt1)
 			Else

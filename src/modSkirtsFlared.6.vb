@@ -98,13 +98,13 @@ Partial Module modSkirtsFlared
             LinePt(Pt1, dpP1, LegLength, dAngle, BSideHem)
             AddLineBP(Pt1, BSideHem)
             '-----------------------Draw Darts for Panel----------------------
-            AddLineBP(RDart2, DartPt2)
             If udtSetting.FlareDepth >= udtSetting.LBDartLength Then    'Rotate dart in to make skirt hem even
                 Pt2.X = DartPt2.X
-                Pt2.Y = DartPt2.Y
+                Pt2.Y = Pt1.Y
                 LegLength = LINELENGTH(Pt2, TempPt)
                 LinePt(Pt2, TempPt, LegLength, -dAngle, TempPt)
                 AddLineBP(RDart2, DartPt2)
+                AddLineBP(DartPt2, Pt2)
                 AddLineBP(Pt2, TempPt)
                 FilledCircleMarking(DartPt2)
             Else  'When flare depth is less than dart length, do not rotate dart in

@@ -384,14 +384,13 @@ Partial Module modSkirtsFlared
             LinePt(dpP3, dpP1, LegLength, dAngle, BSideHem)
             AddLineBP(dpP3, BSideHem)
 
-            AddLineBP(RDart1, DartPt1)
-
             If udtSetting.FlareDepth >= udtSetting.LBDartLength Then
 
-                dpP2.X = DartPt1.X : dpP2.Y = DartPt1.Y
+                dpP2.X = DartPt1.X : dpP2.Y = dpP3.Y
                 LegLength = LINELENGTH(dpP2, SideBackHem)
                 LinePt(dpP2, SideBackHem, LegLength, -dAngle, SideBackHem)
                 AddLineBP(RDart1, DartPt1)
+                AddLineBP(DartPt1, dpP2)
                 AddLineBP(dpP2, SideBackHem)
                 Call FilledCircleMarking(DartPt1)
             Else

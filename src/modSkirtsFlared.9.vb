@@ -54,10 +54,9 @@ Partial Module modSkirtsFlared
             dpP1.X = LegPosition.X : dpP1.Y = FlareHemPt.Y
             dAngle = INCHtoRAD(LegPosition, dpP1, udtSetting.HemFlare / 5)
             LegLength = LINELENGTH(LegPosition, dpP1) : Call LinePt(LegPosition, dpP1, LegLength, dAngle, BSideHem) : Call AddLineBP(LegPosition, BSideHem)
-            Call AddLineBP(RDart2, DartPt2)
             If udtSetting.FlareDepth >= udtSetting.LBDartLength Then
-                Dart2.X = DartPt2.X : Dart2.Y = DartPt2.Y
-                LegLength = LINELENGTH(Dart2, FlareHemPt) : Call LinePt(Dart2, FlareHemPt, LegLength, -dAngle, FlareHemPt) : Call AddLineBP(RDart2, DartPt2) : Call AddLineBP(Dart2, FlareHemPt)
+                Dart2.X = DartPt2.X : Dart2.Y = LegPosition.Y
+                LegLength = LINELENGTH(Dart2, FlareHemPt) : Call LinePt(Dart2, FlareHemPt, LegLength, -dAngle, FlareHemPt) : Call AddLineBP(RDart2, DartPt2) : Call AddLineBP(DartPt2, Dart2) : Call AddLineBP(Dart2, FlareHemPt)
                 Call FilledCircleMarking(DartPt2)
             Else
                 Dart2.X = DartPt2.X : Dart2.Y = DartPt2.Y
