@@ -180,4 +180,28 @@ Public Class SkirtTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The flared ten-gored elastic back, flared from between its dart length and the hip, draws
+    ''' each of its lines once.
+    ''' </summary>
+    <Fact>
+    Public Sub TheFlaredTenGoredElasticBackDrawsEachLineOnce()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim dFlareDepth = udtSetting.FlareDepth
+        Try
+            Assert.True(udtSetting.LBDartLength < udtSetting.HipDepth)
+            udtSetting.FlareDepth = (udtSetting.LBDartLength + udtSetting.HipDepth) / 2
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            FlaredTenGoredElasticSkirtBack()
+            Dim lstLines = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Kind = 1).
+                Select(Function(e) String.Format("{0}:{1:F4},{2:F4},{3:F4},{4:F4}", e.Layer, e.X1, e.Y1, e.X2, e.Y2)).ToList()
+            Assert.Equal(lstLines.Count, lstLines.Distinct().Count())
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtSetting.FlareDepth = dFlareDepth
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
 End Class
