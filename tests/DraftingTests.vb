@@ -745,4 +745,33 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The darted slacks with no side seam and no back waist darts, with a waist other than the
+    ''' elastic or plain one, draw the back waist and record its length as the front does.
+    ''' </summary>
+    <Fact>
+    Public Sub TheNoSideseamDartedSlacksWithoutBackDartsRecordTheBackWaist()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("P1100-W")
+        Dim udtStyleShown = udtStyle
+        Try
+            udtStyle.LWaist = 1
+            udtStyle.NumFWaistDarts = 0
+            udtStyle.NumBWaistDarts = 0
+            gActiveCAD = Forms.frmPants.CAD1
+            gActiveCAD.ClearDrawing()
+            gdFWaistLength = 0
+            gdBWaistLength = 0
+            NoSideseamDartedSlacksFront()
+            Assert.True(gdFWaistLength > 0)
+            Assert.True(gdBWaistLength > 0)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown
+            ClickBarItem(Forms.frmPants.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
 End Class
