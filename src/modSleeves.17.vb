@@ -441,12 +441,6 @@ Partial Friend Module modSleeves
                     gACtivecad.SetLayer(-1, 120)
                     gActivecad.SetColor(-1, colUSleeve)
 
-                    dpP0.X = -(CapDiff)
-                    dpP0.Y = (SlvLength)
-                    dpP1.X = -(CapDiff)
-                    dpP1.Y = (SlvLength - 0.25)
-                    DrawNotch(dpP0, dpP1)
-
                     dpP0.X = 0
                     dpP0.Y = (SlvLength)
                     dpP1.X = -0.25
@@ -488,11 +482,6 @@ Partial Friend Module modSleeves
                     dpP1.X = 0
                     dpP1.Y = (BWristPt.Y + 1)
                     DrawGrainline(dpP0, dpP1)
-
-                    If udtStyle.ArmholeType = 3 Then
-                        CapDiff = 0
-                        gdCapDiff = 0
-                    End If
 
                     dpP0.X = -1
                     dpP0.Y = (SlvLength) - 3
@@ -578,6 +567,20 @@ Partial Friend Module modSleeves
                     CapDiff = Round(((gdFCapLength - gdFArmLength) - (gdBCapLength - gdBArmLength)) / 2, 3)
                     gdCapDiff = Round(gdCapDiff + gdBCapDiff, 2)
             End Select
+
+            ' The square cap has no back half, so its ease is reported as zero. The mid panel's
+            ' shoulder notch needs CapDiff, so it is drawn only now.
+            If udtStyle.ArmholeType = 3 Then
+                CapDiff = 0
+                gdCapDiff = 0
+            ElseIf udtStyle.ArmholeType = 1 OrElse udtStyle.ArmholeType = 2 Then
+                gACtivecad.SetLayer(-1, 120)
+                dpP0.X = -(CapDiff)
+                dpP0.Y = (SlvLength)
+                dpP1.X = -(CapDiff)
+                dpP1.Y = (SlvLength - 0.25)
+                DrawNotch(dpP0, dpP1)
+            End If
 
             gdSleeveSloperYOffset = SlvLength
             gdBicepWidth = LINELENGTH(BUArmPt, FUarmPt)
