@@ -774,4 +774,32 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The leg-of-mutton sleeve (sleeve style 18) keeps as its front cap length what it draws: the
+    ''' crown arc from the raised cap top, the line on to Cap4 and the arc down to the underarm.
+    ''' </summary>
+    <Fact>
+    Public Sub TheLegOMuttonSleeveFrontCapLengthIsTheDrawnFrontCap()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim iSleeveBefore = udtStyle.SleeveStyle
+        Try
+            udtStyle.SleeveStyle = 18
+            UpdateStyle()
+            Dim lstSleeve = Entities(Forms.frmTops.CADSleeve).Where(Function(e) e.Layer = 119).ToList()
+            Dim dTop = lstSleeve.Where(Function(e) e.Kind = 8 AndAlso e.X1 = 0).Max(Function(e) e.Y1)
+            Dim entCrown = lstSleeve.Single(Function(e) e.Kind = 8 AndAlso e.X1 = 0 AndAlso e.Y1 = dTop AndAlso e.X3 > 0)
+            Dim entLine = lstSleeve.Single(Function(e) e.Kind = 1 AndAlso e.X2 = entCrown.X3 AndAlso e.Y2 = entCrown.Y3)
+            Dim entUnderarm = lstSleeve.Single(Function(e) e.Kind = 8 AndAlso e.X1 = entLine.X1 AndAlso e.Y1 = entLine.Y1)
+            Assert.Equal(entCrown.Length + entLine.Length + entUnderarm.Length, gdFCapLength, 6)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle.SleeveStyle = iSleeveBefore
+            UpdateStyle()
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
 End Class
