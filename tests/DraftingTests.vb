@@ -802,4 +802,34 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The three-piece curved sleeve (sleeve style 33) drawn right after a square-cap sleeve puts
+    ''' its mid piece's cap notch where drawing it again puts it: from its own ease.
+    ''' </summary>
+    <Fact>
+    Public Sub TheThreePieceSleeveCapNotchComesFromItsOwnEase()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim iSleeveBefore = udtStyle.SleeveStyle, iArmholeBefore = udtStyle.ArmholeType
+        Dim fnNotch = Function() Entities(Forms.frmTops.CADSleeve).Where(Function(e) e.Layer = 120 AndAlso e.Kind = 1 AndAlso e.X1 = e.X2 AndAlso
+            Math.Abs(e.Length - 0.25) < 0.0001).OrderByDescending(Function(e) Math.Max(e.Y1, e.Y2)).First().X1
+        Try
+            udtStyle.ArmholeType = 3
+            DrawSleeve()
+            udtStyle.ArmholeType = iArmholeBefore
+            udtStyle.SleeveStyle = 33
+            DrawSleeve()
+            Dim dFirst = fnNotch()
+            DrawSleeve()
+            Assert.Equal(fnNotch(), dFirst, 6)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle.SleeveStyle = iSleeveBefore : udtStyle.ArmholeType = iArmholeBefore
+            UpdateStyle()
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
 End Class
