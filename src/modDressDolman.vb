@@ -103,6 +103,7 @@ Module modDressDolman
 			WaistLeftDart.y = WaistLeftDart.y - udtSetting.Blousing
 			WaistRightDart.y = WaistRightDart.y - udtSetting.Blousing
 			
+			SideDartAngle = 0
 			DrawNecklineFront(SideDartAngle, FrontFinLength, BustAdj, HemAllowance, 100, colUFront)
 			NeckPt.x = gdpFNeckPt.x
 			NeckPt.y = gdpFNeckPt.y
@@ -237,7 +238,7 @@ Module modDressDolman
 		DolmanUnderarmSeamBack(BArmDepth, BSideWaist, BottomWristPt, MidSidePt, 104, colUBack)
 		
 		If udtStyle.SleeveDetachable Then
-			ConvertibleDolmanSleeveBack(NeckPt, ShoulderPt, TopWristPt, BottomWristPt, ShoulderLeft, MidSidePt, BArmDepth)
+			ConvertibleDolmanSleeveBack(NeckPt, ShoulderPt, TopWristPt, BottomWristPt, ShoulderPt, MidSidePt, BArmDepth)
 			If udtStyle.SleeveCuff > 0 Then DolmanSleevePlacket(TopWristPt, BottomWristPt, 127, colSleeveShortBack)
 		Else
 			DrawBackShoulderLinePlacket(NeckPt, TopWristPt, ShoulderRight, ShoulderLeft)
@@ -663,6 +664,7 @@ Module modDressDolman
 			WaistLeftDart.y = WaistLeftDart.y - udtSetting.Blousing
 			WaistRightDart.y = WaistRightDart.y - udtSetting.Blousing
 			
+			SideDartAngle = 0
 			DrawNecklineFront(SideDartAngle, FrontFinLength, BustAdj, HemAllowance, 100, colUFront)
 			
 			NeckPt.x = gdpFNeckPt.x

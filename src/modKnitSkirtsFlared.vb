@@ -776,10 +776,11 @@ Module modKnitSkirtsFlared
                 AddLineBP(BotArc, FSideHem)
                 If udtSetting.FlareDepth >= udtSetting.LFDartLength Then
                     LDartMid.X = DartPt1.X
-                    LDartMid.Y = DartPt1.Y
+                    LDartMid.Y = BotArc.Y
                     LegLength = LINELENGTH(LDartMid, SideFrontHem)
                     LinePt(LDartMid, SideFrontHem, LegLength, dAngle, SideFrontHem)
                     AddLineBP(LDart1, DartPt1)
+                    AddLineBP(DartPt1, LDartMid)
                     AddLineBP(LDartMid, SideFrontHem)
                     FilledRectangleMarking(DartPt1)
                 Else
@@ -1361,10 +1362,11 @@ Module modKnitSkirtsFlared
                 AddLineBP(BotArc, FSideHem)
                 If udtSetting.FlareDepth >= udtSetting.LFDartLength Then
                     LDartMid.X = DartPt2.X
-                    LDartMid.Y = DartPt2.Y
+                    LDartMid.Y = BotArc.Y
                     LegLength = LINELENGTH(LDartMid, SidePanelHem)
                     LinePt(LDartMid, SidePanelHem, LegLength, dAngle, SidePanelHem)
                     AddLineBP(LDart2, DartPt2)
+                    AddLineBP(DartPt2, LDartMid)
                     AddLineBP(LDartMid, SidePanelHem)
                     FilledRectangleMarking(DartPt2)
                 Else
@@ -1730,13 +1732,13 @@ Module modKnitSkirtsFlared
             LegLength = LINELENGTH(RFarc, dpP1)
             LinePt(RFarc, dpP1, LegLength, dAngle, BSideHem)
             AddLineBP(RFarc, BSideHem)
-            AddLineBP(RDart2, DartPt2)
             If udtSetting.FlareDepth >= udtSetting.LBDartLength Then
                 LDartMid.X = DartPt2.X
-                LDartMid.Y = DartPt2.Y
+                LDartMid.Y = RFarc.Y
                 LegLength = LINELENGTH(LDartMid, SidePanelHem)
                 LinePt(LDartMid, SidePanelHem, LegLength, -dAngle, SidePanelHem)
                 AddLineBP(RDart2, DartPt2)
+                AddLineBP(DartPt2, LDartMid)
                 AddLineBP(LDartMid, SidePanelHem)
 
 

@@ -235,9 +235,8 @@ Module modNotchedCollars
                 Else
                     HemAllowance = udtSetting.HemWidth
                 End If
-            ' Garment type 5 sets no HemAllowance here, so the hem seam lines use the module field
-            ' as it was last set.
             Case 5
+                HemAllowance = udtSetting.HemWidth
                 Select Case udtStyle.ULength
                     Case 1, 2
                         dLength = 0 - udtSetting.Blousing
@@ -579,7 +578,7 @@ Module modNotchedCollars
         LegLength = LINELENGTH(gdpRollLineTop, dpP1)
         Call Locate(gdpRollLineTop, dpP1, LegLength + udtSetting.LapelWidth, LapelPt)
         'set lapel angle end point
-        dAngle = DEG2RAD(udtSetting.LapelAngle)
+        dRadius = DEG2RAD(udtSetting.LapelAngle)
         'front shoulder line extension to the lapel angle line
         LegLength = LINELENGTH(FNeckPt, gdpFShldPt)
         Call LinePt(FNeckPt, gdpFShldPt, LegLength, 0 - gdRAngle, P4)
@@ -587,7 +586,7 @@ Module modNotchedCollars
         Call FindInt(LapelPt, gdpRollLineTop, FNeckPt, P4, NotchPt)
         'trim top lapel angle line
         LegLength = LINELENGTH(NotchPt, LapelPt)
-        Call LinePt(NotchPt, LapelPt, LegLength, dAngle, LapelPt)
+        Call LinePt(NotchPt, LapelPt, LegLength, dRadius, LapelPt)
         'notch width
         Call Locate(gdpRollLineTop, LapelPt, udtSetting.NotchWidth, NotchPt)
         AddLineBP(gdpRollLineTop, NotchPt)
@@ -625,6 +624,7 @@ Module modNotchedCollars
                 Call Locate(TopNotch, P2, LegLength / 2, P4)
                 Call Locate(P2, TopNotch, (LegLength / 2) + 0.25, P9)
                 AddLineBP(P2, P4)
+                Call Locate(TopNotch, NotchPt, udtSetting.NotchPoint / 2, P1)
                 AddArcBP(P4, P9, P1)
 
             Case Else
@@ -764,7 +764,7 @@ Module modNotchedCollars
         LegLength = LINELENGTH(gdpRollLineTop, dpP1)
         Call Locate(gdpRollLineTop, dpP1, LegLength + udtSetting.LapelWidth, LapelPt)
         'set lapel angle end point
-        dAngle = DEG2RAD(udtSetting.LapelAngle)
+        dRadius = DEG2RAD(udtSetting.LapelAngle)
         'front shoulder line extension to the lapel angle line
         LegLength = LINELENGTH(FNeckPt, gdpFShldPt)
         Call LinePt(FNeckPt, gdpFShldPt, LegLength, 0 - gdRAngle, P4)
@@ -772,7 +772,7 @@ Module modNotchedCollars
         Call FindInt(LapelPt, gdpRollLineTop, FNeckPt, P4, NotchPt)
         'trim top lapel angle line
         LegLength = LINELENGTH(NotchPt, LapelPt)
-        Call LinePt(NotchPt, LapelPt, LegLength, dAngle, LapelPt)
+        Call LinePt(NotchPt, LapelPt, LegLength, dRadius, LapelPt)
         'notch width
         Call Locate(gdpRollLineTop, LapelPt, udtSetting.NotchWidth, NotchPt)
         AddLineBP(gdpRollLineTop, NotchPt)
@@ -815,6 +815,7 @@ Module modNotchedCollars
                 Call Locate(TopNotch, P2, LegLength / 2, P4)
                 Call Locate(P2, TopNotch, (LegLength / 2) + 0.25, P9)
                 AddLineBP(P2, P4)
+                Call Locate(TopNotch, NotchPt, udtSetting.NotchPoint / 2, P1)
                 AddArcBP(P4, P9, P1)
 
             Case Else
@@ -1142,6 +1143,7 @@ Module modNotchedCollars
                 dLength = 0 - udtSetting.FinLength
                 HemAllowance = udtSetting.HemWidth
             Case 5
+                HemAllowance = udtSetting.HemWidth
                 Select Case udtStyle.ULength
                     Case 1, 2
                         dLength = 0 - udtSetting.Blousing
@@ -1436,12 +1438,13 @@ Module modNotchedCollars
             If udtGlobal.BodyType = 0 Then Call BustCupAdjustment(dBustAdj)
         End If
 
-        ' dLength stays 0 when no case matches, and type 5 leaves HemAllowance at its last value.
+        ' dLength stays 0 when no case matches.
         Select Case giGarmentType
             Case 2, 4, 7
                 dLength = 0 - udtSetting.FinLength
                 HemAllowance = udtSetting.HemWidth  'facing piece uses hem allow = hemwidth
             Case 5
+                HemAllowance = udtSetting.HemWidth
                 Select Case udtStyle.ULength
                     Case 1, 2
                         dLength = 0 - udtSetting.Blousing
@@ -1468,8 +1471,8 @@ Module modNotchedCollars
         dpRollBot.X = FExtension
         dpRollBot.Y = udtMeas.Cf - udtSetting.FNeckDepth + (dBustAdj * 2)
 
-        FNeckPt.X = FNeckPt.X
-        FNeckPt.Y = FNeckPt.Y
+        FNeckPt.X = gdpFNeckPt.X
+        FNeckPt.Y = gdpFNeckPt.Y
 
 
         dAngle = DEG2RAD(udtSetting.LapelAngle)

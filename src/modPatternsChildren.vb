@@ -773,8 +773,8 @@ Module modPatternsChildren
                                 End Select
                             Case 4
                                 Select Case udtStyle.NumGores
-                                    Case 1 : FlaredGoredElasticSkirtFront() : FlaredGoredElasticSkirtBack()
-                                    Case 2 : FlaredTenGoredElasticSkirtFront() : FlaredTenGoredElasticSkirtBack()
+                                    Case 1 : FlaredGoredSkirtFront() : FlaredGoredElasticSkirtBack()
+                                    Case 2 : FlaredTenGoredSkirtFront() : FlaredTenGoredElasticSkirtBack()
                                 End Select
                             Case 3
                                 Select Case udtStyle.NumGores
@@ -810,7 +810,7 @@ Module modPatternsChildren
             Case "S1109-C" : StraightDartedSkirtFront() : StraightDartedSkirtBack()
             Case "S1110-C"
                 Select Case udtStyle.HemlineSweep
-                    Case 1 : StraightGatheredSkirtFront() : StraightGatheredSkirtBack()
+                    Case 1, 3 : StraightGatheredSkirtFront() : StraightGatheredSkirtBack()
                     Case 2 : FlaredGatheredSkirt()
                 End Select
                 Select Case udtStyleText.LClosure

@@ -48,6 +48,7 @@ Module modSheathDolmanStyles
             Depth = udtMeas.Cf / 3 * 2      '  Depth at armhole Notch
             FArmDepth.X = -FChest
             FArmDepth.Y = Depth - 2 - udtSetting.Armdrop
+            SideDartAngle = 0
             DrawNecklineFront(SideDartAngle, FrontFinLength, BustAdj, HemAllowance, 100, colUFront)
             NeckPt.X = gdpFNeckPt.X
             NeckPt.Y = gdpFNeckPt.Y
@@ -151,7 +152,7 @@ Module modSheathDolmanStyles
             SheathBackWaistDarts()
         End If
         If udtStyle.SleeveDetachable = True Then
-            ConvertibleDolmanSleeveBack(NeckPt, ShoulderPt, TopWristPt, BottomWristPt, ShoulderLeft, MidSidePt, BArmDepth)
+            ConvertibleDolmanSleeveBack(NeckPt, ShoulderPt, TopWristPt, BottomWristPt, ShoulderPt, MidSidePt, BArmDepth)
             ' With a detachable sleeve the placket goes on the short back sleeve layer 127,
             ' otherwise on the back layer 104.
             If udtStyle.SleeveCuff > 0 Then DolmanSleevePlacket(TopWristPt, BottomWristPt, 127, colSleeveShortBack)
@@ -533,7 +534,7 @@ Module modSheathDolmanStyles
 
         Locate(NeckPt, ShoulderPt, udtDefault.SleeveShortLen + 6 + gdFShLth, ShortTopPt)
         Locate(ShortTopPt, NeckPt, udtSetting.SleeveHemCir / 2, ShortBottomPt)
-        LinePt(ShortTopPt, ShortBottomPt, udtSetting.SleeveHemCir / 2, -gdRAngle, ShortBottomPt)
+        LinePt(ShortTopPt, ShortBottomPt, udtSetting.SleeveHemCir / 2, gdRAngle, ShortBottomPt)
         Select Case udtStyle.KimonoStyle
             Case 1
                 FindInt(ShortTopPt, ShortBottomPt, BottomWristPt, MidSidePt, ShortBottomPt)
@@ -972,8 +973,8 @@ Module modSheathDolmanStyles
         Locate(TopWristPt, ShoulderPt, udtSetting.SleeveHemCir / 2, BottomWristPt)
         LinePt(TopWristPt, BottomWristPt, udtSetting.SleeveHemCir / 2, gdRAngle, BottomWristPt)
 
-        LegLength = LINELENGTH(FArmDepth, FSideWaist)
-        Locate(FArmDepth, BottomWristPt, LegLength / 2, ptBustYokePt)  'INTERSECTS SIDE AT BUST LEVEL
+        LegLength = LINELENGTH(BArmDepth, BSideWaist)
+        Locate(BArmDepth, BottomWristPt, LegLength / 2, ptBustYokePt)  'INTERSECTS SIDE AT BUST LEVEL
         ptYokePt.X = -gdBodyWidth
         Select Case udtStyle.YokeStyle
             Case 1, 4

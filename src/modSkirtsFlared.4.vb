@@ -173,10 +173,11 @@ Partial Module modSkirtsFlared
 				
 				If udtSetting.FlareDepth >= udtSetting.LFDartLength Then
 					p2RightDartPoint.x = DartPt1.x
-					p2RightDartPoint.y = DartPt1.y
+					p2RightDartPoint.y = p2LeftDartPoint.y
 					LegLength = LINELENGTH(p2RightDartPoint, SideFrontHem)
 					LinePt(p2RightDartPoint, SideFrontHem, LegLength, dAngle, SideFrontHem)
 					AddLineBP(LDart1, DartPt1)
+					AddLineBP(DartPt1, p2RightDartPoint)
 					AddLineBP(p2RightDartPoint, SideFrontHem)
 					FilledRectangleMarking(DartPt1)
 				Else
@@ -431,9 +432,10 @@ Partial Module modSkirtsFlared
 			
 			If udtSetting.FlareDepth >= udtSetting.LBDartLength Then
 				p2LeftDartPoint.x = DartPt1.x
-				p2LeftDartPoint.y = DartPt1.y
+				p2LeftDartPoint.y = p2RightDartPoint.y
 				LegLength = LINELENGTH(p2LeftDartPoint, SideBackHem)
 				LinePt(p2LeftDartPoint, SideBackHem, LegLength, -dAngle, SideBackHem)
+				AddLineBP(DartPt1, p2LeftDartPoint)
 				AddLineBP(p2LeftDartPoint, SideBackHem)
 				FilledCircleMarking(DartPt1)
 			Else
@@ -472,6 +474,7 @@ Partial Module modSkirtsFlared
 				AddLineBP(p2LeftDartPoint, SideBackHem)
 				FilledCircleMarking(DartPt1)
 			Else
+				p2LeftDartPoint.x = DartPt1.x
 				p2LeftDartPoint.y = DartPt1.y
 				LegLength = LINELENGTH(p2LeftDartPoint, SideBackHem)
 				LinePt(p2LeftDartPoint, SideBackHem, LegLength, -dAngle, SideBackHem)
@@ -539,7 +542,7 @@ Partial Module modSkirtsFlared
 				AddLineBP(CbWaistPt, CbHem)
 			Else
 			End If
-		ElseIf udtSetting.FlareDepth <= udtSetting.LFDartLength Then
+		ElseIf udtSetting.FlareDepth <= udtSetting.LBDartLength Then
 			AddLineBP(LDart1, DartPt1)
 			FilledCircleMarking(DartPt1)
 			BCenterHem.x = DartPt1.x

@@ -25,6 +25,11 @@ Partial Module modSleeves
             BBicep = System.Math.Sqrt((BCapline ^ 2) - (Cap ^ 2))
             FBicep = System.Math.Sqrt((FCapline ^ 2) - (Cap ^ 2))
             Bicep = BBicep + FBicep
+            If Bicep > udtMeas.Bicep Then
+                Elbow = udtMeas.Bicep - 1 / 8
+            Else
+                Elbow = Bicep - 1 / 4
+            End If
             FElbow = udtSetting.SleeveElbowCir / 2
             BElbow = udtSetting.SleeveElbowCir / 2
             ' The wrist sits at y = 0, the underarm line at y = SleeveLength and the cap top at y
@@ -294,6 +299,11 @@ Partial Module modSleeves
             BBicep = System.Math.Sqrt((BCapline ^ 2) - (Cap ^ 2))
             FBicep = System.Math.Sqrt((FCapline ^ 2) - (Cap ^ 2))
             Bicep = BBicep + FBicep
+            If Bicep > udtMeas.Bicep Then
+                Elbow = udtMeas.Bicep - 1 / 8
+            Else
+                Elbow = Bicep - 1 / 4
+            End If
             FElbow = udtSetting.SleeveElbowCir / 2
             BElbow = udtSetting.SleeveElbowCir / 2
             SlvLength = Cap + udtSetting.SleeveLength + udtSetting.ShoulderHeight
@@ -464,19 +474,6 @@ Partial Module modSleeves
             LocatePtArc(dpP0, dpP1, dCrvWristPt, 3, P0)
             RectangleMarking(P0)
 
-            dpP0.X = -CapDiff
-            dpP0.Y = dCrvWristPt.Y + 2
-            dpP1.X = -CapDiff
-            dpP1.Y = SlvLength - 2
-            DrawGrainline(dpP0, dpP1)
-
-            dpP0.X = -CapDiff
-            dpP0.Y = SlvLength
-            dpP1.X = -CapDiff
-            dpP1.Y = SlvLength - 0.25
-            DrawNotch(dpP0, dpP1)
-
-
             ' The front piece goes on layer 101.
             gActiveCAD.SetLayer(-1, 101)
             gActiveCAD.SetColor(-1, colUCFront)
@@ -517,6 +514,22 @@ Partial Module modSleeves
 
             gdSleeveSloperYOffset = SlvLength
             gdBicepWidth = LINELENGTH(BUArmPt, FUarmPt)
+
+            gActiveCAD.SetLayer(-1, 120)
+            gActiveCAD.SetColor(-1, colUSleeve)
+            dpP0.X = -CapDiff
+            dpP0.Y = dCrvWristPt.Y + 2
+            dpP1.X = -CapDiff
+            dpP1.Y = SlvLength - 2
+            DrawGrainline(dpP0, dpP1)
+
+            dpP0.X = -CapDiff
+            dpP0.Y = SlvLength
+            dpP1.X = -CapDiff
+            dpP1.Y = SlvLength - 0.25
+            DrawNotch(dpP0, dpP1)
+            gActiveCAD.SetLayer(-1, 101)
+            gActiveCAD.SetColor(-1, colUCFront)
 
             dpP0.X = dCrvBackPt.X + 3
             dpP0.Y = dCrvWristPt.Y - 2

@@ -519,4 +519,317 @@ Public Class DraftingTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' The fitted top with a tummy adjustment: the adjustment only tilts the lower front armhole about
+    ''' its top, so that curve keeps about its plain length rather than looping up past its top.
+    ''' </summary>
+    <Fact>
+    Public Sub ATummyAdjustmentOnlyTiltsTheLowerFrontArmhole()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtSettingShown = udtSetting
+        Try
+            Dim dPlain = gdFArmBot
+            udtSetting.TummyAdj = 0.5
+            UpdateStyleWomen()
+            Assert.InRange(gdFArmBot, dPlain - 0.5, dPlain + 0.5)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtSetting = udtSettingShown
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The shirt neckline facing, drawn as the men's shirt (T1101-M) draws it: each edge of the
+    ''' front and back facing pieces is drawn once, none twice over.
+    ''' </summary>
+    <Fact>
+    Public Sub TheShirtNecklineFacingDrawsEachEdgeOnce()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Try
+            gActiveCAD = CADCollar
+            CADCollar.ClearDrawing()
+            ShirtNecklineFacings()
+            Dim lstEdges = Entities(CADCollar).Where(Function(e) (e.Layer = 129 OrElse e.Layer = 139) AndAlso (e.Kind = 1 OrElse e.Kind = 8)).ToList()
+            Assert.NotEmpty(lstEdges)
+            Assert.Equal(lstEdges.Count, lstEdges.Select(Function(e) String.Join(" ", New Double() {e.Kind, e.Layer, e.X1, e.Y1, e.X2, e.Y2, e.X3, e.Y3})).Distinct().Count())
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            gActiveCAD = CAD1
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The notched upper collar with a rounded notch (NotchShape 2): every curve of its outline ends
+    ''' where a straight edge ends, so the rounded notch closes on the notch line.
+    ''' </summary>
+    <Fact>
+    Public Sub TheRoundedNotchOfTheNotchedCollarClosesOnTheNotchLine()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            udtStyle.NotchShape = 2
+            udtStyle.BClosure = 0
+            udtSetting.SeamAll = 0
+            gActiveCAD = CADCollar
+            CADCollar.ClearDrawing()
+            NotchedUpperCollar(0)
+            Dim lstCollar = Entities(CADCollar).Where(Function(e) e.Layer = 116).ToList()
+            Dim lstLines = lstCollar.Where(Function(e) e.Kind = 1).ToList()
+            Dim fnOnLine = Function(dX As Double, dY As Double) lstLines.Any(Function(l) Math.Abs(l.X1 - dX) + Math.Abs(l.Y1 - dY) < 0.0001 OrElse Math.Abs(l.X2 - dX) + Math.Abs(l.Y2 - dY) < 0.0001)
+            Dim lstArcs = lstCollar.Where(Function(e) e.Kind = 8).ToList()
+            Assert.NotEmpty(lstArcs)
+            Assert.All(lstArcs, Sub(a) Assert.True(fnOnLine(a.X1, a.Y1) AndAlso fnOnLine(a.X3, a.Y3), a.X1 & ", " & a.Y1 & " to " & a.X3 & ", " & a.Y3))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            gActiveCAD = CAD1
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The fitted top's front with no side bust dart (FDarts 0): its side seam from the underarm
+    ''' down to the waist is drawn once, and in a straight fit (WaistFit 3) too, straight down.
+    ''' </summary>
+    <Fact>
+    Public Sub TheFittedTopFrontWithoutABustDartDrawsItsSideSeamOnce()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            udtStyle.FDarts = 0
+            udtSetting.SeamAll = 0
+            For Each iFit In {1, 3}
+                udtStyle.WaistFit = iFit
+                UpdateStyleWomen()
+                Dim lstSide = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso e.X1 < -5 AndAlso e.X2 < -5 AndAlso
+                    Math.Min(Math.Abs(e.Y1), Math.Abs(e.Y2)) < 0.0001 AndAlso Math.Max(e.Y1, e.Y2) > 5).ToList()
+                Assert.Equal(1, lstSide.Count)
+                If iFit = 3 Then Assert.Equal(lstSide(0).X1, lstSide(0).X2, 6)
+            Next
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The knife-pleated peplum with four pleats, which leaves one pleat between its ends: every
+    ''' pleat line lies on the piece, between its centre edge and its far edge.
+    ''' </summary>
+    <Fact>
+    Public Sub TheKnifePleatedPeplumKeepsItsPleatsOnThePiece()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting, dFWaistShown = gdFWaistLength, dBWaistShown = gdBWaistLength
+        Try
+            gdFWaistLength = 7 : gdBWaistLength = 7
+            udtStyle.NumPleats = 4
+            udtStyle.UClosure = 3
+            udtSetting.PleatWidth = 1
+            udtSetting.FinLength = 8
+            udtSetting.RaiseWaist = 0
+            udtSetting.SeamAll = 0
+            gActiveCAD = CAD1
+            CAD1.ClearDrawing()
+            PeplumKnifePleatedSkirt()
+            Dim lstPiece = Entities(CAD1).Where(Function(e) e.Layer = 108 AndAlso e.Kind = 1).ToList()
+            Dim entEdge = lstPiece.Where(Function(e) e.Y1 = e.Y2).OrderByDescending(Function(e) e.Length).First()
+            Dim dLeft = Math.Min(entEdge.X1, entEdge.X2), dRight = Math.Max(entEdge.X1, entEdge.X2)
+            Assert.Equal(15, dRight - dLeft, 6)
+            Assert.All(lstPiece, Sub(e) Assert.InRange(Math.Max(e.X1, e.X2), dLeft - 0.0001, dRight + 0.0001))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown : gdFWaistLength = dFWaistShown : gdBWaistLength = dBWaistShown
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The armscye princess jacket (J1101-W), drafted on the tops screen: the back's two ease marks
+    ''' sit on its shoulder line, half an inch in from the neck and from the shoulder.
+    ''' </summary>
+    <Fact>
+    Public Sub TheArmscyePrincessJacketBackMarksItsShoulderEaseOnTheShoulderLine()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting, iGarmentShown = giGarmentType
+        Try
+            giGarmentType = AppConst.gkiGarTypeWJacket
+            udtStyle.StyleName = "J1101-W"
+            udtSetting.SeamAll = 0
+            UpdateStyleWomen()
+            Dim lstBack = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 104).ToList()
+            Dim fnApart = Function(e As Entity, dX As Double, dY As Double) Math.Sqrt((e.X1 - dX) ^ 2 + (e.Y1 - dY) ^ 2)
+            Assert.Contains(lstBack, Function(l) l.Kind = 1 AndAlso lstBack.Where(Function(c) c.Kind = 2 AndAlso
+                Math.Abs(Math.Min(fnApart(c, l.X1, l.Y1), fnApart(c, l.X2, l.Y2)) - 0.5) < 0.0001 AndAlso
+                Math.Abs(fnApart(c, l.X1, l.Y1) + fnApart(c, l.X2, l.Y2) - l.Length) < 0.0001).Count() = 2)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown : giGarmentType = iGarmentShown
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The yoked dolman top (T1106-W) with a straight underarm (KimonoStyle 2): the back's underarm
+    ''' runs straight from the wrist on the yoke, through the bust yoke point, to the underarm
+    ''' point on the lower back.
+    ''' </summary>
+    <Fact>
+    Public Sub TheYokedDolmanBackUnderarmRunsStraightThroughTheBustYokePoint()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            udtStyle.StyleName = "T1106-W"
+            udtStyle.KimonoStyle = 2
+            udtSetting.SeamAll = 0
+            UpdateStyleWomen()
+            ' The yoke is laid out 4 above the back; it is set back in place here.
+            Dim lstLines = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Kind = 1 AndAlso Math.Abs(e.X1 - e.X2) > 1).
+                Select(Function(e) If(e.Layer = 132, New Entity With {.Kind = e.Kind, .Layer = e.Layer, .X1 = e.X1, .Y1 = e.Y1 - 4, .X2 = e.X2, .Y2 = e.Y2 - 4, .Length = e.Length}, e)).ToList()
+            Dim fnStraight = Function(a As Entity, b As Entity)
+                                 For Each ptA In {({a.X1, a.Y1, a.X2, a.Y2}), ({a.X2, a.Y2, a.X1, a.Y1})}
+                                     For Each ptB In {({b.X1, b.Y1, b.X2, b.Y2}), ({b.X2, b.Y2, b.X1, b.Y1})}
+                                         If Math.Abs(ptA(0) - ptB(0)) < 0.0001 AndAlso Math.Abs(ptA(1) - ptB(1)) < 0.0001 AndAlso
+                                             (ptA(2) - ptA(0)) * (ptB(2) - ptB(0)) + (ptA(3) - ptA(1)) * (ptB(3) - ptB(1)) < 0 AndAlso
+                                             Math.Abs((ptA(2) - ptA(0)) * (ptB(3) - ptB(1)) - (ptA(3) - ptA(1)) * (ptB(2) - ptB(0))) < 0.0001 * a.Length * b.Length Then Return True
+                                     Next
+                                 Next
+                                 Return False
+                             End Function
+            Assert.Contains(lstLines, Function(a) a.Layer = 132 AndAlso lstLines.Any(Function(b) b.Layer = 104 AndAlso fnStraight(a, b)))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The waist brief records as its back leg length the back leg arc it draws on the back
+    ''' (layer 112).
+    ''' </summary>
+    <Fact>
+    Public Sub TheWaistBriefRecordsItsBackLegArcAsTheBackLegLength()
+        Dim frm = StyleScreensTests.OpenScreen("frmSwimwear")
+        Try
+            gActiveCAD = Forms.frmSwimwear.CAD1
+            gActiveCAD.ClearDrawing()
+            WaistHeightPanties()
+            Assert.Contains(Entities(gActiveCAD), Function(e) e.Layer = 112 AndAlso e.Kind = 8 AndAlso Math.Abs(e.Length - gdBLegLength) < 0.001)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The darted slacks with no side seam and no back waist darts, with a waist other than the
+    ''' elastic or plain one, draw the back waist and record its length as the front does.
+    ''' </summary>
+    <Fact>
+    Public Sub TheNoSideseamDartedSlacksWithoutBackDartsRecordTheBackWaist()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("P1100-W")
+        Dim udtStyleShown = udtStyle
+        Try
+            udtStyle.LWaist = 1
+            udtStyle.NumFWaistDarts = 0
+            udtStyle.NumBWaistDarts = 0
+            gActiveCAD = Forms.frmPants.CAD1
+            gActiveCAD.ClearDrawing()
+            gdFWaistLength = 0
+            gdBWaistLength = 0
+            NoSideseamDartedSlacksFront()
+            Assert.True(gdFWaistLength > 0)
+            Assert.True(gdBWaistLength > 0)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown
+            ClickBarItem(Forms.frmPants.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The leg-of-mutton sleeve (sleeve style 18) keeps as its front cap length what it draws: the
+    ''' crown arc from the raised cap top, the line on to Cap4 and the arc down to the underarm.
+    ''' </summary>
+    <Fact>
+    Public Sub TheLegOMuttonSleeveFrontCapLengthIsTheDrawnFrontCap()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim iSleeveBefore = udtStyle.SleeveStyle
+        Try
+            udtStyle.SleeveStyle = 18
+            UpdateStyle()
+            Dim lstSleeve = Entities(Forms.frmTops.CADSleeve).Where(Function(e) e.Layer = 119).ToList()
+            Dim dTop = lstSleeve.Where(Function(e) e.Kind = 8 AndAlso e.X1 = 0).Max(Function(e) e.Y1)
+            Dim entCrown = lstSleeve.Single(Function(e) e.Kind = 8 AndAlso e.X1 = 0 AndAlso e.Y1 = dTop AndAlso e.X3 > 0)
+            Dim entLine = lstSleeve.Single(Function(e) e.Kind = 1 AndAlso e.X2 = entCrown.X3 AndAlso e.Y2 = entCrown.Y3)
+            Dim entUnderarm = lstSleeve.Single(Function(e) e.Kind = 8 AndAlso e.X1 = entLine.X1 AndAlso e.Y1 = entLine.Y1)
+            Assert.Equal(entCrown.Length + entLine.Length + entUnderarm.Length, gdFCapLength, 6)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle.SleeveStyle = iSleeveBefore
+            UpdateStyle()
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The three-piece curved sleeve (sleeve style 33) drawn right after a square-cap sleeve puts
+    ''' its mid piece's cap notch where drawing it again puts it: from its own ease.
+    ''' </summary>
+    <Fact>
+    Public Sub TheThreePieceSleeveCapNotchComesFromItsOwnEase()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim iSleeveBefore = udtStyle.SleeveStyle, iArmholeBefore = udtStyle.ArmholeType
+        Dim fnNotch = Function() Entities(Forms.frmTops.CADSleeve).Where(Function(e) e.Layer = 120 AndAlso e.Kind = 1 AndAlso e.X1 = e.X2 AndAlso
+            Math.Abs(e.Length - 0.25) < 0.0001).OrderByDescending(Function(e) Math.Max(e.Y1, e.Y2)).First().X1
+        Try
+            udtStyle.ArmholeType = 3
+            DrawSleeve()
+            udtStyle.ArmholeType = iArmholeBefore
+            udtStyle.SleeveStyle = 33
+            DrawSleeve()
+            Dim dFirst = fnNotch()
+            DrawSleeve()
+            Assert.Equal(fnNotch(), dFirst, 6)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle.SleeveStyle = iSleeveBefore : udtStyle.ArmholeType = iArmholeBefore
+            UpdateStyle()
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
 End Class

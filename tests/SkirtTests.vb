@@ -83,4 +83,125 @@ Public Class SkirtTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The flared gored skirt (S1104-W) with an elastic back (LWaist 4) drafts the plain gored front,
+    ''' as the straight gored skirt with an elastic back does: its front layers hold what that front
+    ''' alone draws.
+    ''' </summary>
+    <Fact>
+    Public Sub TheFlaredGoredSkirtWithAnElasticBackDraftsThePlainFront()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim udtStyleShown = udtStyle
+        Try
+            gActiveCAD = Forms.frmSkirts.CAD1
+            udtStyle.HemlineSweep = 2 : udtStyle.LWaist = 4 : udtStyle.NumGores = 1
+            Dim fnFront = Function() String.Join(";", DraftingTests.Entities(Forms.frmSkirts.CAD1).Where(Function(e) e.Layer >= 108 AndAlso e.Layer <= 111).
+                GroupBy(Function(e) e.Layer).OrderBy(Function(g) g.Key).Select(Function(g) g.Key & ":" & g.Count() & "/" & Math.Round(g.Sum(Function(e) e.Length), 3)))
+            gActiveCAD.ClearDrawing()
+            FlaredGoredSkirtFront()
+            Dim sPlainFront = fnFront()
+            udtStyle.StyleName = "S1104-W"
+            DrawSkirt()
+            Assert.Equal(sPlainFront, fnFront())
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The skirt sloper with a dropped front waist drafts the same each time it is drawn.
+    ''' </summary>
+    <Fact>
+    Public Sub TheSkirtSloperWithADroppedWaistDraftsTheSameEachTime()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim dCfDrop = udtShell.CfDrop, dLowWaist = udtShell.LowWaist
+        Try
+            udtShell.CfDrop = 1
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            SkirtSloperFront()
+            Dim sFirst = StyleScreensTests.Drawing(gActiveCAD)
+            gActiveCAD.ClearDrawing()
+            SkirtSloperFront()
+            Assert.Equal(sFirst, StyleScreensTests.Drawing(gActiveCAD))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtShell.CfDrop = dCfDrop : udtShell.LowWaist = dLowWaist
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The PMV circle skirt with a raised waist, a finished length of 22 raised by 0.5, runs its
+    ''' side edges the whole 22.5 from the waist arc to the hem arc.
+    ''' </summary>
+    <Fact>
+    Public Sub ThePMVCircleSkirtKeepsAFractionalRaisedLength()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            udtStyle.ULength = 3
+            udtSetting.FinLength = 22
+            udtSetting.RaiseWaist = 0.5
+            PMVCircleSkirt()
+            Assert.Contains(DraftingTests.Entities(gActiveCAD), Function(e) e.Layer = 108 AndAlso e.Kind = 1 AndAlso
+                Math.Abs(e.Y1 - e.Y2) < 0.0001 AndAlso Math.Abs(e.Length - 22.5) < 0.0001)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The elastic inset pleat skirt, drafted front then back, keeps the front waist length and
+    ''' records the back's own waist line as the back waist length.
+    ''' </summary>
+    <Fact>
+    Public Sub TheElasticInsetPleatBackRecordsTheBackWaistLength()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Try
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            ElasticInsetPleatsSkirtSideFront()
+            Dim dFront = gdFWaistLength
+            gdBWaistLength = 0
+            ElasticInsetPleatsSkirtSideBack()
+            Assert.Equal(dFront, gdFWaistLength, 6)
+            Assert.True(gdBWaistLength > 0)
+            Assert.Contains(DraftingTests.Entities(gActiveCAD), Function(e) e.Layer = 112 AndAlso e.Kind = 1 AndAlso Math.Abs(e.Length - gdBWaistLength) < 0.0001)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The flared ten-gored elastic back, flared from between its dart length and the hip, draws
+    ''' each of its lines once.
+    ''' </summary>
+    <Fact>
+    Public Sub TheFlaredTenGoredElasticBackDrawsEachLineOnce()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim dFlareDepth = udtSetting.FlareDepth
+        Try
+            Assert.True(udtSetting.LBDartLength < udtSetting.HipDepth)
+            udtSetting.FlareDepth = (udtSetting.LBDartLength + udtSetting.HipDepth) / 2
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            FlaredTenGoredElasticSkirtBack()
+            Dim lstLines = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Kind = 1).
+                Select(Function(e) String.Format("{0}:{1:F4},{2:F4},{3:F4},{4:F4}", e.Layer, e.X1, e.Y1, e.X2, e.Y2)).ToList()
+            Assert.Equal(lstLines.Count, lstLines.Distinct().Count())
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtSetting.FlareDepth = dFlareDepth
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
 End Class
