@@ -271,7 +271,8 @@ Module modTrainStyles
         LegLength = LINELENGTH(FlareAngle, CbHem)
         LinePt(FlareAngle, CbHem, LegLength, DEG2RAD(-45), P0)
         Locate(FlareAngle, P0, LegLength + udtSetting.TrainLength, P1)
-        AddLineBP(P1, FlareRef)
+        AddLineBP(FlareRef, FlareAngle)
+        AddLineBP(FlareAngle, P1)
         ' For type 7 with BClosure 1, FlareRef sits at -HipDepth, so this line joins it back up to
         ' the waist at Y = 0.
         If udtStyle.BClosure = 1 And giGarmentType = 7 Then
@@ -293,7 +294,7 @@ Module modTrainStyles
         Dim InterSect As New Point2d
         Dim TrainHem As New Point2d
 
-        GetLayer(iLayerNum, colLayerColor, 1)
+        GetLayer(iLayerNum, colLayerColor, 7)  'orange
 
         SideEnd.X = FSideHem.X
         SideEnd.Y = FSideHem.Y - (udtSetting.TrainLength / 2)
@@ -395,7 +396,7 @@ Module modTrainStyles
         LocatePtArc(TrainEnd, TrainAngle, TrainBack, 0.25, P3)
 
         '	Draw Pleats
-        AddLineBP(TrainBack, PleatStart)
+        AddArcBP(TrainBack, P2, PleatStart)
         AddLineBP(PleatStart, BCenterHem)
 
         FlareAngle.X = -gdBodyWidth
