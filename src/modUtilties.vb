@@ -102,7 +102,7 @@ Module modUtilties
     Friend Function SetUnitTextPositions(ByVal sTextIN As String, sTextCM As String) As String
 
         SetUnitTextPositions = ""
-        If gbCommaSep Then
+        If gbCommaSep And Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator = "," Then
             'regional settings = comma and this screwing
             'with the conversion to doubles, so replace dots with commas.
             sTextCM = Replace(sTextCM, ".", ",")
@@ -193,7 +193,7 @@ Module modUtilties
     End Function
 
     Friend Function IsValidEmailFormat(ByVal s As String) As Boolean
-        Return Regex.IsMatch(s, "^([0-9a-zA-Z]([-\.\w]*[0-9a-zA-Z])*@([0-9a-zA-Z][-\w]*[0-9a-zA-Z]\.)+[a-zA-Z]{2,9})$")
+        Return Regex.IsMatch(s, "^([0-9a-zA-Z]([-\.\w]*[0-9a-zA-Z])?@([0-9a-zA-Z][-\w]*[0-9a-zA-Z]\.)+[a-zA-Z]{2,9})$")
     End Function
 
     ''' <summary>
@@ -586,9 +586,9 @@ Module modUtilties
         Dim I As Integer
         Dim strFolderName As String
 
-        aryFiles = System.IO.Directory.GetFiles(FolderFrom.FullName)
-        strFolders = System.IO.Directory.GetDirectories(FolderFrom.FullName)
         Try
+            aryFiles = System.IO.Directory.GetFiles(FolderFrom.FullName)
+            strFolders = System.IO.Directory.GetDirectories(FolderFrom.FullName)
             'Copy all the files located directly in this folder.
             For I = aryFiles.GetLowerBound(0) To aryFiles.GetUpperBound(0)
                 System.IO.File.Copy(aryFiles(I), FolderTo.FullName & "\" & New System.IO.FileInfo(aryFiles(I)).Name, True)
