@@ -16,26 +16,30 @@ Module modVersion
         CheckForUpdate = False
         Try
             Dim rq As System.Net.HttpWebRequest = System.Net.WebRequest.Create(sVersionLink.ToString)
-            Dim resp As System.Net.HttpWebResponse = rq.GetResponse
-            Dim s As System.IO.Stream = resp.GetResponseStream
-            ' buf(100000) holds 100001 bytes. Reading stops at end of stream or when the buffer is
-            ' full.
-            Dim buf(100000) As Byte
-            iLen = buf.Length
-            Do While iLen > 0
-                Dim n As Integer = s.Read(buf, iStart, iLen)
-                If n = 0 Then Exit Do
-                iStart += n
-                iLen -= n
-            Loop
-            ' OpenOrCreate does not truncate an existing file.
-            Dim fs As New System.IO.FileStream(sSaveLoc, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
-            fs.Write(buf, 0, iStart)
-            s.Close()
-            fs.Close()
-            Dim reader As New System.IO.StreamReader(sSaveLoc)
-            iAvail = CInt(reader.ReadToEnd.Replace(".", "").Substring(0, 4))
-            reader.Close()
+            Using resp As System.Net.HttpWebResponse = rq.GetResponse
+                Using s As System.IO.Stream = resp.GetResponseStream
+                    ' buf(100000) holds 100001 bytes. Reading stops at end of stream or when the buffer is
+                    ' full.
+                    Dim buf(100000) As Byte
+                    iLen = buf.Length
+                    Do While iLen > 0
+                        Dim n As Integer = s.Read(buf, iStart, iLen)
+                        If n = 0 Then Exit Do
+                        iStart += n
+                        iLen -= n
+                    Loop
+                    ' Create truncates an existing file.
+                    Using fs As New System.IO.FileStream(sSaveLoc, IO.FileMode.Create, IO.FileAccess.Write)
+                        fs.Write(buf, 0, iStart)
+                        s.Close()
+                        fs.Close()
+                    End Using
+                End Using
+            End Using
+            Using reader As New System.IO.StreamReader(sSaveLoc)
+                iAvail = CInt(reader.ReadToEnd.Replace(".", "").Substring(0, 4))
+                reader.Close()
+            End Using
             iDiff = CInt(Application.ProductVersion.Replace(".", ""))
             If iAvail > iDiff Then
                 CheckForUpdate = True
