@@ -69,7 +69,6 @@ Module modWDesignSettingsHTML
                 ' rows from the text fields.
                 If udtStyle.UPocket > 0 Or udtStyle.LPocket > 0 Then PocketDesignSettingsHTML()
                 If udtStyle.HemlineTreatment > 0 Then HemlineTreatmentSettingsHTML()
-                If udtStyle.HemlineTreatment > 0 Then HemlineTreatmentSettingsHTML()
             ' Pants and skirts take pockets but no sleeves or collar; swimwear takes none of these
             ' sections.
             Case 6 ' Pants
@@ -242,7 +241,7 @@ Module modWDesignSettingsHTML
         ' Back waist style
         If udtStyle.BWaistStyle > 1 Then
             sLabel = "Back Waist Style:"
-            sData = udtStyleText.FWaistStyle
+            sData = udtStyleText.BWaistStyle
             Call InsertTextWithLabel(sLabel, sData, sBodyText)
         End If
 
@@ -294,10 +293,14 @@ Module modWDesignSettingsHTML
                 sData = udtStyleText.HemlineSweep
                 Call InsertTextWithLabel(sLabel, sData, sBodyText)
         End Select
-        ' Hemline shape (always an entry for curved)
-        sLabel = "Hemline Shape:"
-        sData = udtStyleText.HemShape
-        Call InsertTextWithLabel(sLabel, sData, sBodyText)
+        ' Hemline shape (an entry for curved on every style except T1102, which has its fixed row above)
+        Select Case udtStyle.StyleName
+            Case "T1102-W", "T1102-C"
+            Case Else
+                sLabel = "Hemline Shape:"
+                sData = udtStyleText.HemShape
+                Call InsertTextWithLabel(sLabel, sData, sBodyText)
+        End Select
 
         ' Insert box pleats
         If udtStyle.CFBoxPleat = True Then
@@ -922,15 +925,15 @@ Module modWDesignSettingsHTML
         End If
 
         ' WRAPPED SKIRT
-        Select Case udtStyle.StyleName
-            Case "P1103-W", "P1103-C"
+        Select Case udtStyle.LClosure
+            Case 2
                 sLabel = "Skirt Wrap Shape:"
                 sData = udtStyleText.SkirtWrapShape
                 Call InsertTextWithLabel(sLabel, sData, sBodyText)
         End Select
 
         ' YOKED SKIRT
-        If udtStyle.StyleName = "Yoked" Then
+        If udtStyleText.LStyle = "Yoked" Then
             sLabel = "Yoke Style:"
             sData = udtStyleText.LYoke
             Call InsertTextWithLabel(sLabel, sData, sBodyText)
@@ -940,7 +943,7 @@ Module modWDesignSettingsHTML
         End If
 
         ' INSET HEM PLEATS
-        If udtStyle.StyleName = "Inset Hem" Then
+        If udtStyleText.LStyle = "Inset Hem" Then
             sLabel = "Inset Panel:"
             sData = udtStyleText.InsetPleats
             Call InsertTextWithLabel(sLabel, sData, sBodyText)
@@ -955,7 +958,7 @@ Module modWDesignSettingsHTML
         End Select
 
         ' YOKED SKIRT GORES
-        If udtStyle.StyleName = "Yoked" Then
+        If udtStyleText.LStyle = "Yoked" Then
             If udtStyleText.LYoke = "Gored" Then
                 sLabel = "Number of Gores:"
                 sData = udtStyleText.NumGores
@@ -964,7 +967,7 @@ Module modWDesignSettingsHTML
         End If
 
         ' NUMBER OF TIERS
-        If udtStyle.StyleName = "Tiered" Or udtStyle.StyleName = "S1107-W" Or udtStyle.StyleName = "S1107-C" Or udtStyle.StyleName = "Chevron" Then
+        If udtStyleText.LStyle = "Tiered" Or udtStyle.StyleName = "S1107-W" Or udtStyle.StyleName = "S1107-C" Or udtStyleText.LStyle = "Chevron" Then
             sLabel = "Number of Tiers:"
             sData = udtStyleText.NumTiers
             Call InsertTextWithLabel(sLabel, sData, sBodyText)
@@ -1071,16 +1074,16 @@ Module modWDesignSettingsHTML
         End If
 
         ' PLEATS
-        If udtStyle.StyleName = "Pleated" Then
+        If udtStyleText.LStyle = "Pleated" Then
             sLabel = "Pleat Width:"
             sData = CInt(udtSetting.PleatWidth * udtGlobal.dUnits).ToString
             Call InsertTextWithLabel(sLabel, sData, sBodyText)
         End If
 
         ' KNIFE PLEATS
-        If udtStyle.StyleName = "Knife Pleats" Then
+        If udtStyleText.LStyle = "Knife Pleats" Then
             sLabel = "Number of Pleats:"
-            sData = CInt(udtSetting.NumPleats * udtGlobal.dUnits).ToString
+            sData = udtSetting.NumPleats.ToString
             Call InsertTextWithLabel(sLabel, sData, sBodyText)
             sLabel = "Pleat Width:"
             sData = Math.Round(udtSetting.PleatWidth * udtGlobal.dUnits, udtGlobal.RoundUnits).ToString
@@ -1095,7 +1098,7 @@ Module modWDesignSettingsHTML
         End If
 
         ' Gathers on yoke
-        If udtStyle.StyleName = "Yoked" Then
+        If udtStyleText.LStyle = "Yoked" Then
             If udtStyleText.LYoke = "Gathered" Then
                 sLabel = "Skirt Gathers:"
                 sData = Math.Round(udtSetting.SkirtGathers * udtGlobal.dUnits, udtGlobal.RoundUnits).ToString
@@ -1540,14 +1543,14 @@ Module modWDesignSettingsHTML
                 sData = Math.Round(udtSetting.NotchDepth * udtGlobal.dUnits, udtGlobal.RoundUnits).ToString
                 Call InsertTextWithLabel(sLabel, sData, sBodyText)
                 sLabel = "Notch Angle:"
-                sData = Math.Round(udtSetting.NotchAngle * udtGlobal.dUnits, udtGlobal.RoundUnits).ToString
+                sData = Math.Round(udtSetting.NotchAngle, udtGlobal.RoundUnits).ToString
                 Call InsertTextWithLabel(sLabel, sData, sBodyText)
                 sLabel = "Lapel Width:"
                 sData = Math.Round(udtSetting.LapelWidth * udtGlobal.dUnits, udtGlobal.RoundUnits).ToString
                 Call InsertTextWithLabel(sLabel, sData, sBodyText)
 
                 sLabel = "Lapel Angle:"
-                sData = Math.Round(udtSetting.LapelAngle * udtGlobal.dUnits, udtGlobal.RoundUnits).ToString
+                sData = Math.Round(udtSetting.LapelAngle, udtGlobal.RoundUnits).ToString
                 Call InsertTextWithLabel(sLabel, sData, sBodyText)
                 sLabel = "Notch Collar Point:"
                 sData = Math.Round(udtSetting.NotchPoint * udtGlobal.dUnits, udtGlobal.RoundUnits).ToString
@@ -1566,10 +1569,6 @@ Module modWDesignSettingsHTML
     Friend Sub PocketDesignSettingsHTML()
 
         Call InsertTableHeadingHTML("Pocket", gsBlueDivider, "3", sBodyText)
-
-        sLabel = "Integrated Pocket Style:"
-        sData = udtStyleText.LPocket
-        Call InsertTextWithLabel(sLabel, sData, sBodyText)
 
         ' Add the integrated pocket style
         If udtStyleText.LPocket <> "No Pocket" Then
