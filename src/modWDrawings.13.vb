@@ -396,8 +396,6 @@ Partial Module modWDrawings
                                                 PlaceDrawingSymbolBP(sSymbolName, oPoint)
 
                                         End Select
-                                        sSymbolName = "SngWingShawl"
-                                        PlaceDrawingSymbolBP(sSymbolName, oPoint)
                                     Case 3 'Notch Shawl
                                         Select Case .NotchType
                                             Case 1
