@@ -81,10 +81,9 @@ Partial Module modCDrawings
                     Case 12   'Open
                         ' An open closure on a non-peplum style places nothing in this routine.
                         If udtStyle.StyleName = "Peplum" Then
-                            ' Handkerchief is left out of this test, so a Handkerchief peplum
-                            ' still gets the base OpenExtension. Its sheath and long symbols are
-                            ' excluded below.
-                            If udtStyleText.PeplumStyle <> "Petal" And udtStyleText.PeplumStyle <> "Split" Then
+                            ' This test excludes Petal, Split and Handkerchief, matching the
+                            ' length checks below.
+                            If udtStyleText.PeplumStyle <> "Petal" And udtStyleText.PeplumStyle <> "Split" And udtStyleText.PeplumStyle <> "Handkerchief" Then
                                 sSymbol = "OpenExtension"
                                 PlaceDrawingSymbolBP(sSymbol, udtPosit)
                             End If

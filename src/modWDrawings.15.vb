@@ -65,10 +65,9 @@ Partial Module modWDrawings
 						' Only peplum styles get symbols under this closure. Other styles place
 						' nothing here.
 						If udtStyle.StyleName = "Peplum" Then
-							' This test excludes only Petal and Split, so a Handkerchief peplum
-							' still gets OpenExtension even though the length checks below skip
-							' it.
-							If udtStyleText.PeplumStyle <> "Petal" And udtStyleText.PeplumStyle <> "Split" Then
+							' This test excludes Petal, Split and Handkerchief, matching the
+							' length checks below.
+							If udtStyleText.PeplumStyle <> "Petal" And udtStyleText.PeplumStyle <> "Split" And udtStyleText.PeplumStyle <> "Handkerchief" Then
 								sSymbol = "OpenExtension"
 								PlaceDrawingSymbolBP(sSymbol, pt2d)
 							End If
