@@ -225,8 +225,8 @@ Partial Module modWDrawings
 
                     GetDressFrontDartsDrawing()
 
-                    ' The hem shape step further down uses the same test, so for D1106-W the hem
-                    ' shape is drawn in both places.
+                    ' The hem shape step further down skips D1106-W, so for D1106-W the hem
+                    ' shape is drawn only here.
                     If udtStyle.HemlineTreatment <> 6 Then
                         GetHemShapeDrawing()
                     End If
@@ -572,12 +572,13 @@ Partial Module modWDrawings
                 End Select
             End If
 
-            If udtStyle.StyleName = "D1108-W" Then
+            If udtStyle.StyleName = "D1108-W" Or udtStyle.StyleName = "D1106-W" Then
 
             Else
 
-                ' The hem shape is skipped for D1108-W and for hemline treatment 6. The treatment
-                ' step below still runs for any positive treatment, including 6.
+                ' The hem shape is skipped for D1108-W, for D1106-W (drawn in its style block) and
+                ' for hemline treatment 6. The treatment step below still runs for any positive
+                ' treatment, including 6.
                 If udtStyle.HemlineTreatment <> 6 Then
                     GetHemShapeDrawing()
                 End If
