@@ -44,10 +44,10 @@ Partial Module modWDrawings
                         Select Case udtStyle.LDarts
                             Case 2 ' Pleats
                                 Select Case iLength
-                                    Case 1 ' Short
+                                    Case 2 'Knee
                                         strSymbol = "FlaredPleatedKnee"
                                         PlaceDrawingSymbolBP(strSymbol, pt)
-                                    Case 2 'Knee
+                                    Case 3 'Long
                                         strSymbol = "FlaredPleatedLong"
                                         PlaceDrawingSymbolBP(strSymbol, pt)
                                 End Select
