@@ -361,9 +361,7 @@ Partial Module modCDrawings
                         End If
                         sSymbolName = "EmpireWaist"
                         PlaceDrawingSymbolBP(sSymbolName, pInsertPt)
-                    Case 11
-                        sSymbolName = "EmpireBlouson"
-                        PlaceDrawingSymbolBP(sSymbolName, pInsertPt)
+                    Case 11 'blouson, EmpireBlouson already placed above
                     Case Else
                         sSymbolName = "EmpireWaist"
                         PlaceDrawingSymbolBP(sSymbolName, pInsertPt)

@@ -310,9 +310,7 @@ Partial Module modCDrawingsBack
                         End Select
                         SymbolName = "EmpireWaist"
                         PlaceBackDrawingSymbolBP(SymbolName, dpP0)
-                    Case 11
-                        SymbolName = "EmpireBlouson"
-                        PlaceBackDrawingSymbolBP(SymbolName, dpP0)
+                    Case 11 'blouson, EmpireBlouson already placed above
                     Case Else
                         SymbolName = "EmpireWaist"
                         PlaceBackDrawingSymbolBP(SymbolName, dpP0)

@@ -388,9 +388,7 @@ Partial Module modWDrawings
                                 End If
                                 sSymbolTitle = "EmpireWaist"
                                 modFunctionCalls.PlaceDrawingSymbolBP(sSymbolTitle, ptBP)
-                            Case 11
-                                sSymbolTitle = "EmpireBlouson"
-                                modFunctionCalls.PlaceDrawingSymbolBP(sSymbolTitle, ptBP)
+                            Case 11 'blouson, EmpireBlouson already placed above
                             Case Else
                                 sSymbolTitle = "EmpireWaist"
                                 modFunctionCalls.PlaceDrawingSymbolBP(sSymbolTitle, ptBP)

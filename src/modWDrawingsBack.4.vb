@@ -212,9 +212,7 @@ Partial Module modWDrawingsBack
 
                         strPart = "EmpireWaist"
                         PlaceBackDrawingSymbolBP(strPart, b)
-                    Case 11
-                        strPart = "EmpireBlouson"
-                        PlaceBackDrawingSymbolBP(strPart, b)
+                    Case 11 'blouson, EmpireBlouson already placed above
                     Case Else
                         strPart = "EmpireWaist"
                         PlaceBackDrawingSymbolBP(strPart, b)
