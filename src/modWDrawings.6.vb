@@ -114,9 +114,9 @@ Partial Module modWDrawings
                         End Select
                 End Select
 
-                ' The dart-cut trouser symbols are added only when ULength is 0 and FDarts is 8,
-                ' 9, 12 or 13. Any other combination adds nothing here.
-                If udtStyle.ULength = 0 Then
+                ' The dart-cut trouser symbols are added only for Classic when ULength is 0 and
+                ' FDarts is 8, 9, 12 or 13; Princess gets them from the block below.
+                If udtStyle.ULength = 0 AndAlso udtStyle.StyleName <> "Princess" Then
                     Select Case udtStyle.FDarts
                         Case 8, 9, 12, 13   '6 darts on the front pants, 3 on Skirt
                             'this might be an issue so we have to arrange for the drawing

@@ -435,10 +435,10 @@ Partial Module modWDrawingsBack
                         End Select
                 End Select
 
-                ' Applies to both Classic and Princess. When ULength is 0 and BDarts is 5 to 8,
-                ' the princess waist and trouser legs are added on top of the symbols above.
-                ' SsDrop above 0 selects the hip-hugger waist instead of the natural one.
-                If udtStyle.ULength = 0 Then
+                ' Applies to Classic; Princess gets these from the block below. When ULength is 0
+                ' and BDarts is 5 to 8, the princess waist and trouser legs are added on top of the
+                ' symbols above. SsDrop above 0 selects the hip-hugger waist instead of the natural one.
+                If udtStyle.ULength = 0 AndAlso udtStyle.StyleName <> "Princess" Then
                     Select Case udtStyle.BDarts
                         Case 5 To 8
                             If udtSetting.SsDrop > 0 Then
