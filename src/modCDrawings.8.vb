@@ -1810,10 +1810,7 @@ Partial Module modCDrawings
 
                             Select Case udtStyle.LWaist
 
-                                ' Unlike the other closure branches, waist option 11 adds no
-                                ' button waistband here for styles other than Jeans and Hip
-                                ' Hugger.
-                                Case 1, 4, 6, 8
+                                Case 1, 4, 6, 8, 11
                                     strSymbolName = "SngButtonWaistband"
                                     PlaceDrawingSymbolBP(strSymbolName, pntNewPoint)
 

@@ -1367,7 +1367,7 @@ Partial Module modWDrawings
                                 strItemName = "SkirtZipExtension"
                                 Call PlaceDrawingSymbolBP(strItemName, ptStart)
                                 Select Case udtStyle.LWaist
-                                    Case 1, 4, 6, 8
+                                    Case 1, 4, 6, 8, 11
                                         strItemName = "SngButtonWaistband"
                                         Call PlaceDrawingSymbolBP(strItemName, ptStart)
                                     Case 5
