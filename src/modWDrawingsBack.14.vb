@@ -79,10 +79,10 @@ Partial Module modWDrawingsBack
                         Select Case modStructures.udtStyle.LDarts
                             Case Is = 2
                                 Select Case iLength
-                                    Case Is = 1
+                                    Case Is = 2
                                         strSequence = "FlaredPleatedKnee"
                                         Call modFunctionCalls.PlaceBackDrawingSymbolBP(strSequence, SBack)
-                                    Case Is = 2
+                                    Case Is = 3
                                         strSequence = "FlaredPleatedLong"
                                         Call modFunctionCalls.PlaceBackDrawingSymbolBP(strSequence, SBack)
                                 End Select
