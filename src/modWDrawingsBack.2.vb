@@ -209,8 +209,8 @@ Partial Module modWDrawingsBack
 				strClassic3 = "FittedLowerSide"
 				PlaceBackDrawingSymbolBP(strClassic3, ptInsertPoint)
 				GetDressBackDartsDrawing()
-				' The general hem-shape step near the end does not skip D1106-W, so this call runs
-				' in addition to that one.
+				' The general hem-shape step near the end skips D1106-W, so this is the only hem-shape
+				' call for it.
 				If modStructures.udtStyle.HemlineTreatment <> 6 Then
 					GetHemShapeBackDrawing()
 				End If
@@ -508,7 +508,7 @@ Partial Module modWDrawingsBack
 		End If
 
 		Select Case modStructures.udtStyle.StyleName
-			Case "D1108-W"
+			Case "D1108-W", "D1106-W"
 			Case Else
 				' HemlineTreatment 6 suppresses the hem shape, but it is still greater than 0, so
 				' the treatment below is placed.
