@@ -390,7 +390,7 @@ Partial Module modWDrawingsBack
                         aName = "StraightShortHem"
                         Call PlaceBackDrawingSymbolBP(aName, dBP)
                 End Select
-                GetSleeveBackDrawing()
+                If udtStyle.SleeveStyle <= 0 Then GetSleeveBackDrawing()
             Case "Warm Up" '' warm up
                 ' Warm Up reads the front neckline (FNeckline), not BNeckline. Codes 1, 9 and 10
                 ' all give the jewel neck, and it uses RaglanJewelNeck rather than the
@@ -449,8 +449,8 @@ Partial Module modWDrawingsBack
                         aName = "StraightShortHem"
                         Call PlaceBackDrawingSymbolBP(aName, dBP)
                 End Select
-                GetNecklineBackDrawing()
-                GetSleeveBackDrawing()
+                If udtStyle.BKickPleat = True Then GetNecklineBackDrawing()
+                If udtStyle.SleeveStyle <= 0 Then GetSleeveBackDrawing()
             Case "Hooded Wrap" '' hooded wrap
                 Select Case iLength
                     Case 3
@@ -470,10 +470,7 @@ Partial Module modWDrawingsBack
                         aName = "StraightKneeHem"
                         Call PlaceBackDrawingSymbolBP(aName, dBP)
                 End Select
-                ' Hooded Wrap adds sleeves here only when a sleeve style is set.
-                If udtStyle.SleeveStyle > 0 Then
-                    GetSleeveBackDrawing()
-                End If
+                ' Hooded Wrap gets its sleeves at the shared tail when a sleeve style is set.
             Case "Poncho"
                 ' The poncho knee piece is always placed. Length 3 adds the long side and hem, and
                 ' lengths 1 and 2 both close with the knee hem.
