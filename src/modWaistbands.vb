@@ -398,9 +398,9 @@ Module modWaistbands
                             DrawDiamondMarking(dpP0)
                         End If
 
-                        dpP0.X = -((gdFWaistLength + gdBWaistLength) * 2 - gdBWaistLength)
+                        dpP0.X = -((gdFWaistLength + gdBWaistLength) * 2 - gdFWaistLength)
                         dpP0.Y = 0
-                        dpP1.X = -((gdFWaistLength + gdBWaistLength) * 2 - gdBWaistLength)
+                        dpP1.X = -((gdFWaistLength + gdBWaistLength) * 2 - gdFWaistLength)
                         dpP1.Y = 0.25
                         DrawNotch(dpP0, dpP1)
                         If udtStyle.BeltLoops = True Then
@@ -414,9 +414,9 @@ Module modWaistbands
                             DrawDiamondMarking(dpP0)
                         End If
 
-                        dpP0.X = -(gdFWaistLength * 2)
+                        dpP0.X = -(gdFWaistLength + gdBWaistLength)
                         dpP0.Y = 0
-                        dpP1.X = -(gdFWaistLength * 2)
+                        dpP1.X = -(gdFWaistLength + gdBWaistLength)
                         dpP1.Y = udtSetting.WaistbandWidth * 2
                         DrawNotch(dpP0, dpP1)
                         If udtStyle.BeltLoops = True Then
@@ -736,7 +736,7 @@ Module modWaistbands
                 DrawCB(cP2, dpP1)
                 dpP0.X = cP2.X
                 dpP0.Y = cP2.Y + 0.5
-                DrawCFText(dpP0)
+                DrawCBText(dpP0)
 
             Case "Front Zipper", "Zipper Fly", "Button Fly"
                 LocatePtArc(cP0, cP1, cP2, gdFWaistLength + FExtension, dpP0)
