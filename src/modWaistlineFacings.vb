@@ -1212,7 +1212,7 @@ Module modWaistlineFacings
 
         'draw the facing back
         GetLayer(iLayerNum, colLayerColor, 15)
-        CalcOneFrontPantDartPoint(RDart1, LDart1, DartPt1)
+        CalcTwoBackPantDartPoints(RDart1, LDart1, DartPt1, RDart2, LDart2, DartPt2)
         BSideWaist.X = BSideWaist.X - 0.5
 
         dpP0.X = CbWaistPt.X
