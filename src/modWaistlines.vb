@@ -2271,7 +2271,8 @@ Module modWaistlines
                 dpP0.X = dpEmpireFRDart.X
                 dpP0.Y = 0
                 FindInt(dpP0, dpEmpireFRDart, gdpEmpireFSideWaist, CfWaistPt, dpEmpireFRDart)
-                FindInt(dpP0, dpEmpireFRDart, gdpEmpireFSideWaist, CfWaistPt, dpEmpireFLDart)
+                dpP0.X = dpEmpireFLDart.X
+                FindInt(dpP0, dpEmpireFLDart, gdpEmpireFSideWaist, CfWaistPt, dpEmpireFLDart)
 
             Case 3 'Raised
                 CfWaistPt.Y = CfWaistPt.Y - udtSetting.CfWaistDepth
@@ -2281,7 +2282,8 @@ Module modWaistlines
                 dpP0.X = dpEmpireFRDart.X
                 dpP0.Y = 0
                 FindInt(dpP0, dpEmpireFRDart, gdpEmpireFSideWaist, CfWaistPt, dpEmpireFRDart)
-                FindInt(dpP0, dpEmpireFRDart, gdpEmpireFSideWaist, CfWaistPt, dpEmpireFLDart)
+                dpP0.X = dpEmpireFLDart.X
+                FindInt(dpP0, dpEmpireFLDart, gdpEmpireFSideWaist, CfWaistPt, dpEmpireFLDart)
 
         End Select
 
@@ -2421,7 +2423,8 @@ Module modWaistlines
                 dpP0.X = dpEmpireBRDart.X
                 dpP0.Y = 0
                 FindInt(dpP0, dpEmpireBRDart, gdpEmpireBSideWaist, CbWaistPt, dpEmpireBRDart)
-                FindInt(dpP0, dpEmpireBRDart, gdpEmpireBSideWaist, CbWaistPt, dpEmpireBLDart)
+                dpP0.X = dpEmpireBLDart.X
+                FindInt(dpP0, dpEmpireBLDart, gdpEmpireBSideWaist, CbWaistPt, dpEmpireBLDart)
 
             Case 3 'Raised
                 CbWaistPt.Y = CbWaistPt.Y - udtSetting.CbWaistDepth
@@ -2431,7 +2434,8 @@ Module modWaistlines
                 dpP0.X = dpEmpireBRDart.X
                 dpP0.Y = 0
                 FindInt(dpP0, dpEmpireBRDart, gdpEmpireBSideWaist, CbWaistPt, dpEmpireBRDart)
-                FindInt(dpP0, dpEmpireBRDart, gdpEmpireBSideWaist, CbWaistPt, dpEmpireBLDart)
+                dpP0.X = dpEmpireBLDart.X
+                FindInt(dpP0, dpEmpireBLDart, gdpEmpireBSideWaist, CbWaistPt, dpEmpireBLDart)
         End Select
 
         ' For closure 4 the centre back line starts SeamAll below Y 0.
@@ -2896,8 +2900,11 @@ Module modWaistlines
                     dpP1.Y = dRaise
                     AddLineBP(dpP0, dpP1)
                 Else
-                    ' For types other than 10 the CB is drawn from whatever dpP0 and dpP1 hold on
-                    ' entry to this branch.
+                    ' For types other than 10 the CB runs from -SeamAll to SeamAll past the waist.
+                    dpP0.X = -gdBodyWidth
+                    dpP0.Y = -udtSetting.SeamAll
+                    dpP1.X = -gdBodyWidth
+                    dpP1.Y = dRaise + udtSetting.SeamAll
                     DrawCB(dpP0, dpP1)
                 End If
 
