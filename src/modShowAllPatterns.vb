@@ -455,9 +455,9 @@ Module modShowAllPatterns
         End If
 
         ' FileName is non-empty only when SaveLAS ran. Kill is therefore never reached for an
-        ' empty drawing or outside retail mode. The saved file exists only for this print and is
-        ' removed once PrintFile returns.
-        If FileName <> "" Then
+        ' empty drawing or outside retail mode, nor when SaveLAS wrote no file. The saved file
+        ' exists only for this print and is removed once PrintFile returns.
+        If FileName <> "" AndAlso IO.File.Exists(FileName) Then
             Kill(FileName)
         End If
     End Sub

@@ -71,7 +71,7 @@ Module modYCFileTools
         End If
 
         ' The temporary layout file exists only for printing and is removed afterwards.
-        If sPrintFileName <> "" Then
+        If sPrintFileName <> "" AndAlso File.Exists(sPrintFileName) Then
             Kill(sPrintFileName)
         End If
 
@@ -106,7 +106,7 @@ Module modYCFileTools
     End Sub
 
     Friend Sub ExitApplication()
-        Dim bRetback, bYes As Boolean
+        Dim bRetback, bYes, bStay As Boolean
 
         ' In evaluation mode nothing can be saved, so the program exits without prompting.
         bRetback = gbRetailMode
@@ -132,11 +132,13 @@ Module modYCFileTools
                                     gActiveCAD.PurgeErased()
                                     gActiveCAD.UnloadUnusedSymbolDefinitions()
                                     SaveYCFile()
+                                    bStay = gbDrawingHasChanged
                                 Case 1
                                     UpdateSettings()
                                     End
                                 Case Else
                                     glCurrUserTool = 0
+                                    bStay = True
                                     Return
                             End Select
                         Else
@@ -149,7 +151,9 @@ Module modYCFileTools
             Dim sProcName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
             GeneralErrorNoDialog(sProcName, ex)
         Finally
-            End
+            If Not bStay Then
+                End
+            End If
         End Try
     End Sub
 
@@ -230,7 +234,7 @@ Module modYCFileTools
         sSaveLayout = GetFileNameWithoutExtension(sSaveLayout)
         If udtLayout.OpenedExisting Then
             '-- Process for renaming existing layout...
-            sSaveLayout = udtGlobal.LayoutName & ".lyt"
+            sSaveLayout = sSaveLayout & ".lyt"
         Else
             '-- Process for new layout...add width...
             sSaveLayout = sSaveLayout & "_" & udtLayout.FWidth & ".lyt"
@@ -252,10 +256,13 @@ Module modYCFileTools
         '-- Save file
         bChecker = gActiveCAD.SaveLAS(gsSystemPath & "\Layouts\" & sSaveLayout)
 
-        ' These steps run whether or not SaveLAS succeeded. Only the confirmation message depends
-        ' on bChecker.
-        udtGlobal.LayoutName = sSaveLayout
-        frmYardage.sbDrawingName.Caption = "Drawing Name: " & udtGlobal.LayoutName
+        ' The layout name and caption change only when SaveLAS succeeded. The saved layout now
+        ' exists, so the next save replaces it instead of adding the width again.
+        If bChecker Then
+            udtGlobal.LayoutName = sSaveLayout
+            udtLayout.OpenedExisting = True
+            frmYardage.sbDrawingName.Caption = "Drawing Name: " & udtGlobal.LayoutName
+        End If
 
         ' Saving restarts the undo history, so undo cannot step back past a save.
         giUndoLevel = 0
@@ -263,12 +270,17 @@ Module modYCFileTools
         If bChecker Then
             sMsg = sSaveLayout & " has been saved to Layouts folder."
             CustomBox(sMsg, 1)
+        Else
+            sMsg = sSaveLayout & " could not be saved to Layouts folder."
+            CustomBox(sMsg, 1)
         End If
 
         KillTempFiles()     '-- Delete temporary files
 
         glCurrUserTool = 0
-        gbDrawingHasChanged = False
+        If bChecker Then
+            gbDrawingHasChanged = False
+        End If
     End Sub
 
     Friend Sub EnableToolbox(ByVal bEnabled As Boolean)
