@@ -308,7 +308,7 @@ Module modYardage
                     TextString = TextString + "    " + sMsg + CStr(Math.Round(TempLength, 2)) & " " & udtGlobal.sYdUnits
                 Case 1
                     sMsg = "Fabric Length: "
-                    TempLength = udtLayout.FLength * 2.5
+                    TempLength = udtLayout.FLength * udtGlobal.dUnits
                     TextString = (sMsg + CStr(Math.Round(TempLength, 2)) & " " & udtGlobal.sUnits)
                     sMsg = "Fabric Length: "
                     TempLength = Math.Round(udtLayout.FLength * udtGlobal.dUnits * 0.01, 2)
