@@ -172,6 +172,7 @@ Module modZalvaNia
         CreateNumberedList(sBodyText)
 
         ' An image path is assigned here only for the D1107 and T1110 style names.
+        sImageName = ""
         Select Case udtStyle.StyleName
             Case "D1107-W", "D1107-C"
                 sImageName = udtImagePath.GuideSheets & "GENERAL\EnclosedWaistCasing2.png"
@@ -181,7 +182,7 @@ Module modZalvaNia
 
         End Select
 
-        PlaceImageBelow(sImageName, sBodyText)
+        If Not sImageName = "" Then PlaceImageBelow(sImageName, sBodyText)
 
     End Sub
 
