@@ -204,4 +204,31 @@ Public Class SkirtTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The straight darted skirt with a cut-on train: the back's flare line drops straight down
+    ''' the centre back for the flare depth, then turns toward the train's end.
+    ''' </summary>
+    <Fact>
+    Public Sub TheStraightCutOnTrainBackDropsTheFlareDepthBeforeItTurns()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim udtStyleShown = udtStyle, udtTextShown = udtStyleText, udtSettingShown = udtSetting
+        Try
+            udtStyleText.TrainStyle = "Cut On"
+            udtSetting.TrainLength = 20
+            udtSetting.FlareDepth = 7
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            StraightDartedSkirtBack()
+            ' A vertical line the flare depth long, and from its lower end a line at 45 degrees.
+            Dim lstLines = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Layer = 112 AndAlso e.Kind = 1).ToList()
+            Assert.Contains(lstLines, Function(v) Math.Abs(v.X1 - v.X2) < 0.0001 AndAlso Math.Abs(v.Length - 7) < 0.0001 AndAlso
+                lstLines.Any(Function(l) Math.Abs(l.X1 - v.X1) < 0.0001 AndAlso Math.Abs(l.Y1 - Math.Min(v.Y1, v.Y2)) < 0.0001 AndAlso
+                    l.Length > 1 AndAlso Math.Abs(Math.Abs(l.X2 - l.X1) - Math.Abs(l.Y2 - l.Y1)) < 0.0001))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtStyleText = udtTextShown : udtSetting = udtSettingShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
 End Class
