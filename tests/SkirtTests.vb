@@ -231,4 +231,34 @@ Public Class SkirtTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The empire princess front with a dropped front waist keeps its two dart edges apart: the
+    ''' side front's edge stands straight up from the left dart, not slanted over to the right one.
+    ''' </summary>
+    <Fact>
+    Public Sub TheEmpirePrincessFrontWithADroppedWaistKeepsItsLeftDartEdge()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Dim dpRightShown = gdpEmpireFRDart, dpLeftShown = gdpEmpireFLDart, dpSideShown = gdpEmpireFSideWaist
+        Try
+            udtStyle.FWaistStyle = 2
+            udtSetting.CfWaistDepth = 1
+            udtSetting.RaiseWaist = 3
+            gdpEmpireFRDart.X = -3
+            gdpEmpireFLDart.X = -4.5
+            gdpEmpireFSideWaist.X = -8
+            gdpEmpireFSideWaist.Y = udtSetting.RaiseWaist
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            EmpirePrincessFront(New Point2d, 108, colLFront, 109, colLSFront)
+            Dim lstSide = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Layer = 109 AndAlso e.Kind = 1).ToList()
+            Assert.Contains(lstSide, Function(e) Math.Abs(e.X1 + 4.5) < 0.0001 AndAlso Math.Abs(e.X2 + 4.5) < 0.0001 AndAlso e.Length > 0.5)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            gdpEmpireFRDart = dpRightShown : gdpEmpireFLDart = dpLeftShown : gdpEmpireFSideWaist = dpSideShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
 End Class
