@@ -315,8 +315,7 @@ Partial Module modWDrawings
                             PlaceDrawingSymbolBP(s, p2d)
                     End Select
 
-                    ' The Hoodie sleeves are drawn here, and GetSleeveDrawing runs again near the
-                    ' end whenever SleeveStyle > 0.
+                    ' The Hoodie sleeves are drawn here; the tail below skips them for the Hoodie.
                     GetSleeveDrawing()
 
                 Case "Warm Up"
@@ -382,9 +381,7 @@ Partial Module modWDrawings
                             PlaceDrawingSymbolBP(s, p2d)
                     End Select
 
-                    ' Warm Up is not in the neckline skip list, so GetNecklineDrawing also runs
-                    ' again further down. The same happens with GetSleeveDrawing when SleeveStyle
-                    ' > 0.
+                    ' Warm Up draws its neckline and sleeves here; the tail below skips both.
                     Call GetNecklineDrawing()
                     Call GetSleeveDrawing()
 
@@ -420,8 +417,7 @@ Partial Module modWDrawings
                             PlaceDrawingSymbolBP(s, p2d)
                     End Select
 
-                    ' GetSleeveDrawing also runs again at the end for the same SleeveStyle > 0
-                    ' condition.
+                    ' The tail below skips the Hooded Wrap's sleeves, drawn here.
                     If udtStyle.SleeveStyle > 0 Then GetSleeveDrawing()
 
                 Case "Poncho"
@@ -602,7 +598,8 @@ Partial Module modWDrawings
                         "Overalapped Shrug",
                         "Hoodie",
                         "Asymmetrical",
-                        "Hooded Wrap"
+                        "Hooded Wrap",
+                        "Warm Up"
                         'skip
                     Case Else
                         GetNecklineDrawing()
@@ -614,7 +611,7 @@ Partial Module modWDrawings
                 GetHemlineTreatment()
             End If
 
-            If udtStyle.SleeveStyle > 0 Then
+            If udtStyle.SleeveStyle > 0 And udtStyle.StyleName <> "Hooded Wrap" And udtStyle.StyleName <> "Hoodie" And udtStyle.StyleName <> "Warm Up" Then
                 GetSleeveDrawing()
             End If
 
