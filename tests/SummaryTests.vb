@@ -120,4 +120,46 @@ Public Class SummaryTests
         Assert.Equal("", TakeLoggedErrors())
     End Sub
 
+    ''' <summary>
+    ''' A top with a hemline treatment and an integrated pocket: its Summary tab lists each of them
+    ''' once, the pocket only as the pocket that was picked.
+    ''' </summary>
+    <Fact>
+    Public Sub TopsSummaryListsItsHemlineTreatmentAndPocketOnce()
+        GuideSheetTests.OpenStyle("T1100-W", 2)
+        Dim iTreatment = udtStyle.HemlineTreatment, sTreatment = udtStyleText.HemlineTreatment
+        Dim iLPocket = udtStyle.LPocket, sLPocket = udtStyleText.LPocket, sUPocket = udtStyleText.UPocket
+        Dim sLFlap = udtStyleText.LFlap, sUFlap = udtStyleText.UFlap
+        udtStyle.HemlineTreatment = 1
+        udtStyleText.HemlineTreatment = "Ruffles"
+        udtStyle.LPocket = 1
+        udtStyleText.LPocket = "Welt"
+        udtStyleText.UPocket = "No Pocket"
+        udtStyleText.LFlap = "No Flap"
+        udtStyleText.UFlap = "No Flap"
+        Dim sPage As String
+        Try
+            Dim sSummary = Path.Combine(sHTMLFolder, "Summary.html")
+            File.Delete(sSummary)
+            Forms.frmTops.tabPatterns.SelectedTabPage = Forms.frmTops.tabSummary
+            sPage = File.ReadAllText(sSummary)
+        Finally
+            udtStyle.HemlineTreatment = iTreatment
+            udtStyleText.HemlineTreatment = sTreatment
+            udtStyle.LPocket = iLPocket
+            udtStyleText.LPocket = sLPocket
+            udtStyleText.UPocket = sUPocket
+            udtStyleText.LFlap = sLFlap
+            udtStyleText.UFlap = sUFlap
+            Forms.frmTops.tabPatterns.SelectedTabPageIndex = 0
+        End Try
+
+        Assert.Equal("", TakeLoggedErrors())
+        Assert.Equal(1, Text.RegularExpressions.Regex.Matches(sPage, ">Hemline:<").Count)
+        Assert.Equal(1, Text.RegularExpressions.Regex.Matches(sPage, ">Ruffle Width:<").Count)
+        Assert.Equal(1, Text.RegularExpressions.Regex.Matches(sPage, ">Integrated Pocket Style:<").Count)
+        Assert.Matches(">Integrated Pocket Style:<.*\s*<td>\s*<div class=""textData"">Welt<", sPage)
+        GuideSheetTests.ClickBarItem(Forms.frmTops, Forms.frmTops.tbHome)
+    End Sub
+
 End Class
