@@ -162,4 +162,32 @@ Public Class SummaryTests
         GuideSheetTests.ClickBarItem(Forms.frmTops, Forms.frmTops.tbHome)
     End Sub
 
+    ''' <summary>
+    ''' A skirt whose lower style is Yoked, with a gathered yoke: its Summary tab lists the yoke's
+    ''' style and depth and the skirt's gathers.
+    ''' </summary>
+    <Fact>
+    Public Sub YokedSkirtsSummaryListsItsYokeAndGathers()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim sLStyle = udtStyleText.LStyle, sLYoke = udtStyleText.LYoke
+        udtStyleText.LStyle = "Yoked"
+        udtStyleText.LYoke = "Gathered"
+        Try
+            Dim sSummary = Path.Combine(sHTMLFolder, "Summary.html")
+            File.Delete(sSummary)
+            Forms.frmSkirts.tabPatterns.SelectedTabPage = Forms.frmSkirts.tabSummary
+
+            Assert.Equal("", TakeLoggedErrors())
+            Dim sPage = File.ReadAllText(sSummary)
+            Assert.Matches(">Yoke Style:<.*\s*<td>\s*<div class=""textData"">Gathered<", sPage)
+            For Each sRow In {">Yoke Depth:<", ">Skirt Gathers:<"}
+                Assert.Contains(sRow, sPage)
+            Next
+        Finally
+            udtStyleText.LStyle = sLStyle
+            udtStyleText.LYoke = sLYoke
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
 End Class
