@@ -391,4 +391,53 @@ Public Class ScreensTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ThePrintedYardageTextGivesTheFabricLengthInCentimetres()
+        EnterProgram()
+        CloseScreens()
+        Dim udtGlobalBefore = udtGlobal
+        ' Centimetres, as LoadSettings sets them for a stored Units of 1.
+        udtGlobal.iUnits = 1 : udtGlobal.dUnits = 2.54 : udtGlobal.sUnits = "Centimeters" : udtGlobal.sYdUnits = "Meters"
+        gbRetailMode = True
+        Dim sReprints = Path.Combine(gsSystemPath, "Contents", "Reprints", "YC")
+        Dim asReprints = Directory.GetFiles(sReprints)
+        Try
+            gsFormFlag = "frmWelcome"
+            ShowForm()
+            Forms.frmWelcome.btnYardage.PerformClick()
+            Pump()
+            Dim frmYC = Forms.frmYardage
+            Dim cadYC = frmYC.CAD1
+            ' A piece 100 in (254 cm) long, on the fabric.
+            cadYC.AddLine(0, -10, 100, -1)
+            cadYC.SelectAll()
+            cadYC.SymbolCreateAutoRefPoint("Test Piece")
+            frmYC.cboFabricWidth.Text = "114"
+            frmYC.cboGoalLength.Text = "300"
+            frmYC.btnApply.PerformClick()
+            ClickItem(frmYC.btnCalculate)
+            Assert.Equal("Length: 254 Centimeters / 2.54 Meters", frmYC.lblCurrLengthIns.Caption)
+
+            ' Printed with its yardage requirements, the layout's text gives the same length.
+            DialogAnswers.Enqueue(MsgYes)
+            DialogAnswers.Enqueue(MsgYes)
+            ClickItem(frmYC.btnPrint)
+            Dim lItem As Long, sText = ""
+            Dim bFound = cadYC.First(lItem)
+            Do While bFound
+                If cadYC.GetKind(lItem) = CADEngine.NET.CADObjectKind.CADTextKind AndAlso cadYC.GetTextString(lItem).StartsWith("Fabric Length:") Then sText = cadYC.GetTextString(lItem)
+                bFound = cadYC.Next(lItem)
+            Loop
+            Assert.Equal("Fabric Length: 254 Centimeters    Fabric Length: 2.54 Meters", sText)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            DialogAnswers.Clear()
+            gbRetailMode = False
+            udtGlobal = udtGlobalBefore
+            For Each sFile In Directory.GetFiles(sReprints).Except(asReprints)
+                File.Delete(sFile)
+            Next
+        End Try
+    End Sub
+
 End Class
