@@ -440,4 +440,46 @@ Public Class ScreensTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AnOpenedLayoutSavedTwiceReplacesItsOwnFile()
+        EnterProgram()
+        CloseScreens()
+        gbRetailMode = True
+        Dim sLayouts = Path.Combine(gsSystemPath, "Layouts")
+        Try
+            gsFormFlag = "frmWelcome"
+            ShowForm()
+            Forms.frmWelcome.btnYardage.PerformClick()
+            Pump()
+            Dim frmYC = Forms.frmYardage
+            Dim cadYC = frmYC.CAD1
+            frmYC.cboFabricWidth.Text = "45"
+            frmYC.cboGoalLength.Text = "90"
+            frmYC.btnApply.PerformClick()
+            cadYC.SaveLAS(Path.Combine(sLayouts, "Saved Twice_45.lyt"))
+            Dim asLayouts = Directory.GetFiles(sLayouts)
+
+            ' Opened with its fabric, then saved twice, each time replacing it.
+            cadYC.ClearDrawing()
+            Forms.frmYCOpen.Show()
+            Forms.frmYCOpen.lstLayouts.SelectedItem = "Saved Twice_45.lyt"
+            DialogAnswers.Enqueue(MsgNo)
+            Forms.frmYCOpen.btnOpen.PerformClick()
+            Pump()
+            For iSave = 1 To 2
+                DialogAnswers.Enqueue(MsgYes)
+                ClickItem(frmYC.btnSave)
+                Assert.Equal("Saved Twice_45.lyt has been saved to Layouts folder.", DialogTexts.Last())
+            Next
+            Assert.Equal(asLayouts, Directory.GetFiles(sLayouts))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            DialogAnswers.Clear()
+            gbRetailMode = False
+            For Each sFile In Directory.GetFiles(sLayouts, "Saved Twice*")
+                File.Delete(sFile)
+            Next
+        End Try
+    End Sub
+
 End Class
