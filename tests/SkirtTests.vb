@@ -204,4 +204,61 @@ Public Class SkirtTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The straight darted skirt with a cut-on train: the back's flare line drops straight down
+    ''' the centre back for the flare depth, then turns toward the train's end.
+    ''' </summary>
+    <Fact>
+    Public Sub TheStraightCutOnTrainBackDropsTheFlareDepthBeforeItTurns()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim udtStyleShown = udtStyle, udtTextShown = udtStyleText, udtSettingShown = udtSetting
+        Try
+            udtStyleText.TrainStyle = "Cut On"
+            udtSetting.TrainLength = 20
+            udtSetting.FlareDepth = 7
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            StraightDartedSkirtBack()
+            ' A vertical line the flare depth long, and from its lower end a line at 45 degrees.
+            Dim lstLines = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Layer = 112 AndAlso e.Kind = 1).ToList()
+            Assert.Contains(lstLines, Function(v) Math.Abs(v.X1 - v.X2) < 0.0001 AndAlso Math.Abs(v.Length - 7) < 0.0001 AndAlso
+                lstLines.Any(Function(l) Math.Abs(l.X1 - v.X1) < 0.0001 AndAlso Math.Abs(l.Y1 - Math.Min(v.Y1, v.Y2)) < 0.0001 AndAlso
+                    l.Length > 1 AndAlso Math.Abs(Math.Abs(l.X2 - l.X1) - Math.Abs(l.Y2 - l.Y1)) < 0.0001))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtStyleText = udtTextShown : udtSetting = udtSettingShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The empire princess front with a dropped front waist keeps its two dart edges apart: the
+    ''' side front's edge stands straight up from the left dart, not slanted over to the right one.
+    ''' </summary>
+    <Fact>
+    Public Sub TheEmpirePrincessFrontWithADroppedWaistKeepsItsLeftDartEdge()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Dim dpRightShown = gdpEmpireFRDart, dpLeftShown = gdpEmpireFLDart, dpSideShown = gdpEmpireFSideWaist
+        Try
+            udtStyle.FWaistStyle = 2
+            udtSetting.CfWaistDepth = 1
+            udtSetting.RaiseWaist = 3
+            gdpEmpireFRDart.X = -3
+            gdpEmpireFLDart.X = -4.5
+            gdpEmpireFSideWaist.X = -8
+            gdpEmpireFSideWaist.Y = udtSetting.RaiseWaist
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            EmpirePrincessFront(New Point2d, 108, colLFront, 109, colLSFront)
+            Dim lstSide = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Layer = 109 AndAlso e.Kind = 1).ToList()
+            Assert.Contains(lstSide, Function(e) Math.Abs(e.X1 + 4.5) < 0.0001 AndAlso Math.Abs(e.X2 + 4.5) < 0.0001 AndAlso e.Length > 0.5)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            gdpEmpireFRDart = dpRightShown : gdpEmpireFLDart = dpLeftShown : gdpEmpireFSideWaist = dpSideShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
 End Class
