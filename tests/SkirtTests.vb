@@ -1,6 +1,6 @@
 Imports cyneRia
 
-''' <summary>The skirt as drafted from the sample chart (issue 7's check).</summary>
+''' <summary>The skirt as drafted from the sample chart.</summary>
 Public Class SkirtTests
 
     ''' <summary>The length of the lines of a layer that lie on the line y = dY.</summary>
