@@ -30,7 +30,7 @@ Public Class DraftingTests
 
     ''' <summary>The layers that hold lines or arcs.</summary>
     Private Shared Function PieceLayers(cad As CADControl) As List(Of Long)
-        Return Entities(cad).Where(Function(e) e.Kind = 1 OrElse e.Kind = 8).Select(Function(e) e.Layer).Distinct().OrderBy(Function(l) l).ToList()
+        Return Entities(cad).Where(Function(e) e.Kind = CADObjectKind.CADLineKind OrElse e.Kind = CADObjectKind.CADArcKind).Select(Function(e) e.Layer).Distinct().OrderBy(Function(l) l).ToList()
     End Function
 
     ''' <summary>Home, the catalog, and a click on the style's link in its nav bar.</summary>
@@ -91,7 +91,7 @@ Public Class DraftingTests
             Assert.Equal({119L}, PieceLayers(Forms.frmTops.CADSleeve))
             ' The back has its centre back and every piece and label stands at finite points.
             Dim lstFront = Entities(Forms.frmTops.CAD1)
-            Assert.Contains(lstFront, Function(e) e.Layer = 104 AndAlso e.Kind = 1 AndAlso e.X1 = e.X2 AndAlso e.Length > 20)
+            Assert.Contains(lstFront, Function(e) e.Layer = 104 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso e.X1 = e.X2 AndAlso e.Length > 20)
             Assert.All(lstFront.Concat(Entities(Forms.frmTops.CADSleeve)), Sub(e) Assert.False(Double.IsNaN(e.Length + e.X1 + e.Y1 + e.X2 + e.Y2 + e.X3 + e.Y3)))
             Assert.Equal("", TakeLoggedErrors())
             Assert.Equal(iDialogs, DialogTexts.Count)
@@ -119,7 +119,7 @@ Public Class DraftingTests
             udtStyleText.HemlineTreatment = "Ruffle"
             udtSetting.SeamAll = 0.5
             UpdateStyleWomen()
-            Dim lstFold = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 108 AndAlso e.Kind = 1 AndAlso e.X1 = 0 AndAlso e.X2 = 0).ToList()
+            Dim lstFold = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 108 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso e.X1 = 0 AndAlso e.X2 = 0).ToList()
             Dim entCentre = lstFold.OrderByDescending(Function(e) e.Length).First()
             Dim dHem = Math.Min(entCentre.Y1, entCentre.Y2)
             Assert.Contains(lstFold, Function(e) Math.Abs(Math.Max(e.Y1, e.Y2) - dHem) < 0.0001 AndAlso Math.Abs(Math.Min(e.Y1, e.Y2) - (dHem - 0.5)) < 0.0001)
@@ -149,7 +149,7 @@ Public Class DraftingTests
             UpdateStyleWomen()
             Dim lstBack = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 104).ToList()
             Dim fnApart = Function(e As Entity, dX As Double, dY As Double) Math.Sqrt((e.X1 - dX) ^ 2 + (e.Y1 - dY) ^ 2)
-            Assert.Contains(lstBack, Function(l) l.Kind = 1 AndAlso lstBack.Where(Function(c) c.Kind = 2 AndAlso
+            Assert.Contains(lstBack, Function(l) l.Kind = CADObjectKind.CADLineKind AndAlso lstBack.Where(Function(c) c.Kind = CADObjectKind.CADCircleKind AndAlso
                 Math.Abs(Math.Min(fnApart(c, l.X1, l.Y1), fnApart(c, l.X2, l.Y2)) - 0.5) < 0.0001 AndAlso
                 Math.Abs(fnApart(c, l.X1, l.Y1) + fnApart(c, l.X2, l.Y2) - l.Length) < 0.0001).Count() = 2)
             Assert.Equal("", TakeLoggedErrors())
@@ -170,7 +170,7 @@ Public Class DraftingTests
             Assert.True(Forms.frmPants.Visible)
             Assert.Equal({108L, 112L, 135L}, PieceLayers(Forms.frmPants.CAD1))
             ' The front leg's side seam and inseam (and their allowances) run down to the hem.
-            Dim lstFront = Entities(Forms.frmPants.CAD1).Where(Function(e) e.Layer = 108 AndAlso e.Kind = 1).ToList()
+            Dim lstFront = Entities(Forms.frmPants.CAD1).Where(Function(e) e.Layer = 108 AndAlso e.Kind = CADObjectKind.CADLineKind).ToList()
             Dim dHem = lstFront.Min(Function(e) Math.Min(e.Y1, e.Y2))
             Assert.True(lstFront.Where(Function(e) e.Length > 20 AndAlso Math.Min(e.Y1, e.Y2) = dHem).Count() >= 2)
             Assert.Equal("", TakeLoggedErrors())
@@ -196,7 +196,7 @@ Public Class DraftingTests
             Assert.Equal({100L, 104L}, PieceLayers(Forms.frmTops.CAD1))
             Assert.Equal({119L}, PieceLayers(Forms.frmTops.CADSleeve))
             ' The unfitted side seam runs from the underarm straight down to the hem.
-            Assert.Contains(Entities(Forms.frmTops.CAD1), Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso e.X1 < -5 AndAlso e.X1 = e.X2 AndAlso e.Length > 10)
+            Assert.Contains(Entities(Forms.frmTops.CAD1), Function(e) e.Layer = 100 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso e.X1 < -5 AndAlso e.X1 = e.X2 AndAlso e.Length > 10)
             Assert.Equal("", TakeLoggedErrors())
             ClickBarItem(Forms.frmTops.tbHome)
         Finally
@@ -230,13 +230,13 @@ Public Class DraftingTests
 
     ''' <summary>The centre front line of the top: the vertical line at X 0 on the front's layer.</summary>
     Private Shared Function CentreFront() As Entity
-        Return Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso e.X1 = 0 AndAlso e.X2 = 0).
+        Return Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 100 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso e.X1 = 0 AndAlso e.X2 = 0).
             OrderByDescending(Function(e) e.Length).First()
     End Function
 
     ''' <summary>The height of the front neckline's end away from the centre front.</summary>
     Private Shared Function NecklineEndHeight() As Double
-        Dim entNeck = Entities(Forms.frmTops.CAD1).First(Function(e) e.Layer = 100 AndAlso e.Kind = 8 AndAlso (e.X1 = 0 OrElse e.X3 = 0))
+        Dim entNeck = Entities(Forms.frmTops.CAD1).First(Function(e) e.Layer = 100 AndAlso e.Kind = CADObjectKind.CADArcKind AndAlso (e.X1 = 0 OrElse e.X3 = 0))
         Return If(entNeck.X1 = 0, entNeck.Y3, entNeck.Y1)
     End Function
 
@@ -285,9 +285,9 @@ Public Class DraftingTests
             ' The neck edge runs on from the widened back neck for the front neck length, and the
             ' centre front stands straight above its end.
             Dim lstHood = Entities(CADCollar).Where(Function(e) e.Layer = 116).ToList()
-            Dim entNeck = lstHood.First(Function(e) e.Kind = 8 AndAlso e.X1 = gdBNeckLength + 3 AndAlso e.Y1 = 0)
+            Dim entNeck = lstHood.First(Function(e) e.Kind = CADObjectKind.CADArcKind AndAlso e.X1 = gdBNeckLength + 3 AndAlso e.Y1 = 0)
             Assert.Equal(gdFNeckLength, entNeck.Length, 3)
-            Assert.Contains(lstHood, Function(e) e.Kind = 1 AndAlso e.X1 = entNeck.X3 AndAlso e.Y1 = entNeck.Y3 AndAlso e.X2 = e.X1)
+            Assert.Contains(lstHood, Function(e) e.Kind = CADObjectKind.CADLineKind AndAlso e.X1 = entNeck.X3 AndAlso e.Y1 = entNeck.Y3 AndAlso e.X2 = e.X1)
             Assert.Equal("", TakeLoggedErrors())
         Finally
             gActiveCAD = CAD1
@@ -298,7 +298,7 @@ Public Class DraftingTests
 
     ''' <summary>The lengths of the pants' horizontal lines at a height, on a layer.</summary>
     Private Shared Function LinesAt(lLayer As Long, dY As Double) As Double
-        Return Entities(Forms.frmPants.CAD1).Where(Function(e) e.Layer = lLayer AndAlso e.Kind = 1 AndAlso Math.Abs(e.Y1 - dY) < 0.0001 AndAlso Math.Abs(e.Y2 - dY) < 0.0001).
+        Return Entities(Forms.frmPants.CAD1).Where(Function(e) e.Layer = lLayer AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso Math.Abs(e.Y1 - dY) < 0.0001 AndAlso Math.Abs(e.Y2 - dY) < 0.0001).
             Sum(Function(e) e.Length)
     End Function
 
@@ -371,7 +371,7 @@ Public Class DraftingTests
 
     ''' <summary>The short vertical notch at the top of the sleeve cap.</summary>
     Private Shared Function CapNotch() As Entity
-        Return Entities(Forms.frmTops.CADSleeve).Where(Function(e) e.Layer = 119 AndAlso e.Kind = 1 AndAlso e.X1 = e.X2 AndAlso Math.Abs(e.Length - 0.25) < 0.0001).
+        Return Entities(Forms.frmTops.CADSleeve).Where(Function(e) e.Layer = 119 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso e.X1 = e.X2 AndAlso Math.Abs(e.Length - 0.25) < 0.0001).
             OrderByDescending(Function(e) Math.Max(e.Y1, e.Y2)).First()
     End Function
 
@@ -455,7 +455,7 @@ Public Class DraftingTests
         CloseScreens()
         Dim frm = StyleScreensTests.OpenScreen("frmInfants")
         Try
-            Dim entCentre = Entities(Forms.frmInfants.CAD1).Where(Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso e.X1 = 0 AndAlso e.X2 = 0).
+            Dim entCentre = Entities(Forms.frmInfants.CAD1).Where(Function(e) e.Layer = 100 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso e.X1 = 0 AndAlso e.X2 = 0).
                 OrderByDescending(Function(e) e.Length).First()
             Assert.Equal(udtMeas.Cf - udtSetting.FNeckDepth, Math.Max(entCentre.Y1, entCentre.Y2), 6)
             Assert.Equal("", TakeLoggedErrors())
@@ -479,10 +479,10 @@ Public Class DraftingTests
                 Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Culotte Cut")
             Assert.Equal(4, udtStyle.CrotchCut)
             Dim lstPieces = Entities(Forms.frmJumpsuits.CAD1)
-            Dim entTop = lstPieces.Single(Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso Math.Abs(e.Y1) < 0.0001 AndAlso
+            Dim entTop = lstPieces.Single(Function(e) e.Layer = 100 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso Math.Abs(e.Y1) < 0.0001 AndAlso
                 Math.Abs(e.Y2) < 0.0001 AndAlso Math.Min(e.X1, e.X2) = 0)
             Assert.True(entTop.Length > 0)
-            Assert.Contains(lstPieces, Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso e.X1 = entTop.Length AndAlso e.X2 = entTop.Length AndAlso
+            Assert.Contains(lstPieces, Function(e) e.Layer = 100 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso e.X1 = entTop.Length AndAlso e.X2 = entTop.Length AndAlso
                 Math.Abs(Math.Max(e.Y1, e.Y2)) < 0.0001 AndAlso e.Length > 1)
             Assert.Equal("", TakeLoggedErrors())
         Finally
@@ -555,7 +555,7 @@ Public Class DraftingTests
             gActiveCAD = CADCollar
             CADCollar.ClearDrawing()
             ShirtNecklineFacings()
-            Dim lstEdges = Entities(CADCollar).Where(Function(e) (e.Layer = 129 OrElse e.Layer = 139) AndAlso (e.Kind = 1 OrElse e.Kind = 8)).ToList()
+            Dim lstEdges = Entities(CADCollar).Where(Function(e) (e.Layer = 129 OrElse e.Layer = 139) AndAlso (e.Kind = CADObjectKind.CADLineKind OrElse e.Kind = CADObjectKind.CADArcKind)).ToList()
             Assert.NotEmpty(lstEdges)
             Assert.Equal(lstEdges.Count, lstEdges.Select(Function(e) String.Join(" ", New Double() {e.Kind, e.Layer, e.X1, e.Y1, e.X2, e.Y2, e.X3, e.Y3})).Distinct().Count())
             Assert.Equal("", TakeLoggedErrors())
@@ -584,9 +584,9 @@ Public Class DraftingTests
             CADCollar.ClearDrawing()
             NotchedUpperCollar(0)
             Dim lstCollar = Entities(CADCollar).Where(Function(e) e.Layer = 116).ToList()
-            Dim lstLines = lstCollar.Where(Function(e) e.Kind = 1).ToList()
+            Dim lstLines = lstCollar.Where(Function(e) e.Kind = CADObjectKind.CADLineKind).ToList()
             Dim fnOnLine = Function(dX As Double, dY As Double) lstLines.Any(Function(l) Math.Abs(l.X1 - dX) + Math.Abs(l.Y1 - dY) < 0.0001 OrElse Math.Abs(l.X2 - dX) + Math.Abs(l.Y2 - dY) < 0.0001)
-            Dim lstArcs = lstCollar.Where(Function(e) e.Kind = 8).ToList()
+            Dim lstArcs = lstCollar.Where(Function(e) e.Kind = CADObjectKind.CADArcKind).ToList()
             Assert.NotEmpty(lstArcs)
             Assert.All(lstArcs, Sub(a) Assert.True(fnOnLine(a.X1, a.Y1) AndAlso fnOnLine(a.X3, a.Y3), a.X1 & ", " & a.Y1 & " to " & a.X3 & ", " & a.Y3))
             Assert.Equal("", TakeLoggedErrors())
@@ -614,7 +614,7 @@ Public Class DraftingTests
             For Each iFit In {1, 3}
                 udtStyle.WaistFit = iFit
                 UpdateStyleWomen()
-                Dim lstSide = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 100 AndAlso e.Kind = 1 AndAlso e.X1 < -5 AndAlso e.X2 < -5 AndAlso
+                Dim lstSide = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 100 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso e.X1 < -5 AndAlso e.X2 < -5 AndAlso
                     Math.Min(Math.Abs(e.Y1), Math.Abs(e.Y2)) < 0.0001 AndAlso Math.Max(e.Y1, e.Y2) > 5).ToList()
                 Assert.Equal(1, lstSide.Count)
                 If iFit = 3 Then Assert.Equal(lstSide(0).X1, lstSide(0).X2, 6)
@@ -648,7 +648,7 @@ Public Class DraftingTests
             gActiveCAD = CAD1
             CAD1.ClearDrawing()
             PeplumKnifePleatedSkirt()
-            Dim lstPiece = Entities(CAD1).Where(Function(e) e.Layer = 108 AndAlso e.Kind = 1).ToList()
+            Dim lstPiece = Entities(CAD1).Where(Function(e) e.Layer = 108 AndAlso e.Kind = CADObjectKind.CADLineKind).ToList()
             Dim entEdge = lstPiece.Where(Function(e) e.Y1 = e.Y2).OrderByDescending(Function(e) e.Length).First()
             Dim dLeft = Math.Min(entEdge.X1, entEdge.X2), dRight = Math.Max(entEdge.X1, entEdge.X2)
             Assert.Equal(15, dRight - dLeft, 6)
@@ -678,7 +678,7 @@ Public Class DraftingTests
             UpdateStyleWomen()
             Dim lstBack = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Layer = 104).ToList()
             Dim fnApart = Function(e As Entity, dX As Double, dY As Double) Math.Sqrt((e.X1 - dX) ^ 2 + (e.Y1 - dY) ^ 2)
-            Assert.Contains(lstBack, Function(l) l.Kind = 1 AndAlso lstBack.Where(Function(c) c.Kind = 2 AndAlso
+            Assert.Contains(lstBack, Function(l) l.Kind = CADObjectKind.CADLineKind AndAlso lstBack.Where(Function(c) c.Kind = CADObjectKind.CADCircleKind AndAlso
                 Math.Abs(Math.Min(fnApart(c, l.X1, l.Y1), fnApart(c, l.X2, l.Y2)) - 0.5) < 0.0001 AndAlso
                 Math.Abs(fnApart(c, l.X1, l.Y1) + fnApart(c, l.X2, l.Y2) - l.Length) < 0.0001).Count() = 2)
             Assert.Equal("", TakeLoggedErrors())
@@ -706,7 +706,7 @@ Public Class DraftingTests
             udtSetting.SeamAll = 0
             UpdateStyleWomen()
             ' The yoke is laid out 4 above the back; it is set back in place here.
-            Dim lstLines = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Kind = 1 AndAlso Math.Abs(e.X1 - e.X2) > 1).
+            Dim lstLines = Entities(Forms.frmTops.CAD1).Where(Function(e) e.Kind = CADObjectKind.CADLineKind AndAlso Math.Abs(e.X1 - e.X2) > 1).
                 Select(Function(e) If(e.Layer = 132, New Entity With {.Kind = e.Kind, .Layer = e.Layer, .X1 = e.X1, .Y1 = e.Y1 - 4, .X2 = e.X2, .Y2 = e.Y2 - 4, .Length = e.Length}, e)).ToList()
             Dim fnStraight = Function(a As Entity, b As Entity)
                                  For Each ptA In {({a.X1, a.Y1, a.X2, a.Y2}), ({a.X2, a.Y2, a.X1, a.Y1})}
@@ -738,7 +738,7 @@ Public Class DraftingTests
             gActiveCAD = Forms.frmSwimwear.CAD1
             gActiveCAD.ClearDrawing()
             WaistHeightPanties()
-            Assert.Contains(Entities(gActiveCAD), Function(e) e.Layer = 112 AndAlso e.Kind = 8 AndAlso Math.Abs(e.Length - gdBLegLength) < 0.001)
+            Assert.Contains(Entities(gActiveCAD), Function(e) e.Layer = 112 AndAlso e.Kind = CADObjectKind.CADArcKind AndAlso Math.Abs(e.Length - gdBLegLength) < 0.001)
             Assert.Equal("", TakeLoggedErrors())
         Finally
             StyleScreensTests.CloseScreen(frm)
@@ -788,10 +788,10 @@ Public Class DraftingTests
             udtStyle.SleeveStyle = 18
             UpdateStyle()
             Dim lstSleeve = Entities(Forms.frmTops.CADSleeve).Where(Function(e) e.Layer = 119).ToList()
-            Dim dTop = lstSleeve.Where(Function(e) e.Kind = 8 AndAlso e.X1 = 0).Max(Function(e) e.Y1)
-            Dim entCrown = lstSleeve.Single(Function(e) e.Kind = 8 AndAlso e.X1 = 0 AndAlso e.Y1 = dTop AndAlso e.X3 > 0)
-            Dim entLine = lstSleeve.Single(Function(e) e.Kind = 1 AndAlso e.X2 = entCrown.X3 AndAlso e.Y2 = entCrown.Y3)
-            Dim entUnderarm = lstSleeve.Single(Function(e) e.Kind = 8 AndAlso e.X1 = entLine.X1 AndAlso e.Y1 = entLine.Y1)
+            Dim dTop = lstSleeve.Where(Function(e) e.Kind = CADObjectKind.CADArcKind AndAlso e.X1 = 0).Max(Function(e) e.Y1)
+            Dim entCrown = lstSleeve.Single(Function(e) e.Kind = CADObjectKind.CADArcKind AndAlso e.X1 = 0 AndAlso e.Y1 = dTop AndAlso e.X3 > 0)
+            Dim entLine = lstSleeve.Single(Function(e) e.Kind = CADObjectKind.CADLineKind AndAlso e.X2 = entCrown.X3 AndAlso e.Y2 = entCrown.Y3)
+            Dim entUnderarm = lstSleeve.Single(Function(e) e.Kind = CADObjectKind.CADArcKind AndAlso e.X1 = entLine.X1 AndAlso e.Y1 = entLine.Y1)
             Assert.Equal(entCrown.Length + entLine.Length + entUnderarm.Length, gdFCapLength, 6)
             Assert.Equal("", TakeLoggedErrors())
         Finally
@@ -812,7 +812,7 @@ Public Class DraftingTests
         TakeLoggedErrors()
         OpenFromCatalog("T1100-W")
         Dim iSleeveBefore = udtStyle.SleeveStyle, iArmholeBefore = udtStyle.ArmholeType
-        Dim fnNotch = Function() Entities(Forms.frmTops.CADSleeve).Where(Function(e) e.Layer = 120 AndAlso e.Kind = 1 AndAlso e.X1 = e.X2 AndAlso
+        Dim fnNotch = Function() Entities(Forms.frmTops.CADSleeve).Where(Function(e) e.Layer = 120 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso e.X1 = e.X2 AndAlso
             Math.Abs(e.Length - 0.25) < 0.0001).OrderByDescending(Function(e) Math.Max(e.Y1, e.Y2)).First().X1
         Try
             udtStyle.ArmholeType = 3

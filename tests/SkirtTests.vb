@@ -1,14 +1,15 @@
 Imports cyneRia
+Imports CADEngine.NET
 
 ''' <summary>The skirt as drafted from the sample chart.</summary>
 Public Class SkirtTests
 
     ''' <summary>The length of the lines of a layer that lie on the line y = dY.</summary>
-    Private Shared Function SeamAt(cad As CADEngine.NET.CADControl, lLayer As Long, dY As Double) As Double
+    Private Shared Function SeamAt(cad As CADControl, lLayer As Long, dY As Double) As Double
         Dim lHandle As Long, x1, y1, x2, y2 As Double
         Dim bMore = cad.First(lHandle)
         While bMore
-            If cad.GetKind(lHandle) = 1 AndAlso cad.GetLayer(lHandle) = lLayer AndAlso cad.GetPoint(lHandle, 0, x1, y1) AndAlso
+            If cad.GetKind(lHandle) = CADObjectKind.CADLineKind AndAlso cad.GetLayer(lHandle) = lLayer AndAlso cad.GetPoint(lHandle, 0, x1, y1) AndAlso
                cad.GetPoint(lHandle, 1, x2, y2) AndAlso Math.Abs(y1 - dY) < 0.0001 AndAlso Math.Abs(y2 - dY) < 0.0001 Then
                 SeamAt += Math.Abs(x2 - x1)
             End If
@@ -76,7 +77,7 @@ Public Class SkirtTests
             gActiveCAD = Forms.frmSkirts.CAD1
             gActiveCAD.ClearDrawing()
             KnitCrossoverSkirtFront()
-            Assert.Contains(DraftingTests.Entities(gActiveCAD), Function(e) e.Kind = 8 AndAlso Math.Abs(e.Length - gdRuffleLength) < 0.001)
+            Assert.Contains(DraftingTests.Entities(gActiveCAD), Function(e) e.Kind = CADObjectKind.CADArcKind AndAlso Math.Abs(e.Length - gdRuffleLength) < 0.001)
             Assert.Equal("", TakeLoggedErrors())
         Finally
             StyleScreensTests.CloseScreen(frm)
@@ -148,7 +149,7 @@ Public Class SkirtTests
             udtSetting.FinLength = 22
             udtSetting.RaiseWaist = 0.5
             PMVCircleSkirt()
-            Assert.Contains(DraftingTests.Entities(gActiveCAD), Function(e) e.Layer = 108 AndAlso e.Kind = 1 AndAlso
+            Assert.Contains(DraftingTests.Entities(gActiveCAD), Function(e) e.Layer = 108 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso
                 Math.Abs(e.Y1 - e.Y2) < 0.0001 AndAlso Math.Abs(e.Length - 22.5) < 0.0001)
             Assert.Equal("", TakeLoggedErrors())
         Finally
@@ -173,7 +174,7 @@ Public Class SkirtTests
             ElasticInsetPleatsSkirtSideBack()
             Assert.Equal(dFront, gdFWaistLength, 6)
             Assert.True(gdBWaistLength > 0)
-            Assert.Contains(DraftingTests.Entities(gActiveCAD), Function(e) e.Layer = 112 AndAlso e.Kind = 1 AndAlso Math.Abs(e.Length - gdBWaistLength) < 0.0001)
+            Assert.Contains(DraftingTests.Entities(gActiveCAD), Function(e) e.Layer = 112 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso Math.Abs(e.Length - gdBWaistLength) < 0.0001)
             Assert.Equal("", TakeLoggedErrors())
         Finally
             StyleScreensTests.CloseScreen(frm)
@@ -194,7 +195,7 @@ Public Class SkirtTests
             gActiveCAD = Forms.frmSkirts.CAD1
             gActiveCAD.ClearDrawing()
             FlaredTenGoredElasticSkirtBack()
-            Dim lstLines = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Kind = 1).
+            Dim lstLines = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Kind = CADObjectKind.CADLineKind).
                 Select(Function(e) String.Format("{0}:{1:F4},{2:F4},{3:F4},{4:F4}", e.Layer, e.X1, e.Y1, e.X2, e.Y2)).ToList()
             Assert.Equal(lstLines.Count, lstLines.Distinct().Count())
             Assert.Equal("", TakeLoggedErrors())
@@ -220,7 +221,7 @@ Public Class SkirtTests
             gActiveCAD.ClearDrawing()
             StraightDartedSkirtBack()
             ' A vertical line the flare depth long, and from its lower end a line at 45 degrees.
-            Dim lstLines = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Layer = 112 AndAlso e.Kind = 1).ToList()
+            Dim lstLines = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Layer = 112 AndAlso e.Kind = CADObjectKind.CADLineKind).ToList()
             Assert.Contains(lstLines, Function(v) Math.Abs(v.X1 - v.X2) < 0.0001 AndAlso Math.Abs(v.Length - 7) < 0.0001 AndAlso
                 lstLines.Any(Function(l) Math.Abs(l.X1 - v.X1) < 0.0001 AndAlso Math.Abs(l.Y1 - Math.Min(v.Y1, v.Y2)) < 0.0001 AndAlso
                     l.Length > 1 AndAlso Math.Abs(Math.Abs(l.X2 - l.X1) - Math.Abs(l.Y2 - l.Y1)) < 0.0001))
@@ -251,7 +252,7 @@ Public Class SkirtTests
             gActiveCAD = Forms.frmSkirts.CAD1
             gActiveCAD.ClearDrawing()
             EmpirePrincessFront(New Point2d, 108, colLFront, 109, colLSFront)
-            Dim lstSide = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Layer = 109 AndAlso e.Kind = 1).ToList()
+            Dim lstSide = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Layer = 109 AndAlso e.Kind = CADObjectKind.CADLineKind).ToList()
             Assert.Contains(lstSide, Function(e) Math.Abs(e.X1 + 4.5) < 0.0001 AndAlso Math.Abs(e.X2 + 4.5) < 0.0001 AndAlso e.Length > 0.5)
             Assert.Equal("", TakeLoggedErrors())
         Finally
