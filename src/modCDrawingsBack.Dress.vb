@@ -37,7 +37,7 @@ Partial Module modCDrawingsBack
 
 			' Sleeve style decides the base body symbol before anything else. Style 27 places
 			' none, and 31 or 7 always place Classic regardless of style name or neckline.
-			Select Case udtStyle.SleeveStyle	'Issue 134
+			Select Case udtStyle.SleeveStyle
 				Case 27
 					' Do Nothing for Dolman Sleeves
 				Case 31, 7
@@ -125,13 +125,13 @@ Partial Module modCDrawingsBack
 					End Select
 					PlaceBackDrawingSymbolBP(SymbolName, dpP0)
 
-                    ' Still Need to Apply Side Shape - 'Issue 163
+                    ' Still Need to Apply Side Shape
                     GetSideShapeBackDrawing()
 
                 Case Is = "D1102-C" '	Princess Seamed DRESS
                     SymbolName = "D1102"
                     PlaceBackDrawingSymbolBP(SymbolName, dpP0)
-                    ' Still Need to Apply Side Shape - 'Issue 163
+                    ' Still Need to Apply Side Shape
                     GetSideShapeBackDrawing()
 
                 Case Is = "D1103-C" '	Strapless DRESS
@@ -155,7 +155,7 @@ Partial Module modCDrawingsBack
 					If udtStyle.ULength = 0 Then
 						GetBackDartsDrawing()		' Can't Do Darts on Top of a Empire Front / Back Waist 'FB
 					End If
-					'Has NK Ext, then join & merge as a Blackline Signal. 'Issue 146 +
+					'Has NK Ext, then join & merge as a Blackline Signal.
 
                     GetNecklineExtensionBackDrawing()
 
@@ -165,7 +165,7 @@ Partial Module modCDrawingsBack
 					SymbolName = "FittedLowerSide"
 					PlaceBackDrawingSymbolBP(SymbolName, dpP0)
 					' Still Need to Apply Darts to Minimize Gapping at Side
-					GetDressBackDartsDrawing()								' In Changing Bodice - Issue 814
+					GetDressBackDartsDrawing()								' In Changing Bodice
 
 				Case Is = "D1105-C" ' A-Line or Straight-Cut Kimono Maxi-length dress
 					SymbolName = "FittedLowerSide"
@@ -183,7 +183,7 @@ Partial Module modCDrawingsBack
 							SymbolName = "StraightSideseam"
 						Case Else
 							SymbolName = "FittedUpperSide"
-					End Select   'Issue 134
+					End Select
 					PlaceBackDrawingSymbolBP(SymbolName, dpP0)
 
 					' Still Need to Apply Darts to Minimize Gapping at Side
@@ -261,7 +261,7 @@ Partial Module modCDrawingsBack
                                 SymbolName = "StraightWaistline"
                             Case Else
                                 SymbolName = "Waistline"
-                        End Select   'Issue 134
+                        End Select
                         PlaceBackDrawingSymbolBP(SymbolName, dpP0)
 					End If
 
@@ -269,10 +269,10 @@ Partial Module modCDrawingsBack
 					' With FDarts 11 the empire seam comes from the dart drawing and the
 					' EmpireBlouson symbol placed above, so EmpireWaist and the midriff symbols
 					' are skipped.
-					If udtStyle.FDarts = 11 Then 'Issue 212
+					If udtStyle.FDarts = 11 Then
 						GetDressBackDartsDrawing()
 					Else
-						SymbolName = "EmpireWaist"								' Empire Waist 'Issue 212
+						SymbolName = "EmpireWaist"								' Empire Waist
 						PlaceBackDrawingSymbolBP(SymbolName, dpP0)
 						Select Case udtStyleText.MidriffStyle
 							Case "Gathered" ' Gathered Midriff
@@ -286,7 +286,7 @@ Partial Module modCDrawingsBack
 								PlaceBackDrawingSymbolBP(SymbolName, dpP0)	' Flat Cummerbund
 						End Select
 					End If
-					'Bodice             -- 'Issue 212
+					'Bodice
 					Select Case udtStyle.WaistFit
 						' This runs for every empire waist whatever FDarts is; WaistFit 3 or any
 						' other value adds no extra waistline here.
@@ -299,7 +299,7 @@ Partial Module modCDrawingsBack
 					End Select
 				Case 3 ' Empire Blouson
 
-					Select Case udtStyle.FDarts 'Issue 217
+					Select Case udtStyle.FDarts
 						' Front dart styles 1 to 7 may add one empire bodice dart, but only with a
 						' single back torso dart and back darts outside 5 to 8; the waist style
 						' symbol is then the same as in Case Else.
@@ -308,7 +308,7 @@ Partial Module modCDrawingsBack
 								Case 5, 6, 7, 8
 									' Do Nothing
 								Case Else
-									If udtStyle.NumBTorsoDarts = 1 Then  'Issue 217
+									If udtStyle.NumBTorsoDarts = 1 Then
 										SymbolName = "EmpireBodiceDart"
 										PlaceBackDrawingSymbolBP(SymbolName, dpP0)
 									End If
@@ -344,7 +344,7 @@ Partial Module modCDrawingsBack
 				Case 4 'Dropped shoulder 
                     ' With FDarts 11 the DropBlouson symbol placed above already forms the dropped
                     ' waist, so no waist style symbol is added.
-                    If udtStyle.FDarts <> 11 Then 'Issue 217
+                    If udtStyle.FDarts <> 11 Then
                         Select Case udtStyle.BWaistStyle
                             Case 1 'Straight
                                 SymbolName = "StraightShortHem"
@@ -360,7 +360,7 @@ Partial Module modCDrawingsBack
             End Select
             '-------------------------------------------------------------
             '-------------------------------------------------------------
-            Select Case udtStyle.StyleName              'Issue 144 added
+            Select Case udtStyle.StyleName
                 Case Is = "Sundress"
                     Select Case udtStyle.BClosure
                         Case 3
@@ -377,11 +377,11 @@ Partial Module modCDrawingsBack
                         Case 1
                             SymbolName = "SundressZipSqNeck"
                             PlaceBackDrawingSymbolBP(SymbolName, dpP0)
-                            Select Case udtStyle.ULength   'Issue 852
+                            Select Case udtStyle.ULength
                                 ' The zipper extension is likewise only added for the dropped
                                 ' shoulder length.
                                 Case 4
-                                    SymbolName = "ZipperExtension" ' Issue 852 Add Zip Back Ext.
+                                    SymbolName = "ZipperExtension" ' Add Zip Back Ext.
                                     PlaceBackDrawingSymbolBP(SymbolName, dpP0)
                             End Select
 
@@ -391,7 +391,7 @@ Partial Module modCDrawingsBack
                     End Select
 
                 Case Else
-                    Select Case udtStyle.StyleName      'Issue814
+                    Select Case udtStyle.StyleName
                         ' These styles get no GetNecklineBackDrawing call; their neckline comes
                         ' only from the symbols placed for them above.
                         Case "D1101-C", "D1102-C", "D1103-C", "D1108-C", "D1109-C"
@@ -422,7 +422,7 @@ Partial Module modCDrawingsBack
 								Case "D1101-C", "D1102-C"
 									' Do Nothing
 								Case Else
-									GetDressSkirtBackDrawing()	'Issue 214
+									GetDressSkirtBackDrawing()
 							End Select
 					End Select
 			End Select
@@ -439,13 +439,13 @@ Partial Module modCDrawingsBack
                             ' Do Nothing
                         Case Else
 
-                            Select Case udtStyle.StyleName      'Issue814
-                                Case "D1108-C", "D1109-C"                           ' No Seam Line is expected in a one shoulder dress. Issue 114 Aug 2020
+                            Select Case udtStyle.StyleName
+                                Case "D1108-C", "D1109-C"                           ' No Seam Line is expected in a one shoulder dress.
                                     ' Do Nothing
                                 Case "One Shoulder"
-                                    GetSleeveLeftBackDrawing()  'Issue 214
+                                    GetSleeveLeftBackDrawing()
                                 Case Else
-                                    GetSleeveBackDrawing()      'Issue 214
+                                    GetSleeveBackDrawing()
                             End Select
 
                     End Select
@@ -453,13 +453,13 @@ Partial Module modCDrawingsBack
             '--------------------------------------------------
             '   Add the Hemline Finish Symbol, if any
             '--------------------------------------------------
-            Select Case udtStyle.StyleName          ' Issue814
+            Select Case udtStyle.StyleName
                 ' D1108-C and D1110-C get no hem shape, D1106-C has its hem shape placed with its
                 ' bodice attachments, and the Godets treatment skips it for every other style.
                 Case "D1106-C", "D1108-C", "D1110-C"
                     ' Do Nothing
                 Case Else
-                    If Not udtStyleText.HemlineTreatment = "Godets" Then    'issue 134
+                    If Not udtStyleText.HemlineTreatment = "Godets" Then
                         GetHemShapeBackDrawing()
                     End If
             End Select
@@ -474,7 +474,7 @@ Partial Module modCDrawingsBack
                 GetHemlineTreatmentBackDrawing()
             End If
             '-----------------------------------------------------------------
-            '   ADD ANY YOKES THAT ARE IN PLACE - ISSUE 145
+            '   ADD ANY YOKES THAT ARE IN PLACE
             '-----------------------------------------------------------------
             If udtStyle.UYoke > 0 Then
                 ' Yokes are placed last, after skirt, sleeve and hem symbols.

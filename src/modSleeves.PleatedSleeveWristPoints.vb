@@ -364,7 +364,7 @@ Partial Module modSleeves
                         Locate(BUArmPt, BWristPt, udtSetting.SleeveLength, BWristPt)
                         Locate(FUarmPt, FWristPt, udtSetting.SleeveLength, FWristPt)
                         FWristPt.Y = BWristPt.Y
-                    Case 4 'Big pleat - shirt sleeve with a hem width - Jan 24,2011 changes for version 4.6.8 issue # 15 in Bugzilla
+                    Case 4 'Big pleat - shirt sleeve with a hem width - Jan 24,2011 changes for version 4.6.8
                         BWristPt.X = -(Wrist + udtSetting.SleevePleatWidth + 0.25)
                         BWristPt.Y = BUArmPt.Y - udtSetting.SleeveLength
                         FWristPt.X = Wrist + udtSetting.SleevePleatWidth + 0.25 + XOffset
