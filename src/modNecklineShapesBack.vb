@@ -74,7 +74,12 @@ Module modNecklineShapesBack
             Case 12
                 ' Custom Neckline Variable Depth
                 If udtSetting.BNeckDepth > 6 Then udtSetting.BNeckDepth = 6
-                CbNeckPt.Y = CbNeckPt.Y - udtSetting.BNeckDepth
+                CbNeckPt.Y = udtMeas.Cb - udtSetting.BNeckDepth
+
+                dpP1.X = CbNeckPt.X + 0.5
+                dpP1.Y = CbNeckPt.Y
+
+                AddArcBP(CbNeckPt, dpP1, BNeckPt)
             Case 13
                 ' Arc Custom Neckline
                 If CbNeckPt.Y > BShldInt1.Y Then CbNeckPt.Y = BShldInt1.Y - 1

@@ -543,6 +543,32 @@ Public Class DraftingTests
     End Sub
 
     ''' <summary>
+    ''' The fitted top with the variable-depth back neckline (BNeckline 12): the back neck curve runs
+    ''' from the centre back, the back neck depth below Cb, to the neck point.
+    ''' </summary>
+    <Fact>
+    Public Sub TheVariableDepthBackNecklineRunsFromTheCentreBackToTheNeck()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle
+        Try
+            udtStyle.BNeckline = 12
+            UpdateStyleWomen()
+            Dim dCbNeck = udtMeas.Cb - udtSetting.BNeckDepth
+            ' The back is moved aside once drawn, so the curve's ends are compared across it.
+            Assert.Contains(Entities(Forms.frmTops.CAD1), Function(e) e.Layer = 104 AndAlso e.Kind = CADObjectKind.CADArcKind AndAlso Math.Abs(e.Y1 - dCbNeck) < 0.0001 AndAlso
+                Math.Abs(e.Y3 - gdpBNeckPt.Y) < 0.0001 AndAlso Math.Abs(e.X3 - e.X1 - (gdpBNeckPt.X + gdBodyWidth)) < 0.0001)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown
+            UpdateStyleWomen()
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The shirt neckline facing, drawn as the men's shirt (T1101-M) draws it: each edge of the
     ''' front and back facing pieces is drawn once, none twice over.
     ''' </summary>
