@@ -2892,13 +2892,13 @@ Friend Module modInfantAccessories
         dpP0.X = (gdAWidth / 3)
         dpP0.Y = 0 + 2
         gsPieceName = "Bonnet Back - Cut Two"
-        DrawText(dpP0, 100)
+        DrawText(dpP0, 104)
 
         ' Marking
         dpP0.X = (gdAWidth / 2)
         dpP0.Y = 0 + 2
         gsPieceName = "Bonnet - Cut 2"
-        DrawText(dpP0, 104)
+        DrawText(dpP0, 100)
 
         dpP0.X = gdAWidth / 2
         dpP0.Y = dpP0.Y - 0.25

@@ -465,6 +465,36 @@ Public Class DraftingTests
     End Sub
 
     ''' <summary>
+    ''' The bonnet drawn on the infants screen: the bonnet back's label goes on the back piece (layer
+    ''' 104) and the bonnet's label on the bonnet itself (layer 100).
+    ''' </summary>
+    <Fact>
+    Public Sub TheBonnetLabelsEachPieceWithItsOwnName()
+        Dim frm = StyleScreensTests.OpenScreen("frmInfants")
+        Dim bPrintShown = udtText.PrintText, dWidthShown = gdAWidth, dHeightShown = gdAHeight, dDepthShown = gdADepth
+        Try
+            udtText.PrintText = True
+            gdAWidth = 14 : gdAHeight = 8 : gdADepth = 4
+            gActiveCAD = Forms.frmInfants.CAD1
+            gActiveCAD.ClearDrawing()
+            Bonnet()
+            Dim dicLabels As New Dictionary(Of String, Long)
+            Dim lHandle As Long
+            If gActiveCAD.First(lHandle) Then
+                Do
+                    If gActiveCAD.GetKind(lHandle) = CADObjectKind.CADTextKind Then dicLabels(gActiveCAD.GetTextString(lHandle)) = gActiveCAD.GetLayer(lHandle)
+                Loop While gActiveCAD.Next(lHandle)
+            End If
+            Assert.Equal(104L, dicLabels("Pattern: Bonnet Back - Cut Two"))
+            Assert.Equal(100L, dicLabels("Pattern: Bonnet - Cut 2"))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtText.PrintText = bPrintShown : gdAWidth = dWidthShown : gdAHeight = dHeightShown : gdADepth = dDepthShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The culotte cut of the tie-top jumpsuit with a front closure (UClosure 1) draws the button
     ''' extension on the culotte front: a box out from the centre front, from the waist (at Y 0
     ''' once the piece is placed) down to the mid hip.
