@@ -82,6 +82,9 @@ Module modCorsets
         dpP0.Y = CfNeckPt.Y
         LocatePtArc(P1, dpP0, CfNeckPt, udtSetting.StrapWidth, FUDartPoint)
 
+        ' As in Corset4Front, the side front waist is FChest / 2 and the center front piece gets
+        ' the rest of FWaist.
+        Cwd = FWaist - FChest / 2
         dpP0.X = FSideWaist.X + 1 / 4
         dpP0.Y = FSideWaist.Y
         LocatePtArc(CfHem, dpP0, FSideWaist, Cwd, FWaistRightDt)
