@@ -1034,9 +1034,9 @@ Module modDressWaistSkirts
                 LinePt(FSidePivot, FPanelHem, LegLength, -dAngle, FPanelHem)
                 AddLineBP(FSidePivot, FPanelHem)
             Else
-                FSidePivot.X = FSideWaist.X
+                FSidePivot.X = WaistLeftDart.X
                 FSidePivot.Y = CenterPivot.Y
-                AddLineBP(FSideWaist, FSidePivot)
+                AddLineBP(WaistLeftDart, FSidePivot)
                 LegLength = LINELENGTH(FSidePivot, FPanelHem)
                 LinePt(FSidePivot, FPanelHem, LegLength, -dAngle, FPanelHem)
                 AddLineBP(FSidePivot, FPanelHem)

@@ -206,6 +206,52 @@ Public Class SkirtTests
     End Sub
 
     ''' <summary>
+    ''' The flared ten-gored skirt as the dress skirt drafts it (waist fit 2, gored, flared, two gore
+    ''' sets), after the flared skirt has placed the side waists, with seams off, a hem flare of 2
+    ''' and the back hem extension 3 longer than the front's. It returns the layers GetLayer gives
+    ''' the patterns asked for.
+    ''' </summary>
+    Private Shared Function DraftFlaredTenGoredSkirt(dFlareDepth As Double, ParamArray iPatterns As Integer()) As List(Of Long)
+        udtStyle.HemlineSweep = 2
+        udtSetting.SeamAll = 0
+        udtSetting.FlareDepth = dFlareDepth
+        udtSetting.HemFlare = 2
+        udtSetting.CbExtension = udtSetting.CfExtension + 3
+        gActiveCAD = Forms.frmSkirts.CAD1
+        WaistLengthSkirtFlared()
+        gActiveCAD.ClearDrawing()
+        WaistLengthSkirtFlaredTenGoredFront()
+        Dim lstLayers As New List(Of Long), iLayer As Integer, colLayer As Drawing.Color
+        For Each iPattern In iPatterns
+            GetLayer(iLayer, colLayer, iPattern)
+            lstLayers.Add(iLayer)
+        Next
+        Return lstLayers
+    End Function
+
+    ''' <summary>
+    ''' The flared ten-gored front with a flare depth: the center front panel's edges drop the flare
+    ''' depth straight down from the two ends of the panel's own waist line.
+    ''' </summary>
+    <Fact>
+    Public Sub TheFlaredTenGoredFrontPanelDropsItsFlareDepthFromItsOwnWaist()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            Dim lPanel = DraftFlaredTenGoredSkirt(4, 7)(0)
+            Dim lstLines = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Layer = lPanel AndAlso e.Kind = CADObjectKind.CADLineKind).ToList()
+            Dim entWaist = lstLines.Single(Function(e) Math.Abs(e.Y1 - udtSetting.FinLength) < 0.0001 AndAlso Math.Abs(e.Y2 - udtSetting.FinLength) < 0.0001)
+            Dim lstDrops = lstLines.Where(Function(e) Math.Abs(e.X1 - e.X2) < 0.0001).ToList()
+            Assert.Equal(2, lstDrops.Count)
+            Assert.All(lstDrops, Sub(e) Assert.True(Math.Abs(e.X1 - entWaist.X1) < 0.0001 OrElse Math.Abs(e.X1 - entWaist.X2) < 0.0001))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The straight darted skirt with a cut-on train: the back's flare line drops straight down
     ''' the centre back for the flare depth, then turns toward the train's end.
     ''' </summary>
