@@ -1219,7 +1219,7 @@ Module modDressWaistSkirts
         GetLayer(iLayerNum, colLayerColor, 8)
 
         SideBackHem.X = WaistLeftDart.X
-        SideBackHem.Y = CfHem.Y
+        SideBackHem.Y = CbHem.Y
 
         AddLineBP(WaistRightDart, WaistLeftDart)
 
@@ -1264,7 +1264,7 @@ Module modDressWaistSkirts
         GetLayer(iLayerNum, colLayerColor, 6)
 
         SidePanelHem.X = WaistRightDart.X
-        SidePanelHem.Y = CfHem.Y
+        SidePanelHem.Y = CbHem.Y
         AddLineBP(WaistRightDart, BSideWaist)
 
         ' Create the side pivot to swing the hemline.

@@ -252,6 +252,27 @@ Public Class SkirtTests
     End Sub
 
     ''' <summary>
+    ''' The flared ten-gored back with a back hem extension other than the front's: each gore edge
+    ''' of the side back and side panel runs from the waist to the back hem.
+    ''' </summary>
+    <Fact>
+    Public Sub TheFlaredTenGoredSideBackPanelsReachTheBackHem()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            Dim lstSides = DraftFlaredTenGoredSkirt(0, 8, 6)
+            Dim lstEdges = DraftingTests.Entities(gActiveCAD).Where(Function(e) lstSides.Contains(e.Layer) AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso
+                Math.Abs(e.Y1 - e.Y2) > 0.0001).ToList()
+            Assert.Equal(4, lstEdges.Count)
+            Assert.All(lstEdges, Sub(e) Assert.Equal(udtSetting.FinLength + udtSetting.CbExtension, e.Length, 4))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The straight darted skirt with a cut-on train: the back's flare line drops straight down
     ''' the centre back for the flare depth, then turns toward the train's end.
     ''' </summary>
