@@ -1257,8 +1257,8 @@ Module modDressWaistSkirts
         dpP1.X = BPanelHem.X - 1
         dpP1.Y = BPanelHem.Y - 0.25
         DrawHemlineCurve(BPanelHem, dpP1, SideBackHem)
-        ' This total is replaced at 1225, so only the side arc plus the center arc reach
-        ' gdBHemline.
+        ' Starts the back hem total with the side back arc, the center arc and gdBHemlineExt; the
+        ' side panel arc is added below.
         gdBHemline = LENGTHOFARC(BPanelHem, dpP1, SideBackHem) + gdHemLength + gdBHemlineExt
 
         GetLayer(iLayerNum, colLayerColor, 6)
@@ -1301,7 +1301,7 @@ Module modDressWaistSkirts
         dpP1.X = BSideHem.X - 3
         dpP1.Y = BSideHem.Y - 0.25
         DrawHemlineCurve(BSideHem, dpP1, SidePanelHem)
-        gdBHemline = LENGTHOFARC(BSideHem, dpP1, SidePanelHem) + gdHemLength + gdBHemlineExt
+        gdBHemline = gdBHemline + LENGTHOFARC(BSideHem, dpP1, SidePanelHem)
 
         If udtSetting.SeamAll > 0 Then
             DrawFlaredPrincessPanelBackHemline(CbHem, WaistLeftDart, WaistLeftDart, BSideWaist, WaistRightDart, BCenterHem, SideBackHem, BSideHem, BPanelHem, SidePanelHem)

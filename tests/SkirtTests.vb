@@ -252,6 +252,25 @@ Public Class SkirtTests
     End Sub
 
     ''' <summary>
+    ''' The flared ten-gored back records as its hem length the three back hem arcs it draws and the
+    ''' back hem extension.
+    ''' </summary>
+    <Fact>
+    Public Sub TheFlaredTenGoredBackRecordsItsWholeHem()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            Dim lstBack = DraftFlaredTenGoredSkirt(0, 2, 8, 6)
+            Dim dArcs = DraftingTests.Entities(gActiveCAD).Where(Function(e) lstBack.Contains(e.Layer) AndAlso e.Kind = CADObjectKind.CADArcKind).Sum(Function(e) e.Length)
+            Assert.Equal(dArcs + gdBHemlineExt, gdBHemline, 4)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The flared ten-gored back with a back hem extension other than the front's: each gore edge
     ''' of the side back and side panel runs from the waist to the back hem.
     ''' </summary>
