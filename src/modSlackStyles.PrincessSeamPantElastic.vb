@@ -236,8 +236,8 @@ Partial Module modSlackStyles
 
             DrawGrainline(dpP0, dpP1)
 
-            DrawPrincessPantsBackSSInseam(DartPt1, DartPt1, BSideHip, BSideWaist, BCrotchExt, BCrotchPt, BGrain, _
-                BHem, Ss, Inseam)
+            DrawPrincessPantsFrontSSInseam(DartPt1, DartPt1, FSideHip, FSideWaist, FCrotchExt, FCrotchPt, FGrain, _
+                FHem, Ss, Inseam)
 
             Select Case udtStyle.PantLegStyle
 

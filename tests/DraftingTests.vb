@@ -831,6 +831,27 @@ Public Class DraftingTests
     End Sub
 
     ''' <summary>
+    ''' The princess-seam elastic pant front draws its side seam and inseam on the front pieces
+    ''' (layers 108 and 109), none on the back's layers.
+    ''' </summary>
+    <Fact>
+    Public Sub ThePrincessSeamElasticPantFrontDrawsItsLegSeamsOnTheFront()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("P1100-W")
+        Try
+            gActiveCAD = Forms.frmPants.CAD1
+            gActiveCAD.ClearDrawing()
+            PrincessSeamPantElasticFront()
+            Assert.Equal({108L, 109L}, PieceLayers(gActiveCAD))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            ClickBarItem(Forms.frmPants.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The leg-of-mutton sleeve (sleeve style 18) keeps as its front cap length what it draws: the
     ''' crown arc from the raised cap top, the line on to Cap4 and the arc down to the underarm.
     ''' </summary>
