@@ -512,7 +512,7 @@ Module modComboSelected
 
                     Select Case giGarmentType
                         Case eGarmentType.Pants
-                            udtSetting.PantsFinLength = CInt(CInt(sValue) / udtGlobal.dUnits) - udtSetting.RuffleWidth
+                            udtSetting.PantsFinLength = CInt(CInt(cmbLength.Text) / udtGlobal.dUnits) - udtSetting.RuffleWidth
                     End Select
 
                 Case "cmbSeams"

@@ -369,6 +369,25 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>A ruffle width picked on the pants screen is taken off the length shown there.</summary>
+    <Fact>
+    Public Sub ARuffleWidthPickedOnThePantsScreenComesOffThePantsLength()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("P1100-W")
+        Dim udtSettingShown = udtSetting
+        Try
+            Dim cmbRuffleWidth = Forms.frmPants.cmbRuffleWidth
+            cmbRuffleWidth.SelectedIndex = cmbRuffleWidth.Properties.Items.Count - 1
+            Assert.Equal(CInt(CInt(Forms.frmPants.cmbLength.Text) / udtGlobal.dUnits - udtSetting.RuffleWidth), udtSetting.PantsFinLength)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtSetting = udtSettingShown
+            ClickBarItem(Forms.frmPants.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
     ''' <summary>The short vertical notch at the top of the sleeve cap.</summary>
     Private Shared Function CapNotch() As Entity
         Return Entities(Forms.frmTops.CADSleeve).Where(Function(e) e.Layer = 119 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso e.X1 = e.X2 AndAlso Math.Abs(e.Length - 0.25) < 0.0001).
