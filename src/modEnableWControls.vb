@@ -1678,7 +1678,7 @@ Module modEnableWControls
 
       Select Case udtStyle.StyleName
         Case "W1101-W"
-          Select Case udtStyle.StyleName
+          Select Case udtStyleText.LStyle
             Case "Midriff"
               cmbLength.Enabled = False
               cmbHipDepth.Enabled = False

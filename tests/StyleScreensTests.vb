@@ -157,6 +157,25 @@ Public Class StyleScreensTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' An option changed in the swimwear style tree keeps what the style's lower style offers: the
+    ''' classic tankini's length, hip depth and front and back extensions stay open to change.
+    ''' </summary>
+    <Fact>
+    Public Sub TheClassicTankiniKeepsItsLengthAndExtensionsAfterATreeOptionChange()
+        Dim frm = OpenScreen("frmSwimwear")
+        Try
+            Dim tvOptions = DirectCast(frm.Controls.Find("tvStyleOptions", True)(0), TreeView)
+            tvOptions.SelectedNode = tvOptions.Nodes(0).Nodes(1)
+            For Each sCombo In {"cmbLength", "cmbHipDepth", "cmbCfExtension", "cmbCbExtension"}
+                Assert.True(frm.Controls.Find(sCombo, True)(0).Enabled, sCombo)
+            Next
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            CloseScreen(frm)
+        End Try
+    End Sub
+
     ''' <summary>The item of a bar (or of a bar's menu) that shows sCaption.</summary>
     Private Shared Function ShownItem(ctlParent As Control, sCaption As String) As ToolStripItem
         For Each ctlChild As Control In ctlParent.Controls
