@@ -364,10 +364,9 @@ Module modEnableCControls
     ''' defaults. Blousing and raise-waist are switched off first so that only the D1103-C and
     ''' D1110-C cases at the end can turn them back on.
     ''' </summary>
-    Public Sub EnableCTopsStyleTreeOptions()
+    Public Sub EnableCTopsStyleTreeOptions(ByVal sPath As String)
 
         Dim bEnable As Boolean
-        Dim sPath As String = ""
 
         cmbBlousing.Enabled = False
         cmbRaiseWaist.Enabled = False
@@ -682,10 +681,9 @@ Module modEnableCControls
     ''' Skirt version of the style tree update. Style defaults are written first, and the closure,
     ''' flare, pocket and waist fit checks after the Select then use the updated values.
     ''' </summary>
-    Public Sub EnableCSkirtStyleTreeOptions()
+    Public Sub EnableCSkirtStyleTreeOptions(ByVal sPath As String)
 
         Dim bEnable As Boolean
-        Dim sPath As String = ""
 
         With udtStyle
             Select Case .StyleName
@@ -942,10 +940,9 @@ Module modEnableCControls
     ''' Pants version of the style tree update. LWaist and LegCut choices can change WaistFit,
     ''' PantLenOption and the dart flags, and the tree is rebuilt after each change.
     ''' </summary>
-    Public Sub EnableCPantsStyleTreeOptions()
+    Public Sub EnableCPantsStyleTreeOptions(ByVal sPath As String)
 
         Dim bEnable As Boolean
-        Dim sPath As String = ""
 
         With udtStyle
             Select Case .StyleName
@@ -1255,10 +1252,9 @@ Module modEnableCControls
     ''' Infant version of the style tree update. Closure, pocket, collar and cuff checks run first,
     ''' and the per-style rules after them may override the cuff width combo.
     ''' </summary>
-    Public Sub EnableInfantsStyleTreeOptions()
+    Public Sub EnableInfantsStyleTreeOptions(ByVal sPath As String)
 
         Dim bEnable As Boolean
-        Dim sPath As String = ""
 
         Select Case udtStyle.UClosure
             Case 1, 6, 8

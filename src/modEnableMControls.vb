@@ -227,9 +227,7 @@ Module modEnableMControls
     ''' darts. After that it sets the T1101-M neckline, collar and armhole values. When this runs
     ''' after EnableMTopsControls, its settings replace the per-style ones for the same controls.
     ''' </summary>
-    Public Sub EnableMTopsStyleTreeOptions()
-        Dim sCtrlName As String
-        sCtrlName = ""
+    Public Sub EnableMTopsStyleTreeOptions(ByVal sCtrlName As String)
         Select Case udtStyle.HemlineSweep
             Case 2
                 cmbFlare.Enabled = True
@@ -536,10 +534,8 @@ Module modEnableMControls
     ''' Sets the pants fields that follow tree choices. The last part ties the pocket and leg-cut
     ''' fields to the style text, and waist ease and low waist to WaistFit.
     ''' </summary>
-    Public Sub EnableMPantsStyleTreeOptions()
+    Public Sub EnableMPantsStyleTreeOptions(ByVal sCtrlName As String)
         Dim bCondtion As Boolean
-        Dim sCtrlName As String
-        sCtrlName = ""
         '**********************************************************************************************************************************
         Select Case udtStyle.StyleName
 

@@ -82,8 +82,8 @@ Module modEnableWControls
   End Sub
 
   ''' <summary>
-  ''' Runs when a style-tree option changes. sRootNode names the changed node and is passed only to
-  ''' the women's handlers. They use it to rebuild a tree only when the relevant node changed.
+  ''' Runs when a style-tree option changes. sRootNode names the changed node and is passed to each
+  ''' handler but swimwear's. They use it to rebuild a tree only when the relevant node changed.
   ''' </summary>
   Friend Sub EnableStyleTreeOptions(ByVal sRootNode As String)
     Try
@@ -96,25 +96,25 @@ Module modEnableWControls
             Case "P1100-W", "P1100-M", "P1100-C"
               Select Case udtGlobal.BodyType
                 Case 1
-                  modEnableMControls.EnableMPantsStyleTreeOptions()
+                  modEnableMControls.EnableMPantsStyleTreeOptions(sRootNode)
                 Case 2
-                  modEnableCControls.EnableCPantsStyleTreeOptions()
+                  modEnableCControls.EnableCPantsStyleTreeOptions(sRootNode)
                 Case Else
                   EnableWPantsStyleTreeOptions(sRootNode)
               End Select
             Case "S1100-W", "S1100-C"
               Select Case udtGlobal.BodyType
                 Case 2
-                  modEnableCControls.EnableCSkirtStyleTreeOptions()
+                  modEnableCControls.EnableCSkirtStyleTreeOptions(sRootNode)
                 Case Else
                   EnableWSkirtStyleTreeOptions(sRootNode)
               End Select
             Case Else
               Select Case udtGlobal.BodyType
                 Case 1
-                  modEnableMControls.EnableMTopsStyleTreeOptions()
+                  modEnableMControls.EnableMTopsStyleTreeOptions(sRootNode)
                 Case 2
-                  modEnableCControls.EnableCTopsStyleTreeOptions()
+                  modEnableCControls.EnableCTopsStyleTreeOptions(sRootNode)
                 Case Else
                   EnableWTopsStyleTreeOptions(sRootNode)
               End Select
@@ -123,9 +123,9 @@ Module modEnableWControls
         Case 6
           Select Case udtGlobal.BodyType
             Case 1
-              modEnableMControls.EnableMPantsStyleTreeOptions()
+              modEnableMControls.EnableMPantsStyleTreeOptions(sRootNode)
             Case 2
-              modEnableCControls.EnableCPantsStyleTreeOptions()
+              modEnableCControls.EnableCPantsStyleTreeOptions(sRootNode)
             Case Else
               EnableWPantsStyleTreeOptions(sRootNode)
           End Select
@@ -133,7 +133,7 @@ Module modEnableWControls
         Case 8
           Select Case udtGlobal.BodyType
             Case 2
-              modEnableCControls.EnableCSkirtStyleTreeOptions()
+              modEnableCControls.EnableCSkirtStyleTreeOptions(sRootNode)
             Case Else
               EnableWSkirtStyleTreeOptions(sRootNode)
           End Select
@@ -148,14 +148,14 @@ Module modEnableWControls
           End Select
 
         Case 9
-          modEnableCControls.EnableInfantsStyleTreeOptions()
+          modEnableCControls.EnableInfantsStyleTreeOptions(sRootNode)
 
         Case Else
           Select Case udtGlobal.BodyType
             Case 1
-              modEnableMControls.EnableMTopsStyleTreeOptions()
+              modEnableMControls.EnableMTopsStyleTreeOptions(sRootNode)
             Case 2
-              modEnableCControls.EnableCTopsStyleTreeOptions()
+              modEnableCControls.EnableCTopsStyleTreeOptions(sRootNode)
             Case Else
               EnableWTopsStyleTreeOptions(sRootNode)
           End Select

@@ -210,6 +210,35 @@ Public Class DraftingTests
     End Sub
 
     <Fact>
+    Public Sub TheMensSleeveStylePickedInTheTreeSetsTheSleeveFields()
+        EnterProgram()
+        TakeLoggedErrors()
+        udtGlobal.BodyType = 1
+        SetBodyTypeName()
+        GetDataSources()
+        udtMeas.ChartName = "Men Sample"
+        LoadMeasurementChart()
+        Try
+            OpenFromCatalog("T1100-M")
+            ' A set-in sleeve picked in the style tree opens all of the sleeve's fields.
+            Dim tnSleeves = Forms.frmTops.tvStyleOptions.Nodes.Cast(Of TreeNode)().First(Function(n) CStr(n.Tag) = "SleeveStyle")
+            Forms.frmTops.tvStyleOptions.SelectedNode = tnSleeves.Nodes(0)
+            Assert.True(Forms.frmTops.cmbSleeveElbowCir.Enabled)
+            Assert.True(Forms.frmTops.cmbSleeveElbowDepth.Enabled)
+            Assert.True(Forms.frmTops.cmbSleeveCuffWidth.Enabled)
+            Assert.Equal("", TakeLoggedErrors())
+            ClickBarItem(Forms.frmTops.tbHome)
+        Finally
+            udtGlobal.BodyType = 0
+            SetBodyTypeName()
+            GetDataSources()
+            udtMeas.ChartName = "Women Sample"
+            LoadMeasurementChart()
+            CloseScreens()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TheTopOpensFromTheCatalogAfterThePants()
         EnterProgram()
         ' As at the program's start: no tops screen has given the sleeve its canvas yet.
