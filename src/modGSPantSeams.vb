@@ -143,16 +143,16 @@ Friend Module modGSPantSeams
     End Sub
 
     ''' <summary>
-    ''' The checks run in a fixed order, and the first match wins. Styles without a sideseam go to
-    ''' the inseam-only step even for small patterns. Next come small patterns, then pocket 3, then
-    ''' the Side Placket style, then closures 5, 21 and 22. Only the remaining cases reach the plain
-    ''' sideseam step below.
+    ''' The checks run in a fixed order, and the first match wins. No Ss Boyfriend, which has no
+    ''' sideseam at all, goes to the inseam-only step even for small patterns. Next come small
+    ''' patterns, then pocket 3, then the Side Placket style, then closures 5, 21 and 22. Only the
+    ''' remaining cases reach the plain sideseam step below.
     ''' </summary>
     Friend Sub SewPantsSideseams(ByRef sBodyText As String)
 
         Select Case udtStyleText.LStyle
-            ' These styles start their own "Sew Inseam" step instead of a sideseam step.
-            Case "No Sideseam", "No Ss Boyfriend", "Panel", "Side Panel"
+            ' This style starts its own "Sew Inseam" step instead of a sideseam step.
+            Case "No Ss Boyfriend"
                 SewPantInseamsOnly(sBodyText)
                 PantSideseamPics()
                 Return

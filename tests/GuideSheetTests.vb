@@ -105,6 +105,33 @@ Public Class GuideSheetTests
         LeaveStyle(Forms.frmGuideSheet, Forms.frmGuideSheet.btnBack, Forms.frmPants, Forms.frmPants.tbHome)
     End Sub
 
+    ''' <summary>
+    ''' Pants with no sideseam (P1111-W) and a back zipper: the darts that stand in for the
+    ''' sideseams are sewn before the inseam.
+    ''' </summary>
+    <Fact>
+    Public Sub PantsGuideSheetSewsTheSideseamDartsOfPantsWithNoSideseam()
+        OpenStyle("P1100-W", 6)
+        Dim sStyleName = udtStyle.StyleName, sUStyle = udtStyleText.UStyle, iLClosure = udtStyle.LClosure
+        udtStyle.StyleName = "P1111-W"
+        udtStyleText.UStyle = ""
+        udtStyle.LClosure = 4
+        Try
+            ClickBarItem(Forms.frmPants, Forms.frmPants.tbGuideSheet)
+        Finally
+            udtStyle.StyleName = sStyleName
+            udtStyleText.UStyle = sUStyle
+            udtStyle.LClosure = iLClosure
+        End Try
+
+        Assert.Equal("", TakeLoggedErrors())
+        Dim sShown = Forms.frmGuideSheet.rtfEdit.Text
+        Assert.Contains("Guide Sheet: P1111-W", sShown)
+        Assert.Contains("stitch the darts in the sideseams", sShown)
+        Assert.True(sShown.IndexOf("stitch the darts in the sideseams") < sShown.IndexOf("along the inseams"))
+        LeaveStyle(Forms.frmGuideSheet, Forms.frmGuideSheet.btnBack, Forms.frmPants, Forms.frmPants.tbHome)
+    End Sub
+
     <Fact>
     Public Sub PrintRefusesASampleChart()
         OpenStyle("T1100-W", 2)
