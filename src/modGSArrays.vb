@@ -1440,8 +1440,8 @@ Module modGSArrays
         gbShirtSleeve = GetGSShirtSleeve()
 
         ' ULength values other than 1 and 3 get the center seam, gusset and placket steps here
-        ' instead.
-        If Not (udtStyle.ULength = 3) And Not (udtStyle.ULength = 1) Then
+        ' instead, except a Skirted Leotard with LStyle 0, which got them above.
+        If Not (udtStyle.ULength = 3) And Not (udtStyle.ULength = 1) And Not (udtStyleText.UStyle = "Skirted Leotard" And udtStyle.LStyle = 0) Then
             If udtStyleText.BodiceStyle <> "Ballerina" And udtStyleText.BodiceStyle <> "One Shoulder" Then
                 If udtStyle.UClosure = 3 Or udtStyle.BClosure = 1 Then
                     giArrayCounter = giArrayCounter + 1
