@@ -197,29 +197,6 @@ Public Class DraftingTests
             Assert.Equal({119L}, PieceLayers(Forms.frmTops.CADSleeve))
             ' The unfitted side seam runs from the underarm straight down to the hem.
             Assert.Contains(Entities(Forms.frmTops.CAD1), Function(e) e.Layer = 100 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso e.X1 < -5 AndAlso e.X1 = e.X2 AndAlso e.Length > 10)
-            Assert.Equal("", TakeLoggedErrors())
-            ClickBarItem(Forms.frmTops.tbHome)
-        Finally
-            udtGlobal.BodyType = 0
-            SetBodyTypeName()
-            GetDataSources()
-            udtMeas.ChartName = "Women Sample"
-            LoadMeasurementChart()
-            CloseScreens()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub TheMensSleeveStylePickedInTheTreeSetsTheSleeveFields()
-        EnterProgram()
-        TakeLoggedErrors()
-        udtGlobal.BodyType = 1
-        SetBodyTypeName()
-        GetDataSources()
-        udtMeas.ChartName = "Men Sample"
-        LoadMeasurementChart()
-        Try
-            OpenFromCatalog("T1100-M")
             ' A set-in sleeve picked in the style tree opens all of the sleeve's fields.
             Dim tnSleeves = Forms.frmTops.tvStyleOptions.Nodes.Cast(Of TreeNode)().First(Function(n) CStr(n.Tag) = "SleeveStyle")
             Forms.frmTops.tvStyleOptions.SelectedNode = tnSleeves.Nodes(0)

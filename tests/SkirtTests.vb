@@ -252,38 +252,23 @@ Public Class SkirtTests
     End Sub
 
     ''' <summary>
-    ''' The flared ten-gored back records as its hem length the three back hem arcs it draws and the
-    ''' back hem extension.
+    ''' The flared ten-gored back with a back hem extension other than the front's: each gore edge
+    ''' of the side back and side panel runs from the waist to the back hem, and the back records as
+    ''' its hem length the three back hem arcs it draws and the back hem extension.
     ''' </summary>
     <Fact>
-    Public Sub TheFlaredTenGoredBackRecordsItsWholeHem()
+    Public Sub TheFlaredTenGoredBackReachesAndRecordsItsWholeHem()
         Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
         Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
         Try
             Dim lstBack = DraftFlaredTenGoredSkirt(0, 2, 8, 6)
-            Dim dArcs = DraftingTests.Entities(gActiveCAD).Where(Function(e) lstBack.Contains(e.Layer) AndAlso e.Kind = CADObjectKind.CADArcKind).Sum(Function(e) e.Length)
-            Assert.Equal(dArcs + gdBHemlineExt, gdBHemline, 4)
-            Assert.Equal("", TakeLoggedErrors())
-        Finally
-            udtStyle = udtStyleShown : udtSetting = udtSettingShown
-            StyleScreensTests.CloseScreen(frm)
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' The flared ten-gored back with a back hem extension other than the front's: each gore edge
-    ''' of the side back and side panel runs from the waist to the back hem.
-    ''' </summary>
-    <Fact>
-    Public Sub TheFlaredTenGoredSideBackPanelsReachTheBackHem()
-        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
-        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
-        Try
-            Dim lstSides = DraftFlaredTenGoredSkirt(0, 8, 6)
-            Dim lstEdges = DraftingTests.Entities(gActiveCAD).Where(Function(e) lstSides.Contains(e.Layer) AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso
+            Dim lstEntities = DraftingTests.Entities(gActiveCAD)
+            Dim lstEdges = lstEntities.Where(Function(e) e.Layer <> lstBack(0) AndAlso lstBack.Contains(e.Layer) AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso
                 Math.Abs(e.Y1 - e.Y2) > 0.0001).ToList()
             Assert.Equal(4, lstEdges.Count)
             Assert.All(lstEdges, Sub(e) Assert.Equal(udtSetting.FinLength + udtSetting.CbExtension, e.Length, 4))
+            Dim dArcs = lstEntities.Where(Function(e) lstBack.Contains(e.Layer) AndAlso e.Kind = CADObjectKind.CADArcKind).Sum(Function(e) e.Length)
+            Assert.Equal(dArcs + gdBHemlineExt, gdBHemline, 4)
             Assert.Equal("", TakeLoggedErrors())
         Finally
             udtStyle = udtStyleShown : udtSetting = udtSettingShown
