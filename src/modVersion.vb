@@ -40,7 +40,7 @@ Module modVersion
                 iAvail = CInt(reader.ReadToEnd.Replace(".", "").Substring(0, 4))
                 reader.Close()
             End Using
-            iDiff = CInt(Application.ProductVersion.Replace(".", ""))
+            iDiff = CInt(Application.ProductVersion.Replace(".", "").Substring(0, 4))
             If iAvail > iDiff Then
                 CheckForUpdate = True
             Else
