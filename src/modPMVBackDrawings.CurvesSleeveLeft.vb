@@ -128,16 +128,16 @@ Partial Module modPMVBackDrawings
             Case 41 ' ruched sleeve 
                 Select Case udtStyle.SleeveLenOption
                     Case 1
-                        sName = ("RuchedShortR")
+                        sName = ("RuchedShortL")
                         PlaceBackDrawingSymbolBP(sName, pt2d)
                     Case 2
-                        sName = ("RuchedElbowR")
+                        sName = ("RuchedElbowL")
                         PlaceBackDrawingSymbolBP(sName, pt2d)
                     Case 3
-                        sName = ("RuchedMedR")
+                        sName = ("RuchedMedL")
                         PlaceBackDrawingSymbolBP(sName, pt2d)
                     Case 4
-                        sName = ("RuchedLongR")
+                        sName = ("RuchedLongL")
                         PlaceBackDrawingSymbolBP(sName, pt2d)
                 End Select
             ' One symbol for every length. Styles 31, 7, 14, 35, 18, 25 and 37 likewise ignore

@@ -133,16 +133,16 @@ Partial Module modPMVBackDrawings
             Case 41
                 Select Case udtStyle.SleeveLenOption
                     Case 1  'short
-                        SymbolToPlace = "RuchedShortL"
+                        SymbolToPlace = "RuchedShortR"
                         Call PlaceBackDrawingSymbolBP(SymbolToPlace, SymbolPoint)
                     Case 2  'Elbow
-                        SymbolToPlace = "RuchedElbowL"
+                        SymbolToPlace = "RuchedElbowR"
                         Call PlaceBackDrawingSymbolBP(SymbolToPlace, SymbolPoint)
                     Case 3  'Med
-                        SymbolToPlace = "RuchedMedL"
+                        SymbolToPlace = "RuchedMedR"
                         Call PlaceBackDrawingSymbolBP(SymbolToPlace, SymbolPoint)
                     Case 4  'Long
-                        SymbolToPlace = "RuchedLongL"
+                        SymbolToPlace = "RuchedLongR"
                         Call PlaceBackDrawingSymbolBP(SymbolToPlace, SymbolPoint)
                     Case Else
                 End Select
