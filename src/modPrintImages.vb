@@ -99,6 +99,7 @@ Module modPrintImages
             ' The divisor of 1.25 prints sketches at 80% size, so 500 px becomes 400. The Double
             ' result is written unrounded.
             sBodyText &= "<div><img src=""" & sFile & """alt="""" width=""" & bm.Width / dDiv & """ height=""" & bm.Height / dDiv & """ /></div>" & vbCrLf
+            bm.Dispose()
 
             InsertBlankLine(sBodyText)
 
@@ -119,6 +120,7 @@ Module modPrintImages
                 bm = New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(sFile)))
                 sBodyText &= "<td align=""center"" colspan=""1"">" & vbCrLf
                 sBodyText &= "<div><img src=""" & sFile & """alt="""" width=""" & bm.Width / dDiv & """ height=""" & bm.Height / dDiv & """ /></div>" & vbCrLf
+                bm.Dispose()
 
                 InsertBlankLine(sBodyText)
 
@@ -153,6 +155,7 @@ Module modPrintImages
             sBodyText &= "<td colspan=1>"
             ' The style image is printed at native size with no width limit.
             sBodyText &= "<div><img src=""" & sSketchFile & """class=""center""alt="""" width=""" & CInt(bm.Width) & """ height=""" & CInt(bm.Height) & """ /></div>" & vbCrLf
+            bm.Dispose()
 
 
         End If
