@@ -177,6 +177,7 @@ Module modPrintImages
             sBodyText &= "<tr>" & vbCrLf
             sBodyText &= "<td colspan=""3"">" & vbCrLf
             sBodyText &= "<div><img src=""" & sImageName & """class=""center""alt="""" width=""" & CInt(bm.Width / dDiv) & """ height=""" & CInt(bm.Height / dDiv) & """ /></div>"
+            bm.Dispose()
             sBodyText &= "</td>" & vbCrLf
             sBodyText &= "</tr>" & vbCrLf
 
@@ -222,6 +223,7 @@ Module modPrintImages
                 Else
                     sBodyText &= "<div><img src=""" & sImageName & """class=""center""alt="""" width=""" & CInt(bm.Width / dDiv) & """ height=""" & CInt(bm.Height / dDiv) & """ /></div>"
                 End If
+                bm.Dispose()
 
                 ' The caption block is added only for a non-empty title.
                 If sImageTitle <> String.Empty Then
