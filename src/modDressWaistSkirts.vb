@@ -1171,10 +1171,9 @@ Module modDressWaistSkirts
             WaistLeftDart.X = -(gdBodyWidth - udtSetting.BTorsoDartPosition)
             WaistLeftDart.Y = CbWaistPt.Y
             LegLength = LINELENGTH(BSideWaist, CbWaistPt)
-            ' Division binds tighter than subtraction, so only BTorsoDartPosition is halved here.
-            ' Example: with a waist line of 9 and a position of 4, LegLength is 9 - 2 = 7, and
-            ' WaistRightDart lands 3.5 in from BSideWaist.
-            LegLength = LegLength - udtSetting.BTorsoDartPosition / 2
+            ' Example: with a waist line of 9 and a position of 4, LegLength is 9 - 4 = 5, and
+            ' WaistRightDart lands 2.5 in from BSideWaist, midway to WaistLeftDart.
+            LegLength = LegLength - udtSetting.BTorsoDartPosition
             WaistRightDart.X = BSideWaist.X - (LegLength / 2)
             WaistRightDart.Y = CfWaistPt.Y
         End If
@@ -1484,9 +1483,7 @@ Module modDressWaistSkirts
             WaistLeftDart.X = -(gdBodyWidth - udtSetting.BTorsoDartPosition)
             WaistLeftDart.Y = CbWaistPt.Y
             LegLength = LINELENGTH(BSideWaist, CbWaistPt)
-            ' As in the ten-gore flared back, only BTorsoDartPosition is halved before the
-            ' subtraction, because of operator precedence.
-            LegLength = LegLength - udtSetting.BTorsoDartPosition / 2
+            LegLength = LegLength - udtSetting.BTorsoDartPosition
             WaistRightDart.X = BSideWaist.X - (LegLength / 2)
             WaistRightDart.Y = CfWaistPt.Y
         End If

@@ -304,6 +304,29 @@ Public Class SkirtTests
     End Sub
 
     ''' <summary>
+    ''' The ten-gored backs on a straight back waist, flared and straight: the panel seam between
+    ''' the side back and the side panel stands midway between the first gore seam and the side,
+    ''' so the two pieces take equal parts of the waist, as on the front.
+    ''' </summary>
+    <Fact>
+    Public Sub TheTenGoredBacksSplitTheSideWaistEvenly()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            udtStyle.BWaistStyle = 1
+            Dim lstBack = DraftFlaredTenGoredSkirt(0, 8, 6)
+            Assert.Equal(SeamAt(gActiveCAD, lstBack(0), udtSetting.FinLength), SeamAt(gActiveCAD, lstBack(1), udtSetting.FinLength), 4)
+            gActiveCAD.ClearDrawing()
+            WaistLengthSkirtTenGoredFront()
+            Assert.Equal(SeamAt(gActiveCAD, lstBack(0), udtSetting.FinLength), SeamAt(gActiveCAD, lstBack(1), udtSetting.FinLength), 4)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The empire princess front with a dropped front waist keeps its two dart edges apart: the
     ''' side front's edge stands straight up from the left dart, not slanted over to the right one.
     ''' </summary>
