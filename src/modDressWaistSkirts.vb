@@ -439,9 +439,7 @@ Module modDressWaistSkirts
         End If
         BSideHem.Y = CbHem.Y
 
-        If udtStyle.TrainStyle = 2 Then
-            AddLineBP(WaistLeftDart, BCenterHem)
-        End If
+        AddLineBP(WaistLeftDart, BCenterHem)
 
         AddLineBP(CbWaistPt, WaistLeftDart)
 

@@ -327,6 +327,33 @@ Public Class SkirtTests
     End Sub
 
     ''' <summary>
+    ''' The waist-length princess skirt with its cut-on train: the back piece keeps its panel seam
+    ''' from the waist down to the center hem, as the side back does.
+    ''' </summary>
+    <Fact>
+    Public Sub TheWaistLengthPrincessBackWithACutOnTrainKeepsItsPanelSeam()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            udtStyle.TrainStyle = 1
+            udtSetting.TrainLength = 20
+            udtSetting.SeamAll = 0
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            WaistLengthSkirtPrincessFront()
+            ' The back piece is moved 15 to the left.
+            Dim dSeamX = -(gdBodyWidth - udtSetting.BTorsoDartPosition) - 15
+            Assert.Contains(DraftingTests.Entities(gActiveCAD), Function(e) e.Layer = 112 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso
+                Math.Abs(e.X1 - dSeamX) < 0.0001 AndAlso Math.Abs(e.X2 - dSeamX) < 0.0001 AndAlso
+                Math.Abs(e.Length - udtSetting.FinLength - udtSetting.CbExtension) < 0.0001)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The empire princess front with a dropped front waist keeps its two dart edges apart: the
     ''' side front's edge stands straight up from the left dart, not slanted over to the right one.
     ''' </summary>
