@@ -120,6 +120,10 @@ Module modDressWaistSkirts
                 SkirtFrontHemShapes(CfHem, FSideHem)
         End Select
 
+        If udtMeas.SeatedFigure = True Then
+            DrawSkirtCrotchTuck(CfWaistPt, FSideHip)
+        End If
+
         ' Seam allowances are added only when SeamAll is positive. Zero gives a net pattern.
         If udtSetting.SeamAll > 0 Then
             AddSeams(108, colLFront, False)
@@ -179,10 +183,6 @@ Module modDressWaistSkirts
             Case Else
                 SkirtBackHemShapes(CbHem, BSideHem)
         End Select
-
-        If udtMeas.SeatedFigure = True Then
-            DrawSkirtCrotchTuck(CfWaistPt, FSideHip)
-        End If
 
         If udtSetting.SeamAll > 0.0# Then
             AddSeams(112, colLBack, True)

@@ -354,6 +354,29 @@ Public Class SkirtTests
     End Sub
 
     ''' <summary>
+    ''' The straight waist-length skirt for a seated figure draws its crotch tuck on the front,
+    ''' along the hip line from center front.
+    ''' </summary>
+    <Fact>
+    Public Sub TheStraightWaistLengthSkirtTucksTheFrontForASeatedFigure()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim udtMeasShown = udtMeas
+        Try
+            udtMeas.SeatedFigure = True
+            gActiveCAD = Forms.frmSkirts.CAD1
+            gActiveCAD.ClearDrawing()
+            WaistLengthSkirtStraight()
+            Dim dHip = udtSetting.FinLength - udtSetting.HipDepth
+            Assert.Contains(DraftingTests.Entities(gActiveCAD), Function(e) e.Layer = 108 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso
+                Math.Abs(e.Y1 - dHip) < 0.0001 AndAlso Math.Abs(e.Y2 - dHip) < 0.0001 AndAlso (Math.Abs(e.X1) < 0.0001 OrElse Math.Abs(e.X2) < 0.0001))
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtMeas = udtMeasShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The empire princess front with a dropped front waist keeps its two dart edges apart: the
     ''' side front's edge stands straight up from the left dart, not slanted over to the right one.
     ''' </summary>
