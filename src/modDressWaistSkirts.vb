@@ -177,8 +177,8 @@ Module modDressWaistSkirts
             AddLineBP(BSideWaist, BSideHem)
         End If
 
-        Select Case udtStyle.TrainStyle
-            Case 2
+        Select Case udtStyleText.TrainStyle
+            Case "Cut On"
                 CutOnTrainStraightBack(CbHem, BSideHem)
             Case Else
                 SkirtBackHemShapes(CbHem, BSideHem)

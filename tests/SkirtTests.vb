@@ -277,11 +277,14 @@ Public Class SkirtTests
     End Sub
 
     ''' <summary>
-    ''' The straight darted skirt with a cut-on train: the back's flare line drops straight down
-    ''' the centre back for the flare depth, then turns toward the train's end.
+    ''' The straight darted skirt, and the straight waist-length skirt, with a cut-on train: the
+    ''' back's flare line drops straight down the centre back for the flare depth, then turns
+    ''' toward the train's end.
     ''' </summary>
-    <Fact>
-    Public Sub TheStraightCutOnTrainBackDropsTheFlareDepthBeforeItTurns()
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub TheStraightCutOnTrainBackDropsTheFlareDepthBeforeItTurns(bWaistLength As Boolean)
         Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
         Dim udtStyleShown = udtStyle, udtTextShown = udtStyleText, udtSettingShown = udtSetting
         Try
@@ -290,7 +293,7 @@ Public Class SkirtTests
             udtSetting.FlareDepth = 7
             gActiveCAD = Forms.frmSkirts.CAD1
             gActiveCAD.ClearDrawing()
-            StraightDartedSkirtBack()
+            If bWaistLength Then WaistLengthSkirtStraight() Else StraightDartedSkirtBack()
             ' A vertical line the flare depth long, and from its lower end a line at 45 degrees.
             Dim lstLines = DraftingTests.Entities(gActiveCAD).Where(Function(e) e.Layer = 112 AndAlso e.Kind = CADObjectKind.CADLineKind).ToList()
             Assert.Contains(lstLines, Function(v) Math.Abs(v.X1 - v.X2) < 0.0001 AndAlso Math.Abs(v.Length - 7) < 0.0001 AndAlso
