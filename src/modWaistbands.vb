@@ -783,11 +783,11 @@ Module modWaistbands
                 dpP0.Y = cP2.Y + 0.5
                 DrawCBText(dpP0)
             Case "Side Zipper"
-                LocatePtArc(cP0, cP1, cP2, gdBWaistLength + FExtension, dpP0)
+                LocatePtArc(cP0, cP1, cP2, gdFWaistLength + FExtension, dpP0)
                 dpP1.X = dpP0.X
                 dpP1.Y = dpP0.Y + 0.25
                 DrawNotch(dpP0, dpP1)
-                LocatePtArc(cP2, cP1, cP0, gdFWaistLength, dpP0)
+                LocatePtArc(cP2, cP1, cP0, gdBWaistLength, dpP0)
                 dpP1.X = dpP0.X
                 dpP1.Y = dpP0.Y + 0.25
                 DrawNotch(dpP0, dpP1)

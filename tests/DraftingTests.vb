@@ -165,6 +165,7 @@ Public Class DraftingTests
         EnterProgram()
         TakeLoggedErrors()
         OpenFromCatalog("P1100-W")
+        Dim udtTextShown = udtStyleText, dFWaistShown = gdFWaistLength, dBWaistShown = gdBWaistLength
         Try
             Assert.Equal("frmPants", gsFormFlag)
             Assert.True(Forms.frmPants.Visible)
@@ -173,8 +174,22 @@ Public Class DraftingTests
             Dim lstFront = Entities(Forms.frmPants.CAD1).Where(Function(e) e.Layer = 108 AndAlso e.Kind = CADObjectKind.CADLineKind).ToList()
             Dim dHem = lstFront.Min(Function(e) Math.Min(e.Y1, e.Y2))
             Assert.True(lstFront.Where(Function(e) e.Length > 20 AndAlso Math.Min(e.Y1, e.Y2) = dHem).Count() >= 2)
+            ' The contoured waistband with the side zipper, for a front waist unlike the back, has
+            ' its side notches where the front zipper's band has them: a front waist length from
+            ' the front end, a back waist length from the back end.
+            gdFWaistLength = 7
+            gdBWaistLength = 8
+            Dim fnNotches = Function(sClosure As String)
+                                udtStyleText.LClosure = sClosure
+                                gActiveCAD.ClearDrawing()
+                                ContouredWaistband()
+                                Return String.Join(";", Entities(gActiveCAD).Where(Function(e) e.Layer = 135 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso
+                                    e.X1 = e.X2 AndAlso Math.Abs(e.Length - 0.25) < 0.0001).Select(Function(e) e.X1.ToString("F4")).OrderBy(Function(x) x))
+                            End Function
+            Assert.Equal(fnNotches("Front Zipper"), fnNotches("Side Zipper"))
             Assert.Equal("", TakeLoggedErrors())
         Finally
+            udtStyleText = udtTextShown : gdFWaistLength = dFWaistShown : gdBWaistLength = dBWaistShown
             ClickBarItem(Forms.frmPants.tbHome)
             CloseScreens()
         End Try
