@@ -259,8 +259,7 @@ Module modTops
             DrawSheathBackSkirt(BSideWaist, BHip, 104, colUBack)
         End If
 
-        ' Seam allowance is added only for non-male garments, unlike the front.
-        If giGarmentType <> eBodyType.btMale And udtSetting.SeamAll > 0 Then AddSeams(104, colUBack, True)
+        If udtSetting.SeamAll > 0 Then AddSeams(104, colUBack, True)
 
         dpP0.X = -(gdBodyWidth - 3)
         dpP0.Y = Depth + 2

@@ -83,6 +83,7 @@ Public Class DraftingTests
         TakeLoggedErrors()
         Dim iDialogs = DialogTexts.Count
         OpenFromCatalog("T1100-W")
+        Dim iGarmentShown = giGarmentType, udtSettingShown = udtSetting
         Try
             Assert.Equal("frmTops", gsFormFlag)
             Assert.True(Forms.frmTops.Visible)
@@ -93,9 +94,24 @@ Public Class DraftingTests
             Dim lstFront = Entities(Forms.frmTops.CAD1)
             Assert.Contains(lstFront, Function(e) e.Layer = 104 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso e.X1 = e.X2 AndAlso e.Length > 20)
             Assert.All(lstFront.Concat(Entities(Forms.frmTops.CADSleeve)), Sub(e) Assert.False(Double.IsNaN(e.Length + e.X1 + e.Y1 + e.X2 + e.Y2 + e.X3 + e.Y3)))
+            ' Drafted as garment type 1 with a seam allowance, the back takes its allowance as the
+            ' front does.
+            giGarmentType = 1
+            Dim fnPieceCounts = Function(dSeamAll As Double)
+                                    udtSetting.SeamAll = dSeamAll
+                                    gActiveCAD.ClearDrawing()
+                                    T1100Front()
+                                    T1100Back()
+                                    Dim lstDrawn = Entities(gActiveCAD)
+                                    Return {lstDrawn.Where(Function(e) e.Layer = 100).Count(), lstDrawn.Where(Function(e) e.Layer = 104).Count()}
+                                End Function
+            Dim iWithout = fnPieceCounts(0), iWith = fnPieceCounts(0.5)
+            Assert.True(iWith(0) > iWithout(0))
+            Assert.True(iWith(1) > iWithout(1))
             Assert.Equal("", TakeLoggedErrors())
             Assert.Equal(iDialogs, DialogTexts.Count)
         Finally
+            giGarmentType = iGarmentShown : udtSetting = udtSettingShown
             ClickBarItem(Forms.frmTops.tbHome)
             CloseScreens()
         End Try
