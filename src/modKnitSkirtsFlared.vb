@@ -870,7 +870,7 @@ Module modKnitSkirtsFlared
             dpP1.Y = SideFrontHem.Y - 0.25
             DrawHemline(FSideHem, SideFrontHem)
 
-            gdFHemline = LENGTHOFARC(SideFrontHem, dpP1, FSideHem) + gdHemLength + gdFHemlineExt
+            gdFHemline = LENGTHOFARC(SideFrontHem, dpP1, FSideHem) + gdFHemlineExt
             gActiveCAD.SetLayer(-1, SkirtFrontSeamLayer)
             gActiveCAD.SetColor(-1, colLFront)
             ' dAngle here is the value the side-front branch above left behind, so both edges of
@@ -938,9 +938,9 @@ Module modKnitSkirtsFlared
                     AddLineBP(CfHem2, FCenterHem)
 
             End Select
-            ' Only the center Front piece's hem goes into gdFHemline here, measured straight to
+            ' The center Front piece's hem is added to the side front total, measured straight to
             ' match the straight hem.
-            gdFHemline = LINELENGTH(CfHem2, FCenterHem) + gdFHemlineExt
+            gdFHemline = gdFHemline + LINELENGTH(CfHem2, FCenterHem)
 
             'add seams
             If udtSetting.SeamAll > 0 Then
@@ -1221,8 +1221,8 @@ Module modKnitSkirtsFlared
             End If
         End If
         DrawHemline(CbHem, BCenterHem)
-        ' KnitFlaredGoredSkirtFront adds gdHemLength into its side-front hem total, so that
-        ' routine sees whatever the last back draft stored here.
+        ' The side back total above took the center back hem that the last back draft stored
+        ' here.
         gdHemLength = LINELENGTH(CbHem, BCenterHem)
         dpP0.X = LDart1.X + 2.0
         dpP0.Y = LDart1.Y - 2.0

@@ -206,6 +206,37 @@ Public Class SkirtTests
     End Sub
 
     ''' <summary>
+    ''' The knit flared gored skirt (one gore set), drafted again after its hem flare changes,
+    ''' records as its front hem length the centre and side hem lines it draws (taken as shallow
+    ''' arcs) and its hem extension.
+    ''' </summary>
+    <Fact>
+    Public Sub TheKnitFlaredGoredSkirtRecordsItsWholeHem()
+        Dim frm = StyleScreensTests.OpenScreen("frmSkirts")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            udtStyle.NumGores = 1
+            udtSetting.SeamAll = 0
+            udtSetting.FlareDepth = 0
+            gActiveCAD = Forms.frmSkirts.CAD1
+            For Each dHemFlare In {2.0, 4.0}
+                udtSetting.HemFlare = dHemFlare
+                gActiveCAD.ClearDrawing()
+                KnitFlaredGoredSkirtFront()
+                KnitFlaredGoredSkirtBack()
+            Next
+            Dim lstEntities = DraftingTests.Entities(gActiveCAD)
+            Dim fnHem = Function(lLayer As Long) lstEntities.Where(Function(e) e.Layer = lLayer AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso
+                Math.Abs(e.X2 - e.X1) > Math.Abs(e.Y2 - e.Y1)).OrderBy(Function(e) Math.Max(e.Y1, e.Y2)).First().Length
+            Assert.InRange(gdFHemline - gdFHemlineExt - fnHem(108) - fnHem(109), 0, 0.1)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            StyleScreensTests.CloseScreen(frm)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The flared ten-gored skirt as the dress skirt drafts it (waist fit 2, gored, flared, two gore
     ''' sets), after the flared skirt has placed the side waists, with seams off, a hem flare of 2
     ''' and the back hem extension 3 longer than the front's. It returns the layers GetLayer gives
