@@ -1150,7 +1150,7 @@ Module modKnitSkirtsFlared
         dpP1.Y = SideBackHem.Y - 0.25
         DrawHemline(BSideHem, SideBackHem)
 
-        gdBHemline = LENGTHOFARC(SideBackHem, dpP1, BSideHem) + gdHemLength + gdBHemlineExt
+        gdBHemline = LENGTHOFARC(SideBackHem, dpP1, BSideHem) + gdBHemlineExt
         ' Center back to the dart is taken as gdBodyWidth - |LDart1.X|, which holds only while the
         ' center back sits at X = -gdBodyWidth. Example: gdBodyWidth 9, LDart1.X -6 and a 4
         ' dart-to-side segment give 3 + 4 = 7.
@@ -1221,9 +1221,9 @@ Module modKnitSkirtsFlared
             End If
         End If
         DrawHemline(CbHem, BCenterHem)
-        ' The side back total above took the center back hem that the last back draft stored
-        ' here.
+        ' The center back hem is added to the side back total above.
         gdHemLength = LINELENGTH(CbHem, BCenterHem)
+        gdBHemline = gdBHemline + gdHemLength
         dpP0.X = LDart1.X + 2.0
         dpP0.Y = LDart1.Y - 2.0
         dpP1.X = LDart1.X + 2.0

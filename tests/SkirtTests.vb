@@ -207,8 +207,8 @@ Public Class SkirtTests
 
     ''' <summary>
     ''' The knit flared gored skirt (one gore set), drafted again after its hem flare changes,
-    ''' records as its front hem length the centre and side hem lines it draws (taken as shallow
-    ''' arcs) and its hem extension.
+    ''' records as its front and back hem lengths the centre and side hem lines each draws (taken
+    ''' as shallow arcs) and its hem extension.
     ''' </summary>
     <Fact>
     Public Sub TheKnitFlaredGoredSkirtRecordsItsWholeHem()
@@ -229,6 +229,7 @@ Public Class SkirtTests
             Dim fnHem = Function(lLayer As Long) lstEntities.Where(Function(e) e.Layer = lLayer AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso
                 Math.Abs(e.X2 - e.X1) > Math.Abs(e.Y2 - e.Y1)).OrderBy(Function(e) Math.Max(e.Y1, e.Y2)).First().Length
             Assert.InRange(gdFHemline - gdFHemlineExt - fnHem(108) - fnHem(109), 0, 0.1)
+            Assert.InRange(gdBHemline - gdBHemlineExt - fnHem(112) - fnHem(113), 0, 0.1)
             Assert.Equal("", TakeLoggedErrors())
         Finally
             udtStyle = udtStyleShown : udtSetting = udtSettingShown
