@@ -333,10 +333,10 @@ Module modJacketStyles
         dpP1.Y = BackFinLength
         AddLineBP(BArmDepth, dpP1)
 
-        ' CbBackstyle 1 starts the hem at center back on the fold, and 2 starts it 1 right of
-        ' center back. Other values draw no back hem here.
+        ' CbBackstyle 2 starts the hem 1 right of center back. Every other value starts it at
+        ' center back on the fold.
         Select Case udtStyle.CbBackstyle
-            Case 1
+            Case Is <> 2
                 'CB on fold
                 dpP0.X = -gdBodyWidth
                 dpP0.Y = BackFinLength

@@ -965,4 +965,30 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The box jacket (J1105-W) with a centre back style other than on the fold (1) or inset (2): the
+    ''' back is closed by a hemline, and the back hemline length is that line's length.
+    ''' </summary>
+    <Fact>
+    Public Sub TheBoxJacketBackMeasuresTheHemlineItDraws()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting, iGarmentShown = giGarmentType
+        Try
+            giGarmentType = AppConst.gkiGarTypeWJacket
+            udtStyle.StyleName = "J1105-W"
+            udtStyle.CbBackStyle = 0
+            udtSetting.SeamAll = 0
+            UpdateStyleWomen()
+            Assert.Contains(Entities(Forms.frmTops.CAD1), Function(e) e.Layer = 104 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso e.Y1 = e.Y2 AndAlso e.Length > 1 AndAlso
+                Math.Abs(e.Length - (gdBHemline - gdBHemlineExt)) < 0.0001)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown : giGarmentType = iGarmentShown
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
 End Class
