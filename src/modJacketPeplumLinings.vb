@@ -586,13 +586,13 @@ Module modJacketPeplumLinings
     BArmDepth.X = -(gdBodyWidth - BChest)
     BArmDepth.Y = Depth
 
-    ' WaistFit 1 puts the side at the back waist width from centre back. WaistFit 2 drops it
-    ' straight down from the chest.
+    ' WaistFit 1 puts the side at the back waist width from centre back. WaistFit 2 and 3 drop
+    ' it straight down from the chest.
     Select Case udtStyle.WaistFit
       Case 1
         BSideWaist.X = -(gdBodyWidth - BWaist)
         BSideWaist.Y = BackFinLength
-      Case 2
+      Case 2, 3
         BSideWaist.X = BArmDepth.X
         BSideWaist.Y = BackFinLength
     End Select

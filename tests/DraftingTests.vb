@@ -991,4 +991,33 @@ Public Class DraftingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The lining of the peplum without darts, unfitted (WaistFit 3) and drafted after the semi-fitted
+    ''' one: the back's side seam runs straight down from its arm depth, as long as the front's.
+    ''' </summary>
+    <Fact>
+    Public Sub TheUnfittedPeplumLiningBackSideRunsStraightDownAsLongAsTheFrontSide()
+        EnterProgram()
+        TakeLoggedErrors()
+        OpenFromCatalog("T1100-W")
+        Dim udtStyleShown = udtStyle, udtSettingShown = udtSetting
+        Try
+            udtStyle.FDarts = 0
+            udtSetting.SeamAll = 0
+            gActiveCAD = Forms.frmTops.CAD1
+            For Each iFit In {2, 3}
+                udtStyle.WaistFit = iFit
+                gActiveCAD.ClearDrawing()
+                LiningPeplumNoDartsFront()
+            Next
+            Assert.Contains(Entities(gActiveCAD), Function(e) e.Layer = 139 AndAlso e.Kind = CADObjectKind.CADLineKind AndAlso Math.Abs(e.X1 - e.X2) < 0.000001 AndAlso
+                Math.Abs(e.Length - gdFSideseamLength) < 0.0001)
+            Assert.Equal("", TakeLoggedErrors())
+        Finally
+            udtStyle = udtStyleShown : udtSetting = udtSettingShown
+            ClickBarItem(Forms.frmTops.tbHome)
+            CloseScreens()
+        End Try
+    End Sub
+
 End Class
